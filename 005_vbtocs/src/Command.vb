@@ -1,0 +1,16 @@
+Public Class Command
+    Public Options As New List(Of String)
+    Public d As String
+    Public Sub New(ByVal cmdString As String)
+        ' Blank input leaves d Nothing and Options empty.
+        If cmdString.Trim = "" Then Return
+        Dim s() = Split(cmdString, ":")
+        d = s(0).ToUpper
+        ' Each colon piece after the keyword adds comma-separated options.
+        For i% = 1 To s.Length - 1
+            For Each e In Split(s(i), ",")
+                Options.Add(e)
+            Next
+        Next
+    End Sub
+End Class

@@ -1,0 +1,391 @@
+Imports HighlightPanel
+Imports System.Data.Odbc
+Imports System.Math
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Sub DockPanelsFill()
+        GetPanel12().Dock = DockStyle.Fill
+        GetPanel22().Dock = DockStyle.Fill
+        GetPanel1().Dock = DockStyle.Fill
+        GetPanel2().Dock = DockStyle.Fill
+        GetPanel3().Dock = DockStyle.Fill
+        GetPanel32().Dock = DockStyle.Fill
+    End Sub
+    Private Sub SelectPanel(ByVal b As Object)
+        ' The sender's key is read by a property name taken from the string table at run time
+        ' (late bound). Selecting the panel that is already shown does nothing, so the visibility
+        ' is not reset.
+        If _selectedPanelKey = CallByName(b, StringTable.ahu(2089391664), CallType.Get) Then Exit Sub
+        ' The key is stored before the branches run, so an unmatched sender still counts as the
+        ' current selection.
+        _selectedPanelKey = CallByName(b, StringTable.ahu(2089391664), CallType.Get)
+        ' Each branch shows exactly one panel and hides the other six, including Panel5. Dock is
+        ' set again so the shown panel fills the area even if it was undocked.
+        If b.Equals(GetHighlightPanel1()) Then
+            GetPanel12().Visible = True : GetPanel1().Visible = False : GetPanel2().Visible = False : GetPanel22().Visible = False : GetPanel3().Visible = False : GetPanel12().Dock = DockStyle.Fill : GetPanel5().Visible = False : GetPanel32().Visible = False
+        ElseIf b.Equals(GetHighlightPanel5()) Then
+            GetPanel22().Visible = True : GetPanel1().Visible = False : GetPanel2().Visible = False : GetPanel3().Visible = False : GetPanel12().Visible = False : GetPanel22().Dock = DockStyle.Fill : GetPanel5().Visible = False : GetPanel32().Visible = False
+        ElseIf b.Equals(GetHighlightPanel4()) Then
+            GetPanel1().Visible = True : GetPanel22().Visible = False : GetPanel2().Visible = False : GetPanel12().Visible = False : GetPanel3().Visible = False : GetPanel1().Dock = DockStyle.Fill : GetPanel32().Visible = False : GetPanel5().Visible = False
+        ElseIf b.Equals(GetHighlightPanel3()) Then
+            GetPanel2().Visible = True : GetPanel1().Visible = False : GetPanel22().Visible = False : GetPanel3().Visible = False : GetPanel12().Visible = False : GetPanel5().Visible = False : GetPanel2().Dock = DockStyle.Fill : GetPanel32().Visible = False
+        ElseIf b.Equals(GetHighlightPanel2()) Then
+            GetPanel3().Visible = True : GetPanel2().Visible = False : GetPanel1().Visible = False : GetPanel22().Visible = False : GetPanel12().Visible = False : GetPanel3().Dock = DockStyle.Fill : GetPanel5().Visible = False : GetPanel32().Visible = False
+        ElseIf b.Equals(GetHighlightPanel31()) Then
+            GetPanel3().Visible = False : GetPanel2().Visible = False : GetPanel1().Visible = False : GetPanel22().Visible = False : GetPanel12().Visible = False : GetPanel32().Visible = True : GetPanel32().Dock = DockStyle.Fill : GetPanel5().Visible = False
+        Else
+            ' Any other sender hides every panel, leaving the area empty.
+            GetPanel12().Visible = False : GetPanel22().Visible = False : GetPanel2().Visible = False : GetPanel3().Visible = False : GetPanel1().Visible = False : GetPanel5().Visible = False : GetPanel32().Visible = False
+        End If
+    End Sub
+    Private Sub ShowSnippetConverterOnSelect(ByVal b As Object)
+        ShowSnippetConverter()
+    End Sub
+    Private Sub ResetAndRunFirstAction(ByVal b As Object)
+        ' The license check runs before opening a project, so it is shown first.
+        ShowLicenseIfNeeded()
+        ProjectHelpers.OpenProjectFile()
+    End Sub
+    Private Sub RunXuAction(ByVal b As Object)
+        ProjectHelpers.ShowOptions()
+    End Sub
+    Private Sub ResetAndRunSecondAction(ByVal b As Object)
+        ShowLicenseIfNeeded()
+        ProjectHelpers.ShowProjectGroupDialog()
+    End Sub
+    Private Sub RunXxAction(ByVal b As Object)
+        ProjectHelpers.OpenHelpPage()
+    End Sub
+    Private Sub ShowHelpOnSelect(ByVal b As Object)
+        ShowHelpTopics()
+    End Sub
+    Private Sub OnFirstLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ProjectHelpers.ShowOptions()
+    End Sub
+    Private Sub OnSecondLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ProjectHelpers.ShowOptions()
+    End Sub
+    Private Sub OnThirdLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ProjectHelpers.ShowOptions()
+    End Sub
+    Private Sub OnFourthLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ShowHelpTopics()
+    End Sub
+    Private Sub OnFifthLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        RunAuAction()
+    End Sub
+    Private Sub OnSixthLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ProjectHelpers.OpenTarget(StringTable.ahu(2089391654))
+    End Sub
+    Private Sub OnSeventhLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ProjectHelpers.OpenHelpPage()
+    End Sub
+    Private Sub OnEighthLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ProjectHelpers.ShowRegistrationDialog()
+    End Sub
+    Private Sub OnNinthLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ShowLicenseIfNeeded()
+        ProjectHelpers.OpenProjectFile()
+    End Sub
+    Private Sub OnTenthLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ShowLicenseIfNeeded()
+        ProjectHelpers.ShowProjectGroupDialog()
+    End Sub
+    Private Sub OnEleventhLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ProjectHelpers.OpenHelpPage()
+    End Sub
+    Private Sub OnHelpRequestedFromMenu(ByVal b As Object, ByVal e As System.EventArgs)
+        ShowHelpTopics()
+    End Sub
+    Private Sub OnMoveDatabaseMenuClick(ByVal b As Object, ByVal e As System.EventArgs)
+        ProjectHelpers.OpenTarget(StringTable.ahu(2089391732))
+    End Sub
+    Private Sub OnSnippetConverterMenuClick(ByVal b As Object, ByVal e As System.EventArgs)
+        RunAuAction()
+    End Sub
+    Private Sub ShowHelpTopics()
+        Try
+            ' A failure to open the help file is reported through ShowError instead of being
+            ' passed on.
+            Help.ShowHelp(Me, StringTable.ahu(2089391696), HelpNavigator.TableOfContents)
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub RunAuAction()
+        ProjectHelpers.OpenTarget(StringTable.ahu(2089391800))
+    End Sub
+    Private Sub OnEditNoteTypesClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim frm As New frmEditNoteTypes
+            ' Show is modeless, so several editor windows can be open at once.
+            frm.Show()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnEditProblemTypesClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim frm As New frmEditProblemTypes
+            frm.Show()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnEditCompilerErrorTypesClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim frm As New frmEditCompilerErrorTypes
+            frm.Show()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnCompactDatabaseClick(ByVal b As Object, ByVal e As System.EventArgs)
+        ShowCompactDatabaseDialog()
+    End Sub
+    Private Sub ShowCompactDatabaseDialog()
+        Try
+            Dim frm As New frmCompactDatabase
+            ' ShowDialog is modal, so the main window is blocked until the dialog closes. The
+            ' dialogs for moving, copying and cleaning the database and for adding files work the
+            ' same way.
+            frm.ShowDialog()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnCreateCleanProjectClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim frm As New frmCreateVbtocsClean
+            frm.ShowDialog()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnSplitterMoved(ByVal b As Object, ByVal e As System.Windows.Forms.SplitterEventArgs)
+        ResizePanelsToSplitter()
+    End Sub
+    Private Sub ResizePanelsToSplitter()
+        ' The flow panel is kept one pixel narrower than the splitter distance, and each highlight
+        ' panel ten pixels narrower again. For example, a distance of 200 gives widths of 199 and
+        ' 189.
+        GetFlowLayoutPanel1().Width = GetSplitPanel().SplitterDistance - 1
+        Dim ap() As HighlightPanel.HighlightPanel = New HighlightPanel.HighlightPanel() {GetHighlightPanel5(), GetHighlightPanel4(), GetHighlightPanel3(), GetHighlightPanel2(), GetHighlightPanel1()}
+        For Each HP As HighlightPanel.HighlightPanel In ap
+            HP.Width = GetFlowLayoutPanel1().Width - 10
+            HP.Invalidate()
+            HP.Refresh()
+            ' DoEvents lets each panel repaint before the next is resized. This also lets other
+            ' queued events run in the middle of this loop.
+            Application.DoEvents()
+        Next
+        GetFlowLayoutPanel1().Refresh()
+        Application.DoEvents()
+    End Sub
+    Private Sub OnEmptyHandlerClick(ByVal b As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    End Sub
+    Private Sub OnEnableAppFlagClick(ByVal b As Object, ByVal e As System.EventArgs)
+        ' Switching this flag also enables or disables the admin menus, keeping the two in step.
+        VsToolHelpers.IsReleaseBuild = True
+        EnableAdminMenus()
+    End Sub
+    Private Sub OnDisableAppFlagClick(ByVal b As Object, ByVal e As System.EventArgs)
+        VsToolHelpers.IsReleaseBuild = False
+        DisableAdminMenus()
+    End Sub
+    Private Sub OnFirstOptionChanged(ByVal b As Object, ByVal e As System.EventArgs)
+        ' Each framework flag copies the Checked state of its menu item when the option changes.
+        VsToolHelpers.HasDotNet11 = GetEleventhMenuItem().Checked
+    End Sub
+    Private Sub OnSecondOptionChanged(ByVal b As Object, ByVal e As System.EventArgs)
+        VsToolHelpers.HasDotNet20 = GetTwelfthMenuItem().Checked
+    End Sub
+    Private Sub OnThirdOptionChanged(ByVal b As Object, ByVal e As System.EventArgs)
+        VsToolHelpers.HasDotNet35 = GetMenuItem13().Checked
+    End Sub
+    Private Sub OnFourthOptionChanged(ByVal b As Object, ByVal e As System.EventArgs)
+        VsToolHelpers.HasDotNet40 = GetFourteenthMenuItem().Checked
+    End Sub
+    Private Sub OnMoveDatabaseClick(ByVal b As Object, ByVal e As System.EventArgs)
+        ShowMoveDatabaseDialog()
+    End Sub
+    Private Sub ShowMoveDatabaseDialog()
+        Try
+            Dim frm As New frmMoveDatabaseFile
+            frm.ShowDialog()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnCopyAccessToSqlServerClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim frm As New frmCopyAccessToSqlServer
+            frm.ShowDialog()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnConversionClientClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim frm As New frmConversionClient
+            frm.Show()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnLaunchShellClick(ByVal b As Object, ByVal e As System.EventArgs)
+        ' The shell is launched only when ga is set. Otherwise a warning box is shown.
+        If AppSettings.ga Then
+            ProjectStore.wz(StringTable.ahu(2089391857))
+        Else
+            MsgBox(StringTable.ahu(2089391829), MsgBoxStyle.Exclamation, StringTable.ahu(2089369247))
+        End If
+    End Sub
+    Private Sub OnRunHhClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            AppSettings.hh()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnExceptionsClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim frm As New frmExceptions
+            frm.Show()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnRefreshClick(ByVal b As Object, ByVal e As System.EventArgs)
+        GetFlowLayoutPanel1().Refresh()
+    End Sub
+    Private Sub PopulateRecentProjectMenus(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim ol(4) As ToolStripMenuItem
+            ol(0) = GetMenuItem24() : ol(1) = GetMenuItem25() : ol(2) = GetMenuItem26() : ol(3) = GetMenuItem27() : ol(4) = GetMenuItem28()
+            Dim ap() As ToolStripMenuItem = ol
+            For Each lbl As ToolStripMenuItem In ap
+                lbl.Text = String.Empty
+                lbl.Visible = False
+            Next
+            Dim i As Int32 = 0
+            Dim Nme As Int32
+            Dim projectName As String
+            ' Only five menu items exist (indices 0 to 4). Rows fill them in order, and a sixth
+            ' row would index past the array and end in the Catch below. Items with no row stay
+            ' hidden and blank from the loop above.
+            For Each dr As DataRow In SqlQueries.GetRowsByOptionalParent(5)
+                Nme = CInt(dr.Item(0))
+                projectName = CType(dr.Item(1), String)
+                ' Column 0 is read as an integer id and column 1 as the caption. A null or
+                ' non-numeric value throws and is reported by ShowError.
+                ap(i).Tag = Nme
+                ap(i).Text = projectName
+                ap(i).Visible = True
+                i += 1
+            Next
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnProjectConversionResultsClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            ' The id is read from the sender by a property named in the string table and converted
+            ' with CInt. A value that cannot be converted throws InvalidCastException and is
+            ' caught below.
+            Dim i As Int32 = CInt(CallByName(b, StringTable.ahu(2089391664), CallType.Get))
+            ' The results form opens with the Visual Studio version undetermined and starts on the
+            ' notes view.
+            Dim frm As New frmProjectConversionResults(i, VsToolHelpers.VisualStudioVersionEnum.Undetermined, InitialView.Notes)
+            frm.Show()
+            ' The default cursor is restored once the form is shown. An exception skips this line,
+            ' so the cursor is left as it was.
+            ProjectHelpers.ShowDefaultCursor()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnRecentlyConvertedProjectsClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim frm As New frmRecentlyConvertedProjects
+            frm.Show()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnShowHelpLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ProjectHelpers.ShowOptions()
+    End Sub
+    Private Sub OnSnippetConverterLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ShowSnippetConverter()
+    End Sub
+    Private Sub ShowSnippetConverter()
+        Try
+            Dim frm As New frmSnippetConverter
+            frm.Show()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnSnippetConverterButtonClick(ByVal b As Object, ByVal e As System.EventArgs)
+        ShowSnippetConverter()
+    End Sub
+    Private Sub OnYcActionClick(ByVal b As Object, ByVal e As System.EventArgs)
+        ProjectHelpers.ShowCompileExecutables()
+    End Sub
+    Private Sub OnToggleFirstCheckedOption(ByVal b As Object, ByVal e As System.EventArgs)
+        ProjectHelpers.ShowWaitCursor()
+        ' Menu items four and five act as a pair of database sources. gb is True for the fourth
+        ' item and False for the fifth. The flag is set before the session attempt, so the session
+        ' starts against the newly chosen source.
+        If GetFourthMenuItem().Checked Then
+            AppSettings.gb = True
+            ' If the session fails, the check is taken back. If it succeeds, the other item is
+            ' unchecked so only one source stays checked.
+            If Not SqlQueries.TryStartSession() = True Then
+                GetFourthMenuItem().Checked = False
+            Else
+                GetFifthMenuItem().Checked = False
+            End If
+        Else
+            ' Unchecking tries a session with gb unchanged. If that fails, the check is put back.
+            If Not SqlQueries.TryStartSessionWithMessage() = True Then
+                GetFourthMenuItem().Checked = True
+            End If
+        End If
+        ' hk runs on every path, whether or not the session started.
+        AppSettings.hk()
+        ProjectHelpers.ShowDefaultCursor()
+    End Sub
+    Private Sub OnToggleSecondCheckedOption(ByVal b As Object, ByVal e As System.EventArgs)
+        ProjectHelpers.ShowWaitCursor()
+        ' Mirror of the handler above, with gb set to False for this source.
+        If GetFifthMenuItem().Checked Then
+            AppSettings.gb = False
+            If Not SqlQueries.TryStartSession() = True Then
+                GetFifthMenuItem().Checked = False
+            Else
+                GetFourthMenuItem().Checked = False
+            End If
+        Else
+            If Not SqlQueries.TryStartSessionWithMessage() = True Then
+                GetFifthMenuItem().Checked = True
+            End If
+        End If
+        AppSettings.hk()
+        ProjectHelpers.ShowDefaultCursor()
+    End Sub
+    Private Sub OnAddVbFilesToProjectsClick(ByVal b As Object, ByVal e As System.EventArgs)
+        Try
+            Dim frm As New frmAddVBFilesToProjects
+            frm.ShowDialog()
+        Catch ex As System.Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+    Private Sub OnResetAndRunClick(ByVal b As Object, ByVal e As System.EventArgs)
+        StartHelperProcess()
+    End Sub
+End Class

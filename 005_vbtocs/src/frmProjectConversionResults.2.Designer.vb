@@ -1,0 +1,55 @@
+Partial Class frmProjectConversionResults
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents imageList3 As System.Windows.Forms.ImageList
+    Friend WithEvents mainSplitContainer As System.Windows.Forms.SplitContainer
+    Friend WithEvents mainTopSplitContainer As System.Windows.Forms.SplitContainer
+    Friend WithEvents projectFilesTree As System.Windows.Forms.TreeView
+    Friend WithEvents bottomTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents vbFilesTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents problemsTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents vbCSharpLabelsPanel As System.Windows.Forms.Panel
+    Friend WithEvents cSharpCodeLabel As System.Windows.Forms.Label
+    Friend WithEvents vbCodeLabel As System.Windows.Forms.Label
+    Friend WithEvents notesTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents errorsTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents codeSplitContainer As System.Windows.Forms.SplitContainer
+    Friend WithEvents vbEditor As ActiproSoftware.SyntaxEditor.SyntaxEditor
+    Friend WithEvents cSharpEditor As ActiproSoftware.SyntaxEditor.SyntaxEditor
+    Friend WithEvents vbSyntaxLanguage As ActiproSoftware.SyntaxEditor.Addons.VB.VBSyntaxLanguage
+    Friend WithEvents cSharpSyntaxLanguage As ActiproSoftware.SyntaxEditor.Addons.CSharp.CSharpSyntaxLanguage
+    Friend WithEvents menuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents fileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents exitMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents filesListView As ReportListView.ReportListView
+    Friend WithEvents problemsListView As ReportListView.ReportListView
+    Friend WithEvents errorsListView As ReportListView.ReportListView
+    Friend WithEvents projectTreeImageList As System.Windows.Forms.ImageList
+    Friend WithEvents label3 As System.Windows.Forms.Label
+    Friend WithEvents optionsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents codeLayoutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents vbOnTopMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents vbOnBottomMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cSharpCodeHorizontalLabel As System.Windows.Forms.Label
+    Friend WithEvents columnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents problemsSplitContainer As System.Windows.Forms.SplitContainer
+    Friend WithEvents problemSeverityColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents problemDescriptionColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents problemFileColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents problemVbLineColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents notesListView As ReportListView.ReportListView
+    Friend WithEvents noteSeverityColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents noteDescriptionColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents noteFileColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents noteVbLineColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents noteCsLineColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents problemDescriptionLabel As System.Windows.Forms.Label
+    Friend WithEvents problemDetailsLinkLabel As System.Windows.Forms.LinkLabel
+    Friend WithEvents titleLabel As System.Windows.Forms.Label
+End Class

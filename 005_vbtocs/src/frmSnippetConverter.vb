@@ -1,0 +1,383 @@
+Imports ActiproSoftware.SyntaxEditor
+
+Public Class frmSnippetConverter
+
+#Region "Member variables"
+
+    Private m_strFileWithPath As String
+    Private m_oVirtualOpt As VsToolHelpers.CheckEventType
+    Private m_strDefaultVbText As String
+    Private m_strDefaultCsText As String
+    Private m_blnVbClick As Boolean = False
+
+#End Region
+
+#Region "Constructor "
+
+    Public Sub New()
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        '' Add any initialization after the InitializeComponent() call.
+
+    End Sub
+
+#End Region
+
+#Region "Form and Buttons Events "
+
+    Private Sub ConvertToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConvertMenu.Click
+        DoConversion()
+    End Sub
+
+    Private Sub frmSnippetConverter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ''show the ASPX check or enable it depending on the condition
+        Call AppSettings.AccessSetting(SettingKey.ScriptIsAspNet, False, AppSettings.ScriptIsAspNet)
+        ' Restores the last script type choice saved by the script type handler.
+        If AppSettings.ScriptIsAspNet = True Then
+            ScriptTypeBox.Text = "ASPX script"
+        Else
+            ScriptTypeBox.Text = "VB Script"
+        End If
+
+        DebugButton.Visible = False
+        SetVersionList()
+
+    End Sub
+
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConvertButton.Click
+        DoConversion()
+    End Sub
+
+    ''' <summary>
+    ''' gets the VB script file
+    ''' </summary>
+    Private Sub FileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenFileItem.Click
+
+        Try
+
+            Dim dlg As New OpenFileDialog()
+            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Dim strFile As String = dlg.FileName
+                ' if nothing is selected then return
+                If strFile = String.Empty Then Return
+                Dim script As String = VsToolHelpers.ReadFileText(strFile)
+                VbEditor.Text = script
+                ' Marks the editor as already clicked, so the first click afterwards does not wipe
+                ' the loaded file.
+                Me.m_blnVbClick = True
+
+                ' select the script type combo 
+                ' according to the extension
+                If strFile.ToUpper() Like "" Then
+                    ScriptTypeBox.Text = "VB Script"
+                Else
+                    ScriptTypeBox.Text = "ASPX script"
+                End If
+
+            End If
+
+        Catch ex As Exception
+            Call ProjectHelpers.ShowError(ex)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Get data from the clipboard
+    ''' </summary>
+    Private Sub ClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteItem.Click
+        Try
+            VbEditor.Text = My.Computer.Clipboard.GetText()
+        Catch ex As Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+
+    Private Sub CopyToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyItem.Click
+        Try
+            My.Computer.Clipboard.SetText(CSharpEditor.Text)
+        Catch ex As Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+
+    Private Sub SaveToFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveItem.Click
+        Try
+            Dim dlg As New SaveFileDialog
+            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                VsToolHelpers.WriteText(dlg.FileName, CSharpEditor.Text)
+            End If
+        Catch ex As Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Do conversion here
+    ''' </summary>
+    Private Sub DoConversion()
+
+        Dim strElapsedTime As String
+        Dim oProc As System.Diagnostics.Process
+        Dim retOpt As VsToolHelpers.UpgradeIssueKind
+        Dim oProcessRes As ArrayList
+        Dim dtStart As Date
+        Dim oTimeSpend As TimeSpan
+        Dim versionTarget As VsToolHelpers.VisualStudioVersionEnum
+        Try
+
+            ' In release builds a VB document with more lines than VsToolHelpers.WaitTimeoutMs is
+            ' refused here, before the wait cursor, the timer or any setting is touched.
+            If VsToolHelpers.IsReleaseBuild = True AndAlso VbEditor.Document.Lines.Count > VsToolHelpers.WaitTimeoutMs Then
+                ShowTooManyLines()
+                Return
+            End If
+
+            ProjectHelpers.ShowWaitCursor()
+
+            dtStart = Now
+
+            ' set the VBScript with all  the comments restored
+            AppSettings.VbScriptText = VbEditor.Text
+
+            ' set the version
+            versionTarget = VsToolHelpers.VisualStudioVersionEnum.Undetermined
+
+            ' Undetermined means the version text could not be used. Conversion then stops before
+            ' any setting is saved or the converter is started.
+            versionTarget = VsToolHelpers.ParseVersionString(VersionBox.Text)
+            If versionTarget <> VsToolHelpers.VisualStudioVersionEnum.Undetermined Then
+
+                AppSettings.TargetVersion = VersionBox.Text.Trim()
+
+            Else
+
+                MsgBox("Please select compiler version for conversion", _
+                       MsgBoxStyle.Critical, _
+                       "")
+                Return
+
+            End If
+
+            ' VbScriptText and TargetVersion are persisted by this save, so they must be assigned
+            ' above it.
+            AppSettings.SaveSettings()
+            ''
+            ' Do the conversion here and call 
+            ' neccessary classes to get the 
+            ' elapsed time '''''
+            oProcessRes = New ArrayList()
+            ' The form's window handle is passed to the converter as a 32-bit value.
+            oProc = ProjectHelpers.StartConverterProcess(oProcessRes, Me.Handle.ToInt32, versionTarget, "", retOpt)
+
+            ''
+            'wait for the process to exit
+            oProc.WaitForExit()
+
+            ' The C# result is read back only after WaitForExit, so it cannot be taken while the
+            ' converter is still running.
+            AppSettings.AccessSetting(SettingKey.CsScriptText, String.Empty, AppSettings.CsScriptText)
+            CSharpEditor.Document.Text = AppSettings.CsScriptText.Trim()
+            ' The elapsed time covers the version check, the settings save, the converter run and
+            ' the read-back.
+            oTimeSpend = Now.Subtract(dtStart)
+            ' Lines are counted by splitting on carriage returns. For example, three
+            ' CRLF-separated lines converted in 1.5 seconds give "Lines: 3 - Time: 1.5 seconds",
+            ' and empty text still counts as 1 line.
+            strElapsedTime = String.Format("Lines: {0} - Time: {1} seconds", _
+                                            VbEditor.Text.Split(Chr(13)).Length, _
+                                            oTimeSpend.TotalSeconds)
+
+            ShowBlankStatus(strElapsedTime)
+            ProjectHelpers.ShowDefaultCursor()
+
+        Catch ex As Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Each later runtime check overwrites strPref, so the last available one wins. HasDotNet40Full
+    ''' only fills it when nothing earlier did, and a saved TargetVersion overrides all of them.
+    ''' </summary>
+    Private Sub SetVersionList()
+
+        VersionBox.Items.Clear()
+
+        Dim strPref As String = String.Empty
+
+        If VsToolHelpers.HasDotNet11 = True Then
+            VersionBox.Items.Add("")
+            strPref = ""
+        End If
+
+        If VsToolHelpers.HasDotNet20 = True Then
+            VersionBox.Items.Add("")
+            strPref = ""
+        End If
+        If VsToolHelpers.HasDotNet35 = True Then
+            VersionBox.Items.Add("")
+            strPref = ""
+        End If
+        If VsToolHelpers.HasDotNet40 = True Then
+            VersionBox.Items.Add("")
+            strPref = ""
+        End If
+
+        If VsToolHelpers.HasDotNet40Full = True Then
+            VersionBox.Items.Add("")
+            If strPref = String.Empty Then
+                strPref = ""
+            End If
+        End If
+
+        If AppSettings.TargetVersion <> String.Empty Then
+            strPref = AppSettings.TargetVersion
+        End If
+
+        VersionBox.Text = strPref
+
+    End Sub
+
+    ''' <summary>
+    ''' The checks run from newest to oldest, so the first runtime found decides the result. It
+    ''' returns Undetermined when none is present.
+    ''' </summary>
+    Private Function DetectCompilerVersion() As VsToolHelpers.VisualStudioVersionEnum
+        If VsToolHelpers.HasDotNet451 Then
+            Return VsToolHelpers.VisualStudioVersionEnum.VS2013
+        ElseIf VsToolHelpers.HasDotNet40Full Then
+            Return VsToolHelpers.VisualStudioVersionEnum.VS2012
+        ElseIf VsToolHelpers.HasDotNet40 Then
+            Return VsToolHelpers.VisualStudioVersionEnum.VS2010
+        ElseIf VsToolHelpers.HasDotNet35 Then
+            Return VsToolHelpers.VisualStudioVersionEnum.VS2008
+        ElseIf VsToolHelpers.HasDotNet20 Then
+            Return VsToolHelpers.VisualStudioVersionEnum.VS2005
+        ElseIf VsToolHelpers.HasDotNet11 Then
+            Return VsToolHelpers.VisualStudioVersionEnum.VS2003
+        End If
+        Return VsToolHelpers.VisualStudioVersionEnum.Undetermined
+    End Function
+
+
+    Private Sub ShowBlankStatus(ByVal txt As String)
+        StatusLabel.Text = txt
+    End Sub
+
+    ''' <summary>
+    ''' The message shows the current value of VsToolHelpers.WaitTimeoutMs as the line threshold.
+    ''' </summary>
+    Private Sub ShowTooManyLines()
+
+        Try
+
+            Dim strTooManyLines As String = "You have spcified more lines than the threshold." & _
+                                            vbCrLf & _
+                                            "The line threshold is set to " & CStr(VsToolHelpers.WaitTimeoutMs) & _
+                                            vbCrLf & _
+                                            "You can change the threshold from the options menu from the toolbar." & _
+                                            vbCrLf & _
+                                            "Note that changing the number of lines will make the application slow to response."
+
+            ShowBlankStatus("Too many lines")
+            ProjectHelpers.ShowDefaultCursor()
+            MsgBox(strTooManyLines, MsgBoxStyle.Information, "Too many lines")
+
+        Catch ex As Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+
+    End Sub
+#End Region
+
+
+    Private Sub ConversionOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConversionOptionsButton.Click
+        ProjectHelpers.ShowOptions()
+    End Sub
+
+
+#Region " Compile and execute buttons event "
+
+    ''' <summary>
+    ''' Any text other than exactly "VB Script" is treated as ASP.NET, and the choice is persisted
+    ''' at once.
+    ''' </summary>
+    Private Sub cboScriptType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScriptTypeBox.SelectedIndexChanged
+
+        Try
+
+            If ScriptTypeBox.Text = "VB Script" Then
+                AppSettings.ScriptIsAspNet = False
+            Else
+                AppSettings.ScriptIsAspNet = True
+            End If
+
+            ''persist it
+            AppSettings.AccessSetting(SettingKey.ScriptIsAspNet, CStr(AppSettings.ScriptIsAspNet))
+
+        Catch ex As Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+
+    End Sub
+
+    Private Sub btnDebug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DebugButton.Click
+        ProjectHelpers.SaveVersionAndLaunch(-1, String.Empty, VsToolHelpers.ParseVersionString(VersionBox.Text))
+    End Sub
+
+#End Region
+
+#Region "VB Text edit box drag drop event "
+    '' drop sink
+    Private Sub seVb_PasteDragDrop(ByVal sender As Object, ByVal e As ActiproSoftware.SyntaxEditor.PasteDragDropEventArgs) Handles VbEditor.PasteDragDrop
+        Try
+
+            ' Drags within the VB editor are accepted, but their text is replaced with an empty
+            ' string, so nothing is inserted.
+            If e.Source = PasteDragDropSource.Drop Then
+                e.DragEventArgs.Effect = DragDropEffects.All
+                e.Text = ""
+            ElseIf e.Source = PasteDragDropSource.ExternalDrop Then
+                e.DragEventArgs.Effect = DragDropEffects.Copy
+                CSharpEditor.Text = String.Empty
+                If e.DataObject.GetDataPresent(DataFormats.FileDrop) Then
+                    Dim MyFiles() As String
+                    ' Assign the files to an array.   
+                    MyFiles = CType(e.DataObject.GetData(DataFormats.FileDrop), String())
+                    VbEditor.Text = VsToolHelpers.ReadFileText(MyFiles(0))
+                    ' Same flag as after a file load, so a click after dropping a file keeps the
+                    ' text.
+                    Me.m_blnVbClick = True
+
+                End If
+            End If
+        Catch ex As Exception
+            ProjectHelpers.ShowError(ex)
+        End Try
+
+    End Sub
+
+    Private Sub seVb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles VbEditor.Click
+        Try
+
+            ' The first click on the VB editor clears its starting text and rebuilds the font from
+            ' family and size only, which drops the italic style set in the designer.
+            If Me.m_blnVbClick = False Then
+                Me.m_blnVbClick = True
+                VbEditor.Text = String.Empty
+                VbEditor.Font = New System.Drawing.Font(Me.VbEditor.Font.FontFamily.Name, Me.VbEditor.Font.Size)
+            End If
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+
+#End Region
+
+End Class

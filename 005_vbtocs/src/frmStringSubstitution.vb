@@ -1,0 +1,192 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' Before showing, set IsAdd, plus ListView when adding or ListViewItem (with a StringSubstitution
+''' Tag) when editing.
+''' </summary>
+Public Class frmStringSubstitution
+
+    Public IsAdd As Boolean
+    Public ListView As ListView
+    Public ListViewItem As ListViewItem
+
+    Private Sub frmStringSubstitution_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+
+            If IsAdd Then
+                Me.Text = "Add string substitution"
+            Else
+                Me.Text = "Modify string substitution"
+
+                Dim mySubstitution As StringSubstitution = CType(ListViewItem.Tag, StringSubstitution)
+
+                Me.CboSearchType.Text = mySubstitution.SearchIn
+                Me.CboVBCS.Text = mySubstitution.VbeCs
+                Me.TxtFind.Text = mySubstitution.Find
+                Me.TxtReplace.Text = mySubstitution.Replace
+
+
+                Me.ChkActive.Checked = mySubstitution.Active
+                Me.ChkIncludeComments.Checked = mySubstitution.IncludeComments
+                Me.ChkIncludeStringLiterals.Checked = mySubstitution.IncludeStringLiterals
+                Me.ChkMatchCase.Checked = mySubstitution.MatchCase
+                Me.ChkMatchWord.Checked = mySubstitution.MatchWord
+                Me.ChkSearchWebFiles.Checked = mySubstitution.ApplyOnceOnly
+
+            End If
+
+
+        Catch ex As Exception
+            ErrorLogger.DoError(ex)
+
+        End Try
+
+
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
+        Try
+            Me.Close()
+        Catch ex As Exception
+            ErrorLogger.DoError(ex)
+        End Try
+
+    End Sub
+
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
+
+
+
+        Try
+
+            ' Whitespace-only input is rejected, but the untrimmed text is what gets stored.
+            If Me.TxtFind.Text.Trim = String.Empty Then
+                MsgBox("Enter an expression you want to find", MsgBoxStyle.Critical, "Enter a value")
+                Return
+            End If
+
+            If Me.TxtReplace.Text.Trim = String.Empty Then
+                MsgBox("Enter an expression you want to use all over the  place", MsgBoxStyle.Critical, "Enter a value")
+                Return
+            End If
+
+            If Me.CboSearchType.Text = "Specific" Then
+                Try
+                    ' Only a pattern check, and the match result is unused. The Find text is the
+                    ' pattern and ".*" the input, so an invalid pattern throws while the Regex is
+                    ' built.
+                    Regex.Match(".*", Me.TxtFind.Text)
+                Catch ex As Exception
+                    MsgBox("Your exprssion in invalid. ", MsgBoxStyle.Critical, "Enter a value")
+                    Return
+                End Try
+
+            End If
+
+
+
+            Dim st As StringSubstitution
+            If IsAdd Then
+
+                st = New StringSubstitution
+
+
+            Else
+                ' Edits change the Tag object in place. The early returns above leave it untouched
+                ' because SetData runs only after validation.
+                st = CType(ListViewItem.Tag, StringSubstitution)
+            End If
+
+            SetData(st)
+
+            If IsAdd Then
+
+                ListView.Items.Add(st.ToListViewItem)
+
+            Else
+                st.FillListViewItem(ListViewItem)
+
+            End If
+
+
+            Me.Close()
+
+        Catch ex As Exception
+            ErrorLogger.DoError(ex)
+        End Try
+    End Sub
+
+    Private Sub SetData(ByRef st As StringSubstitution)
+
+        st.SearchIn = Me.CboSearchType.Text
+        st.VbeCs = Me.CboVBCS.Text
+        st.Find = Me.TxtFind.Text
+        st.Replace = Me.TxtReplace.Text
+        st.Active = Me.ChkActive.Checked
+        st.IncludeComments = Me.ChkIncludeComments.Checked
+        st.IncludeStringLiterals = Me.ChkIncludeStringLiterals.Checked
+        st.MatchCase = Me.ChkMatchCase.Checked
+        st.MatchWord = Me.ChkMatchWord.Checked
+        ' The hidden "Search web files" box carries ApplyOnceOnly. The load step must read it from
+        ' the same box, or the flag will not round-trip.
+        st.ApplyOnceOnly = Me.ChkSearchWebFiles.Checked
+
+    End Sub
+
+    Private Sub cboVBEV6CS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CboSearchType.SelectedIndexChanged
+        Dim s As String
+
+        s = Me.CboSearchType.Text
+
+        If s = "All" Then
+            ChkMatchCase.Enabled = True
+        ElseIf s = "VB 6" Then
+            ChkMatchCase.Enabled = True
+        ElseIf s = "Specific" Then
+            ChkMatchCase.Enabled = False
+        End If
+
+    End Sub
+
+    Private Sub txtBefore_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TxtBefore.MouseClick
+        ' This must equal the designer's TxtBefore text character for character, double spaces
+        ' included, or the grey hint is never cleared.
+        If Me.TxtBefore.Text = "Paste an expression  in this region  to test  this substitution. When watching specific files,make this one file with all the code you want to run the substitution on." Then
+            Me.TxtBefore.Text = String.Empty
+            Me.TxtBefore.ForeColor = Color.Black
+        End If
+    End Sub
+
+    Private Sub llTest_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LlTest.LinkClicked
+        Try
+            Dim s As StringSubstitution
+
+            s = New StringSubstitution
+            ' The test uses a fresh object built from the current fields, so trying a rule never
+            ' changes the list item being edited.
+            SetData(s)
+
+            Dim lines As New ArrayList
+
+            ' Text is split on CRLF and rejoined with CRLF after every line, so "a", CRLF, "b"
+            ' comes back with a trailing CRLF added.
+            For Each line As String In Split(TxtBefore.Text, vbNewLine)
+                lines.Add(line)
+            Next
+
+            Dim i As Integer = VisualStudioVersions.ApplySubstitution(lines, s)
+
+            TxtAfter.Text = String.Empty
+            For Each line As String In lines
+                TxtAfter.Text += line + vbNewLine
+            Next
+
+            LblSubstitutionResults.Text = String.Format("{0} substitutions were made", i)
+            LblSubstitutionResults.Visible = True
+
+        Catch ex As Exception
+            ErrorLogger.DoError(ex)
+
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,550 @@
+Option Explicit On 
+
+Imports System.Text
+Imports System.Reflection
+
+Public MustInherit Class VariableConstantDefinition
+    Inherits VBConverterObject
+
+#Region " Declarations "
+
+#Region "Properties"
+
+    Private m_Name As VariableConstantNameToken
+
+    Private _Type As IIdentifierDefinition
+
+    Public Value As VariableConstantInitializerTokenCollection
+
+    Public ArrayDefinition As ArrayDefinitionTokenCollection
+
+    Public Line As LogicalLine
+    Public StartIndex As Integer
+    Public EndIndex As Integer
+
+    Public HasNewBeforeType As Boolean
+
+    Private m_Arguments As ArgumentCollection
+
+    Public Attributes As AttributeTokenCollection
+
+    Public IsInferredType As Boolean
+
+    Public GenericTypeValues As GenericTypeTokenCollection
+
+    Protected MustOverride Function CreateNameToken(ByVal t As Token) As VariableConstantNameToken
+
+    Protected MustOverride Function CreateValue(ByVal tokens As TokenCollection, ByVal startIndex As Integer, ByVal endIndex As Integer) As VariableConstantInitializerTokenCollection
+
+    Protected MustOverride Function CreateValue() As VariableConstantInitializerTokenCollection
+#End Region
+
+#End Region
+
+#Region " Constructors "
+
+    Protected Sub New()
+        MyBase.New()
+    End Sub
+
+    Protected Sub New(ByVal line As LogicalLine, ByVal startIndex As Integer, ByVal endIndex As Integer)
+        'VariableDefinition objects are created by
+        'VariableDefinitionCollection objects, not directly by the program.
+
+        Me.New()
+
+        Name = Nothing
+        Type = Nothing
+        Value = Nothing
+        ArrayDefinition = Nothing
+        Attributes = Nothing
+
+        Me.Line = line
+        Me.StartIndex = startIndex
+        Me.EndIndex = endIndex
+
+        Dim t As Token = line.Tokens(startIndex)
+
+        If t.IsAttributeStartToken() Then
+
+            Attributes = New AttributeTokenCollection()
+            Do
+                While Not (t Is Nothing OrElse t.IsAttributeEndToken())
+                    Attributes.Add(t)
+                    t = t.NextLogicalToken()
+                End While
+
+                Attributes.Add(t)
+                t = t.NextLogicalToken()
+
+                '//The next token may start another attribute.
+            Loop While t.IsAttributeStartToken()
+
+        End If
+
+        '//Identify the Name token
+        Dim indexOfAsToken As Integer
+        indexOfAsToken = line.IndexOfFirstTokenType(GetType(AsToken), startIndex)
+
+        Dim indexOfFirstNonModifierToken As Integer = 0
+        Dim closingParenIndex As Integer
+        Dim defType As Token
+        Dim defTypeNdx As Integer
+        While Not IsNothing(t)
+            If Not t.IsReadOnlyToken() AndAlso Not t.IsWriteOnlyToken() AndAlso _
+                Not t.IsWithEventsToken() AndAlso Not t.IsOptionalToken() AndAlso _
+                Not t.IsByRefOrByValToken() AndAlso Not t.IsParamArrayToken() Then
+                indexOfFirstNonModifierToken = t.LogicalLineIndex
+                Exit While
+            End If
+            t = t.NextLogicalToken()
+        End While
+
+        t = line.Tokens.Contents(indexOfFirstNonModifierToken)
+        t.RemoveFromIdentifierReferenceTokens()
+
+        Me.Name = CreateNameToken(t)
+        With Me.Name
+            .Definition = Me
+
+        End With
+
+        'Type:
+        Me.IsInferredType = False
+
+        If indexOfFirstNonModifierToken + 1 < endIndex Then
+
+
+            Dim k As Integer = indexOfFirstNonModifierToken + 1
+
+            If line.Tokens.Token(k).IsLeftParenToken Then
+                ' Maybe array dimension or Public Shared arrClassSupport As New Hashtable, Int1 As Integer
+
+                '//Loop to find the right-most paren. Could be X()() for jagged array.
+
+                Do
+                    closingParenIndex = IndexOfClosingParen(line, k)
+
+                    If closingParenIndex < endIndex AndAlso line.Tokens.Token(closingParenIndex + 1).IsLeftParenToken() Then
+                        k = closingParenIndex + 1
+                    Else
+                        Exit Do
+                    End If
+                Loop
+                ArrayDefinition = New ArrayDefinitionTokenCollection(line.Tokens, indexOfFirstNonModifierToken + 1, closingParenIndex)
+            End If
+
+
+        End If
+
+        Dim nameValue As String = Me.Name.Value
+        Dim lastChar As Char = nameValue.Chars(nameValue.Length - 1)
+
+        If nameValue.Length > 0 AndAlso IsTypeCharacter(lastChar) Then
+
+            Dim typeName As String = GetTypeFromCharacter(CStr(lastChar))
+            Dim typeToken As New TypeNameToken(Me.Name.LogicalLineTokenCollection, Me.Name.LogicalLineIndex, typeName, Me.Name.IsInAttribute, Me.Name.PhysicalLinePos)
+            Me.Type = typeToken
+
+        ElseIf indexOfAsToken = -1 OrElse ((indexOfAsToken > endIndex) AndAlso Me.IsArgumentDefinition()) Then
+            '//Infer type
+            If indexOfFirstNonModifierToken + 2 <= endIndex Then
+
+                '//Functioncall handlers would know how to handle CType, DType
+                '// operators, but assume simple cases for this static analyais.
+
+                Me.IsInferredType = True
+                If line.Token(indexOfFirstNonModifierToken + 1).IsEqualsToken Then
+
+                    If line.Token(indexOfFirstNonModifierToken + 2).IsNewToken() Then
+
+                        '//Here's a conundrum. Without a parser later built in to
+                        '// resolve generic types, we can't tell if the
+                        '// types were explicitely defined or template defined.
+                        ' Type infererence will have to do until
+                        ' we get a full parser.
+                        Dim asToken As Boolean = False
+                        If indexOfFirstNonModifierToken + 3 <= endIndex AndAlso Not line.Token(indexOfFirstNonModifierToken + 3).IsWithToken() Then
+
+                            Type = New TypeNameToken(line.Token(indexOfFirstNonModifierToken + 3))
+
+                            If Not indexOfFirstNonModifierToken + 4 >= endIndex Then
+                                Dim type0 As Token = line.Token(indexOfFirstNonModifierToken + 4)
+                                ParseGenericTypeValues(type0, GenericTypeValues)
+                            End If
+
+                            If asToken = False Then
+                                IsInferredType = False
+                            Else
+                                IsInferredType = True
+                            End If
+
+                        End If
+                    Else
+                        If indexOfFirstNonModifierToken + 2 <= endIndex Then
+
+                            Dim t2 As Token = line.Tokens.Token(indexOfFirstNonModifierToken + 2)
+                            SetTypeFromInitializer(t2)
+
+                        End If
+
+                    End If
+
+                ElseIf indexOfFirstNonModifierToken + 5 < endIndex AndAlso _
+                        line.Token(indexOfFirstNonModifierToken + 1).IsLeftParenToken() AndAlso _
+                        line.Token(indexOfFirstNonModifierToken + 2).IsRightParenToken() AndAlso _
+                        line.Token(indexOfFirstNonModifierToken + 3).IsEqualsToken AndAlso line.Token(indexOfFirstNonModifierToken + 4).IsNewToken() Then
+
+                    'initializer: a() = New Integer(){1,2,3}
+                    Type = New TypeNameToken(line.Token(indexOfFirstNonModifierToken + 5))
+                    IsInferredType = False
+
+                End If
+
+            End If
+
+
+        Else
+            'type specified using as.
+
+            If indexOfAsToken = endIndex Then
+                'error parsing
+                line.ParseError = True
+                Return
+            End If
+
+            If line.Tokens.Contents(indexOfAsToken + 1).IsNewToken() Then
+                defTypeNdx = indexOfAsToken + 2
+                HasNewBeforeType = True
+            Else
+                HasNewBeforeType = False
+                defTypeNdx = indexOfAsToken + 1
+            End If
+
+            defType = line.Tokens(defTypeNdx)
+
+            If defType.IsLeftParenToken() = False Then
+                Me.Type = New TypeNameToken(defType)
+            End If
+
+            If defTypeNdx + 1 < line.TokenCount Then
+
+                Dim type0 As Token = line.Token(defTypeNdx + 1)
+
+                ParseGenericTypeValues(type0, GenericTypeValues)
+                If type0 IsNot Nothing AndAlso type0.IsLeftParenToken() Then
+                    Dim index As Integer = type0.LogicalLineIndex
+                    Do
+                        closingParenIndex = IndexOfClosingParen(line, index)
+                        If closingParenIndex < line.TokenCount - 1 AndAlso line.Tokens.Token(closingParenIndex + 1).IsLeftParenToken() Then
+
+                            index = closingParenIndex + 1
+                        Else
+                            Exit Do
+                        End If
+                    Loop
+                    If HasNewBeforeType Then
+
+                        Arguments = New ArgumentCollection(line.Tokens, index + 1, closingParenIndex - 1)
+
+                    Else
+                        ArrayDefinition = New ArrayDefinitionTokenCollection(line.Tokens, defTypeNdx + 1, closingParenIndex)
+                    End If
+
+
+
+                End If
+
+            End If
+
+        End If 'as token was not found
+
+        Dim parenCount As Integer = 0
+        Dim valueFound As Boolean = False
+
+        For indexOfFirstNonModifierToken = startIndex To endIndex
+            Dim tk As Token = line.Tokens.Token(indexOfFirstNonModifierToken)
+            If tk.IsLeftParenToken() Then
+                parenCount += 1
+            ElseIf tk.IsRightParenToken() Then
+                parenCount -= 1
+            ElseIf tk.IsEqualsToken() OrElse tk.IsWithToken() OrElse _
+                tk.IsFromToken() Then
+                If parenCount = 0 Then
+                    Value = CreateValue(line.Tokens, indexOfFirstNonModifierToken + 1, endIndex)
+                    valueFound = True
+                    Exit For
+                End If
+            End If
+        Next indexOfFirstNonModifierToken
+
+
+        If ValueRequired AndAlso Not valueFound Then
+            line.ParseError = True
+        End If
+        Me.Line.Project().Identifiers.Add(DirectCast(Me.Name, IdentifierToken))
+    End Sub
+    Property Type() As IIdentifierDefinition
+        Get
+            Return _Type
+        End Get
+        Set(ByVal value As IIdentifierDefinition)
+
+            _Type = value
+        End Set
+    End Property
+
+
+    Public Function TypeToTargetLanguage() As String
+        Dim sb As New StringBuilder
+
+        Dim customTypeNameConverted As Boolean = False
+
+
+        If Not customTypeNameConverted Then
+            If Type IsNot Nothing Then
+                sb.Append(Replace(CType(Me.Type, IVBConverterObject).ToTargetLanguage(""), "[", ""))
+                sb.Replace("]", "")
+            End If
+        End If
+
+        If GenericTypeValues IsNot Nothing AndAlso Not customTypeNameConverted Then
+
+            Dim s1 As String = Me.GenericTypeValues.ToTargetLanguage("")
+
+            sb.Append(s1)
+        End If
+
+
+
+        If Not IsNothing(ArrayDefinition) Then
+            sb.Append(ArrayDefinition.ToTargetLanguage(""))
+        End If
+
+        Return sb.ToString
+    End Function
+    Private Sub SetTypeFromInitializer(ByVal ct As Token)
+
+        '//ct is the first token of the initializer.
+
+        If ct.IsStringToken Then
+
+            Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "String", Name.IsInAttribute, Name.PhysicalLinePos)
+        ElseIf ct.IsIntegerTypeToken() OrElse (ct.IsSubtractionToken() AndAlso ct.NextLogicalToken IsNot Nothing AndAlso ct.NextLogicalToken.IsIntegerToken()) Then
+
+            Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "Integer", Name.IsInAttribute, Name.PhysicalLinePos)
+        ElseIf ct.IsDecimalToken() OrElse (ct.IsSubtractionToken() AndAlso ct.NextLogicalToken IsNot Nothing AndAlso ct.NextLogicalToken.IsDecimalToken()) Then
+
+            Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "Decimal", Name.IsInAttribute, Name.PhysicalLinePos)
+
+        ElseIf ct.IsFloatingPointToken() OrElse (ct.IsSubtractionToken() AndAlso ct.NextLogicalToken IsNot Nothing AndAlso ct.NextLogicalToken.IsFloatingPointToken()) Then
+
+            Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "Double", Name.IsInAttribute, Name.PhysicalLinePos)
+
+        ElseIf ct.IsDateToken() Then
+
+            Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "DateTime", Name.IsInAttribute, Name.PhysicalLinePos)
+        ElseIf ct.IsBooleanValueToken() Then
+
+            Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "Boolean", Name.IsInAttribute, Name.PhysicalLinePos)
+        ElseIf ct.IsCharacterToken Then
+
+            Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "Char", Name.IsInAttribute, Name.PhysicalLinePos)
+        ElseIf ct.IsIdentifierReferenceToken Then
+
+            Dim idref As IdentifierReferenceToken = CType(ct, IdentifierReferenceToken)
+            If CType(idref, IdentifierToken).Value.ToUpper = "CHR" Then
+                Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "Char", Name.IsInAttribute, Name.PhysicalLinePos)
+            End If
+            Try
+                idref.ResolveIdentifier(True)
+                Dim id As IIdentifierDefinition = idref.Definition
+
+
+                idref.DeleteDefinition()
+
+                If id IsNot Nothing Then
+
+                    '//hmm. Assume it is a type. 
+                    Type = New ExternalType(id.Type.SystemType())
+
+                    If Type.FullName = "System.Collections.ArrayList" AndAlso _
+                        Not ct.NextLogicalToken Is Nothing AndAlso ct.NextLogicalToken.IsLeftParenToken() Then
+                        Type = New ExternalType(GetType(Object))
+                    End If
+
+                    While ct.NextLogicalToken() IsNot Nothing AndAlso ct.NextLogicalToken.IsLeftParenToken()
+
+                        If id.IsVariableNameToken() AndAlso id.Type IsNot Nothing AndAlso id.Type.Type IsNot Nothing AndAlso _
+                            IsStringType(id.Type.Type.FullName()) Then
+                            Dim rt0 As RightParenToken = CType(ct.NextLogicalToken(), LeftParenToken).MatchingRightParenToken()
+                            If rt0 Is Line.Tokens.LastLogicalToken Then
+                                Type = New ExternalType(GetType(Char))
+                                Return
+                            End If
+                        End If
+
+                        If id Is Nothing OrElse id.Type Is Nothing OrElse id.Type.DefaultPropertyType Is Nothing Then
+                            Exit While
+                        End If
+
+                        id = id.Type.DefaultPropertyType()
+                        Type = New ExternalType(id.Type.SystemType())
+
+                        Dim rt As RightParenToken = CType(ct.NextLogicalToken(), LeftParenToken).MatchingRightParenToken()
+                        If rt Is Nothing Then Exit While
+                        ct = rt
+                    End While
+
+
+                End If
+
+            Catch ex As Exception
+                'is not resolved, thus no definition
+            End Try
+        Else
+            'i.e. (x+y).tostring( ) (x+y).tostring.length 
+
+            Dim st2 As New StatementTokenCollection(Line.Tokens, ct.LogicalLineIndex, ct.LogicalLine.LastLogicalToken.LogicalLineIndex)
+            Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, st2.TypeToTargetType(False), Name.IsInAttribute, Name.PhysicalLinePos)
+
+        End If
+
+
+    End Sub
+
+    Protected Sub New(ByVal pi As ParameterInfo)
+
+        'e.g. dim foo as integer = 5
+        Me.New()
+        Name = New VariableNameToken(pi.Name)
+        Type = ExternalType.InstanceFor(pi.ParameterType)
+        Dim defaultVal As Object = pi.DefaultValue
+        If Not IsNothing(defaultVal) Then
+
+            Value = CreateValue()
+            If IsNumeric(defaultVal) Then
+                If CInt(defaultVal) = CDbl(defaultVal) Then
+                    Value.Add(New IntegerToken(CInt(defaultVal)))
+                Else
+                    Value.Add(New FloatingPointToken(CDbl(defaultVal)))
+                End If
+            ElseIf IsDBNull(defaultVal) Then
+                Value.Add(New NothingToken())
+            ElseIf defaultVal.GetType.FullName = "System.Reflection.Missing" Then
+                Value.Add(New NothingToken())
+            Else
+                Value.Add(New StringToken(CStr(defaultVal)))
+            End If
+
+        End If
+        If pi.ParameterType.IsArray Then
+            ArrayDefinition = New ArrayDefinitionTokenCollection()
+            For count1 As Integer = 0 To pi.ParameterType.GetArrayRank - 1
+                ArrayDefinition.Add(New LeftParenToken())
+                ArrayDefinition.Add(New RightParenToken())
+            Next
+        End If
+
+        Line = Nothing
+        StartIndex = 0
+        EndIndex = 0
+        HasNewBeforeType = False
+        Arguments = Nothing
+    End Sub
+#End Region
+
+#Region "Properties"
+
+    Property Arguments() As ArgumentCollection
+        Get
+
+            If IsNothing(m_Arguments) Then
+                m_Arguments = New ArgumentCollection
+            End If
+            Return m_Arguments
+        End Get
+        Set(ByVal Value As ArgumentCollection)
+            m_Arguments = Value
+        End Set
+    End Property
+
+    Protected Overridable ReadOnly Property ValueRequired() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
+    Property Name() As VariableConstantNameToken
+        Get
+            Return m_Name
+        End Get
+        Set(ByVal Value As VariableConstantNameToken)
+            m_Name = Value
+            If IsNothing(Value) = False Then
+                m_Name.Definition = Me
+            End If
+        End Set
+    End Property
+#End Region
+
+#Region " Methods "
+
+    Public Function HasInitialValue() As Boolean
+
+        If Value Is Nothing Then Return False
+        Return True
+
+    End Function
+
+    Function IsClassDeclaration() As Boolean
+        'return: if the definition is global to a class.
+        ' static function variable returns false
+
+        'Private Shared SortByColumn As ColumnHeader
+
+        Try
+
+            With Line
+
+                If .IsForLineAbstract() Then Return False
+                If .IsUsingLine() Then Return False
+
+                'Hmm. What about local declarations? They don't have a modifier to set
+                ' to static.
+                Return CType(Line, VariableConstantDeclarationLine).IsClassDeclaration()
+
+            End With
+
+        Catch ex As Exception
+            Return False
+        End Try
+
+    End Function
+
+#End Region
+
+#Region " Utility "
+
+    Function Project() As VBProjectFile
+
+        Return CurrentProject
+
+    End Function
+
+    Function IsUntyped() As Boolean
+
+        If Me.Name.Value.ToUpper = "OF" Then
+            'Generic type 'of ' cannot be untyped
+            Return False
+        End If
+
+        If Me.Type Is Nothing Then Return True
+
+        Return False
+
+
+    End Function
+#End Region
+
+End Class
