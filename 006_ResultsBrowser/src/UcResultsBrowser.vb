@@ -534,7 +534,7 @@ Public Class UcResultsBrowser
 
                     'Reformat as percent if it is a PCT column
                     If dt.Columns(i).ColumnName.Trim.ToUpper Like "PCT *" AndAlso IsNumeric(s) Then
-                        s = FormatPercent(CDbl(s), 2) & "%"
+                        s = FormatPercent(CDbl(s), 2)
                     End If
 
                     'Add to the item
