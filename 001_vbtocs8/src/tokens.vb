@@ -8,11 +8,6 @@ Public MustInherit Class VBVariableTypeToken
     Public Overrides Function IsVBVariableTypeToken() As Boolean
         Return True
     End Function
-    Public Overrides ReadOnly Property Keyword As String
-        Get
-            Return "Overloads"
-        End Get
-    End Property
     Public MustOverride Function Type() As IIdentifierDefinition
 
 End Class

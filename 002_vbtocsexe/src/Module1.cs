@@ -496,14 +496,18 @@ namespace vbtocsexe
                 throw new Exception("cant combine int with project id: " + Conversions.ToString(i));
             }
 
-            // Packs the project id above the low 8 bits, so one wParam carries both the project
+            // Packs the project id above the low 8 bits, so one lParam carries both the project
             // and a value from 0 to 255. Example: project 5 with the character code 65 gives 5 *
             // 256 + 65 = 1345. A large project id can overflow int here, and a negative i is not
             // rejected.
             return (projectId << 8) + i;
         }
 
-        private static long SendMsg(IntPtr hWnd, long wMsg, long wParam, long lParam)
+        /// <summary>
+        /// The windows read the value from LParam (where a 32-bit build with the long declaration put
+        /// it), so the value, given first, goes as lParam and wParam stays 0.
+        /// </summary>
+        private static long SendMsg(IntPtr hWnd, long wMsg, long lParam, long wParam)
         {
             return SendMessage(hWnd, wMsg, wParam, lParam);
         }

@@ -223,7 +223,7 @@ Public Class BasicTargetLine
                     LineClassified = True
                     Return LineClassification
                 Case "while"
-                    If word.Substring(word.Length - 1, 1) = ";" Then
+                    If ct.Substring(ct.Length - 1, 1) = ";" Then
                         LineClassification = TargetLineType.WHILE_END_DO
                         LineClassified = True
                         Return LineClassification
@@ -949,7 +949,7 @@ SkipLine:
                     tl = Me.PreviousSignificantTargetLine
 
                     ' The "EndingLine" property can be null, if the original program lacks a closing brace for a block
-                    If tl.EndingLine Is Nothing Then Return False
+                    If tl Is Nothing OrElse tl.EndingLine Is Nothing Then Return False
 
                     If (tl IsNot Nothing) AndAlso (Not tl.BracketsNecessaryForOneStatementBlock) Then
 
@@ -957,7 +957,7 @@ SkipLine:
                         ' NextStatement jumps over a nested block as a whole. If the statement
                         ' after the first one is the header's EndingLine, the body is a single
                         ' statement.
-                        If ntl.NextStatement() Is tl.EndingLine Then
+                        If ntl IsNot Nothing AndAlso ntl.NextStatement() Is tl.EndingLine Then
                             If ntl.LineClassification = TargetLineType.LABEL Then
                                 Return False
                             ElseIf ntl.LineClassification = TargetLineType.FOREACH OrElse ntl.LineClassification = TargetLineType.FOR Then

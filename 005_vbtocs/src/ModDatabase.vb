@@ -60,11 +60,11 @@ Public Module ModDatabase
     End Function
 
     ''' <summary>
-    ''' sortField is prefixed with "pb.", so it must be a single vproblems column name and must not
-    ''' be empty.
+    ''' sortField is prefixed with "pb.", so it must be a single vproblems column name; when it is
+    ''' empty, no order by is added.
     ''' </summary>
     Public Function GetGroupProblems(ByVal projectGroupId As Integer, ByVal sortField As String) As DataTable
-        Dim sql As String = "SELECT pb.* FROM projectgroup AS pg, vprojects AS p, projectgroupproject AS pgp, vproblems as pb WHERE pg.id=" & projectGroupId & " And pg.id=pgp.projectgroupid And pgp.projectid=p.id and pb.projectid = p.id order by pb." & sortField
+        Dim sql As String = "SELECT pb.* FROM projectgroup AS pg, vprojects AS p, projectgroupproject AS pgp, vproblems as pb WHERE pg.id=" & projectGroupId & " And pg.id=pgp.projectgroupid And pgp.projectid=p.id and pb.projectid = p.id" & IIf(sortField <> "", " order by pb." & sortField, "")
 
         Return modOleDb.execSqlReturnDataTable(sql)
     End Function
@@ -74,17 +74,17 @@ Public Module ModDatabase
         ' keeps them through its left join.
         Dim sql As String = "SELECT p.NameWithoutDirectory as ProjectNameWithoutDirectory, cns.Description as Severity, f.NameWithoutDirectory as FileNameWithoutDirectory, cnt.ShortDescription as NoteType, cnt.LongDescription as Description, n.VBLineNbr, n.VBLineText, n.LineNbr as CSharpLineNbr, n.AfterLineText as CSharpLineText" & _
         " FROM projectgroup AS pg, project AS p, projectgroupproject AS pgp, conversionnote as n, conversionNoteType cnt, conversionNoteSeverity cns, [File] f" & _
-        " WHERE pg.id = pgp.projectgroupid And pgp.projectid = p.id And n.projectid = p.id and n.ConversionNoteTypeId = cnt.id and cnt.ConversionNoteSeverityId = cns.Id and n.FileId = f.Id and pg.id = " & projectGroupId & " order by " & sortField
+        " WHERE pg.id = pgp.projectgroupid And pgp.projectid = p.id And n.projectid = p.id and n.ConversionNoteTypeId = cnt.id and cnt.ConversionNoteSeverityId = cns.Id and n.FileId = f.Id and pg.id = " & projectGroupId & IIf(sortField <> "", " order by " & sortField, "")
 
         Return modOleDb.execSqlReturnDataTable(sql)
     End Function
 
     Public Function GetGroupErrors(ByVal projectGroupId As Integer, ByVal sortField As String) As DataTable
-        ' sortField is required here. It may name columns from either vcompilererrors or
-        ' vprojects, since both are selected with *.
+        ' sortField may name columns from either vcompilererrors or vprojects, since both are
+        ' selected with *.
         Dim sql As String = "SELECT e.*, p.* FROM projectgroup AS pg, vprojects AS p, projectgroupproject AS pgp, " & _
         " vcompilererrors as e WHERE pg.id=" & projectGroupId & " And pg.id=pgp.projectgroupid" & _
-            " And pgp.projectid=p.id and e.projectid = p.id order by " & sortField
+            " And pgp.projectid=p.id and e.projectid = p.id" & IIf(sortField <> "", " order by " & sortField, "")
 
         Return modOleDb.execSqlReturnDataTable(sql)
     End Function
@@ -115,7 +115,7 @@ Public Module ModDatabase
         sql = Replace(sql, "xxxx", projectGroupId)
         ' The order by is appended after the union, so it sorts the combined rows rather than a
         ' single branch.
-        sql &= " order by " & sortField
+        If sortField <> "" Then sql &= " order by " & sortField
         Return ExecSqlReturnDataTable(sql)
     End Function
 
@@ -443,6 +443,42 @@ Public Module ModDatabase
             ApplicationSettings.IsSqlServer = True
             Return False
         End If
+    End Function
+#End Region
+
+#Region "Conversion results"
+
+    ''' <summary>
+    ''' Results of a finished conversion; LastConvertedDate becomes now.
+    ''' </summary>
+    Public Sub UpdateProjectConversionStats(ByVal projectId As Integer, ByVal vbLinesOfCode As Integer, ByVal csLinesOfCode As Integer, ByVal csLinesInError As Integer, ByVal notes As Integer, ByVal problems As Integer, ByVal errors As Integer, ByVal pctAccurate As Double, ByVal elapsedSeconds As Double, ByVal finalPassNbr As Integer)
+        ModOleDb.ExecSql("UPDATE Project SET VBLinesOfCode = ?, CSLinesOfCode = ?, CSLinesInError = ?, Notes = ?, Problems = ?, Errors = ?, PctAccurate = ?, ElapsedTime = ?, FinalPassNbr = ?, LastConvertedDate = ? WHERE Id = ?",
+            vbLinesOfCode, csLinesOfCode, csLinesInError, notes, problems, errors, pctAccurate, elapsedSeconds, finalPassNbr, Now, projectId)
+    End Sub
+#End Region
+
+#Region "Compiler error types"
+
+    ''' <summary>
+    ''' CompilerErrorSeverity ids given to new compiler error types: errors are High, warnings Low.
+    ''' </summary>
+    Public Const COMPILER_ERROR_SEVERITY_ID As Integer = 2
+    Public Const COMPILER_WARNING_SEVERITY_ID As Integer = 4
+
+    ''' <summary>
+    ''' Id of the CompilerErrorType row of a C# error number ("CS0103"), added when the number is new.
+    ''' </summary>
+    Public Function GetCompilerErrorTypeId(ByVal errorNumber As String, ByVal isWarning As Boolean) As Integer
+        Try
+            If errorNumber Is Nothing Then errorNumber = ""
+            Dim id As Integer = ExecSqlReturnFirstInt("SELECT Id FROM CompilerErrorType WHERE ErrorCode = ?", errorNumber)
+            If id <> 0 Then Return id
+            Return ExecInsertReturnId("INSERT INTO CompilerErrorType (ErrorCode, CompilerErrorSeverityId) VALUES (?, ?)",
+                errorNumber, IIf(isWarning, COMPILER_WARNING_SEVERITY_ID, COMPILER_ERROR_SEVERITY_ID))
+        Catch ex As Exception
+            HandleException(ex)
+            Return 0
+        End Try
     End Function
 #End Region
 End Module

@@ -28,6 +28,22 @@ Module ModFormatCSharpLines
         Return sb.ToString
     End Function
 
+    ''' <summary>
+    ''' Links each line to its neighbours in list order and numbers the lines from 1.
+    ''' </summary>
+    Public Sub SetPrevNext(ByVal targetLines As ArrayList)
+        Dim previous As BasicTargetLine = Nothing
+        Dim lineNbr As Integer = 0
+        For Each tl As BasicTargetLine In targetLines
+            lineNbr += 1
+            tl.LineNumber = lineNbr
+            tl.PreviousTargetLine = previous
+            tl.NextTargetLine = Nothing
+            If previous IsNot Nothing Then previous.NextTargetLine = tl
+            previous = tl
+        Next
+    End Sub
+
     Public Sub FormatCSharpLines(ByRef targetLines As ArrayList)
         ' =========================================================
         ' Go through each line and, based on the Line Type,
@@ -62,7 +78,7 @@ Module ModFormatCSharpLines
                 ' need to key into the TargetLine instance all the time
                 Dim lineType As TargetLineType = targetLine.LineClassification
 
-                nextTargetLine = targetLine.NextTargetLine()
+                nextTargetLine = targetLine.NextTargetLine
                 ' Existing indentation is discarded, and every line is re-indented from the
                 ' computed level.
                 Dim line As String = Trim(targetLine.Text)
@@ -371,6 +387,8 @@ Module ModFormatCSharpLines
                     Dim PrevTargetLine As BasicTargetLine
                     ' The line that opens the block is the last non-blank target line
                     PrevTargetLine = targetLine.PreviousSignificantTargetLine
+                    ' A "{" with no line before it opens its own scope.
+                    If PrevTargetLine Is Nothing Then PrevTargetLine = targetLine
                     ' A "{" on its own line belongs to the last significant line before it, which
                     ' becomes the scope opener.
                     If PrevTargetLine IsNot Nothing AndAlso

@@ -32,7 +32,6 @@ Module modVbtocs
     Public Commands As Queue(Of Command)
 
     Public Samples As CodeSamples
-    Public CurrentProject As Object
 
     Public HasCommandLineArguments As Boolean = False
 
@@ -593,10 +592,6 @@ Module modVbtocs
         End Try
 
     End Function
-
-    Public Sub ShouldntGetHere()
-    End Sub
-
 
     'Set the tab stops for a text box.
     Public Sub SetTextBoxTabStops(ByVal ctlTextBox As TextBox, ByVal NumberOfSpacesPerTab As Integer)

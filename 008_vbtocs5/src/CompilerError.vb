@@ -279,7 +279,7 @@ Public MustInherit Class CompilerError
 		Next
 		If Not Project.VbFiles.ContainsKey(fileName) Then
 			For Each key As String In Project.VbFiles.Keys
-				If key = fileName.ToUpper OrElse key Like "\*" & fileName.ToUpper Then
+				If key = fileName.ToUpper OrElse key Like "*\" & fileName.ToUpper Then
 					Return Project.VbFiles(key)
 				End If
 			Next

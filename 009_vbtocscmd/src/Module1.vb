@@ -230,7 +230,7 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
             If outputDir <> "" Then
                 Dim targetName As String = New System.IO.FileInfo(vbFile).Name
 
-                targetFile = outputDir & Left(targetName, Len(targetName) - 3) & ".cs"
+                targetFile = Path.Combine(outputDir, Left(targetName, Len(targetName) - 3) & ".cs")
             End If
 
             Dim vbText As String = ReadFileToString(vbFile)
@@ -436,7 +436,7 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
             Dim arg As String = args(i)
 
             If arg = "/?" Then
-                PrintUsage()
+                argErrorsFound = True
                 Exit Sub
             ElseIf arg Like "*.vbproj" Then
                 projectPaths.Add(arg)
@@ -444,6 +444,8 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
                 solutionPaths.Add(arg)
             ElseIf arg Like "*.vb" Then
                 vbFilePaths.Add(arg)
+            ElseIf arg.ToUpper() Like "[/-]O*" Then
+                outputDir = GetArgValue(arg)
             ElseIf arg.ToUpper() = "/S" Then
                 searchSubdirectories = True
             ElseIf arg.ToUpper() = "/BT" Then
@@ -496,15 +498,15 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
 
                 If Not IsNumeric(nbr) Then
                     PrintCommandLineArgumentWarning("Warning - invalid value specified for parallel processes: " & arg & ". Default setting will be used.")
-                    nbrProcesses = 0
+                    nbrProcesses = NbrParallelProcesses
                 Else
-                    ' The numeric string is converted implicitly to Integer. Negative counts fall
-                    ' back to 0, which is the default setting.
+                    ' The numeric string is converted implicitly to Integer. Counts below 1 fall
+                    ' back to the default setting.
                     nbrProcesses = nbr
 
-                    If nbrProcesses < 0 Then
+                    If nbrProcesses < 1 Then
                         PrintCommandLineArgumentWarning("Warning - invalid value specified for parallel processes: " & arg & ". Default setting will be used.")
-                        nbrProcesses = 0
+                        nbrProcesses = NbrParallelProcesses
                     End If
                 End If
             End If
@@ -548,7 +550,7 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
                     processName &= "6.exe"
                 Case "2015"
                     processName &= "7.exe"
-                Case "2017"
+                Case Else
                     processName &= "8.exe"
             End Select
 
@@ -668,7 +670,7 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
                         Dim projectName As String = vbProjectNames(id)
 
                         Console.WriteLine("Converting project " & projectName)
-                    Else
+                    ElseIf id <> 0 Then
                         Console.WriteLine("Converting project id " & id)
                     End If
                 End If

@@ -6,8 +6,121 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Module LineClassifier
 
-    <DllImport("cdll.dll", EntryPoint:="ClassifyTargetLine", CallingConvention:=CallingConvention.Cdecl)>
+    ''' <summary>
+    ''' The TargetLineType (as Integer) of one trimmed line of C#, srcline, told from its first
+    ''' keyword once modifiers are skipped; targetline and infline are the next two significant
+    ''' lines, which tell a method or property header from a statement.
+    ''' </summary>
     Public Function ClassifyTargetLine(ByVal srcline As String, ByVal targetline As String, ByVal infline As String) As Integer
+        Return CInt(ClassifyCSharpLine(If(srcline, "").Trim(), If(targetline, "").Trim(), If(infline, "").Trim()))
+    End Function
+
+    Private ReadOnly CSharpModifiers As String() = {"public", "private", "protected", "internal", "static", "abstract", "virtual", "override", "sealed", "extern", "unsafe", "readonly", "partial", "const", "volatile", "async", "implicit", "explicit"}
+
+    ' The line up to a // comment that is outside string and char literals.
+    Private Function CSharpCode(ByVal line As String) As String
+        Dim inString As Char = Nothing
+        Dim verbatim As Boolean = False
+        Dim i As Integer = 0
+        Do While i < line.Length
+            Dim c As Char = line(i)
+            If inString <> Nothing Then
+                If c = "\"c AndAlso Not verbatim Then
+                    i += 1
+                ElseIf c = inString Then
+                    If verbatim AndAlso i + 1 < line.Length AndAlso line(i + 1) = """"c Then
+                        i += 1
+                    Else
+                        inString = Nothing
+                    End If
+                End If
+            ElseIf c = """"c OrElse c = "'"c Then
+                inString = c
+                verbatim = (c = """"c AndAlso i > 0 AndAlso line(i - 1) = "@"c)
+            ElseIf c = "/"c AndAlso i + 1 < line.Length AndAlso line(i + 1) = "/"c Then
+                Return line.Substring(0, i).Trim()
+            End If
+            i += 1
+        Loop
+        Return line.Trim()
+    End Function
+
+    Private Function ClassifyCSharpLine(ByVal line As String, ByVal nextLine As String, ByVal lineAfter As String) As TargetLineType
+        If line = "" Then Return TargetLineType.BLANK
+        If line.StartsWith("//") OrElse line.StartsWith("/*") Then Return TargetLineType.COMMENT
+        If line.StartsWith("#") Then Return TargetLineType.CONDITIONAL_COMPILATION
+        Dim code As String = CSharpCode(line)
+        If code = "" Then Return TargetLineType.COMMENT
+        If code = "{" Then Return TargetLineType.STARTING_BRACKET
+        If code.StartsWith("}") Then
+            Dim rest As String = code.Substring(1).Trim()
+            If rest.StartsWith("while") AndAlso rest.EndsWith(";") Then Return TargetLineType.WHILE_END_DO
+            Return TargetLineType.ENDING_BRACKET
+        End If
+        If code.StartsWith("[") AndAlso code.EndsWith("]") Then Return TargetLineType.UNDETERMINED
+
+        ' Skip the modifiers; "new" is a modifier only after another one.
+        Dim words As String() = code.Split(New Char() {" "c, vbTab(0)}, StringSplitOptions.RemoveEmptyEntries)
+        Dim w As Integer = 0
+        Do While w < words.Length - 1 AndAlso (Array.IndexOf(CSharpModifiers, words(w)) >= 0 OrElse (w > 0 AndAlso words(w) = "new"))
+            w += 1
+        Loop
+        Dim rest2 As String = String.Join(" ", words, w, words.Length - w)
+        Dim k As Integer = 0
+        Do While k < rest2.Length AndAlso (Char.IsLetterOrDigit(rest2(k)) OrElse rest2(k) = "_"c)
+            k += 1
+        Loop
+        Dim keyword As String = rest2.Substring(0, k)
+        Dim after As String = rest2.Substring(k).Trim()
+
+        Select Case keyword
+            Case "namespace" : Return TargetLineType.NAMESPACE
+            Case "class" : Return TargetLineType.CLASS
+            Case "interface" : Return TargetLineType.INTERFACE
+            Case "struct" : Return TargetLineType.STRUCT
+            Case "enum" : Return TargetLineType.ENUM
+            Case "event" : Return TargetLineType.EVENT
+            Case "if" : Return TargetLineType.IF
+            Case "else" : Return TargetLineType.ELSE
+            Case "switch" : Return TargetLineType.SWITCH
+            Case "case" : Return TargetLineType.CASE
+            Case "for" : Return TargetLineType.FOR
+            Case "foreach" : Return TargetLineType.FOREACH
+            Case "do" : Return TargetLineType.DO
+            Case "try" : Return TargetLineType.TRY
+            Case "catch" : Return TargetLineType.CATCH
+            Case "finally" : Return TargetLineType.FINALLY
+            Case "lock" : Return TargetLineType.LOCK
+            Case "return" : Return TargetLineType.RETURN
+            Case "break" : Return TargetLineType.BREAK
+            Case "while"
+                If code.EndsWith(";") Then Return TargetLineType.WHILE_END_DO
+                Return TargetLineType.WHILE
+            Case "using"
+                ' "using X;" is a directive, "using (...)" a block.
+                If after.StartsWith("(") Then Return TargetLineType.USING
+                Return TargetLineType.UNDETERMINED
+            Case "default"
+                If after.StartsWith(":") Then Return TargetLineType.DEFAULT
+            Case "get"
+                If after = "" OrElse after.StartsWith("{") OrElse after.StartsWith(";") Then Return TargetLineType.PROPERTY_GET
+            Case "set"
+                If after = "" OrElse after.StartsWith("{") OrElse after.StartsWith(";") Then Return TargetLineType.PROPERTY_SET
+        End Select
+
+        ' "label:" alone or before a statement (not "::" nor "? :").
+        If w = 0 AndAlso keyword <> "" AndAlso after.StartsWith(":") AndAlso Not after.StartsWith("::") Then Return TargetLineType.LABEL
+
+        ' A header without a closing ";" followed by a block: a property when the block starts
+        ' with get or set, a method when the header has a parameter list.
+        If Not code.EndsWith(";") AndAlso (nextLine = "{" OrElse code.EndsWith("{")) Then
+            Dim inner As String = If(code.EndsWith("{"), nextLine, lineAfter)
+            Dim innerWord As String = inner.Split(New Char() {" "c, "{"c, ";"c})(0)
+            If innerWord = "get" OrElse innerWord = "set" Then Return TargetLineType.PROPERTY
+            If innerWord = "add" OrElse innerWord = "remove" Then Return TargetLineType.EVENT
+            If code.Contains("(") AndAlso Not code.Contains("=") AndAlso w + 1 < words.Length Then Return TargetLineType.METHOD
+        End If
+        Return TargetLineType.UNDETERMINED
     End Function
 
 
@@ -21,6 +134,18 @@ Module LineClassifier
     <DllImport("cdll.dll", EntryPoint:="ClassifyLogicalLine", CallingConvention:=CallingConvention.Cdecl)>
     Public Function ClassifyLogicalLine(ByVal p As bp(), ByVal State As v, ByVal parensdepth As Integer, ByVal lineinfo As String) As v
     End Function
+
+    ''' <summary>
+    ''' ClassifyLogicalLine's token record (bp) and state (v). Their native layout is not known and
+    ''' no code calls that entry; these declarations only let it compile.
+    ''' </summary>
+    Public Structure bp
+        Public Data As IntPtr
+    End Structure
+
+    Public Structure v
+        Public Data As IntPtr
+    End Structure
 
     <DllImport("cdll.dll", EntryPoint:="SetIsVS2003", CallingConvention:=CallingConvention.Cdecl)>
     Public Sub SetIsVS2003(ByVal b As Integer)

@@ -74,7 +74,7 @@ Public Class ClassLine
 
 #End Region
     Public Overrides Function IsPropertyNameToken() As Boolean
-        Return MyBase.IsVariableNameToken()
+        Return MyBase.IsPropertyNameToken()
     End Function
 
     ''' <summary>
@@ -566,7 +566,7 @@ Public Class ClassLine
         End Set
     End Property
 
-    Public Property Terms() As TermCollection Implements Definition.Terms
+    Public Property Terms() As TermCollection Implements IIdentifierDefinition.Terms
         Get
             Return Nothing
         End Get
@@ -653,7 +653,7 @@ Public Class ClassLine
         Return Me
     End Function
 
-    Public Overloads Function FullName() As String Implements Definition.FullName
+    Public Overloads Function FullName() As String Implements IIdentifierDefinition.FullName
         Return Me.FullyQualifiedNameWithoutModule
     End Function
 
@@ -694,10 +694,10 @@ Public Class ClassLine
         Return False
     End Function
 
-    Public Overrides Function IsTypeNameToken() As Boolean Implements Definition.IsTypeNameToken
+    Public Overrides Function IsTypeNameToken() As Boolean Implements IIdentifierDefinition.IsTypeNameToken
         Return MyBase.IsTypeNameToken()
     End Function
-    Public Overrides Function IsSubNameToken() As Boolean Implements Definition.IsSubNameToken
+    Public Overrides Function IsSubNameToken() As Boolean Implements IIdentifierDefinition.IsSubNameToken
         Return MyBase.IsSubNameToken()
     End Function
 
@@ -833,23 +833,23 @@ Public Class ClassLine
 
 #End Region
 
-    Public Overloads Function IsShared() As Boolean Implements Definition.IsShared
+    Public Overloads Function IsShared() As Boolean Implements IIdentifierDefinition.IsShared
         Return False
     End Function
 
-    Public Function IsProperty() As Boolean Implements VBConverterObject.IsProperty
+    Public Function IsProperty() As Boolean Implements IVBConverterObject.IsProperty
         Return False
     End Function
 
-    Public Function IsVariable() As Boolean Implements VBConverterObject.IsVariable
+    Public Function IsVariable() As Boolean Implements IVBConverterObject.IsVariable
         Return False
     End Function
 
-    Public Function IsUnknown() As Boolean Implements Definition.IsUnknown
+    Public Function IsUnknown() As Boolean Implements IIdentifierDefinition.IsUnknown
         Return False
     End Function
 
-    Public Function IsField() As Boolean Implements VBConverterObject.IsField
+    Public Function IsField() As Boolean Implements IVBConverterObject.IsField
         Return False
     End Function
 
@@ -858,7 +858,7 @@ Public Class ClassLine
     ''' The first default property found wins. Returns "" when there is none or when an error is
     ''' reported.
     ''' </summary>
-    Public Function DefaultPropertyName() As String Implements VBConverterObject.DefaultPropertyName
+    Public Function DefaultPropertyName() As String Implements IVBConverterObject.DefaultPropertyName
         Try
             For Each p As PropertyLine In PropertyLines().Contents
                 If p.IsDefault Then
@@ -871,7 +871,7 @@ Public Class ClassLine
             Return ""
         End Try
     End Function
-    Public Function IsEnum() As Boolean Implements Definition.IsEnum
+    Public Function IsEnum() As Boolean Implements IIdentifierDefinition.IsEnum
         Return False
     End Function
 
@@ -879,7 +879,7 @@ Public Class ClassLine
         Return False
     End Function
 
-    Public Overrides Function IsEnumNameToken() As Boolean Implements Definition.IsEnumNameToken
+    Public Overrides Function IsEnumNameToken() As Boolean Implements IIdentifierDefinition.IsEnumNameToken
         Return False
     End Function
 

@@ -446,7 +446,7 @@ Public Class VBFile
                 vbFileName = Path.GetFullPath(vbFileName)
             End If
         Else
-            If IsLinkedFile Then
+            If Not File.Exists(FileName) Then
                 '.vb files on the .NET project created in 2002 have bogus paths
                 'containing a path to the .vb file from the \bin\ or \obj folders
                 'Temporarily, set the vbFileName to the fileName.
@@ -802,7 +802,7 @@ Public Class VBFile
         End If
 
         ' A file with no lines, or with one empty line, counts as empty.
-        If Me.LinesCount = 0 OrElse (Me.LinesCount = 1 AndAlso Me(0).Length = 0) Then
+        If Me.LinesCount = 0 OrElse (Me.LinesCount = 1 AndAlso MyBase.Item(0).Length = 0) Then
             InsertFileProblem(Me, ProblemTypes.Empty_File, SubstituteLongDescription(ProblemTypes.Empty_File, FileNameWithoutDirectory))
         End If
 
@@ -861,8 +861,7 @@ Public Class VBFile
     End Function
 
     Public Function NbrCompilerErrors() As Integer
-        ' Takes the file id first, unlike the two counts below.
-        Return GetNbrCompilerErrorsForFile(Id, Project.Id)
+        Return GetNbrCompilerErrorsForFile(Project.Id, Id)
     End Function
     Public Function NbrNotes() As Integer
         Return GetNbrNotesForFile(Project.Id, Id)
@@ -921,11 +920,10 @@ Public Class VBFile
                     'The statement following must be modified to write the correct line number.
                     'In the meantime, we continue to mirror the VB lines.
                     Dim ts = Split(tl.Text, vbCrLf)
-                    For i As Integer = origVbLineNbr - UBound(ts) To origVbLineNbr
-                        For j As Integer = 0 To UBound(ts)
-                            sw.WriteLine(i & "," & tl.LineNumber + j + lineContinuationOffset)
-                            UpdateCSharpLineNbrInNotes(l, i, tl.LineNumber + j + lineContinuationOffset)
-                        Next
+                    For j As Integer = 0 To UBound(ts)
+                        Dim i As Integer = origVbLineNbr - UBound(ts) + j
+                        sw.WriteLine(i & "," & tl.LineNumber + j + lineContinuationOffset)
+                        UpdateCSharpLineNbrInNotes(l, i, tl.LineNumber + j + lineContinuationOffset)
                     Next
                     ' LineNumber counts each TargetLine once, even when its text spans several
                     ' output lines. The extra lines (UBound of the split) are carried forward so

@@ -8,14 +8,15 @@ Public NotInheritable Class MyClassToken
 
 #Region "Token specific routines"
 
-    ''' <summary>
-    ''' Only the keyword text is defined here; there is no ToTargetLanguage override.
-    ''' </summary>
     Public Overrides ReadOnly Property Keyword As String
         Get
             Return "MyClass"
         End Get
     End Property
+
+    Public Overrides Function ToTargetLanguage(Optional qualifier As String = "") As String
+        Return TargetMyClassKeyword
+    End Function
 
 #End Region
 End Class

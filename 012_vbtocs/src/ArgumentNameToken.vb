@@ -1,0 +1,27 @@
+''' <summary>
+''' The name of an argument in a routine's argument list.
+''' </summary>
+Public Class ArgumentNameToken
+    Inherits VariableConstantNameToken
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub New(ByVal s As String)
+        MyBase.New(s)
+    End Sub
+
+    Public Sub New(ByVal t As Token)
+        MyBase.New(t)
+    End Sub
+
+    Public Sub New(ByVal logicalLineTokenCollection As LogicalLineTokenCollection, ByVal logicalLineIndex As Integer, ByVal value As String, ByVal inAttribute As Boolean, ByVal pos As Integer)
+        MyBase.New(logicalLineTokenCollection, logicalLineIndex, value, inAttribute, pos)
+    End Sub
+
+    Public Overrides Function IsArgumentNameToken() As Boolean
+        Return True
+    End Function
+
+End Class

@@ -1,0 +1,21 @@
+''' <summary>
+''' "{" opening an array or collection initializer.
+''' </summary>
+Public NotInheritable Class ArrayStartToken
+    Inherits KeywordToken
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Function IsArrayStartToken() As Boolean
+        Return True
+    End Function
+
+    Public Overrides ReadOnly Property Keyword() As String
+        Get
+            Return "{"
+        End Get
+    End Property
+
+End Class

@@ -1,0 +1,25 @@
+''' <summary>
+''' ":=" of a named argument, ":" in C#.
+''' </summary>
+Public NotInheritable Class ColonEqualsToken
+    Inherits KeywordToken
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Function IsColonEqualsToken() As Boolean
+        Return True
+    End Function
+
+    Public Overrides ReadOnly Property Keyword() As String
+        Get
+            Return ":="
+        End Get
+    End Property
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Return ":"
+    End Function
+
+End Class

@@ -1,0 +1,23 @@
+''' <summary>
+''' An interface, or interface member, named in an Implements clause, e.g. "IFoo.Changed".
+''' </summary>
+Public Class InterfaceReferenceToken
+    Inherits IdentifierReferenceToken
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub New(ByVal t As Token)
+        MyBase.New(t)
+    End Sub
+
+    Public Sub New(ByVal logicalLineTokenCollection As LogicalLineTokenCollection, ByVal logicalLineIndex As Integer, ByVal value As String, ByVal inAttribute As Boolean, ByVal pos As Integer)
+        MyBase.New(logicalLineTokenCollection, logicalLineIndex, value, inAttribute, pos)
+    End Sub
+
+    Public Overrides Function IsInterfaceReferenceToken() As Boolean
+        Return True
+    End Function
+
+End Class

@@ -1,0 +1,21 @@
+''' <summary>
+''' "-=".
+''' </summary>
+Public NotInheritable Class MinusEqualsToken
+    Inherits AssignmentToken
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Function IsMinusEqualsToken() As Boolean
+        Return True
+    End Function
+
+    Public Overrides ReadOnly Property Keyword() As String
+        Get
+            Return "-="
+        End Get
+    End Property
+
+End Class

@@ -1,0 +1,39 @@
+''' <summary>
+''' ")".
+''' </summary>
+Public NotInheritable Class RightParenToken
+    Inherits KeywordToken
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Function IsRightParenToken() As Boolean
+        Return True
+    End Function
+
+    Public Overrides ReadOnly Property Keyword() As String
+        Get
+            Return ")"
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The "(" this parenthesis closes; Nothing when the line lacks it.
+    ''' </summary>
+    Public Function MatchingLeftParenToken() As LeftParenToken
+        Dim depth As Integer = 0
+        Dim t As Token = PrevLogicalToken()
+        While t IsNot Nothing
+            If t.IsRightParenToken Then
+                depth += 1
+            ElseIf t.IsLeftParenToken Then
+                If depth = 0 Then Return CType(t, LeftParenToken)
+                depth -= 1
+            End If
+            t = t.PrevLogicalToken
+        End While
+        Return Nothing
+    End Function
+
+End Class

@@ -1,0 +1,21 @@
+''' <summary>
+''' "&lt;&lt;=".
+''' </summary>
+Public NotInheritable Class ShiftLeftEqualsToken
+    Inherits AssignmentToken
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Function IsShiftLeftEqualsToken() As Boolean
+        Return True
+    End Function
+
+    Public Overrides ReadOnly Property Keyword() As String
+        Get
+            Return "<<="
+        End Get
+    End Property
+
+End Class

@@ -1,0 +1,1323 @@
+''' <summary>
+''' One token of a logical line. A token knows where it stands (its line's token collection, its
+''' index there, its column in the physical line, whether it is inside an attribute), can walk to
+''' its logical neighbours, and writes itself in the target language. The many Is...Token
+''' predicates let callers test the kind of a token without a type check; each token class
+''' answers True to its own.
+''' </summary>
+Public MustInherit Class Token
+    Inherits VBConverterObject
+
+    Private m_LogicalLineTokenCollection As LogicalLineTokenCollection
+    Private m_LogicalLineIndex As Integer = -1
+    Private m_IsInAttribute As Boolean
+    Private m_PhysicalLinePos As Integer
+    Private m_IsFirstTokenAfterContinuation As Boolean
+
+#Region " Constructors "
+
+    Protected Sub New()
+        MyBase.New()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the place of t: same collection, index, attribute state and column.
+    ''' </summary>
+    Protected Sub New(ByVal t As Token)
+        MyBase.New()
+        If t Is Nothing Then Return
+        SetPosition(t)
+    End Sub
+
+    Protected Sub New(ByVal logicalLineTokenCollection As LogicalLineTokenCollection, ByVal logicalLineIndex As Integer, ByVal isInAttribute As Boolean, ByVal pos As Integer)
+        MyBase.New()
+        m_LogicalLineTokenCollection = logicalLineTokenCollection
+        m_LogicalLineIndex = logicalLineIndex
+        m_IsInAttribute = isInAttribute
+        m_PhysicalLinePos = pos
+    End Sub
+
+    ''' <summary>
+    ''' Copies the position of t, so this token can stand in t's place in the same line.
+    ''' </summary>
+    Public Sub SetPosition(ByVal t As Token)
+        m_LogicalLineTokenCollection = t.LogicalLineTokenCollection
+        m_LogicalLineIndex = t.LogicalLineIndex
+        m_IsInAttribute = t.IsInAttribute
+        m_PhysicalLinePos = t.PhysicalLinePos
+        m_IsFirstTokenAfterContinuation = t.IsFirstTokenAfterContinuation
+    End Sub
+
+#End Region
+
+#Region " Position "
+
+    Public Property LogicalLineTokenCollection() As LogicalLineTokenCollection
+        Get
+            Return m_LogicalLineTokenCollection
+        End Get
+        Set(ByVal Value As LogicalLineTokenCollection)
+            m_LogicalLineTokenCollection = Value
+        End Set
+    End Property
+
+    Public Property LogicalLineIndex() As Integer
+        Get
+            Return m_LogicalLineIndex
+        End Get
+        Set(ByVal Value As Integer)
+            m_LogicalLineIndex = Value
+        End Set
+    End Property
+
+    Public Property IsInAttribute() As Boolean
+        Get
+            Return m_IsInAttribute
+        End Get
+        Set(ByVal Value As Boolean)
+            m_IsInAttribute = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Column of the token's first character in its physical line, 0-based.
+    ''' </summary>
+    Public Property PhysicalLinePos() As Integer
+        Get
+            Return m_PhysicalLinePos
+        End Get
+        Set(ByVal Value As Integer)
+            m_PhysicalLinePos = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' True for the first token written after a " _" line continuation, so the target text can
+    ''' break the line at the same place.
+    ''' </summary>
+    Public Property IsFirstTokenAfterContinuation() As Boolean
+        Get
+            Return m_IsFirstTokenAfterContinuation
+        End Get
+        Set(ByVal Value As Boolean)
+            m_IsFirstTokenAfterContinuation = Value
+        End Set
+    End Property
+
+    Public Function LogicalLine() As LogicalLine
+        If m_LogicalLineTokenCollection Is Nothing Then Return Nothing
+        Return m_LogicalLineTokenCollection.LogicalLine
+    End Function
+
+    ''' <summary>
+    ''' The project of the token's line; a token outside any line belongs to the project being
+    ''' converted.
+    ''' </summary>
+    Public Function Project() As VBProjectFile
+        Dim ll As LogicalLine = LogicalLine()
+        If ll IsNot Nothing AndAlso ll.Project IsNot Nothing Then Return ll.Project
+        Return CurrentProject
+    End Function
+
+    Public Function File() As VBFile
+        Dim ll As LogicalLine = LogicalLine()
+        If ll Is Nothing Then Return Nothing
+        Return ll.File
+    End Function
+
+    ''' <summary>
+    ''' The next token of the line that is not white space, a comment or a line continuation;
+    ''' Nothing at the end of the line.
+    ''' </summary>
+    Public Function NextLogicalToken() As Token
+        If m_LogicalLineTokenCollection Is Nothing OrElse m_LogicalLineIndex < 0 Then Return Nothing
+        Dim i As Integer = m_LogicalLineIndex + 1
+        Dim n As Integer = m_LogicalLineTokenCollection.ContentsCount
+        While i < n
+            Dim t As Token = m_LogicalLineTokenCollection.Token(i)
+            If TokenCollection.IsLogical(t) Then Return t
+            i += 1
+        End While
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The previous logical token of the line; Nothing at its start.
+    ''' </summary>
+    Public Function PrevLogicalToken() As Token
+        If m_LogicalLineTokenCollection Is Nothing OrElse m_LogicalLineIndex < 0 Then Return Nothing
+        Dim i As Integer = Math.Min(m_LogicalLineIndex, m_LogicalLineTokenCollection.ContentsCount) - 1
+        While i >= 0
+            Dim t As Token = m_LogicalLineTokenCollection.Token(i)
+            If TokenCollection.IsLogical(t) Then Return t
+            i -= 1
+        End While
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Takes this token out of its line's identifier references, as when it turns out to be the
+    ''' name a declaration defines rather than a use of one.
+    ''' </summary>
+    Public Sub RemoveFromIdentifierReferenceTokens()
+        Dim ll As LogicalLine = LogicalLine()
+        If ll Is Nothing Then Return
+        If ll.IdentifierReferenceTokens Is Nothing Then Return
+        ll.IdentifierReferenceTokens.Contents.Remove(Me)
+    End Sub
+
+    ''' <summary>
+    ''' True when this token is (part of) an argument passed to a routine call: refn is then the
+    ''' 1-based number of the argument and rtn the identifier of the routine called.
+    ''' </summary>
+    Public Function IsArgumentInCallingRoutine(ByRef refn As Integer, ByRef rtn As IdentifierReferenceToken) As Boolean
+        refn = 0
+        rtn = Nothing
+        Dim depth As Integer = 0
+        Dim argNbr As Integer = 1
+        Dim t As Token = PrevLogicalToken()
+        While t IsNot Nothing
+            If t.IsRightParenToken Then
+                depth += 1
+            ElseIf t.IsLeftParenToken Then
+                If depth = 0 Then
+                    Dim p As Token = t.PrevLogicalToken
+                    If p IsNot Nothing AndAlso p.IsIdentifierReferenceToken Then
+                        refn = argNbr
+                        rtn = CType(p, IdentifierReferenceToken)
+                        Return True
+                    End If
+                    Return False
+                End If
+                depth -= 1
+            ElseIf t.IsCommaToken AndAlso depth = 0 Then
+                argNbr += 1
+            End If
+            t = t.PrevLogicalToken
+        End While
+        Return False
+    End Function
+
+#End Region
+
+#Region " Value and target text "
+
+    ''' <summary>
+    ''' The token's Visual Basic text.
+    ''' </summary>
+    Public Overridable Property Value() As String
+        Get
+            Return ""
+        End Get
+        Set(ByVal Value As String)
+        End Set
+    End Property
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Return Value
+    End Function
+
+    Public Overrides Function ToString() As String
+        Return Value
+    End Function
+
+    ''' <summary>
+    ''' Rank of an operator token: lower binds tighter (exponentiation 1, multiplication 3, ...);
+    ''' 0 for a token that is no operator.
+    ''' </summary>
+    Public Overridable Function OperatorPrecedence() As Integer
+        Return 0
+    End Function
+
+    Public Overridable Function IsBitwiseOperator() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLogicalOperator() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsComparisonOperator() As Boolean
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Resolves term against what this token defines; a token that defines nothing resolves
+    ''' nothing.
+    ''' </summary>
+    Default Public Overridable ReadOnly Property ResolveTerm(ByVal term As Term, Optional ByVal identifier As String = "", Optional ByVal includeProtected As Boolean = False) As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The handler written where this token's event is hooked with AddHandler: the delegate
+    ''' expression itself unless a token of an event says otherwise.
+    ''' </summary>
+    Public Overridable Function TargetLanguageEventHandler(ByVal delegateTokens As DelegateTokenCollection, Optional ByVal qualifier As String = "", Optional ByVal simplifyEventHandler As Boolean = True) As String
+        If delegateTokens Is Nothing Then Return ""
+        Return delegateTokens.ToTargetLanguage(qualifier)
+    End Function
+
+#End Region
+
+#Region " Definition questions "
+
+    Public Overridable Function IsShared() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsStruct() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEnum() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsExternalObject() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function Description() As String
+        Return Value
+    End Function
+
+    ''' <summary>
+    ''' False for white space, comments and line continuations, which carry no meaning.
+    ''' </summary>
+    Public Function IsLogical() As Boolean
+        Return TokenCollection.IsLogical(Me)
+    End Function
+
+#End Region
+
+#Region " Token kinds "
+
+    Public Overridable Function IsAddHandlerToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAdditionToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAddressOfToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAggregateNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAliasToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAndToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAndAlsoToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAnsiToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsArgumentNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsArrayEndToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsArrayStartToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAssemblyToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAssignmentToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAttributeEndToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAttributeStartToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsAutoToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsBackslashToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsBackslashEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsBooleanTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsBooleanValueToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsByRefToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsByRefOrByValToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsByValToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsByteTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCBoolToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCByteToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCCharToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCDateToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCDblToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCDecToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCIntToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCLngToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCObjToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCSByteToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCShortToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCSngToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCStrToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCUIntToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCULngToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCUShortToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCallToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCaseToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCatchToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCharTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCharacterToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCharsetModifierToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsClassToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsClassNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsColonEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCommaToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCommentToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCompareToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsComparisonOperatorToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsConcatenationToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsConcatenationEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsConstToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsConstantNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsConstructorNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsContinueToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsConversionFunctionToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsCustomToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDateToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDateTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDecimalToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDecimalTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDeclareToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDefaultToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDefiningIdentifierToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDelegateToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDimToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDirectCastToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDivisionToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDivisionEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDoToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDoubleTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEachToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsElseToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsElseIfToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEndToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEnumToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEnumMemberNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEnumNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEraseToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsErrorToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEventToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsEventNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsExceptionNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsExclamationToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsExitToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsExplicitToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsExponentEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsExponentiationToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsFalseToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsFinallyToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsFloatingPointToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsForToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsFriendToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsFromToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsFunctionToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsFunctionNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsGetToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsGetTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsGoToToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsGreaterThanToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsGreaterThanOrEqualToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsHandlesToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsIdentifierToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsIdentifierReferenceToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsIfToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsImplementsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsImportTypeNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsImportsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsInToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsInferToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsInheritsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsIntegerToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsIntegerTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsInterfaceToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsInterfaceNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsInterfaceReferenceToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsIsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsIsNotToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsKeywordToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLabelNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLeftParenToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLessThanToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLessThanOrEqualToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLibToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLikeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLineContinuationToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLogicalToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLongTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsLoopToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsMathematicalOperatorToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsMeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsMinusEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsModifierToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsModuleToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsModuleNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsModulusToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsMultiplicationToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsMultiplicationEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsMustInheritToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsMustOverrideToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsMyBaseToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsMyClassToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNamespaceToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNamespaceNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNarrowingToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNewToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNextToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNotToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNotEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNotInheritableToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNotOverridableToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsNothingToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsObjectTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOfToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOffToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOnToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOperatorKeywordToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOptionToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOptionalToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOrToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOrElseToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOverloadsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOverridableToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOverridesToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsParamArrayToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsPartialToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsPeriodToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsPlusEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsPreserveToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsPrivateToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsPropertyToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsPropertyNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsProtectedToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsPublicToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsQuestionMarkToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsRaiseEventToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsReDimToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsReadOnlyToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsRemoveHandlerToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsResumeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsReturnToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsRightParenToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsRoutineNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSByteTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSelectToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSetToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsShadowsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSharedToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsShiftLeftToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsShiftLeftEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsShiftRightToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsShiftRightEqualsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsShortTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSingleTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsStaticToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsStepToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsStopToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsStrictToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsStringToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsStringTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsStructureToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsStructureNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSubToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSubNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSubtractionToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSuperclassReferenceToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsSyncLockToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsThenToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsThrowToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsToToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsTrueToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsTryToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsTryCastToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsTypeNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsTypeOfToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsUIntegerTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsULongTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsUShortTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsUndefinedToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsUnicodeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsUntilToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsUsingToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVBVariableTypeToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsValueToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVariableConstantNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVariableNameToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVariantToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbBackToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbCrToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbCrLfToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbFormFeedToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbLfToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbNewLineToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbNullCharToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbNullStringToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbTabToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVbVerticalTabToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsVisibilityToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsWendToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsWhenToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsWhileToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsWhiteSpaceToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsWideningToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsWithToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsWithEventsToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsWriteOnlyToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsXMLToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsXorToken() As Boolean
+        Return False
+    End Function
+#End Region
+
+End Class

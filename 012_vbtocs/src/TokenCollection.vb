@@ -1,0 +1,203 @@
+Imports System.Text
+
+''' <summary>
+''' An ordered list of tokens. A collection built from a range of another collection shares the
+''' token objects; it does not copy them. Logical tokens are the tokens that carry code, that is
+''' every token except white space, comments and line continuations.
+''' </summary>
+Public Class TokenCollection
+    Inherits VBConverterObject
+
+    Private m_Contents As ArrayList
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the tokens from startIndex to endIndex of tc, both ends included; an end past the
+    ''' last token stops at the last token.
+    ''' </summary>
+    Public Sub New(ByVal tc As TokenCollection, ByVal startIndex As Integer, ByVal endIndex As Integer)
+        Me.New()
+        If tc Is Nothing Then Return
+        If startIndex < 0 Then startIndex = 0
+        If endIndex > tc.ContentsCount - 1 Then endIndex = tc.ContentsCount - 1
+        For i As Integer = startIndex To endIndex
+            Add(tc.Contents(i))
+        Next
+    End Sub
+
+    Public Property Contents() As ArrayList
+        Get
+            If m_Contents Is Nothing Then m_Contents = New ArrayList
+            Return m_Contents
+        End Get
+        Set(ByVal Value As ArrayList)
+            m_Contents = Value
+        End Set
+    End Property
+
+    Public Overridable Sub Add(ByVal t As Token)
+        If t Is Nothing Then Return
+        Contents.Add(t)
+    End Sub
+
+    Public Sub Add(ByVal tc As TokenCollection)
+        If tc Is Nothing Then Return
+        For Each t As Token In tc.Contents
+            Add(t)
+        Next
+    End Sub
+
+    Public Function ContentsCount() As Integer
+        Return Contents.Count
+    End Function
+
+    Default Public ReadOnly Property Item(ByVal i As Integer) As Token
+        Get
+            Return Token(i)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Nothing when i is outside the collection.
+    ''' </summary>
+    Public Function Token(ByVal i As Integer) As Token
+        If i < 0 OrElse i >= Contents.Count Then Return Nothing
+        Return CType(Contents(i), Token)
+    End Function
+
+    Public Function IndexOf(ByVal t As Token) As Integer
+        Return Contents.IndexOf(t)
+    End Function
+
+    ''' <summary>
+    ''' True when a token of exactly the given class is in the collection.
+    ''' </summary>
+    Public Function AnyTokenIs(ByVal type As System.Type) As Boolean
+        For Each t As Token In Contents
+            If t IsNot Nothing AndAlso t.GetType() Is type Then Return True
+        Next
+        Return False
+    End Function
+
+    Public Shared Function IsLogical(ByVal t As Token) As Boolean
+        If t Is Nothing Then Return False
+        Return Not (t.IsWhiteSpaceToken() OrElse t.IsCommentToken() OrElse t.IsLineContinuationToken())
+    End Function
+
+    Public Function FirstLogicalToken() As Token
+        For Each t As Token In Contents
+            If IsLogical(t) Then Return t
+        Next
+        Return Nothing
+    End Function
+
+    Public Function LastLogicalToken() As Token
+        For i As Integer = Contents.Count - 1 To 0 Step -1
+            Dim t As Token = CType(Contents(i), Token)
+            If IsLogical(t) Then Return t
+        Next
+        Return Nothing
+    End Function
+
+    Public Function LogicalTokenCount() As Integer
+        Dim n As Integer = 0
+        For Each t As Token In Contents
+            If IsLogical(t) Then n += 1
+        Next
+        Return n
+    End Function
+
+    Public Function IdentifierReferenceTokens() As ArrayList
+        Dim al As New ArrayList
+        For Each t As Token In Contents
+            If t IsNot Nothing AndAlso t.IsIdentifierReferenceToken() Then al.Add(t)
+        Next
+        Return al
+    End Function
+
+    ''' <summary>
+    ''' The C# type of the expression these tokens form, worked out from its first operand and its
+    ''' operators: literals give their own type, a comparison or logical operator gives bool, a
+    ''' string operand joined with &amp; gives string, New X gives X, an identifier gives the type of
+    ''' its definition. When the type cannot be told, "object" (or "" when emptyIfUnknown).
+    ''' </summary>
+    Public Function TypeToTargetType(Optional ByVal emptyIfUnknown As Boolean = False) As String
+        Try
+            Dim unknown As String = IIf(emptyIfUnknown, "", TargetObjectClass)
+            Dim first As Token = FirstLogicalToken()
+            If first Is Nothing Then Return unknown
+            Dim depth As Integer = 0
+            Dim hasConcatenation As Boolean = False
+            For Each t As Token In Contents
+                If Not IsLogical(t) Then Continue For
+                If t.IsLeftParenToken() Then
+                    depth += 1
+                ElseIf t.IsRightParenToken() Then
+                    depth -= 1
+                ElseIf depth = 0 Then
+                    If t.IsLogicalOperator() OrElse t.IsComparisonOperator() Then Return TargetBooleanType
+                    If t.IsConcatenationToken() Then hasConcatenation = True
+                End If
+            Next
+            If hasConcatenation Then Return TargetStringType
+            ' An expression in parentheses has the type of what is inside them.
+            If first.IsLeftParenToken() Then
+                Dim rp As RightParenToken = CType(first, LeftParenToken).MatchingRightParenToken()
+                If rp IsNot Nothing AndAlso rp.LogicalLineIndex - 1 > first.LogicalLineIndex Then
+                    Dim inner As New TokenCollection(Me, IndexOf(first) + 1, IndexOf(rp) - 1)
+                    Return inner.TypeToTargetType(emptyIfUnknown)
+                End If
+                Return unknown
+            End If
+            If first.IsSubtractionToken() AndAlso first.NextLogicalToken() IsNot Nothing Then first = first.NextLogicalToken()
+            If first.IsStringToken() Then Return TargetStringType
+            If first.IsCharacterToken() Then Return "char"
+            If first.IsIntegerToken() Then Return "int"
+            If first.IsDecimalToken() Then Return "decimal"
+            If first.IsFloatingPointToken() Then Return "double"
+            If first.IsDateToken() Then Return "DateTime"
+            If first.IsBooleanValueToken() Then Return TargetBooleanType
+            If first.IsNewToken() AndAlso first.NextLogicalToken() IsNot Nothing Then
+                Return first.NextLogicalToken().ToTargetLanguage("")
+            End If
+            If first.IsIdentifierReferenceToken() Then
+                Dim idr As IdentifierReferenceToken = CType(first, IdentifierReferenceToken)
+                Dim def As IIdentifierDefinition = idr.Definition
+                If def Is Nothing Then
+                    idr.ResolveIdentifier(True)
+                    def = idr.Definition
+                End If
+                If def IsNot Nothing Then
+                    If def.LogicalLine IsNot Nothing AndAlso def.LogicalLine.IsRoutineLineAbstract() Then
+                        Dim s As String = CType(def.LogicalLine, RoutineLineAbstract).ReturnTypeString
+                        If s <> "" Then Return s
+                    End If
+                    If def.Type IsNot Nothing Then Return CType(def.Type, IVBConverterObject).ToTargetLanguage("")
+                End If
+            End If
+            Return unknown
+        Catch ex As Exception
+            HandleException(ex)
+            Return TargetObjectClass
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The tokens' C# text in order; the white-space tokens keep the original spacing.
+    ''' </summary>
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Dim sb As New StringBuilder
+        For Each t As Token In Contents
+            If t IsNot Nothing Then sb.Append(t.ToTargetLanguage(qualifier))
+        Next
+        Return sb.ToString()
+    End Function
+
+    Public Overrides Function ToString() As String
+        Return "Collection With " & ContentsCount() & " Tokens"
+    End Function
+
+End Class

@@ -1,0 +1,25 @@
+''' <summary>
+''' The Visual Basic constant vbNewLine, written as the literal \r\n in C#.
+''' </summary>
+Public NotInheritable Class VbNewLineToken
+    Inherits VbConstantToken
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Function IsVbNewLineToken() As Boolean
+        Return True
+    End Function
+
+    Public Overrides ReadOnly Property Keyword() As String
+        Get
+            Return "vbNewLine"
+        End Get
+    End Property
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Return """\r\n"""
+    End Function
+
+End Class
