@@ -1,4 +1,4 @@
-Public Class Command
+Partial Public Class Command
     Public Options As New List(Of String)
     Public d As String
     Public Sub New(ByVal cmdString As String)

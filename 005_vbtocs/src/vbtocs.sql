@@ -227,11 +227,11 @@ SELECT p.Id, p.Name, p.NameWithoutDirectory AS ProjectNameWithoutDirectory, p.Pr
        p.FinalPassNbr, p.TargetDirectory, p.TargetProjectName, p.TargetFileName, p.Comment
 FROM Project AS p LEFT JOIN ProjectStatus AS ps ON ps.Id = p.ProjectStatusId;
 
--- Potential problems with their project, file, type and severity. [File] is null for a problem of the
--- whole project.
+-- Potential problems with their project, file, type and severity. [File] is '' for a problem of the whole
+-- project (the reports treat [File] as text).
 CREATE VIEW vproblems AS
 SELECT pb.Id, pb.ProjectId, p.NameWithoutDirectory AS ProjectNameWithoutDirectory, pb.FileId,
-       pt.ProblemSeverityId, ps.Description AS Severity, f.NameWithoutDirectory AS [File],
+       pt.ProblemSeverityId, ps.Description AS Severity, ifnull(f.NameWithoutDirectory, '') AS [File],
        pt.ShortDescription AS Problem, coalesce(pb.LongDescription, pt.LongDescription) AS Description,
        pb.LineNumber AS Line, pb.Line AS [Line Text], pb.ProblemTypeId, pb.Worked
 FROM (((Problem AS pb INNER JOIN ProblemType AS pt ON pt.Id = pb.ProblemTypeId)

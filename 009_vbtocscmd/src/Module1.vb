@@ -86,8 +86,8 @@ Module Module1
         Do
             CopyExecutablesIfChanged()
 
-            Dim bulkTestCmd As New OleDb.OleDbCommand(procIdsSql, Con)
-            Dim rdr As OleDb.OleDbDataReader = bulkTestCmd.ExecuteReader
+            Dim bulkTestCmd As New OleDbCommand(procIdsSql, Con)
+            Dim rdr As OleDbDataReader = bulkTestCmd.ExecuteReader
             Dim idCount As Integer = 0
 
             While rdr.Read

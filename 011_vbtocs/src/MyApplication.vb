@@ -3,6 +3,8 @@ Option Explicit On
 
 Imports Microsoft.VisualBasic.ApplicationServices
 
+Namespace My
+
 Partial Friend Class MyApplication
     Inherits WindowsFormsApplicationBase
 
@@ -13,12 +15,14 @@ Partial Friend Class MyApplication
         Me.EnableVisualStyles = true
         ' Settings changed during the run are written back on a normal exit.
         Me.SaveMySettingsOnExit = true
-        ' Closing Form1 ends the application even while other forms remain open.
+        ' Closing frmMain ends the application even while other forms remain open.
         Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
     End Sub
 
     <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
     Protected Overrides Sub OnCreateMainForm()
-        Me.MainForm = My.Forms.Form1
+        Me.MainForm = My.Forms.frmMain
     End Sub
 End Class
+
+End Namespace

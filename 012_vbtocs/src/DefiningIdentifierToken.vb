@@ -22,7 +22,10 @@ Public MustInherit Class DefiningIdentifierToken
         MyBase.New(t)
         If t Is Nothing Then Return
         Dim tc As LogicalLineTokenCollection = t.LogicalLineTokenCollection
-        If tc IsNot Nothing AndAlso t.LogicalLineIndex >= 0 AndAlso t.LogicalLineIndex < tc.ContentsCount AndAlso tc.Token(t.LogicalLineIndex) Is t Then
+        If tc Is Nothing OrElse t.LogicalLineIndex < 0 OrElse t.LogicalLineIndex >= tc.ContentsCount Then Return
+        Dim there As Token = tc.Token(t.LogicalLineIndex)
+        ' t itself, or the plain name that took its place when it left the line's references.
+        If there Is t OrElse (there IsNot Nothing AndAlso there.GetType Is GetType(IdentifierToken) AndAlso there.PhysicalLinePos = t.PhysicalLinePos AndAlso there.Value = t.Value) Then
             tc.Replace(t.LogicalLineIndex, Me)
         End If
     End Sub

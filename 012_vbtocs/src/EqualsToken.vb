@@ -28,9 +28,13 @@ Public NotInheritable Class EqualsToken
         Return MyBase.OperatorPrecedence()
     End Function
 
+    Public Overrides Function PlainTargetText() As String
+        Return TargetEquals
+    End Function
+
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         If IsAssignment() Then Return "="
-        Return TargetEquals
+        Return MyBase.ToTargetLanguage(qualifier)
     End Function
 
     ''' <summary>

@@ -54,10 +54,15 @@ Public Class GenericTypeTokenCollection
                 End If
             ElseIf t.IsWhiteSpaceToken() Then
                 If Not skipSpace Then sb.Append(" ")
+            ElseIf t.IsCommaToken() Then
+                sb.Append(", ")
+                skipSpace = True
             Else
+                Dim s As String = t.ToTargetLanguage("")
+                ' Two words written one after the other keep a space between them.
+                If Not skipSpace AndAlso sb.Length > 0 AndAlso s <> "" AndAlso (Char.IsLetterOrDigit(sb(sb.Length - 1)) OrElse sb(sb.Length - 1) = "_"c) AndAlso (Char.IsLetterOrDigit(s(0)) OrElse s(0) = "_"c) Then sb.Append(" ")
                 skipSpace = False
-                sb.Append(t.ToTargetLanguage(""))
-                If t.IsCommaToken() Then skipSpace = False
+                sb.Append(s)
             End If
         Next
         Return sb.ToString()

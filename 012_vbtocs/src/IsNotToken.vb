@@ -18,7 +18,7 @@ Public NotInheritable Class IsNotToken
         End Get
     End Property
 
-    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+    Public Overrides Function PlainTargetText() As String
         Return "!="
     End Function
 

@@ -21,7 +21,7 @@ Public NotInheritable Class IsToken
     ''' <summary>
     ''' In "TypeOf x Is T" the test is a type test (is); elsewhere Is compares references (==).
     ''' </summary>
-    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+    Public Overrides Function PlainTargetText() As String
         Dim t As Token = PrevLogicalToken()
         Dim depth As Integer = 0
         While t IsNot Nothing

@@ -540,6 +540,17 @@ Public MustInherit Class LogicalLine
     End Property
 
     ''' <summary>
+    ''' True when the nearest enclosing type is a Module, whose members C# makes static.
+    ''' </summary>
+    Public Function IsInModule() As Boolean
+        For Each l As LogicalLine In ContainingLines()
+            If l.IsModuleLine Then Return True
+            If l.IsClassLine OrElse l.IsStructureLine OrElse l.IsInterfaceLine OrElse l.IsEnumLine Then Return False
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
     ''' The nearest enclosing block that is significant and not a region.
     ''' </summary>
     Public Function SignificantParent() As AggregateLogicalLine

@@ -277,7 +277,7 @@ Public Class PhysicalLine
                 value = s.Substring(start, i - start)
             ElseIf c = "["c AndAlso s.IndexOf("]"c, i) > i + 1 AndAlso Not inAttribute Then
                 ' An escaped identifier: [Date], [Stop]
-                i = s.IndexOf("]"c, i) + 1
+                i = ScanDottedName(s, s.IndexOf("]"c, i) + 1)
                 value = s.Substring(start, i - start)
             ElseIf Char.IsLetter(c) OrElse (c = "_"c AndAlso i + 1 < n AndAlso IsIdentifierChar(s.Chars(i + 1))) Then
                 While i < n AndAlso IsIdentifierChar(s.Chars(i))
@@ -288,6 +288,10 @@ Public Class PhysicalLine
                     tokens.Add(New LexedToken(s.Substring(start), start, False))
                     Exit While
                 End If
+                ' A dotted name (System.Console.WriteLine) is one token; Me.x, MyBase.New and the
+                ' members of the type keywords (String.Format) keep their parts apart.
+                If Array.IndexOf(m_NoDottedNameWords, value.ToUpper) = -1 Then i = ScanDottedName(s, i)
+                value = s.Substring(start, i - start)
                 ' A type character directly after the name: Left$, count%, total@ ...
                 If i < n AndAlso "$%&@!#".IndexOf(s.Chars(i)) >= 0 AndAlso (i + 1 >= n OrElse (Not IsIdentifierChar(s.Chars(i + 1)) AndAlso s.Chars(i + 1) <> "="c AndAlso s.Chars(i + 1) <> """"c)) Then
                     i += 1
@@ -340,6 +344,28 @@ Public Class PhysicalLine
             statementStart = (value = ":")
         End While
         Return tokens
+    End Function
+
+    Private Shared ReadOnly m_NoDottedNameWords As String() = {"ME", "MYBASE", "MYCLASS", "STRING", "INTEGER", "OBJECT", _
+        "BOOLEAN", "DATE", "DOUBLE", "SINGLE", "DECIMAL", "LONG", "SHORT", "BYTE", "CHAR", "SBYTE", "UINTEGER", "ULONG", _
+        "USHORT", "NEW", "NOTHING", "TRUE", "FALSE"}
+
+    ''' <summary>
+    ''' The position after the ".name" parts that follow directly at i (".Console.WriteLine").
+    ''' </summary>
+    Private Shared Function ScanDottedName(ByVal s As String, ByVal i As Integer) As Integer
+        Dim n As Integer = s.Length
+        While i + 1 < n AndAlso s.Chars(i) = "."c AndAlso (Char.IsLetter(s.Chars(i + 1)) OrElse s.Chars(i + 1) = "_"c OrElse (s.Chars(i + 1) = "["c AndAlso s.IndexOf("]"c, i + 1) > i + 2))
+            If s.Chars(i + 1) = "["c Then
+                i = s.IndexOf("]"c, i + 1) + 1
+            Else
+                i += 1
+                While i < n AndAlso IsIdentifierChar(s.Chars(i))
+                    i += 1
+                End While
+            End If
+        End While
+        Return i
     End Function
 
     Private Shared Function IsIdentifierChar(ByVal c As Char) As Boolean

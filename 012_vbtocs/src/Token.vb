@@ -160,10 +160,13 @@ Public MustInherit Class Token
     ''' name a declaration defines rather than a use of one.
     ''' </summary>
     Public Sub RemoveFromIdentifierReferenceTokens()
-        Dim ll As LogicalLine = LogicalLine()
-        If ll Is Nothing Then Return
-        If ll.IdentifierReferenceTokens Is Nothing Then Return
-        ll.IdentifierReferenceTokens.Contents.Remove(Me)
+        ' A line's identifier references are its tokens that are references, so a plain name
+        ' takes this token's place in the line.
+        If Not IsIdentifierReferenceToken() Then Return
+        Dim tc As LogicalLineTokenCollection = LogicalLineTokenCollection
+        If tc Is Nothing OrElse LogicalLineIndex < 0 OrElse LogicalLineIndex >= tc.ContentsCount Then Return
+        If tc.Token(LogicalLineIndex) IsNot Me Then Return
+        tc.Replace(LogicalLineIndex, New IdentifierToken(Me))
     End Sub
 
     ''' <summary>

@@ -186,14 +186,62 @@ Public Class TokenCollection
     End Function
 
     ''' <summary>
-    ''' The tokens' C# text in order; the white-space tokens keep the original spacing.
+    ''' The tokens' C# text in order, spaced as C# is written: no space inside parentheses and
+    ''' brackets, before "," ";" "." ")" "]", between a name and its argument list "(", or after a
+    ''' unary sign; one space elsewhere. Where the VB line was continued (" _"), the text breaks
+    ''' there too. White-space tokens, if any, give their own spacing.
     ''' </summary>
-    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+    Public Shared Function JoinTokens(ByVal tokens As IList, Optional ByVal qualifier As String = "") As String
         Dim sb As New StringBuilder
-        For Each t As Token In Contents
-            If t IsNot Nothing Then sb.Append(t.ToTargetLanguage(qualifier))
+        Dim prevText As String = ""
+        Dim prev As Token = Nothing
+        Dim prevIsUnary As Boolean = False
+        For Each t As Token In tokens
+            If t Is Nothing Then Continue For
+            If t.IsWhiteSpaceToken() Then
+                If sb.Length > 0 AndAlso Not sb.ToString().EndsWith(" ") Then sb.Append(" ")
+                prevText = ""
+                Continue For
+            End If
+            Dim s As String = t.ToTargetLanguage(qualifier)
+            If s Is Nothing OrElse s = "" Then Continue For
+            If sb.Length > 0 AndAlso prevText <> "" Then
+                If t.IsFirstTokenAfterContinuation Then
+                    sb.Append(vbCrLf)
+                ElseIf NeedsSpace(prev, prevText, prevIsUnary, t, s) Then
+                    sb.Append(" ")
+                End If
+            End If
+            ' A sign is unary at the start, after an operator, "(" or ",".
+            prevIsUnary = (s = "-" OrElse s = "+" OrElse s = "!" OrElse s = "~") AndAlso
+                (prevText = "" OrElse Not IsWordEnd(prevText) AndAlso Not prevText.EndsWith(")") AndAlso Not prevText.EndsWith("]"))
+            sb.Append(s)
+            prevText = s
+            prev = t
         Next
         Return sb.ToString()
+    End Function
+
+    Private Shared Function IsWordEnd(ByVal s As String) As Boolean
+        If s = "" Then Return False
+        Dim c As Char = s(s.Length - 1)
+        Return Char.IsLetterOrDigit(c) OrElse c = "_"c OrElse c = """"c OrElse c = "'"c
+    End Function
+
+    Private Shared Function NeedsSpace(ByVal prev As Token, ByVal prevText As String, ByVal prevIsUnary As Boolean, ByVal t As Token, ByVal s As String) As Boolean
+        If prevIsUnary Then Return False
+        If prevText.EndsWith("(") OrElse prevText.EndsWith("[") OrElse prevText.EndsWith(".") OrElse prevText.EndsWith("@") Then Return False
+        If s.StartsWith(")") OrElse s.StartsWith("]") OrElse s.StartsWith(",") OrElse s.StartsWith(";") OrElse s.StartsWith(".") Then Return False
+        If s.StartsWith("(") OrElse s.StartsWith("[") Then
+            ' A call or index follows a name, a closing paren or bracket, or a generic list.
+            If prevText.EndsWith(")") OrElse prevText.EndsWith("]") OrElse prevText.EndsWith(">") AndAlso prev IsNot Nothing AndAlso Not prev.IsComparisonOperator() Then Return False
+            If IsWordEnd(prevText) AndAlso prev IsNot Nothing AndAlso (prev.IsIdentifierToken() OrElse prev.IsMeToken() OrElse prev.IsMyBaseToken() OrElse prev.IsMyClassToken() OrElse prev.IsConversionFunctionToken() OrElse prev.IsGetTypeToken()) Then Return False
+        End If
+        Return True
+    End Function
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Return JoinTokens(Contents, qualifier)
     End Function
 
     Public Overrides Function ToString() As String

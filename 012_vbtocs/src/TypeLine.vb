@@ -130,6 +130,33 @@ Public MustInherit Class TypeLine
         Return s & vbCrLf
     End Function
 
+    ''' <summary>
+    ''' "[modifiers] keyword Name&lt;T&gt; [: interfaces]". A type nested in another type or a
+    ''' module is Public in VB unless it says otherwise.
+    ''' </summary>
+    Protected Function TypeHeaderToTargetLanguage(ByVal keyword As String) As String
+        If Modifiers Is Nothing Then Modifiers = New ModifierTokenCollection
+        Dim outer As TypeLine = ContainingTypeLine()
+        If (outer IsNot Nothing AndAlso Not outer.IsNamespaceLine) OrElse IsInModule() Then Modifiers.ForcePublicIfNoVisibilitySpecified()
+        Dim sb As New System.Text.StringBuilder
+        Dim mods As String = Modifiers.ToTargetLanguage("")
+        If mods <> "" Then sb.Append(mods & " ")
+        sb.Append(keyword & " " & Name.ToTargetLanguage("") & GenericTypeDefinitionsToTargetLanguage())
+        If Interfaces IsNot Nothing AndAlso Interfaces.ContentsCount > 0 Then
+            Dim first As Boolean = True
+            For Each ic As ImplementsClause In Interfaces.Contents
+                If first Then
+                    sb.Append(" : ")
+                    first = False
+                Else
+                    sb.Append(", ")
+                End If
+                sb.Append(ic.ToTargetLanguage(""))
+            Next
+        End If
+        Return sb.ToString()
+    End Function
+
     Public Overridable Function Description() As String
         Return (TypeKeyword & " " & FullyQualifiedNameWithoutModule()).Trim
     End Function

@@ -21,6 +21,8 @@ Public Class TypeToken
         MyBase.New(logicalLineTokenCollection, logicalLineIndex, value, inAttribute, pos)
     End Sub
 
+    Private m_ResolveTried As Boolean
+
     Public Overrides Function IsTypeToken() As Boolean
         Return True
     End Function
@@ -30,7 +32,11 @@ Public Class TypeToken
     ''' </summary>
     Public Overrides Property Type() As IIdentifierDefinition
         Get
-            If Definition Is Nothing Then ResolveIdentifier(True)
+            ' Resolved once on first use; a name that does not resolve is not tried again.
+            If Definition Is Nothing AndAlso Not m_ResolveTried Then
+                m_ResolveTried = True
+                ResolveIdentifier(True)
+            End If
             If Definition Is Me Then Return Nothing
             Return Definition
         End Get

@@ -138,7 +138,7 @@ Public MustInherit Class VariableConstantDefinition
         End If
 
         Dim nameValue As String = Me.Name.Value
-        Dim lastChar As Char = nameValue.Chars(nameValue.Length - 1)
+        Dim lastChar As Char = If(nameValue.Length > 0, nameValue.Chars(nameValue.Length - 1), " "c)
 
         If nameValue.Length > 0 AndAlso IsTypeCharacter(lastChar) Then
 
@@ -330,7 +330,7 @@ Public MustInherit Class VariableConstantDefinition
         If ct.IsStringToken Then
 
             Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "String", Name.IsInAttribute, Name.PhysicalLinePos)
-        ElseIf ct.IsIntegerTypeToken() OrElse (ct.IsSubtractionToken() AndAlso ct.NextLogicalToken IsNot Nothing AndAlso ct.NextLogicalToken.IsIntegerToken()) Then
+        ElseIf ct.IsIntegerToken() OrElse (ct.IsSubtractionToken() AndAlso ct.NextLogicalToken IsNot Nothing AndAlso ct.NextLogicalToken.IsIntegerToken()) Then
 
             Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "Integer", Name.IsInAttribute, Name.PhysicalLinePos)
         ElseIf ct.IsDecimalToken() OrElse (ct.IsSubtractionToken() AndAlso ct.NextLogicalToken IsNot Nothing AndAlso ct.NextLogicalToken.IsDecimalToken()) Then

@@ -204,9 +204,9 @@ Public Class VariableDefinition : Inherits VariableConstantDefinition
     ''' InitializeComponent. Otherwise the settings or the file kind decide.
     ''' </summary>
     Private Function ShouldCreateDefaultValue() As Boolean
-        Dim sTypeTarget As String = Type.ToTargetLanguage  'sTypeTarget is Nothing if Type.IsEnum is true, and there is no Enum Definition in the code handed to the converter.
+        Dim sTypeTarget As String = If(Type Is Nothing, "", Type.ToTargetLanguage)  'sTypeTarget is Nothing if Type.IsEnum is true, and there is no Enum Definition in the code handed to the converter.
         If Not ArrayDefinition Is Nothing Then Return False
-        If Line.IsForEachLine Then Return False
+        If Line IsNot Nothing AndAlso Line.IsForEachLine Then Return False
         Dim rtnln As RoutineLineAbstract
         If Not Line Is Nothing Then rtnln = Line.ContainingRoutineLine()
         If Not Line Is Nothing AndAlso rtnln Is Nothing Then
@@ -274,7 +274,7 @@ Public Class VariableDefinition : Inherits VariableConstantDefinition
             If HasNewBeforeType Then
                 bldr.Append("new ")
                 bldr.Append(Type.ToTargetLanguage())
-                If GenericTypeValues() IsNot Nothing Then bldr.Append(GenericTypeValues.ToTargetLanguage)
+                If GenericTypeValues IsNot Nothing Then bldr.Append(GenericTypeValues.ToTargetLanguage)
                 bldr.Append("(")
                 If Type IsNot Nothing AndAlso Type.IsTypeNameToken Then
                     Dim ctr As IIdentifierDefinition = CType(Type, TypeNameToken).Definition

@@ -55,6 +55,7 @@ Public Class VariableNameToken : Inherits VariableConstantNameToken
     End Function
 
     Public Overrides Function IsProperty() As Boolean
+        If Type Is Nothing Then Return False
         Return Type.IsProperty
     End Function
 

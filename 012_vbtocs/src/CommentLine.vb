@@ -1,0 +1,38 @@
+''' <summary>
+''' A line holding only a comment.
+''' </summary>
+Public Class CommentLine
+    Inherits NonAggregateLogicalLine
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub New(ByVal ul As UndefinedLine)
+        MyBase.New(ul)
+    End Sub
+
+    Public Overrides Function IsCommentLine() As Boolean
+        Return True
+    End Function
+
+    Public Shared ReadOnly Property Match(ByVal u As UndefinedLine) As Boolean
+        Get
+            Return u.LogicalTokenCount = 0 AndAlso u.TokenCount > 0
+        End Get
+    End Property
+
+    Public Overrides ReadOnly Property IsSignificant() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Only the comment itself, which ToTargetLanguageComplete writes as "//...".
+    ''' </summary>
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Return ""
+    End Function
+
+End Class

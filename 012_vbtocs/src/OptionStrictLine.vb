@@ -1,0 +1,49 @@
+''' <summary>
+''' Option Strict On/Off; the file remembers it to report Option Strict Off.
+''' </summary>
+Public Class OptionStrictLine
+    Inherits NonAggregateLogicalLine
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub New(ByVal ul As UndefinedLine)
+        MyBase.New(ul)
+    End Sub
+
+    Public Shared ReadOnly Property Match(ByVal u As UndefinedLine) As Boolean
+        Get
+            Return u.StartsWithWords("OPTION", "STRICT")
+        End Get
+    End Property
+
+    Public Overrides Function IsOptionStrictLine() As Boolean
+        Return True
+    End Function
+
+    Protected Overrides Function Parse() As Boolean
+        If File IsNot Nothing Then File.OptionStrictLine = Me
+        Return True
+    End Function
+    ''' <summary>
+    ''' "Option X Off" turns the option off; "Option X" and "Option X On" turn it on.
+    ''' </summary>
+    Public Function IsOff() As Boolean
+        Return WordAt(LastLogicalTokenIndex()) = "OFF"
+    End Function
+
+    ''' <summary>
+    ''' C# has no such option; nothing is written.
+    ''' </summary>
+    Public Overrides ReadOnly Property ShouldConvertToTargetLanguage() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Return ""
+    End Function
+
+End Class
