@@ -385,6 +385,38 @@ Public Module ApplicationSettings
         StringReplacements = sb.ToString
     End Sub
 
+    ''' <summary>
+    ''' The date the program last ran, kept in the LatestUsage setting; Date.MinValue when never
+    ''' stored.
+    ''' </summary>
+    Public Property LastRunDate() As Date
+        Get
+            Dim result As Date
+            If LatestUsage IsNot Nothing AndAlso Date.TryParseExact(LatestUsage, LAST_RUN_DATE_FORMAT, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, result) Then
+                Return result
+            End If
+            Return Date.MinValue
+        End Get
+        Set(ByVal value As Date)
+            LatestUsage = value.ToString(LAST_RUN_DATE_FORMAT, Globalization.CultureInfo.InvariantCulture)
+        End Set
+    End Property
+
+    Private Const LAST_RUN_DATE_FORMAT As String = "yyyy-MM-dd HH:mm:ss"
+
+    ''' <summary>
+    ''' Deletes every stored setting of the program; the settings in memory stay as they are.
+    ''' </summary>
+    Public Sub ClearSettings()
+        Try
+            If GetAllSettings(ModCommon.AppName, SETTINGS_SECTION) IsNot Nothing Then
+                DeleteSetting(ModCommon.AppName)
+            End If
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
     Private Function SettingKey(ByVal id As ConverterSetting) As String
         Return CStr(CInt(id))
     End Function

@@ -5,11 +5,10 @@
 Public Class CollectData
 
     Public ReadOnly POST As String = "POST"
-    Public ReadOnly [GET] As String = "GET"
 
     ''' <summary>
-    ''' "name=value" pairs joined with "&amp;" (values URL-encoded when encode is set); for GET the
-    ''' string starts with "?". A project adds its id, name and line counts.
+    ''' "name=value" pairs joined with "&amp;" (values URL-encoded when encode is set), the body of a
+    ''' POST. A project adds its id, file name and number of VB lines.
     ''' </summary>
     Public Function GetParameterString(ByVal method As String, ByVal authorId As String, ByVal authorPassword As String,
                                        ByVal eventType As String, ByVal program As String, ByVal version As String,
@@ -37,12 +36,9 @@ Public Class CollectData
             If project IsNot Nothing Then
                 AddPair(pairs, "projectid", ProjectValue(project, "Id"), encode)
                 AddPair(pairs, "project", ProjectValue(project, "FileName"), encode)
-                AddPair(pairs, "projectvblines", ProjectValue(project, "VBLinesOfCode"), encode)
-                AddPair(pairs, "projectcslines", ProjectValue(project, "CSLinesOfCode"), encode)
+                AddPair(pairs, "projectvblines", ProjectValue(project, "NbrVBLines"), encode)
             End If
-            Dim result As String = String.Join("&", pairs.ToArray)
-            If method = [GET] Then result = "?" & result
-            Return result
+            Return String.Join("&", pairs.ToArray)
         Catch ex As Exception
             HandleException(ex)
             Return ""

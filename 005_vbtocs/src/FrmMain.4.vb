@@ -17,10 +17,15 @@ Partial Public Class frmMain
         ' The sender's key is read by a property name taken from the string table at run time
         ' (late bound). Selecting the panel that is already shown does nothing, so the visibility
         ' is not reset.
-        If _selectedPanelKey = CallByName(b, StringTable.ahu(2089391664), CallType.Get) Then Exit Sub
-        ' The key is stored before the branches run, so an unmatched sender still counts as the
-        ' current selection.
-        _selectedPanelKey = CallByName(b, StringTable.ahu(2089391664), CallType.Get)
+        ' Where that name (a hidden string) names no member, the key cannot be read and every
+        ' call selects again.
+        Try
+            If _selectedPanelKey = CallByName(b, StringTable.ahu(2089391664), CallType.Get) Then Exit Sub
+            ' The key is stored before the branches run, so an unmatched sender still counts as the
+            ' current selection.
+            _selectedPanelKey = CallByName(b, StringTable.ahu(2089391664), CallType.Get)
+        Catch ex As Exception
+        End Try
         ' Each branch shows exactly one panel and hides the other six, including Panel5. Dock is
         ' set again so the shown panel fills the area even if it was undocked.
         If b.Equals(GetHighlightPanel6()) Then
@@ -111,7 +116,7 @@ Partial Public Class frmMain
             ' passed on.
             Help.ShowHelp(Me, StringTable.ahu(2089391696), HelpNavigator.TableOfContents)
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub RunAuAction()
@@ -123,7 +128,7 @@ Partial Public Class frmMain
             ' Show is modeless, so several editor windows can be open at once.
             frm.Show()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnEditProblemTypesClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetMenuItem53.Click
@@ -131,7 +136,7 @@ Partial Public Class frmMain
             Dim frm As New frmEditProblemTypes
             frm.Show()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnEditCompilerErrorTypesClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetMenuItem54.Click
@@ -139,7 +144,7 @@ Partial Public Class frmMain
             Dim frm As New frmEditCompilerErrorTypes
             frm.Show()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnCompactDatabaseClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetMenuItem56.Click
@@ -153,7 +158,7 @@ Partial Public Class frmMain
             ' same way.
             frm.ShowDialog()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnCreateCleanProjectClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFirstMenuItem.Click
@@ -161,7 +166,7 @@ Partial Public Class frmMain
             Dim frm As New frmCreateVbtocsClean
             frm.ShowDialog()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnSplitterMoved(ByVal b As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles GetSplitPanel.SplitterMoved
@@ -216,7 +221,7 @@ Partial Public Class frmMain
             Dim frm As New frmMoveDatabaseFile
             frm.ShowDialog()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnCopyAccessToSqlServerClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetSixthMenuItem.Click
@@ -224,7 +229,7 @@ Partial Public Class frmMain
             Dim frm As New frmCopyAccessToSqlServer
             frm.ShowDialog()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnConversionClientClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetSeventeenthMenuItem.Click
@@ -232,7 +237,7 @@ Partial Public Class frmMain
             Dim frm As New frmConversionClient
             frm.Show()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnLaunchShellClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetSixteenthMenuItem.Click
@@ -247,7 +252,7 @@ Partial Public Class frmMain
         Try
             ApplicationSettings.ClearSettings()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnExceptionsClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetEighteenthMenuItem.Click
@@ -255,7 +260,7 @@ Partial Public Class frmMain
             Dim frm As New frmExceptions
             frm.Show()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnEvaluateTargetTypesClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetNineteenthMenuItem.Click
@@ -263,7 +268,7 @@ Partial Public Class frmMain
             Dim frm As New frmEvaluateTargetTypes
             frm.Show()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnRefreshClick(ByVal b As Object, ByVal e As System.EventArgs)
@@ -295,7 +300,7 @@ Partial Public Class frmMain
                 i += 1
             Next
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnProjectConversionResultsClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetMenuItem24.Click, GetMenuItem25.Click, GetMenuItem26.Click, GetMenuItem27.Click, GetMenuItem28.Click
@@ -312,7 +317,7 @@ Partial Public Class frmMain
             ' so the cursor is left as it was.
             modVbtocs.MouseNormal()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnRecentlyConvertedProjectsClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetMenuItem30.Click
@@ -320,7 +325,7 @@ Partial Public Class frmMain
             Dim frm As New frmRecentlyConvertedProjects
             frm.Show()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnShowHelpLinkClicked(ByVal b As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles GetLinkLabel46.LinkClicked
@@ -334,7 +339,7 @@ Partial Public Class frmMain
             Dim frm As New frmSnippetConverter
             frm.Show()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnSnippetConverterButtonClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetMenuItem47.Click
@@ -390,7 +395,7 @@ Partial Public Class frmMain
             Dim frm As New frmAddVBFilesToProjects
             frm.ShowDialog()
         Catch ex As System.Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub OnResetAndRunClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetStatusTimer.Tick

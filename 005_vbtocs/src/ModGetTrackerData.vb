@@ -16,8 +16,16 @@ Public Module ModGetTrackerData
     Public CSLinesConverted As Long = 0
     Public DataInitialized As Boolean = False
 
+    ''' <summary>
+    ''' Reads the stored settings and detects the installed .NET frameworks and Visual Studio
+    ''' versions, then keeps what a tracking event reports.
+    ''' </summary>
     Public Sub InitializeData()
         Try
+            ApplicationSettings.LoadSettings()
+            DetectDotNetFrameworkVersionsInstalled()
+            DetectVisualStudioVersionsInstalled()
+
             OperatingSystemName = Environment.OSVersion.VersionString
             RuntimeVersion = Environment.Version.ToString
             CultureName = Globalization.CultureInfo.CurrentCulture.Name

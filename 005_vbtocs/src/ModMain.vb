@@ -30,6 +30,8 @@ Public Module ModMain
     ''' <summary>
     ''' Adds the exception to the exception log (method, project file and text, separated by
     ''' tabs; the rest of the text on the following lines), which the Exceptions screen reads.
+    ''' On a thread running a window's message loop the program also shows it in a message box;
+    ''' converter processes and the console program stay silent.
     ''' </summary>
     Public Sub HandleException(ByVal project As Object, ByVal ex As Exception)
         Try
@@ -51,6 +53,15 @@ Public Module ModMain
             End SyncLock
         Catch ex2 As Exception
             Debug.WriteLine(ex2.ToString)
+        End Try
+        Try
+            If ex IsNot Nothing AndAlso Application.MessageLoop Then
+                Cursor.Current = Cursors.Default
+                Application.DoEvents()
+                MsgBox(ex.ToString, MsgBoxStyle.Critical, "LorneRex Error")
+            End If
+        Catch ex3 As Exception
+            Debug.WriteLine(ex3.ToString)
         End Try
     End Sub
 

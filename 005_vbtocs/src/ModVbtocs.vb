@@ -35,6 +35,17 @@ Module modVbtocs
 
     Public HasCommandLineArguments As Boolean = False
 
+    ''' <summary>
+    ''' The edition of the program, set by DetectProductEdition from the running assembly's name;
+    ''' 0 when the name shows no edition.
+    ''' </summary>
+    Public Edition As ProductEdition
+
+    Public Enum ProductEdition
+        Free = 1
+        Lite = 2
+    End Enum
+
     Public Declare Function SendMessageA Lib "user32" (ByVal TBHandle As IntPtr, _
      ByVal EM_SETTABSTOPS As Integer, _
      ByVal wParam As Integer, _
@@ -68,6 +79,32 @@ Module modVbtocs
         Catch ex As Exception
             'Handles any exception.
         End Try
+    End Sub
+
+    ' Load the code samples the options screen shows for its controls
+    Public Sub LoadCodeSamples()
+        Try
+            Samples = CodeSamples.Load()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    ' Find the edition from the name of the running assembly; the first pattern it matches wins.
+    Public Sub DetectProductEdition()
+        Edition = CType(0, ProductEdition)
+        Dim assemblyName As String = System.Reflection.Assembly.GetExecutingAssembly.FullName
+        If assemblyName Like StringTable.GetString(2089302043) Then
+            Edition = CType(1, ProductEdition)
+        ElseIf assemblyName Like StringTable.GetString(2089302025) Then
+            Edition = CType(2, ProductEdition)
+        ElseIf assemblyName Like StringTable.GetString(2089302135) Then
+            Edition = CType(3, ProductEdition)
+        ElseIf assemblyName Like StringTable.GetString(2089302117) Then
+            Edition = CType(4, ProductEdition)
+        ElseIf assemblyName Like StringTable.GetString(2089302099) Then
+            Edition = CType(5, ProductEdition)
+        End If
     End Sub
 
     Public Sub EndProgram()
@@ -443,15 +480,6 @@ Module modVbtocs
             HandleException(ex)
         End Try
 
-    End Sub
-
-    Public Sub HandleException(ByVal ex As Exception)
-        Try
-            MouseNormal()
-            MsgBox(ex.ToString, MsgBoxStyle.Critical, "LorneRex Error")
-        Catch ex2 As Exception
-            Console.WriteLine(ex2.ToString)
-        End Try
     End Sub
 
     ' Shorter description of a timespan

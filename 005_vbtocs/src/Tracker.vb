@@ -75,7 +75,7 @@ Public Module Tracker
         Try
             currentTrackerMode = tm
             ' When __x.dat exists beside the executable, nothing is posted for any mode.
-            If System.IO.File.Exists(Application.StartupPath & "\__x.dat") = True Then Exit Sub
+            If System.IO.File.Exists(Application.StartupPath & "\__x.dat") = True Then WriteTrackerFiles(tm) : Exit Sub
             TrackThread()
         Catch ex As Exception
         End Try
@@ -114,11 +114,20 @@ Public Module Tracker
         ' A conversion is recorded as a local file only.
         WriteTrackerFiles(TrackerMode.Conversion, proj)
     End Sub
+    ''' <summary>
+    ''' The tracking page: the TrackerUrl setting of the program's .config file when it is set,
+    ''' otherwise LORNEREX_URL.
+    ''' </summary>
+    Private Function TrackerUrl() As String
+        Dim url As String = System.Configuration.ConfigurationManager.AppSettings("TrackerUrl")
+        If url Is Nothing OrElse url.Trim = "" Then Return LORNEREX_URL
+        Return url.Trim
+    End Function
     Public Function PostToLorneRex(ByVal parString As String) As Boolean
         'return success
         Try
             Dim p As New PostData
-            p.postCgi = LORNEREX_URL
+            p.postCgi = TrackerUrl()
             p.PostMethod(parString)
             ' Success means only that the response contains "SQL EXECUTED". InStr returns 0 when
             ' dataLine is Nothing, which counts as failure.

@@ -71,7 +71,7 @@ Partial Public Class frmMain
             Dim aboutForm As New frmAbout()
             aboutForm.Show()
         Catch ex As Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -180,7 +180,7 @@ Partial Public Class frmMain
             ApplicationSettings.SaveSettings()
             ShowLicenseIfNeeded()
             GetMenuItem51.Visible = False
-            ComponentHost.Initialize()
+            modVbtocs.LoadCodeSamples()
             ModCommon.DetermineIfTrialVersion()
             If ModCommon.IsTrialVersion Then
                 nagScreen = New frmNagScreen()
@@ -308,7 +308,7 @@ Partial Public Class frmMain
             Next
             result = maxWidth
         Catch ex As Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
             result = GetHighlightPanel5.Width
         End Try
         Return result
@@ -368,7 +368,7 @@ Partial Public Class frmMain
                 Text = Text & StringTable.GetString(2089391569)
             End If
         Catch ex As Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 End Class

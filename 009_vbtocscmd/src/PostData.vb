@@ -38,13 +38,12 @@ Public Class PostData
 
 	Public Function PostMethod(ByVal parString As String) As Boolean
 		Try
-			postCgi = postCgi + "?XX=a" + "&" + parString
 			Dim req As WebRequest = WebRequest.Create(New Uri(postCgi))
 			req.Credentials = CredentialCache.DefaultCredentials
 			req.Method = "POST"
 			req.ContentType = "application/x-www-form-urlencoded"
 
-			Dim byteArray As Byte() = Encoding.ASCII.GetBytes(postCgi)
+			Dim byteArray As Byte() = Encoding.ASCII.GetBytes(parString)
 			' ContentLength must be set before GetRequestStream and must match the bytes written.
 			req.ContentLength = byteArray.Length
 

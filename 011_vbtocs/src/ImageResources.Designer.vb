@@ -255,4 +255,59 @@ Friend Module ImageResources
         Dim obj As Object = GetResourceManager().GetObject("", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
+
+    Friend Function ada() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("ada", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function adc() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("adc", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function adf() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("adf", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function ado() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("ado", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function adu() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("adu", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function adv() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("adv", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function adw() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("adw", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function adx() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("adx", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function adz() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("adz", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function aeb() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("aeb", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
+
+    Friend Function aem() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("aem", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
 End Module

@@ -106,6 +106,11 @@ Module LineClassifier
                 If after = "" OrElse after.StartsWith("{") OrElse after.StartsWith(";") Then Return TargetLineType.PROPERTY_GET
             Case "set"
                 If after = "" OrElse after.StartsWith("{") OrElse after.StartsWith(";") Then Return TargetLineType.PROPERTY_SET
+            Case "add"
+                ' A bare "add" (no ";") can only open an event accessor.
+                If w = 0 AndAlso (after = "" OrElse after.StartsWith("{")) Then Return TargetLineType.EVENT_ADD
+            Case "remove"
+                If w = 0 AndAlso (after = "" OrElse after.StartsWith("{")) Then Return TargetLineType.EVENT_REMOVE
         End Select
 
         ' "label:" alone or before a statement (not "::" nor "? :").
@@ -166,5 +171,131 @@ Module LineClassifier
     <DllImport("cdll.dll", EntryPoint:="IsCSharpIdentifier", CallingConvention:=CallingConvention.Cdecl)>
     Public Function IsCSharpIdentifier(ByVal s As String) As Boolean
     End Function
+
+    ''' <summary>
+    ''' The line class of an undefined line: each class's Match is asked in turn, the more specific
+    ''' forms first (End lines before the declarations whose keyword they repeat, Sub New before
+    ''' Sub, declarations before statements, an assignment before a call), and the first that fits
+    ''' builds the line from the undefined one. A line that nothing fits stays undefined. Errors are
+    ''' reported only when raiseErrorEvents is set.
+    ''' </summary>
+    Public Function Classify2(ByVal ul As UndefinedLine, ByVal raiseErrorEvents As Boolean) As LogicalLine
+        Try
+            If BlankLine.Match(ul) Then Return New BlankLine(ul)
+            If CommentLine.Match(ul) Then Return New CommentLine(ul)
+            If AttributeLine.Match(ul) Then Return New AttributeLine(ul)
+            If ConditionalCompilationLine.Match(ul) Then Return New ConditionalCompilationLine(ul)
+            If RegionLine.Match(ul) Then Return New RegionLine(ul)
+            If EndRegionLine.Match(ul) Then Return New EndRegionLine(ul)
+            If OptionStrictLine.Match(ul) Then Return New OptionStrictLine(ul)
+            If OptionExplicitLine.Match(ul) Then Return New OptionExplicitLine(ul)
+            If OptionInferLine.Match(ul) Then Return New OptionInferLine(ul)
+            If OptionCompareLine.Match(ul) Then Return New OptionCompareLine(ul)
+            If ImportsLine.Match(ul) Then Return New ImportsLine(ul)
+
+            ' Block ends.
+            If EndClassLine.Match(ul) Then Return New EndClassLine(ul)
+            If EndModuleLine.Match(ul) Then Return New EndModuleLine(ul)
+            If EndNamespaceLine.Match(ul) Then Return New EndNamespaceLine(ul)
+            If EndStructureLine.Match(ul) Then Return New EndStructureLine(ul)
+            If EndInterfaceLine.Match(ul) Then Return New EndInterfaceLine(ul)
+            If EndEnumLine.Match(ul) Then Return New EndEnumLine(ul)
+            If EndSubLine.Match(ul) Then Return New EndSubLine(ul)
+            If EndFunctionLine.Match(ul) Then Return New EndFunctionLine(ul)
+            If EndOperatorLine.Match(ul) Then Return New EndOperatorLine(ul)
+            If EndPropertyLine.Match(ul) Then Return New EndPropertyLine(ul)
+            If EndGetLine.Match(ul) Then Return New EndGetLine(ul)
+            If EndSetLine.Match(ul) Then Return New EndSetLine(ul)
+            If EndIfLine.Match(ul) Then Return New EndIfLine(ul)
+            If EndSelectLine.Match(ul) Then Return New EndSelectLine(ul)
+            If EndWhileLine.Match(ul) Then Return New EndWhileLine(ul)
+            If EndTryLine.Match(ul) Then Return New EndTryLine(ul)
+            If EndWithLine.Match(ul) Then Return New EndWithLine(ul)
+            If EndUsingLine.Match(ul) Then Return New EndUsingLine(ul)
+            If EndSyncLockLine.Match(ul) Then Return New EndSyncLockLine(ul)
+            If EndStatementLine.Match(ul) Then Return New EndStatementLine(ul)
+            If NextLine.Match(ul) Then Return New NextLine(ul)
+            If LoopLine.Match(ul) Then Return New LoopLine(ul)
+
+            ' Declarations.
+            If EnumMemberLine.Match(ul) Then Return New EnumMemberLine(ul)
+            If ul.StartsWithWords("NAMESPACE") Then Return New NamespaceLine(ul)
+            If ModuleLine.Match(ul) Then Return New ModuleLine(ul)
+            If StructureLine.Match(ul) Then Return New StructureLine(ul)
+            If InterfaceLine.Match(ul) Then Return New InterfaceLine(ul)
+            If EnumLine.Match(ul) Then Return New EnumLine(ul)
+            If ClassLine.Match(ul) Then Return New ClassLine(ul)
+            If InheritsLine.Match(ul) Then Return New InheritsLine(ul)
+            If ImplementsLine.Match(ul) Then Return New ImplementsLine(ul)
+            If DeclareLine.Match(ul) Then Return New DeclareLine(ul)
+            If DelegateLine.Match(ul) Then Return New DelegateLine(ul)
+            If ConstructorLine.Match(ul) Then Return New ConstructorLine(ul)
+            If SubLine.Match(ul) Then Return New SubLine(ul)
+            If FunctionLine.Match(ul) Then Return New FunctionLine(ul)
+            If OperatorLine.Match(ul) Then Return New OperatorLine(ul)
+            If PropertyLine.Match(ul) Then Return New PropertyLine(ul)
+            If PropertyGetLine.Match(ul) Then Return New PropertyGetLine(ul)
+            If PropertySetLine.Match(ul) Then Return New PropertySetLine(ul)
+            If EventLine.Match(ul) Then Return New EventLine(ul)
+
+            ' Exit statements.
+            If ul.StartsWithWords("EXIT") Then
+                Select Case ul.WordAt(ul.NextLogicalTokenIndex(ul.FirstStatementTokenIndex()))
+                    Case "SUB" : Return New ExitSubLine(ul)
+                    Case "FUNCTION" : Return New ExitFunctionLine(ul)
+                    Case "PROPERTY" : Return New ExitPropertyLine(ul)
+                    Case "DO" : Return New ExitDoLine(ul)
+                    Case "FOR" : Return New ExitForLine(ul)
+                    Case "WHILE" : Return New ExitWhileLine(ul)
+                    Case "SELECT" : Return New ExitSelectLine(ul)
+                    Case "TRY" : Return New ExitTryLine(ul)
+                End Select
+            End If
+
+            If ConstantDeclarationLine.Match(ul) Then Return New ConstantDeclarationLine(ul)
+            If VariableDeclarationLine.Match(ul) Then Return New VariableDeclarationLine(ul)
+
+            ' Block statements.
+            If IfThenLine.Match(ul) Then Return New IfThenLine(ul)
+            If ElseIfLine.Match(ul) Then Return New ElseIfLine(ul)
+            If ElseLine.Match(ul) Then Return New ElseLine(ul)
+            If SelectLine.Match(ul) Then Return New SelectLine(ul)
+            If CaseLine.Match(ul) Then Return New CaseLine(ul)
+            If ForEachLine.Match(ul) Then Return New ForEachLine(ul)
+            If ForLine.Match(ul) Then Return New ForLine(ul)
+            If WhileLine.Match(ul) Then Return New WhileLine(ul)
+            If DoLine.Match(ul) Then Return New DoLine(ul)
+            If TryLine.Match(ul) Then Return New TryLine(ul)
+            If CatchLine.Match(ul) Then Return New CatchLine(ul)
+            If FinallyLine.Match(ul) Then Return New FinallyLine(ul)
+            If WithLine.Match(ul) Then Return New WithLine(ul)
+            If UsingLine.Match(ul) Then Return New UsingLine(ul)
+            If SyncLockLine.Match(ul) Then Return New SyncLockLine(ul)
+
+            ' Simple statements.
+            If ReturnLine.Match(ul) Then Return New ReturnLine(ul)
+            If ThrowLine.Match(ul) Then Return New ThrowLine(ul)
+            If ContinueLine.Match(ul) Then Return New ContinueLine(ul)
+            If GotoLine.Match(ul) Then Return New GotoLine(ul)
+            If OnErrorGotoLabelLine.Match(ul) Then Return New OnErrorGotoLabelLine(ul)
+            If OnErrorGotoZeroLine.Match(ul) Then Return New OnErrorGotoZeroLine(ul)
+            If OnErrorResumeNextLine.Match(ul) Then Return New OnErrorResumeNextLine(ul)
+            If ResumeLine.Match(ul) Then Return New ResumeLine(ul)
+            If ReDimLine.Match(ul) Then Return New ReDimLine(ul)
+            If EraseLine.Match(ul) Then Return New EraseLine(ul)
+            If RaiseEventLine.Match(ul) Then Return New RaiseEventLine(ul)
+            If AddHandlerLine.Match(ul) Then Return New AddHandlerLine(ul)
+            If RemoveHandlerLine.Match(ul) Then Return New RemoveHandlerLine(ul)
+            If StopLine.Match(ul) Then Return New StopLine(ul)
+            If LabelLine.Match(ul) Then Return New LabelLine(ul)
+            If AssignmentLine.Match(ul) Then Return New AssignmentLine(ul)
+            If CallLine.Match(ul) Then Return New CallLine(ul)
+            Return ul
+        Catch ex As Exception
+            If raiseErrorEvents Then HandleException(ex)
+            Return ul
+        End Try
+    End Function
+
 
 End Module

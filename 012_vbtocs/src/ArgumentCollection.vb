@@ -21,6 +21,13 @@ Public Class ArgumentCollection
         Me.New()
         If tokens Is Nothing OrElse endIndex < startIndex Then Return
         If endIndex > tokens.ContentsCount - 1 Then endIndex = tokens.ContentsCount - 1
+        ' "(Of T)" after a type name holds type arguments, not arguments.
+        For i As Integer = startIndex To endIndex
+            Dim t As Token = tokens.Token(i)
+            If Not TokenCollection.IsLogical(t) Then Continue For
+            If t.IsOfToken() Then Return
+            Exit For
+        Next
         Dim depth As Integer = 0
         Dim argStart As Integer = startIndex
         For i As Integer = startIndex To endIndex

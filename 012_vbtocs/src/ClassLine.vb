@@ -304,7 +304,7 @@ Public Class ClassLine
         If s.Length > 0 Then
             builder.Append(s & " ")
         End If
-        builder.Append("class " & Name.ToTargetLanguage)
+        builder.Append("class " & Name.ToTargetLanguage & GenericTypeDefinitionsToTargetLanguage())
         Dim supers As New ArrayList
         Dim interfaces As New ArrayList
         ' The base list is left out when the superclass is Object, because every C# class already

@@ -70,15 +70,23 @@ Public MustInherit Class CompilerErrorAbstract
     Private Function FindVBFile() As VBFile
         Try
             If m_Project Is Nothing OrElse m_CompilerError Is Nothing Then Return Nothing
+            ' A script project compiles its one file from memory.
+            If m_Project.IsVBScriptProject() Then
+                For Each f As VBFile In m_Project.VbFiles.Values
+                    Return f
+                Next
+            End If
             Dim errorFile As String = m_CompilerError.FileName
             If errorFile Is Nothing OrElse errorFile = "" Then Return Nothing
             Dim errorFullName As String = Path.GetFullPath(VBFileObject.LocalPath(errorFile)).ToUpper()
             For Each f As VBFile In m_Project.VbFiles.Values
-                If f.FileName IsNot Nothing AndAlso Path.GetFullPath(VBFileObject.LocalPath(f.FileName)).ToUpper() = errorFullName Then Return f
+                If f.FileName Is Nothing Then Continue For
+                If Path.GetFullPath(VBFileObject.LocalPath(f.FileName)).ToUpper() = errorFullName Then Return f
                 If Path.GetFullPath(VBFileObject.LocalPath(f.CompleteTargetFileName())).ToUpper() = errorFullName Then Return f
             Next
             Dim errorName As String = Path.GetFileName(VBFileObject.LocalPath(errorFile)).ToUpper()
             For Each f As VBFile In m_Project.VbFiles.Values
+                If f.FileName Is Nothing Then Continue For
                 If f.FileNameWithoutDirectory().ToUpper() = errorName Then Return f
                 If Path.GetFileName(VBFileObject.LocalPath(f.CompleteTargetFileName())).ToUpper() = errorName Then Return f
             Next

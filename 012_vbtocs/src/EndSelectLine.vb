@@ -43,10 +43,14 @@ Public Class EndSelectLine
                 If sl.HasCaseLines Then Return "}"
                 Return ""
             End If
-            s = CaseLine.BreakBefore(Me)
+            ' The last case block closes before the switch.
+            If sl.HasCaseLines Then
+                Dim b As String = CaseLine.BreakBefore(Me)
+                If b <> "" Then s = b & vbCrLf
+                s &= "}" & vbCrLf
+            End If
         End If
-        If s <> "" Then Return s & vbCrLf & "}"
-        Return "}"
+        Return s & "}"
     End Function
 
 End Class

@@ -5,7 +5,8 @@ Public Class EnumMemberLine
     Inherits NonAggregateLogicalLine
 
     Public Name As EnumMemberNameToken
-    Private m_ValueIndex As Integer = -1
+    ' Set by Parse (which runs before field initializers would), 0 when there is no value.
+    Private m_ValueIndex As Integer
 
     Public Sub New()
         MyBase.New()
@@ -37,7 +38,7 @@ Public Class EnumMemberLine
         If i = -1 Then Return False
         Name = New EnumMemberNameToken(Token(i))
         Dim eq As Integer = NextLogicalTokenIndex(i)
-        If eq <> -1 AndAlso Token(eq).IsEqualsToken Then m_ValueIndex = NextLogicalTokenIndex(eq)
+        If eq <> -1 AndAlso Token(eq).Value = "=" Then m_ValueIndex = NextLogicalTokenIndex(eq)
         Return True
     End Function
 
@@ -46,7 +47,7 @@ Public Class EnumMemberLine
         Dim attrs As String = LeadingAttributesToTargetLanguage()
         If attrs <> "" Then sb.Append(attrs & " ")
         sb.Append(Name.ToTargetLanguage(""))
-        If m_ValueIndex <> -1 Then sb.Append(" = " & TokensToTargetLanguage(m_ValueIndex, LastLogicalTokenIndex()))
+        If m_ValueIndex > 0 Then sb.Append(" = " & TokensToTargetLanguage(m_ValueIndex, LastLogicalTokenIndex()))
         sb.Append(",")
         Return sb.ToString()
     End Function

@@ -5,7 +5,7 @@
 Public Class ImportsLine
     Inherits NonAggregateLogicalLine
 
-    Public ImportDefinitions As New ArrayList
+    Public ImportDefinitions As ArrayList
 
     Public Sub New()
         MyBase.New()

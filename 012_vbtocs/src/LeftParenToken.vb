@@ -19,6 +19,42 @@ Public NotInheritable Class LeftParenToken
     End Property
 
     ''' <summary>
+    ''' True when the parentheses index rather than call: right after the name of a variable,
+    ''' field or argument (an array element, or the default property of its object), or of a
+    ''' property without arguments. C# writes them as brackets.
+    ''' </summary>
+    Public Function IsIndexer() As Boolean
+        Try
+            Dim p As Token = PrevLogicalToken()
+            If p Is Nothing OrElse Not p.IsIdentifierReferenceToken OrElse p.IsTypeToken Then Return False
+            Dim def As IIdentifierDefinition = CType(p, IdentifierReferenceToken).Definition
+            If def Is Nothing Then Return False
+            If def.IsVariableNameToken OrElse def.IsArgumentNameToken OrElse TypeOf def Is VariableConstantNameToken Then Return True
+            If def.IsPropertyNameToken Then
+                Dim args As ArgumentDefinitionCollection = def.Arguments
+                Return args Is Nothing OrElse args.ContentsCount = 0
+            End If
+            Dim emi As ExternalMemberInfo = TryCast(def, ExternalMemberInfo)
+            If emi IsNot Nothing AndAlso emi.MemberInfo IsNot Nothing Then
+                Select Case emi.MemberInfo.MemberType
+                    Case System.Reflection.MemberTypes.Field
+                        Return True
+                    Case System.Reflection.MemberTypes.Property
+                        Return CType(emi.MemberInfo, System.Reflection.PropertyInfo).GetIndexParameters().Length = 0
+                End Select
+            End If
+            Return False
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsIndexer() Then Return "["
+        Return "("
+    End Function
+
+    ''' <summary>
     ''' The ")" that closes this parenthesis in the same line; Nothing when the line lacks it.
     ''' </summary>
     Public Function MatchingRightParenToken() As RightParenToken

@@ -294,11 +294,14 @@ Public MustInherit Class LogicalLine
         Return n
     End Function
 
+    ''' <summary>
+    ''' The first token of the statement itself: a leading attribute block is not part of the
+    ''' modifiers that start there.
+    ''' </summary>
     Public Function FirstLogicalToken() As Token
-        For Each t As Token In Tokens.Contents
-            If IsLogical(t) Then Return t
-        Next
-        Return Nothing
+        Dim i As Integer = FirstStatementTokenIndex()
+        If i = -1 Then Return Nothing
+        Return Token(i)
     End Function
 
     Public Function LastLogicalToken() As Token
@@ -913,9 +916,12 @@ Public MustInherit Class LogicalLine
         End Get
     End Property
 
+    ''' <summary>
+    ''' Lines set to be ignored (taken into another line's C#) are not converted.
+    ''' </summary>
     Public Overridable ReadOnly Property ShouldConvertToTargetLanguage() As Boolean
         Get
-            Return True
+            Return Not ShouldIgnore
         End Get
     End Property
 
@@ -1078,15 +1084,50 @@ Public MustInherit Class LogicalLine
             Dim t As Token = Token(i)
             If Not IsLogical(t) Then Continue For
             Dim s As String = t.ToTargetLanguage("")
+            ' "(Of T, U)" is the generic argument list "<T, U>".
+            If t.IsLeftParenToken Then
+                Dim ofToken As Token = t.NextLogicalToken
+                Dim rp As RightParenToken = CType(t, LeftParenToken).MatchingRightParenToken
+                If ofToken IsNot Nothing AndAlso ofToken.IsOfToken AndAlso rp IsNot Nothing AndAlso rp.LogicalLineIndex <= endIndex Then
+                    s = "<" & TokensToTargetLanguage(ofToken.LogicalLineIndex + 1, rp.LogicalLineIndex - 1) & ">"
+                    sb.Append(s)
+                    i = rp.LogicalLineIndex
+                    Continue For
+                End If
+            End If
             If s Is Nothing OrElse s = "" Then Continue For
             If i > startIndex AndAlso t.IsFirstTokenAfterContinuation Then
                 sb.Append(vbCrLf)
             ElseIf sb.Length > 0 Then
                 AppendSeparator(sb, s)
             End If
+            ' ".member" inside a With block refers to the With object.
+            If s = "." AndAlso StartsMemberOfWithObject(t) Then
+                Dim w As WithLine = ContainingWithLine()
+                If w IsNot Nothing Then sb.Append(w.WithObjectName())
+            End If
             sb.Append(s)
         Next
         Return sb.ToString().Trim(" "c)
+    End Function
+
+    Public Function ContainingWithLine() As WithLine
+        Return CType(FirstContainingLine(Function(l) l.IsWithLine), WithLine)
+    End Function
+
+    ''' <summary>
+    ''' True when the period t has no object before it, as in ".Text = x" or "Return .Count".
+    ''' </summary>
+    Private Shared Function StartsMemberOfWithObject(ByVal t As Token) As Boolean
+        Dim prev As Token = t.PrevLogicalToken
+        If prev Is Nothing OrElse prev.Value Is Nothing OrElse prev.Value = "" Then Return True
+        Select Case prev.Value.ToUpper
+            Case "ME", "MYBASE", "MYCLASS"
+                Return False
+        End Select
+        If TypeOf prev Is KeywordToken Then Return True
+        Dim c As Char = prev.Value.Chars(prev.Value.Length - 1)
+        Return Not (IsWordChar(c) OrElse c = ")"c OrElse c = "]"c OrElse c = "}"c)
     End Function
 
     ''' <summary>
@@ -1134,6 +1175,8 @@ Public MustInherit Class LogicalLine
     Public Shared Function CommentToTargetLanguage(ByVal vbComment As String) As String
         If vbComment Is Nothing Then Return "//"
         Dim s As String = vbComment.TrimStart()
+        ' An XML documentation comment keeps its form: "''' text" becomes "/// text".
+        If s.StartsWith("'''") AndAlso Not s.StartsWith("''''") Then Return "///" & s.Substring(3)
         If s.StartsWith("'") OrElse s.StartsWith(ChrW(&H2018)) OrElse s.StartsWith(ChrW(&H2019)) Then
             s = s.Substring(1)
         ElseIf s.Length >= 3 AndAlso s.Substring(0, 3).ToUpper = "REM" AndAlso (s.Length = 3 OrElse Char.IsWhiteSpace(s.Chars(3))) Then

@@ -20,6 +20,14 @@ Public Module ModIdentifierResolution
             Dim prev As IIdentifierDefinition = Nothing
             Dim prefix As String = ""
             Dim prefixIsNamespace As Boolean = False
+            ' After "x." the name is a member of what stands before the period.
+            Dim afterPeriod As Boolean = False
+            Dim p As Token = it.PrevLogicalToken()
+            If p IsNot Nothing AndAlso p.IsPeriodToken Then
+                afterPeriod = True
+                prev = DefinitionBeforePeriod(p)
+                If prev Is Nothing Then Return False
+            End If
             For i As Integer = 0 To terms.ContentsCount - 1
                 Dim trm As Term = terms(i)
                 Dim text As String = IdentifierToken.WithoutTypeCharacter(trm.IdentifierText())
@@ -29,7 +37,7 @@ Public Module ModIdentifierResolution
                     prefix = prefix & "." & text
                 End If
                 Dim found As Boolean
-                If i = 0 Then
+                If i = 0 AndAlso Not afterPeriod Then
                     found = ResolveFirstTerm(it, trm, text, resolveExternal, prefixIsNamespace)
                 ElseIf prev IsNot Nothing Then
                     found = ResolveMember(it, prev, trm, prefix, resolveExternal)
@@ -83,6 +91,36 @@ Public Module ModIdentifierResolution
         Dim i As Integer = s.LastIndexOf("."c)
         If i < 0 Then Return s
         Return s.Substring(i + 1)
+    End Function
+
+    ''' <summary>
+    ''' What the expression before a period stands for, when it is one the converter can follow:
+    ''' Me/MyClass (the class around), MyBase (its base class), a type keyword (String.Format)
+    ''' or a resolved name. Nothing otherwise, e.g. after a call "f().x".
+    ''' </summary>
+    Private Function DefinitionBeforePeriod(ByVal period As Token) As IIdentifierDefinition
+        Dim b As Token = period.PrevLogicalToken
+        If b Is Nothing Then Return Nothing
+        If b.IsMeToken OrElse b.IsMyClassToken Then
+            Dim cl As LogicalLine = ContainingTypeOf(b.LogicalLine)
+            If cl Is Nothing Then Return Nothing
+            Return CType(cl, NamedAggregrateLogicalLine).Name
+        End If
+        If b.IsMyBaseToken Then
+            Dim ll As LogicalLine = b.LogicalLine
+            If ll Is Nothing Then Return Nothing
+            Dim cl As ClassLine = ll.ContainingClassLine(Nothing)
+            If ll.IsClassLine Then cl = CType(ll, ClassLine)
+            If cl Is Nothing OrElse cl.Superclass Is Nothing Then Return Nothing
+            Return SuperclassDefinition(cl.Superclass)
+        End If
+        If b.IsVBVariableTypeToken Then Return CType(b, VBVariableTypeToken).Type()
+        If b.IsIdentifierReferenceToken Then
+            Dim idr As IdentifierReferenceToken = CType(b, IdentifierReferenceToken)
+            If idr.Definition Is Nothing Then idr.ResolveIdentifier(True)
+            Return idr.Definition
+        End If
+        Return Nothing
     End Function
 
 #Region " First term "

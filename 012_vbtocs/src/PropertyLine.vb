@@ -125,8 +125,12 @@ Public Class PropertyLine
             If Modifiers Is Nothing Then Modifiers = New ModifierTokenCollection
             If IsInModule() Then Modifiers.ForceShared()
             Modifiers.ForcePublicIfNoVisibilitySpecified()
-            Dim mods As String = Modifiers.ToTargetLanguage("")
-            If mods <> "" Then sb.Append(mods & " ")
+            ' ReadOnly and WriteOnly show in the accessors a C# property has, not as modifiers.
+            Dim words As New List(Of String)
+            For Each w As String In Modifiers.ToTargetLanguage("").Split(" "c)
+                If w <> "" AndAlso w <> "readonly" AndAlso w <> "writeonly" Then words.Add(w)
+            Next
+            If words.Count > 0 Then sb.Append(String.Join(" ", words.ToArray()) & " ")
         End If
         sb.Append(TypeToTargetLanguage() & " ")
         If HasArguments() AndAlso IsDefault() Then

@@ -18,6 +18,12 @@ Public NotInheritable Class RightParenToken
         End Get
     End Property
 
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Dim lp As LeftParenToken = MatchingLeftParenToken()
+        If lp IsNot Nothing AndAlso lp.IsIndexer() Then Return "]"
+        Return ")"
+    End Function
+
     ''' <summary>
     ''' The "(" this parenthesis closes; Nothing when the line lacks it.
     ''' </summary>

@@ -11,6 +11,10 @@ Public MustInherit Class RoutineLineAbstract
     ''' True for a Declare statement: the routine lives in an unmanaged library.
     ''' </summary>
     Public IsExternalRoutine As Boolean
+    ''' <summary>
+    ''' The routine's On Error ranges once they are known (see OnErrorLineRange.RangesOf).
+    ''' </summary>
+    Public OnErrorRanges As ArrayList
 
     Protected Sub New()
         MyBase.New()
@@ -18,6 +22,8 @@ Public MustInherit Class RoutineLineAbstract
 
     Protected Sub New(ByVal ul As UndefinedLine)
         MyBase.New(ul)
+        Dim f As VBFile = File
+        If f IsNot Nothing Then f.RoutineLineAbstractLines.Add(Me)
     End Sub
 
     Public Overrides Function IsRoutineLineAbstract() As Boolean

@@ -7,7 +7,7 @@ Public Class SubLine
     ''' <summary>
     ''' The events named by a Handles clause, as written ("Button1.Click", "MyBase.Load").
     ''' </summary>
-    Public HandlesClauses As New ArrayList
+    Public HandlesClauses As ArrayList
 
     Public Sub New()
         MyBase.New()

@@ -66,6 +66,11 @@ Public Class TermCollection
                 mods = Nothing
             End Try
             If mods Is Nothing Then Continue For
+            ' A Sub, Function, Property or Event declared without a visibility is Public in VB.
+            If Not mods.IsVisibilitySpecified() AndAlso (l.IsRoutineLineAbstract() OrElse l.IsPropertyLine() OrElse l.IsEventLine()) Then
+                mods = New ModifierTokenCollection
+                mods.ForcePublic()
+            End If
             Dim rank As Integer = 0
             If mods.IsPublic() Then
                 rank = 3

@@ -186,10 +186,11 @@ Public Class TokenCollection
     End Function
 
     ''' <summary>
-    ''' The tokens' C# text in order, spaced as C# is written: no space inside parentheses and
-    ''' brackets, before "," ";" "." ")" "]", between a name and its argument list "(", or after a
-    ''' unary sign; one space elsewhere. Where the VB line was continued (" _"), the text breaks
-    ''' there too. White-space tokens, if any, give their own spacing.
+    ''' The tokens' C# text in order. Two tokens of one VB line are spaced as the VB text was;
+    ''' other tokens are spaced as C# is written: no space inside parentheses and brackets, before
+    ''' "," ";" "." ")" "]", between a name and its argument list "(", or after a unary sign; one
+    ''' space elsewhere. Where the VB line was continued (" _"), the text breaks there too.
+    ''' White-space tokens, if any, give their own spacing.
     ''' </summary>
     Public Shared Function JoinTokens(ByVal tokens As IList, Optional ByVal qualifier As String = "") As String
         Dim sb As New StringBuilder
@@ -229,6 +230,11 @@ Public Class TokenCollection
     End Function
 
     Private Shared Function NeedsSpace(ByVal prev As Token, ByVal prevText As String, ByVal prevIsUnary As Boolean, ByVal t As Token, ByVal s As String) As Boolean
+        ' Two tokens of the same VB line keep the gap (or its absence) the VB text had.
+        If prev IsNot Nothing AndAlso prev.LogicalLineTokenCollection IsNot Nothing AndAlso t.LogicalLineTokenCollection Is prev.LogicalLineTokenCollection AndAlso
+            t.LogicalLineIndex > prev.LogicalLineIndex AndAlso prev.Value IsNot Nothing AndAlso t.PhysicalLinePos > prev.PhysicalLinePos Then
+            Return t.PhysicalLinePos > prev.PhysicalLinePos + prev.Value.Length
+        End If
         If prevIsUnary Then Return False
         If prevText.EndsWith("(") OrElse prevText.EndsWith("[") OrElse prevText.EndsWith(".") OrElse prevText.EndsWith("@") Then Return False
         If s.StartsWith(")") OrElse s.StartsWith("]") OrElse s.StartsWith(",") OrElse s.StartsWith(";") OrElse s.StartsWith(".") Then Return False

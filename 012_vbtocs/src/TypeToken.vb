@@ -74,7 +74,7 @@ Public Class TypeToken
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         Dim s As String = TokenClassifier.TargetTypeName(Value)
         If s = "" Then Return MyBase.ToTargetLanguage(qualifier)
-        If IsNullable AndAlso Not Value.EndsWith("?") Then s &= "?"
+        If NeedsQuestionMark() Then s &= "?"
         Return s
     End Function
 

@@ -63,16 +63,8 @@ Public Class VBProjectFile
     Private m_NbrProjectProblems As Integer = 0
     Private m_TrialLimitExceeded As Boolean = False
 
-    Private Const MSBUILD_NAMESPACE As String = "http://schemas.microsoft.com/developer/msbuild/2003"
     Private Const VB_PROJECT_TYPE_GUID As String = "F184B08F-C81C-45F6-A57F-5ABD9991F28F"
     Private Const WPF_PROJECT_TYPE_GUID As String = "60DC8134-EBA5-43B8-BCC9-BB4BC16C2548"
-
-    ''' <summary>
-    ''' Project status ids of the Project table.
-    ''' </summary>
-    Private Const STATUS_CONVERSION_FINISHED As Integer = 3
-    Private Const STATUS_RECONVERSION_FINISHED As Integer = 4
-    Private Const STATUS_EXCEEDS_TRIAL_LIMIT As Integer = 5
 
 #Region "Construction"
 
@@ -622,7 +614,7 @@ Public Class VBProjectFile
         Try
             If IsTrialVersion AndAlso NbrVBLines() > TrialLines Then
                 m_TrialLimitExceeded = True
-                If Id <> 0 Then UpdateProjectStatus(Id, STATUS_EXCEEDS_TRIAL_LIMIT)
+                If Id <> 0 Then UpdateProjectStatus(Id, ProjectStatus.Trial_Limit_Exceeded)
                 RaiseConversionEvent(ConversionEventType.TrialLimitExceeded, NbrVBLines(), TrialLines, NameWithoutDirectory)
                 Return
             End If
@@ -881,10 +873,10 @@ Public Class VBProjectFile
             Dim pctAccurate As Double = 0.0
             If csLines > 0 Then pctAccurate = (csLines - csLinesInError) / csLines
             ModDatabase.UpdateProjectConversionStats(Id, vbLines, csLines, csLinesInError, notes, problems, errors, pctAccurate, elapsedSeconds, Compiler.PassNbr)
-            If m_PreviousStatusId = STATUS_CONVERSION_FINISHED OrElse m_PreviousStatusId = STATUS_RECONVERSION_FINISHED Then
-                UpdateProjectStatus(Id, STATUS_RECONVERSION_FINISHED)
+            If m_PreviousStatusId = ProjectStatus.Conversion_Finished OrElse m_PreviousStatusId = ProjectStatus.Re_Conversion_Finished Then
+                UpdateProjectStatus(Id, ProjectStatus.Re_Conversion_Finished)
             Else
-                UpdateProjectStatus(Id, STATUS_CONVERSION_FINISHED)
+                UpdateProjectStatus(Id, ProjectStatus.Conversion_Finished)
             End If
         Catch ex As Exception
             HandleException(Me, ex)

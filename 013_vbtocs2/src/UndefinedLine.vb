@@ -64,11 +64,7 @@ Public NotInheritable Class UndefinedLine
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
-        Dim s As String = ""
-        Dim t As Token
-        For Each t In Tokens.Contents
-            s &= t.ToTargetLanguage("")
-        Next
+        Dim s As String = TokensToTargetLanguage(0, Tokens.ContentsCount - 1)
         s &= ";"
         If s = "Finalize();" Then
             s = "//Finalize();"

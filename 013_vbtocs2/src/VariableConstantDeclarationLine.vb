@@ -124,6 +124,8 @@ Public MustInherit Class VariableConstantDeclarationLine
             End If
         Next
 
+        If Modifiers Is Nothing Then Return False
+
         If Modifiers.IsVisibilitySpecified = False Then
 
             Dim s As StructureLine = ContainingStructureLine()
@@ -144,8 +146,6 @@ Public MustInherit Class VariableConstantDeclarationLine
             End If
 
         End If
-
-        If Modifiers Is Nothing Then Return False
 
         Dim index1 As Integer = firstNonModifierTokenIndex
 

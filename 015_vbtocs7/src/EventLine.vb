@@ -203,7 +203,7 @@ ParseImplements:
                 events_text &= modifier_text & " "
             End If
             events_text &= delegate_name & " " & event_name & "Event;" & vbCrLf
-            events_text &= modifier_text & " event " & delegate_name & " " & event_name & ";"
+            events_text &= modifiers_string & " event " & delegate_name & " " & event_name & ";"
             Return events_text
         End If
         Return events_text

@@ -79,7 +79,7 @@ CType(l2, AggregateClosureLine).StartingLine.LineNumber < LineNumber Then
                 ' An existing label right after the closure is reused instead of adding a second
                 ' one.
                 If l2.NextSigificantLine.IsLabelLine Then
-                    lbl = CType(l2.NextSigificantLine, LabelLine).Name.Value
+                    lbl = CType(l2.NextSigificantLine, LabelLine).Name.Value & ":"
                     Exit While
                 End If
                 l2.AddSubsequentLabelLine(lbl)

@@ -10,6 +10,10 @@ Public NotInheritable Class ExitPropertyLine
         Return
     End Sub
 
+    Public Overrides Function IsExitPropertyLine() As Boolean
+        Return True
+    End Function
+
     Public Overrides Function GeneratedLabel() As String
         ShouldntGetHere()
         Return "endOfProperty:"

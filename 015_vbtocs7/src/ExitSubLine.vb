@@ -9,6 +9,10 @@ Public NotInheritable Class ExitSubLine
         MyBase.New(ul)
     End Sub
 
+    Public Overrides Function IsExitSubLine() As Boolean
+        Return True
+    End Function
+
     ''' <summary>
     ''' Exit Sub always becomes a return, so a label is not expected.
     ''' </summary>

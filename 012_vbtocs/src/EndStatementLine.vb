@@ -1,0 +1,29 @@
+''' <summary>
+''' End (alone): ends the program.
+''' </summary>
+Public Class EndStatementLine
+    Inherits NonAggregateLogicalLine
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub New(ByVal ul As UndefinedLine)
+        MyBase.New(ul)
+    End Sub
+
+    Public Shared ReadOnly Property Match(ByVal u As UndefinedLine) As Boolean
+        Get
+            Return u.StartsWithWords("END") AndAlso u.LogicalTokenCount = 1
+        End Get
+    End Property
+
+    Public Overrides Function IsValidCaseBlockTerminationLine() As Boolean
+        Return True
+    End Function
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Return "System.Environment.Exit(0);"
+    End Function
+
+End Class

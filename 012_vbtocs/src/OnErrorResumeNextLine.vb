@@ -1,0 +1,35 @@
+''' <summary>
+''' On Error Resume Next.
+''' </summary>
+Public Class OnErrorResumeNextLine
+    Inherits NonAggregateLogicalLine
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Sub New(ByVal ul As UndefinedLine)
+        MyBase.New(ul)
+    End Sub
+
+    Public Overrides Function IsOnErrorResumeNextLine() As Boolean
+        Return True
+    End Function
+
+    Public Shared ReadOnly Property Match(ByVal u As UndefinedLine) As Boolean
+        Get
+            Return u.StartsWithWords("ON", "ERROR", "RESUME")
+        End Get
+    End Property
+
+    Public Overrides ReadOnly Property IsSignificant() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Return "// LorneRex Note: On Error Resume Next has no C# equivalent; errors are no longer ignored here."
+    End Function
+
+End Class
