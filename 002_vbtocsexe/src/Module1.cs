@@ -7,7 +7,7 @@ using System.IO;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 
-using vbtocs8;
+using vbtocs;
 
 namespace vbtocsexe
 {

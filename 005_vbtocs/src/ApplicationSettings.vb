@@ -453,6 +453,92 @@ Public Module ApplicationSettings
         SaveSetting(ModCommon.AppName, SETTINGS_SECTION, SettingKey(id), s)
     End Sub
 
+    ''' <summary>
+    ''' The choices of what to do when a check for problems ends, in the order of ConvertMode (the
+    ''' values of AfterCheckingForProblemsAction).
+    ''' </summary>
+    Public ReadOnly Property AfterCheckingOptions() As String()
+        Get
+            Return [Enum].GetNames(GetType(ConvertMode))
+        End Get
+    End Property
+
+    Public Function GetAfterCheckingOption() As String
+        Dim options() As String = AfterCheckingOptions
+        If AfterCheckingForProblemsAction < 0 OrElse AfterCheckingForProblemsAction >= options.Length Then Return options(0)
+        Return options(AfterCheckingForProblemsAction)
+    End Function
+
+    ''' <summary>
+    ''' Stores the choice with this text; a text that is none of AfterCheckingOptions changes nothing.
+    ''' </summary>
+    Public Sub SetAfterCheckingOption(ByVal optionText As String)
+        Dim index As Integer = Array.IndexOf(AfterCheckingOptions, optionText)
+        If index >= 0 Then AfterCheckingForProblemsAction = index
+    End Sub
+
+    ''' <summary>
+    ''' The Visual Studio version a snippet is converted for, as the snippet window shows it ("VS2010");
+    ''' "" when none was chosen yet. Kept as ScriptVersion.
+    ''' </summary>
+    Public Property TargetVersion() As String
+        Get
+            If ScriptVersion < 0 Then Return ""
+            Return "VS" & VisualStudioVersionToString(CType(ScriptVersion, VisualStudioVersionEnum))
+        End Get
+        Set(ByVal value As String)
+            Dim version As VisualStudioVersionEnum = VisualStudioVersionFromString(value)
+            If version = VisualStudioVersionEnum.Undetermined Then
+                ScriptVersion = -1
+            Else
+                ScriptVersion = CInt(version)
+            End If
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Reads one stored setting into value (defaultValue when it was never stored), so a value another
+    ''' process saved (the converter's CsScriptText) is seen.
+    ''' </summary>
+    Public Sub AccessSetting(ByVal id As ConverterSetting, ByVal defaultValue As Boolean, ByRef value As Boolean)
+        value = ReadBoolean(id, defaultValue)
+    End Sub
+
+    Public Sub AccessSetting(ByVal id As ConverterSetting, ByVal defaultValue As String, ByRef value As String)
+        value = ReadString(id, defaultValue)
+    End Sub
+
+    ''' <summary>
+    ''' Stores one setting at once.
+    ''' </summary>
+    Public Sub AccessSetting(ByVal id As ConverterSetting, ByVal value As String)
+        WriteSetting(id, value)
+    End Sub
+
+    ''' <summary>
+    ''' The choices of what to do when a conversion ends, in the order of ConfigWriter (the values of
+    ''' AfterConvertingAction).
+    ''' </summary>
+    Public ReadOnly Property AfterConvertingOptions() As String()
+        Get
+            Return [Enum].GetNames(GetType(ConfigWriter))
+        End Get
+    End Property
+
+    Public Function GetAfterConvertingOption() As String
+        Dim options() As String = AfterConvertingOptions
+        If AfterConvertingAction < 0 OrElse AfterConvertingAction >= options.Length Then Return options(0)
+        Return options(AfterConvertingAction)
+    End Function
+
+    ''' <summary>
+    ''' Stores the choice with this text; a text that is none of AfterConvertingOptions changes nothing.
+    ''' </summary>
+    Public Sub SetAfterConvertingOption(ByVal optionText As String)
+        Dim index As Integer = Array.IndexOf(AfterConvertingOptions, optionText)
+        If index >= 0 Then AfterConvertingAction = index
+    End Sub
+
 End Module
 
 Public Enum IndentLabelsType
@@ -469,4 +555,14 @@ End Enum
 Public Enum BracesInControlBlocksType
     Always = 0
     When_Necessary = 1
+End Enum
+
+''' <summary>
+''' Values of the ProjectAlreadyConvertedAction setting: what to do when a project to convert was
+''' converted before (the entries of the already-converted combo boxes, in this order).
+''' </summary>
+Public Enum ProjectAlreadyConvertedActionType
+    Prompt_how_to_proceed = 0
+    Automatically_show_previous_conversion_results = 1
+    Automatically_convert_again = 2
 End Enum

@@ -48,7 +48,7 @@ Public NotInheritable Class CodeSamples
             Next
             Return cs
         Catch ex As Exception
-            ErrorLogger.xp(ex)
+            HandleException(ex)
             Return cs
         End Try
     End Function
@@ -67,12 +67,12 @@ Public NotInheritable Class CodeSamples
             Next
             sw.Close()
         Catch ex As Exception
-            ErrorLogger.xp(ex)
+            HandleException(ex)
         End Try
     End Sub
 
     Private Shared Function GetFilePath() As String
-        Return ErrorLogger.ya() & StringResources.ahu(729953537)
+        Return ModCommon.ApplicationStartupPath() & StringResources.ahu(729953537)
     End Function
     ''' <summary>
     ''' Returns 0 for an empty library.

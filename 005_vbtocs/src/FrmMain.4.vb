@@ -17,14 +17,16 @@ Partial Public Class frmMain
         ' The sender's key is read by a property name taken from the string table at run time
         ' (late bound). Selecting the panel that is already shown does nothing, so the visibility
         ' is not reset.
-        ' Where that name (a hidden string) names no member, the key cannot be read and every
-        ' call selects again.
+        ' Where that name (a hidden string) names no member, the key cannot be read and nothing
+        ' is selected: selecting without the key would raise MouseEntered again on every change of
+        ' the panels, without end.
         Try
             If _selectedPanelKey = CallByName(b, StringTable.ahu(2089391664), CallType.Get) Then Exit Sub
             ' The key is stored before the branches run, so an unmatched sender still counts as the
             ' current selection.
             _selectedPanelKey = CallByName(b, StringTable.ahu(2089391664), CallType.Get)
         Catch ex As Exception
+            Exit Sub
         End Try
         ' Each branch shows exactly one panel and hides the other six, including Panel5. Dock is
         ' set again so the shown panel fills the area even if it was undocked.

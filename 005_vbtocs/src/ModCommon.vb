@@ -1199,4 +1199,184 @@ Public Module ModCommon
 
 #End Region
 
+#Region "Installed versions and default target folder (About and project options screens)"
+
+    ''' <summary>
+    ''' The Visual Studio versions found by DetectVisualStudioVersionsInstalled, oldest first
+    ''' ("2008, 2010"); "None" when none was found.
+    ''' </summary>
+    Public Function InstalledVersionNames() As String
+        Dim names As New List(Of String)
+        For v As Integer = VisualStudioVersionEnum.VS2003 To VisualStudioVersionEnum.VS2017
+            If VisualStudioPath(CType(v, VisualStudioVersionEnum)) <> "" Then
+                names.Add(VisualStudioVersionToString(CType(v, VisualStudioVersionEnum)))
+            End If
+        Next
+        If names.Count = 0 Then Return "None"
+        Return String.Join(", ", names.ToArray)
+    End Function
+
+    ''' <summary>
+    ''' The .NET framework versions found by DetectDotNetFrameworkVersionsInstalled, oldest first
+    ''' ("2.0, 3.5, 4.0"); "None" when none was found.
+    ''' </summary>
+    Public Function NetFrameworkList() As String
+        Dim names As New List(Of String)
+        If DotNet11 Then names.Add("1.1")
+        If DotNet20 Then names.Add("2.0")
+        If DotNet35 Then names.Add("3.5")
+        If DotNet40 Then names.Add("4.0")
+        If DotNet45 Then names.Add("4.5")
+        If DotNet451 Then names.Add("4.5.1")
+        If DotNet453 Then names.Add("4.5.3")
+        If names.Count = 0 Then Return "None"
+        Return String.Join(", ", names.ToArray)
+    End Function
+
+    ''' <summary>
+    ''' The folder a project is converted into when no other folder is chosen, ending with a path
+    ''' separator: a folder named after the project in the DefaultTargetFolder setting, else a
+    ''' target language folder ("CS") beside the project file, as InsertOrFindProject sets a new
+    ''' project's TargetDirectory.
+    ''' </summary>
+    Public Function DefaultTargetDirectory(ByVal projectFileName As String) As String
+        Dim result As String
+        If ApplicationSettings.DefaultTargetFolder <> "" Then
+            result = IO.Path.Combine(ApplicationSettings.DefaultTargetFolder, IO.Path.GetFileNameWithoutExtension(projectFileName))
+        Else
+            result = IO.Path.Combine(IO.Path.GetDirectoryName(projectFileName), TargetLanguageDirectory)
+        End If
+        If Not (result.EndsWith("\") OrElse result.EndsWith("/")) Then result &= IO.Path.DirectorySeparatorChar
+        Return result
+    End Function
+
+#End Region
+
+#Region "String substitution test (string substitution screen)"
+
+    ''' <summary>
+    ''' Applies one string replacement to every line, in place, as DoVBStringReplacements applies
+    ''' the stored ones (whether it is active or not); returns the number of lines it changed.
+    ''' </summary>
+    Public Function ApplySubstitution(ByVal lines As ArrayList, ByVal replacement As StringReplacement) As Integer
+        Dim changed As Integer = 0
+        Try
+            If lines Is Nothing OrElse replacement.Find Is Nothing OrElse replacement.Find = "" Then Return 0
+            For i As Integer = 0 To lines.Count - 1
+                Dim line As String = CStr(lines(i))
+                Dim result As String = ReplaceInVBLine(line, replacement)
+                If result <> line Then
+                    lines(i) = result
+                    changed += 1
+                End If
+            Next
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+        Return changed
+    End Function
+
+#End Region
+
+#Region "Paths"
+
+    ''' <summary>
+    ''' The path of a file relative to a folder ("sub\File.vb" for "C:\p\sub\File.vb" and "C:\p"), or
+    ''' the path unchanged when it does not lie in that folder. Case is ignored.
+    ''' </summary>
+    Public Function GetRelativePath(ByVal path As String, ByVal folder As String) As String
+        If path Is Nothing OrElse folder Is Nothing OrElse folder = "" Then Return path
+        Dim prefix As String = folder
+        If Not (prefix.EndsWith("\") OrElse prefix.EndsWith("/")) Then prefix &= IO.Path.DirectorySeparatorChar
+        If path.Length > prefix.Length AndAlso String.Compare(path, 0, prefix, 0, prefix.Length, StringComparison.OrdinalIgnoreCase) = 0 Then
+            Return path.Substring(prefix.Length)
+        End If
+        Return path
+    End Function
+
+#End Region
+
 End Module
+
+''' <summary>
+''' The events of a check run as the checking window names them; each is the converter's
+''' ConversionEventType of the same meaning (the event byte of message 23488). Those the converter
+''' never raises lie above 100.
+''' </summary>
+Public Enum CheckEventType As Integer
+    cc_finishedsearchproject = ModCommon.ConversionEventType.CheckBegin
+    cc_Finished = ModCommon.ConversionEventType.CheckEnd
+    cc_FinishedCheckProject = ModCommon.ConversionEventType.StatusMessage
+    cc_AddProblem = ModCommon.ConversionEventType.FileCheckStarted
+    cc_filesearchfinished = ModCommon.ConversionEventType.ProblemFound
+    cc_ProjectFinished = ModCommon.ConversionEventType.ProjectCheckFinished
+    cc_PercentDone = ModCommon.ConversionEventType.ConversionProgress
+    cc_finishedsearchversion = 101
+    cc_filesearchstarted = 102
+    cc_filesearchstartedversion = 103
+    cc_filebeingsearched = 104
+    cc_addproject = 105
+    cc_updateproject = 106
+    cc_finishedreadproject = 107
+    cc_FileByFileProject = 108
+    cc_VersionProject = 109
+    cc_StartingProcessing = 110
+End Enum
+
+''' <summary>
+''' What the checking window does by itself when a check ends: the values of the stored setting
+''' AfterCheckingForProblemsAction.
+''' </summary>
+Public Enum ConvertMode As Integer
+    ShowProblems = 0
+    ConvertIfNoCriticalOrHigh = 1
+    ConvertIfNoCritical = 2
+    NeverConvert = 3
+End Enum
+
+''' <summary>
+''' How the conversion results window lays out its VB and C# editors (the stored setting
+''' CodeLayout). Standard is the side-by-side (vertical) layout; LeftOnly and RightOnly are the
+''' one-editor layouts.
+''' </summary>
+Public Enum ViewMode As Integer
+    Standard = 0
+    Vertical = 0
+    Horizontal = 1
+    VerticalLeft = 2
+    VerticalRight = 3
+    LeftEditorOnly = 4
+    LeftOnly = 4
+    RightEditorOnly = 5
+    RightOnly = 5
+    Problems = 6
+End Enum
+
+''' <summary>
+''' The events of a conversion run as the converting window names them; each is the converter's
+''' ConversionEventType of the same meaning (the event byte of message 23488). The converter's
+''' compiler errors are what the window counts as the target's errors. Those the converter never
+''' raises lie above 100.
+''' </summary>
+Public Enum ConversionEvent As Integer
+    ProjectFileStatusChanged = ModCommon.ConversionEventType.StatusMessage
+    ProjectFilesStarting = ModCommon.ConversionEventType.ConversionStarting
+    ProjectFilesComplete = ModCommon.ConversionEventType.FileConverted
+    ProjectFileComplete = ModCommon.ConversionEventType.CompilerErrorFound
+    MsgBoxEncountered = ModCommon.ConversionEventType.ConversionNote
+    UserInputEncountered = ModCommon.ConversionEventType.TrialLimitExceeded
+    ConversionProgress = ModCommon.ConversionEventType.ConversionProgress
+    FoundKeyErrorCount = ModCommon.ConversionEventType.ConversionComplete
+    FinalizationComplete = 101
+    ApplicationException = 102
+    ProjectFilesProgressChanged = 103
+End Enum
+
+''' <summary>
+''' What the converting window does by itself when a conversion ends: the values of the stored
+''' setting AfterConvertingAction (Automatic: close and show the results).
+''' </summary>
+Public Enum ConfigWriter As Integer
+    None = 0
+    Automatic = 1
+End Enum

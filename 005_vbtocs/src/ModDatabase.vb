@@ -481,4 +481,12 @@ Public Module ModDatabase
         End Try
     End Function
 #End Region
+#Region "Screens"
+    ''' <summary>
+    ''' The severity of a kind of problem (ProblemType.ProblemSeverityId).
+    ''' </summary>
+    Public Function GetIssuePriority(ByVal kind As ProblemTypes) As Severity
+        Return CType(ExecSqlReturnFirstInt("SELECT ProblemSeverityId FROM ProblemType WHERE Id = ?", CInt(kind)), Severity)
+    End Function
+#End Region
 End Module

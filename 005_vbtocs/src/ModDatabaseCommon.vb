@@ -468,6 +468,64 @@ Public Module ModDatabaseCommon
 
 #End Region
 
+#Region "Project target folder (project options screen)"
+
+    ''' <summary>
+    ''' The target folder of a project as the project options screen keeps it, in the Projects
+    ''' table under the project's id: defaultFolder is where the project goes when no folder is
+    ''' chosen (ModCommon.DefaultTargetDirectory), customFolder the folder typed last,
+    ''' useCustomFolder whether that folder was chosen, coalescedFolder the one in use. A project
+    ''' without a Projects row gets one, so that the screen's update of the row finds it.
+    ''' </summary>
+    Public Sub GetTargetFolder(ByVal projectId As Integer, ByRef defaultFolder As String, ByRef customFolder As String, ByRef coalescedFolder As String, ByRef useCustomFolder As Boolean)
+        Try
+            defaultFolder = ModCommon.DefaultTargetDirectory(ExecSqlReturnFirstString("SELECT Name FROM Project WHERE Id = ?", projectId))
+            customFolder = ""
+            useCustomFolder = False
+            Dim row As DataRow = ExecSqlReturnFirstRow("SELECT UseDefaultFlag, CustomTargetFolder FROM Projects WHERE Id = ?", projectId)
+            If row Is Nothing Then
+                ExecSql("INSERT INTO Projects (Id, ProjectId, Name) SELECT Id, Id, Name FROM Project WHERE Id = ?", projectId)
+            Else
+                If Not row.IsNull(0) Then useCustomFolder = CBool(row(0))
+                customFolder = StringOf(row, 1)
+            End If
+            If useCustomFolder AndAlso customFolder <> "" Then
+                coalescedFolder = customFolder
+            Else
+                coalescedFolder = defaultFolder
+            End If
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The folder the project is converted into from now on.
+    ''' </summary>
+    Public Sub UpdateProjectTargetDirectory(ByVal projectId As Integer, ByVal targetDirectory As String)
+        ExecSql("UPDATE Project SET TargetDirectory = ? WHERE Id = ?", targetDirectory, projectId)
+    End Sub
+
+#End Region
+
+#Region "Screens"
+
+    ''' <summary>
+    ''' The Visual Studio version the project was found to be written for.
+    ''' </summary>
+    Public Sub UpdateProjectVisualStudioVersion(ByVal projectId As Integer, ByVal version As VisualStudioVersionEnum)
+        ExecSql("UPDATE Project SET VSVersion = ? WHERE Id = ?", VisualStudioVersionToString(version), projectId)
+    End Sub
+
+    ''' <summary>
+    ''' Number of problems the check found in the project (all its files and the project itself).
+    ''' </summary>
+    Public Function GetNbrProblemsForProject(ByVal projectId As Integer) As Integer
+        Return ExecSqlReturnFirstInt("SELECT COUNT(*) FROM Problem WHERE ProjectId = ?", projectId)
+    End Function
+
+#End Region
+
 End Module
 
 ''' <summary>

@@ -760,3 +760,36 @@ Public Module ModPrintReports
     End Sub
 
 End Module
+
+' The order of the reports a group or project list can be printed in (the Select Cases above).
+Public Enum ProjectReportType
+    ByProjectName
+    ByProjectStatus
+    ByLinesOfCode
+    ByNbrProblems
+    ByNbrNotes
+    ByNbrErrors
+    ByConversionTime
+End Enum
+
+Public Enum GroupProblemsReportType
+    ByProjectName
+    BySeverity
+    ByType
+End Enum
+
+Public Enum GroupNotesReportType
+    ByProjectName
+    BySeverity
+    ByType
+End Enum
+
+Public Enum GroupErrorsReportType
+    ByProjectName
+    ByErrorCode
+End Enum
+
+Public Enum GroupAllIssuesReportType
+    ByProjectName
+    BySeverity
+End Enum

@@ -372,6 +372,59 @@ Module modVbtocs
         c.Title = c.Title.Replace("C#", ModCommon.TargetLanguageName)
     End Sub
 
+    ' Put the target language's name for "C#" in the texts of a control and all its controls
+    Public Sub Localize(ByVal c As Control)
+        SetLanguageName(c)
+        For Each c2 As Control In AllControls(c)
+            If TypeOf c2 Is HighlightPanel.HighlightPanel Then
+                SetLanguageName(CType(c2, HighlightPanel.HighlightPanel))
+            Else
+                SetLanguageName(c2)
+            End If
+        Next
+    End Sub
+
+    ' Show the text of a control in bold
+    Public Sub SetFontBold(ByVal c As Control)
+        c.Font = New Font(c.Font, FontStyle.Bold)
+    End Sub
+
+    ' Widen the drop-down list of a combo box to its widest item
+    Public Sub SetComboBoxWidth(ByVal cb As ComboBox)
+        Try
+            Dim width As Integer = cb.DropDownWidth
+            Using g As Graphics = cb.CreateGraphics()
+                For Each item As Object In cb.Items
+                    Dim itemWidth As Integer = CInt(g.MeasureString(cb.GetItemText(item), cb.Font).Width) + SystemInformation.VerticalScrollBarWidth
+                    If itemWidth > width Then
+                        width = itemWidth
+                    End If
+                Next
+            End Using
+            cb.DropDownWidth = width
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    ' Clear the highlight of the main window's task panels: the panel clicked to open a dialog
+    ' stays lit, as it gets no mouse leave while the dialog is up.
+    Public Sub DisableHighlighting()
+        Try
+            For Each f As Form In Application.OpenForms
+                If TypeOf f Is frmMain Then
+                    For Each c As Control In AllControls(f)
+                        If TypeOf c Is HighlightPanel.HighlightPanel Then
+                            CType(c, HighlightPanel.HighlightPanel).Unhighlight()
+                        End If
+                    Next
+                End If
+            Next
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
     Public Function GetProblemTypes() As Hashtable
         Dim result As New Hashtable
         Dim row As DataRow
@@ -803,6 +856,12 @@ Module modVbtocs
 
     ' True if path is well-formed for current environment
     Public Function IsValidPath(ByVal pathString As String) As Boolean
+        ' The pattern below knows only Windows paths; elsewhere a path is valid when it holds no
+        ' character this machine forbids in paths.
+        If IO.Path.DirectorySeparatorChar <> "\"c Then
+            Return pathString <> "" AndAlso pathString.IndexOfAny(IO.Path.GetInvalidPathChars()) < 0
+        End If
+
         If Right(pathString, 1) = "\" Then
             pathString = Left(pathString, pathString.Length - 1)
         End If
@@ -901,6 +960,58 @@ Module modVbtocs
         End If
 
     End Sub
+
+    ' Start a converter process (vbtocsexe.exe, beside the program) for one project
+    Public Function StartConverterProcess(ByVal projectId As Integer, ByVal handle As Integer, ByVal version As VisualStudioVersionEnum, ByVal command As String, ByRef errKind As ProblemTypes) As Process
+        Dim projectIds As New ArrayList
+        projectIds.Add(projectId)
+        Return StartConverterProcess(projectIds, handle, version, command, errKind)
+    End Function
+
+    ''' <summary>
+    ''' Start a converter process for the projects, with the arguments "command handle id id ...";
+    ''' the process reports to the window of that handle. When the .NET framework the Visual Studio
+    ''' version needs is missing, errKind tells which, the problem is recorded for every project
+    ''' and Nothing is returned.
+    ''' </summary>
+    Public Function StartConverterProcess(ByVal projectIds As ArrayList, ByVal handle As Integer, ByVal version As VisualStudioVersionEnum, ByVal command As String, ByRef errKind As ProblemTypes) As Process
+        Try
+            If Not IsDotNetFrameworkInstalledForVersion(version) Then
+                Select Case version
+                    Case VisualStudioVersionEnum.VS2003
+                        errKind = ProblemTypes.Net_Framework_11_Not_Found
+                    Case VisualStudioVersionEnum.VS2005
+                        errKind = ProblemTypes.Net_Framework_20_Not_Found
+                    Case VisualStudioVersionEnum.VS2008
+                        errKind = ProblemTypes.Net_Framework_35_Not_Found
+                    Case VisualStudioVersionEnum.VS2010
+                        errKind = ProblemTypes.Net_Framework_40_Not_Found
+                    Case Else
+                        errKind = ProblemTypes.Net_Framework_45_Not_Found
+                End Select
+                For Each id As Integer In projectIds
+                    ModDatabaseCommon.InsertProjectProblem(id, errKind)
+                Next
+                Return Nothing
+            End If
+
+            ' The messages the process sends to the window wait for its answer.
+            SentMessageTarget.Attach(New IntPtr(handle))
+
+            Dim startInfo As New ProcessStartInfo(ModCommon.ApplicationStartupPath() & "vbtocsexe.exe")
+            startInfo.CreateNoWindow = True
+            startInfo.UseShellExecute = False
+            startInfo.Arguments = command & " " & handle
+            For Each id As Integer In projectIds
+                startInfo.Arguments &= " " & id
+            Next
+            Return Process.Start(startInfo)
+
+        Catch ex As Exception
+            HandleException(ex)
+            Return Nothing
+        End Try
+    End Function
 
     ' Run exe's to recompile targets from current source
     Public Sub CompileExecutables()

@@ -63,7 +63,7 @@ Partial Class frmAbout
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(80, 15)
         Me.Label2.TabIndex = 8
-        Me.Label2.Text = ""
+        Me.Label2.Text = "Registered to:"
         '
         'lblRegistration
         '
@@ -127,7 +127,7 @@ Partial Class frmAbout
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(170, 13)
         Me.Label7.TabIndex = 11
-        Me.Label7.Text = ""
+        Me.Label7.Text = ".NET Frameworks:"
         '
         'lblVsVersions
         '
@@ -150,7 +150,7 @@ Partial Class frmAbout
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(156, 13)
         Me.Label3.TabIndex = 9
-        Me.Label3.Text = ""
+        Me.Label3.Text = "Visual Studio versions:"
         '
         'btnClose
         '
@@ -159,7 +159,7 @@ Partial Class frmAbout
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(56, 24)
         Me.btnClose.TabIndex = 8
-        Me.btnClose.Text = ""
+        Me.btnClose.Text = "Close"
         Me.btnClose.UseVisualStyleBackColor = False
         '
         'btnLicense
@@ -169,7 +169,7 @@ Partial Class frmAbout
         Me.btnLicense.Name = "btnLicense"
         Me.btnLicense.Size = New System.Drawing.Size(64, 24)
         Me.btnLicense.TabIndex = 9
-        Me.btnLicense.Text = ""
+        Me.btnLicense.Text = "License"
         Me.btnLicense.UseVisualStyleBackColor = False
         '
         'Label1

@@ -18,17 +18,17 @@ Partial Public Class frmAbout
     ''' are refilled every time, such as after the licence window closes.
     ''' </summary>
     Private Sub frmAbout_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        Me.Text = "About: " & VsToolHelpers.TempFileSuffix
+        Me.Text = "About: " & ModCommon.Program
     
-        lblVersion.Text = VsToolHelpers.TempFileSuffix & " Version: " & VsToolHelpers.AppFolderName
+        lblVersion.Text = ModCommon.Program & " Version: " & ModCommon.ProgramVersion
         lblVersion.Refresh()
 
-        lblVsVersions.Text = VsToolHelpers.InstalledVersionNames
+        lblVsVersions.Text = ModCommon.InstalledVersionNames()
 
-        lblDotNetFrameworks.Text = VsToolHelpers.NetFrameworkList
+        lblDotNetFrameworks.Text = ModCommon.NetFrameworkList()
 
-        If AppSettings.IsRegistered Then
-            lblRegistration.Text = AppSettings.RegistrationName & vbCrLf & AppSettings.RegistrationEmail
+        If ApplicationSettings.Registered Then
+            lblRegistration.Text = ApplicationSettings.RegistrationName & vbCrLf & ApplicationSettings.EmailAddress
         Else
             lblRegistration.Text = "Unregistered Trial Version"
         End If

@@ -34,23 +34,21 @@ Public Class frmAlreadyConverted
         ' would write the view back to the settings.
         ignoreComboIndexChange = True
         tlpMessage.Width = flpButtons.Width
-        ErrorLogger.SetComboBoxWidth(cboProjectAlreadyConverted, AppState.StatusLabels)
-        ' The first entry is shown under a different text than the value kept in the settings; the
-        ' load and save code map between the two.
+        SetComboBoxWidth(cboProjectAlreadyConverted)
+        ' The first entry is shown under another text than the designer gives it.
         cboProjectAlreadyConverted.Items.Item(0) = StringResources.GetString(729952147)
-        Dim v As String = AppState.LatestConvertedProjectView
-        If (v = StringResources.GetString(729952531)) Then
-            Me.cboProjectAlreadyConverted.Text = StringResources.GetString(729952147)
-        Else
-            Me.cboProjectAlreadyConverted.Text = v
+        ' The setting keeps the index of the chosen entry (ProjectAlreadyConvertedActionType).
+        Dim v As Integer = ApplicationSettings.ProjectAlreadyConvertedAction
+        If v >= 0 AndAlso v < Me.cboProjectAlreadyConverted.Items.Count Then
+            Me.cboProjectAlreadyConverted.SelectedIndex = v
         End If
 
         ' A shortcut that already picked the choice closes the dialog here, during Load, before
         ' the user sees it.
-        Select Case AppState.Shortcuts
-            Case ShortcutMap.ShowConvertedAlready
+        Select Case ApplicationSettings.ProjectAlreadyConvertedAction
+            Case ProjectAlreadyConvertedActionType.Automatically_convert_again
                 ConvertAgain()
-            Case ShortcutMap.ShowPreviousViews
+            Case ProjectAlreadyConvertedActionType.Automatically_show_previous_conversion_results
                 ShowPrevious()
 
             Case Else
@@ -58,12 +56,12 @@ Public Class frmAlreadyConverted
         ignoreComboIndexChange = False
 
         Me.SetDialogSize()
-        ErrorLogger.DisableHighlighting()
+        DisableHighlighting()
     End Sub
 
 
     Private Sub SetDialogSize()
-        tlpMessage.Height = ErrorLogger.CalculateMaximumTextHeight(lblMessage) + 20
+        tlpMessage.Height = FindLabelHeight(lblMessage) + 20
         With Me
             .Height = Me.flpMain.GetPreferredSize(flpMain.Size).Height
         End With
@@ -73,21 +71,13 @@ Public Class frmAlreadyConverted
     Private Sub cboProjectAlreadyConverted_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboProjectAlreadyConverted.SelectedIndexChanged
         Try
             If (ignoreComboIndexChange = False) Then
-                Dim v As String = cboProjectAlreadyConverted.Text
-
-                If v = StringResources.GetString(729952147) Then
-
-                    v = StringResources.GetString(729952253)
-
-                End If
-
-                AppState.LatestConvertedProjectView = v
-                AppState.SaveConfiguration()
+                ApplicationSettings.ProjectAlreadyConvertedAction = cboProjectAlreadyConverted.SelectedIndex
+                ApplicationSettings.SaveSettings()
 
             End If
         Catch ex As Exception
             ' A failing save is logged and not rethrown, so the dialog stays usable.
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 End Class

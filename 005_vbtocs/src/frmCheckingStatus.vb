@@ -12,13 +12,13 @@ Public Class frmCheckingStatus
 	Private ignore_change_finished As Boolean
 	Private autoStart As Boolean = True
 
-	Private useVbVersion As VsToolHelpers.VisualStudioVersionEnum
+	Private useVbVersion As VisualStudioVersionEnum
 
 	Public frmProjectConversionResults As frmProjectConversionResults
 
 	Private processPhp As Process
 
-	Private gInternalEventType As VsToolHelpers.CheckEventType
+	Private gInternalEventType As CheckEventType
 
 	Private data1Line As String
 	Private data2Line As String
@@ -44,8 +44,8 @@ Public Class frmCheckingStatus
 	''' </summary>
 	Private Sub frmCheckingStatus_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 		Me.ignore_change_finished = True
-		Me.pnlChecking.BackColor = ProjectHelpers.BackgroundColor
-		Me.pnlResults.BackColor = ProjectHelpers.BackgroundColor
+		Me.pnlChecking.BackColor = modVbtocs.NAV_COLOR
+		Me.pnlResults.BackColor = modVbtocs.NAV_COLOR
 		Me.Width = Me.lvSeverity.Width + Me.lvSeverity.Left + 1
 		' Adds the non-client height (Height minus ClientSize.Height) so the client area fits the
 		' checking panel plus the status bar.
@@ -89,12 +89,12 @@ Public Class frmCheckingStatus
 
 		' List rows are 0 critical, 1 high, 2 medium, 3 low and 4 total. Free grays rows 2 and 3,
 		' Lite grays row 3 only.
-		If (AppSettings.Edition = ProductEdition.Free) Then
+		If (modVbtocs.Edition = ProductEdition.Free) Then
 			Me.lvSeverity.Items(3).ForeColor = System.Drawing.Color.FromKnownColor(KnownColor.GrayText)
 			Me.lvSeverity.Items(2).ForeColor = System.Drawing.Color.FromKnownColor(KnownColor.GrayText)
 			Me.lvSeverity.Items(3).Text &= bwCw
 			Me.lvSeverity.Items(2).Text &= bwCw
-		ElseIf (AppSettings.Edition = ProductEdition.Lite) Then
+		ElseIf (modVbtocs.Edition = ProductEdition.Lite) Then
 			Me.lvSeverity.Items(3).ForeColor = System.Drawing.Color.FromKnownColor(KnownColor.GrayText)
 			Me.lvSeverity.Items(3).Text &= bwCw
 		End If
@@ -103,7 +103,7 @@ Public Class frmCheckingStatus
 		Me.pnlResults.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Top
 		Me.lvSeverity.Anchor = AnchorStyles.Left Or AnchorStyles.Top
 
-		Dim hash As Hashtable = ProjectStore.ReadSqlSingleObject(bwGa, Me.projectId)
+		Dim hash As Hashtable = ModOleDb.GetRow(bwGa, Me.projectId)
 		If (Not Me.frmProjectConversionResults Is Nothing) Then
 			Me.lblHeader.Text = bwCH & hash(bwCg) & bwGb
 			Me.Text = bwCH & IO.Path.GetFileName(Me.fileName)
@@ -112,14 +112,14 @@ Public Class frmCheckingStatus
 			Me.btnViewProblems.Text = bwEn
 			Me.Text = bwGh & IO.Path.GetFileName(Me.fileName)
 		End If
-		ProjectHelpers.FillComboBox(Me.cboAfterChecking, AppSettings.AfterCheckingOptions)
+		modVbtocs.LoadComboBox(Me.cboAfterChecking, ApplicationSettings.AfterCheckingOptions)
 
 		' Item 0 is shown as bwDh. A stored bwGd selects it here, and choosing bwDx saves bwGe.
 		Me.cboAfterChecking.Items(0) = bwDh
 
 		Dim afterVal As String
 
-		afterVal = AppSettings.GetAfterCheckingOption()
+		afterVal = ApplicationSettings.GetAfterCheckingOption()
 		If CStr(afterVal) = bwGd Then
 			Me.cboAfterChecking.Text = bwDh
 		Else
@@ -149,7 +149,7 @@ Public Class frmCheckingStatus
 	''' Any exception here, including bad counts or a progress value outside 0 to 100, is swallowed.
 	''' While canceling, the form closes but the event is still processed.
 	''' </summary>
-	Public Sub CheckCodeEventHandler(ByVal eventtype As VsToolHelpers.CheckEventType, ByVal obj1 As Object, ByVal obj2 As Object, ByVal msg As String)
+	Public Sub CheckCodeEventHandler(ByVal eventtype As CheckEventType, ByVal obj1 As Object, ByVal obj2 As Object, ByVal msg As String)
 		Try
 
 			If Me.canceling Then
@@ -161,28 +161,28 @@ Public Class frmCheckingStatus
 			' These events only update the status bar and return. cc_AddProblem also falls into
 			' the second Select, which has no case for it.
 			Select Case eventtype
-				Case VsToolHelpers.CheckEventType.cc_FinishedCheckProject
+				Case CheckEventType.cc_FinishedCheckProject
 					UpdateStatusBar(msg)
 					Exit Sub
 
-				Case VsToolHelpers.CheckEventType.cc_finishedsearchproject
+				Case CheckEventType.cc_finishedsearchproject
 					UpdateStatusBar(bwGh & msg)
 					Exit Sub
 
-				Case VsToolHelpers.CheckEventType.cc_finishedsearchversion
+				Case CheckEventType.cc_finishedsearchversion
 					UpdateStatusBar(msg)
 					Exit Sub
 
-				Case VsToolHelpers.CheckEventType.cc_AddProblem
+				Case CheckEventType.cc_AddProblem
 
 					UpdateStatusBar(bwGr & obj1)
 					' lblLines accumulates obj2. In release builds, exceeding
-					' VsToolHelpers.WaitTimeoutMs shows the trial limit dialog and closes the
+					' ModCommon.TrialLines shows the trial limit dialog and closes the
 					' form.
 					Me.lblLines.Text = CStr(CInt(Me.lblLines.Text) + CInt(obj2))
 
-					If VsToolHelpers.IsReleaseBuild AndAlso CInt(Me.lblLines.Text) > VsToolHelpers.WaitTimeoutMs Then
-						ProjectHelpers.ShowDefaultCursor()
+					If ModCommon.IsTrialVersion AndAlso CInt(Me.lblLines.Text) > ModCommon.TrialLines Then
+						modVbtocs.MouseNormal()
 						Dim f As New frmTrialLimitExceeded
 						f.ShowDialog()
 						Me.Close()
@@ -190,9 +190,9 @@ Public Class frmCheckingStatus
 
 					Me.lblLines.Refresh()
 
-				Case VsToolHelpers.CheckEventType.cc_filesearchstarted
+				Case CheckEventType.cc_filesearchstarted
 					Exit Sub
-				Case VsToolHelpers.CheckEventType.cc_filesearchstartedversion
+				Case CheckEventType.cc_filesearchstartedversion
 					UpdateStatusBar(bwGs & msg)
 					Exit Sub
 			End Select
@@ -200,21 +200,21 @@ Public Class frmCheckingStatus
 
 			Select Case eventtype
 
-				Case VsToolHelpers.CheckEventType.cc_filesearchfinished
+				Case CheckEventType.cc_filesearchfinished
 
 					' obj1 carries an UpgradeIssueKind. Low maps to row 3 and Medium to row 2.
-					Select Case VsToolHelpers.GetIssuePriority(CType(CInt(obj1), VsToolHelpers.UpgradeIssueKind))
-						Case VsToolHelpers.Priority.Critical
+					Select Case ModDatabase.GetIssuePriority(CType(CInt(obj1), ProblemTypes))
+						Case Severity.Critical
 							IncrementSeverityCount(0)
 							Me.lvSeverity.Items(0).BackColor = Color.Salmon
 							_lastSeverity = 1
-						Case VsToolHelpers.Priority.High
+						Case Severity.High
 							IncrementSeverityCount(1)
 							If _lastSeverity > 2 Then _lastSeverity = 2
-						Case VsToolHelpers.Priority.Low
+						Case Severity.Low
 							IncrementSeverityCount(3)
 							If _lastSeverity > 4 Then _lastSeverity = 4
-						Case VsToolHelpers.Priority.Medium
+						Case Severity.Medium
 							IncrementSeverityCount(2)
 							If _lastSeverity > 3 Then _lastSeverity = 3
 					End Select
@@ -222,11 +222,11 @@ Public Class frmCheckingStatus
 					Application.DoEvents()
 
 
-				Case VsToolHelpers.CheckEventType.cc_ProjectFinished
+				Case CheckEventType.cc_ProjectFinished
 
 					UpdateStatusBar(bwGj)
 
-				Case VsToolHelpers.CheckEventType.cc_Finished
+				Case CheckEventType.cc_Finished
 
 					Me.pbStatus.Visible = False
 
@@ -259,24 +259,24 @@ Public Class frmCheckingStatus
 						' The automatic action runs before the results panel is laid out. Both
 						' click handlers close this form, yet the lines after this Select still
 						' run on it.
-						Select Case AppSettings.CheckingEndAction
-							Case VsToolHelpers.ConvertMode.ShowProblems
+						Select Case ApplicationSettings.AfterCheckingForProblemsAction
+							Case ConvertMode.ShowProblems
 								Me.btnViewProblems_Click()
-							Case VsToolHelpers.ConvertMode.ConvertIfNoCriticalOrHigh
+							Case ConvertMode.ConvertIfNoCriticalOrHigh
 								' Converts only when the worst problem is medium or low.
 								If _lastSeverity = 3 OrElse _lastSeverity = 4 Then
 									Me.btnConvert_Click()
 								End If
-							Case VsToolHelpers.ConvertMode.ConvertIfNoCritical
+							Case ConvertMode.ConvertIfNoCritical
 								' Converts only when every problem is low.
 								If _lastSeverity = 4 Then
 									Me.btnConvert_Click()
 								End If
 
-							Case VsToolHelpers.ConvertMode.NeverConvert
+							Case ConvertMode.NeverConvert
 								'Do not convert
 							Case Else
-								ProjectHelpers.DoNothing()
+								' nothing to do
 						End Select
 					Else
 						Me.lblWarningPicture.Visible = False
@@ -284,24 +284,24 @@ Public Class frmCheckingStatus
 
 						Me.lblMessage.Text = bwEl
 						Me.btnViewProblems.Text = bwEf
-						Select Case AppSettings.CheckingEndAction
-							Case VsToolHelpers.ConvertMode.ShowProblems
+						Select Case ApplicationSettings.AfterCheckingForProblemsAction
+							Case ConvertMode.ShowProblems
 								'Do nothing
-							Case VsToolHelpers.ConvertMode.ConvertIfNoCriticalOrHigh
+							Case ConvertMode.ConvertIfNoCriticalOrHigh
 								Me.btnConvert_Click()
-							Case VsToolHelpers.ConvertMode.ConvertIfNoCritical
+							Case ConvertMode.ConvertIfNoCritical
 								Me.btnConvert_Click()
-							Case VsToolHelpers.ConvertMode.NeverConvert
+							Case ConvertMode.NeverConvert
 								'Do not convert
 							Case Else
-								ProjectHelpers.DoNothing()
+								' nothing to do
 						End Select
 					End If
 
 					Me.pnlChecking.Visible = False
 					Me.pnlResults.Visible = True
 
-					Me.lblMessage.Height = ProjectHelpers.MeasureLabelHeight(Me.lblMessage) + 20
+					Me.lblMessage.Height = modVbtocs.FindLabelHeight(Me.lblMessage) + 20
 
 					Me.btnConvert.Top = Me.btnViewProblems.Top + Me.btnViewProblems.Height + 10
 
@@ -311,16 +311,16 @@ Public Class frmCheckingStatus
 
 					Me.cboAfterChecking.Visible = True
 
-					ProjectHelpers.ShowDefaultCursor()
+					modVbtocs.MouseNormal()
 
-				Case VsToolHelpers.CheckEventType.cc_filebeingsearched
+				Case CheckEventType.cc_filebeingsearched
 					Exit Sub
-				Case VsToolHelpers.CheckEventType.cc_PercentDone
+				Case CheckEventType.cc_PercentDone
 					' obj1 is a fraction. For example, 0.375 * 100 = 37.5, which CInt rounds to
 					' 38.
 					Me.pbStatus.Value = CInt(CDbl(obj1) * 100)
 					Me.pbStatus.Refresh()
-				Case VsToolHelpers.CheckEventType.cc_addproject, VsToolHelpers.CheckEventType.cc_updateproject, VsToolHelpers.CheckEventType.cc_finishedreadproject, VsToolHelpers.CheckEventType.cc_FileByFileProject, VsToolHelpers.CheckEventType.cc_VersionProject, VsToolHelpers.CheckEventType.cc_StartingProcessing
+				Case CheckEventType.cc_addproject, CheckEventType.cc_updateproject, CheckEventType.cc_finishedreadproject, CheckEventType.cc_FileByFileProject, CheckEventType.cc_VersionProject, CheckEventType.cc_StartingProcessing
 
 			End Select
 
@@ -340,23 +340,24 @@ Public Class frmCheckingStatus
 		Me.Timer1.Enabled = True
 		Me.Cursor = Cursors.WaitCursor
 		Application.DoEvents()
-		Me.useVbVersion = VsToolHelpers.DetectVersionFromProject(Me.fileName)
+		Me.useVbVersion = ModCommon.ProjectFileVersion(Me.fileName)
 
-		UpdateStatusBar(bwGC + VsToolHelpers.VersionToString(Me.useVbVersion) + bwGU)
+		UpdateStatusBar(bwGC + ModCommon.VisualStudioVersionToString(Me.useVbVersion) + bwGU)
 
-		ProjectStore.SetProjectVsVersion(Me.projectId, CStr(CInt(Me.useVbVersion)))
+		ModDatabaseCommon.UpdateProjectVisualStudioVersion(Me.projectId, Me.useVbVersion)
 
-		ProjectStore.UpdateProjectFileStatus(Me.projectId, 1)
-		Dim errKind As VsToolHelpers.UpgradeIssueKind
+		ModDatabaseCommon.UpdateProjectStatus(Me.projectId, 1)
+		Dim errKind As ProblemTypes
 		' This form's window handle is passed to the started process. WndProc handles the numbered
 		' messages that follow.
-		Me.processPhp = ProjectHelpers.StartConverterProcess(Me.projectId, Me.Handle.ToInt32(), Me.useVbVersion, bwGN, errKind)
+		SentMessageTarget.Attach(Me.Handle)
+		Me.processPhp = modVbtocs.StartConverterProcess(Me.projectId, Me.Handle.ToInt32(), Me.useVbVersion, bwGN, errKind)
 
 		' If no process starts, errKind is fed in as a single problem and the run is finished at
 		' once, so the form still reaches the results view.
 		If Me.processPhp Is Nothing Then
-			CheckCodeEventHandler(VsToolHelpers.CheckEventType.cc_filesearchfinished, errKind, Nothing, String.Empty)
-			CheckCodeEventHandler(VsToolHelpers.CheckEventType.cc_Finished, Nothing, Nothing, String.Empty)
+			CheckCodeEventHandler(CheckEventType.cc_filesearchfinished, errKind, Nothing, String.Empty)
+			CheckCodeEventHandler(CheckEventType.cc_Finished, Nothing, Nothing, String.Empty)
 			Exit Sub
 		End If
 	End Sub
@@ -373,32 +374,32 @@ Public Class frmCheckingStatus
 			Case 23479
 				data1Line = String.Empty
 			Case 23480
-				ProjectHelpers.SplitWord(m.LParam.ToInt32(), num, char2)
+				modVbtocs.ExtractMessageData(m.LParam.ToInt32(), num, char2)
 				data1Line &= Chr(char2)
 			Case 23482
 				data2Line = String.Empty
 			Case 23483
-				ProjectHelpers.SplitWord(m.LParam.ToInt32(), num, char2)
+				modVbtocs.ExtractMessageData(m.LParam.ToInt32(), num, char2)
 				data2Line &= Chr(char2)
 			Case 23485
 				msgLine = String.Empty
 			Case 23486
-				ProjectHelpers.SplitWord(m.LParam.ToInt32(), num, char2)
+				modVbtocs.ExtractMessageData(m.LParam.ToInt32(), num, char2)
 				msgLine &= Chr(char2)
 			Case 23488
-				ProjectHelpers.SplitWord(m.LParam.ToInt32(), num, char2)
-				Me.gInternalEventType = CType(char2, VsToolHelpers.CheckEventType)
+				modVbtocs.ExtractMessageData(m.LParam.ToInt32(), num, char2)
+				Me.gInternalEventType = CType(char2, CheckEventType)
 			Case 23489
 				num = m.LParam.ToInt32()
 				Me.projectId = num
 			Case 23492
 				Dim w As Integer = m.LParam.ToInt32()
-				ProjectHelpers.ApplyStoredResult(w)
+				modVbtocs.RemoteExecuteSql(w)
 			Case 23493
 				Dim Pid As Integer = m.LParam.ToInt32()
-				ProjectHelpers.ConvertFileToXml(Pid)
+				modVbtocs.RemoteExecuteSqlReturnDataTable(Pid)
 			Case 23494
-				ProjectHelpers.ReprocessProjectFile(m.LParam.ToInt32())
+				modVbtocs.ProvideRequestedAssemblyId(m.LParam.ToInt32())
 		End Select
 		' Every message, handled or not, still goes to the base window procedure.
 		MyBase.WndProc(m)
@@ -478,7 +479,7 @@ Public Class frmCheckingStatus
 	''' </summary>
 	Private Sub btnViewProblems_Click()
 		Try
-			ProjectHelpers.ShowWaitCursor()
+			modVbtocs.MouseBusy()
 			If frmProjectConversionResults Is Nothing Then
 				Dim p As New frmProjectConversionResults(Me.projectId, useVbVersion, InitialView.Problems)
 				Me.Close()
@@ -497,7 +498,7 @@ Public Class frmCheckingStatus
 			End If
 
 		Catch ex As Exception
-			ProjectHelpers.ShowError(ex)
+			HandleException(ex)
 		End Try
 	End Sub
 
@@ -508,7 +509,7 @@ Public Class frmCheckingStatus
 	Private Sub btnConvert_Click()
 		' The prompt appears only when the worst problem is critical or high. Declining leaves
 		' this form open.
-		If AppSettings.WarnOnSevere Then
+		If ApplicationSettings.WarnConvertingHighSeverityProblems Then
 			If _lastSeverity = 2 OrElse _lastSeverity = 1 Then
 				Dim f As New frmHighSeverityWarning
 				f.ShowDialog()
@@ -528,7 +529,7 @@ Public Class frmCheckingStatus
 		' When no results window was supplied, a new one opens on the Files view after the
 		' converting dialog closes.
 		If Me.frmProjectConversionResults Is Nothing Then
-			ProjectHelpers.ShowWaitCursor()
+			modVbtocs.MouseBusy()
 
 			Dim f As New frmProjectConversionResults(Me.projectId, Me.useVbVersion, InitialView.Files)
 			f.Show()
@@ -546,7 +547,7 @@ Public Class frmCheckingStatus
 
 
 	Private Sub llPrintableReport_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llPrintableReport.LinkClicked
-		ReportLauncher.ViewAsCodeSourceFile(Me.projectId, Me.fileName, 0)
+		ModPrintReports.PrintProblemsBySeverity(Me.projectId, Me.fileName, 0)
 	End Sub
 
 	Private Sub llProjectSeverityOptions_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llProjectSeverityOptions.LinkClicked
@@ -555,7 +556,7 @@ Public Class frmCheckingStatus
 			f.InitialNode = bwIk
 			f.Show()
 		Catch ex As Exception
-			ProjectHelpers.ShowError(ex)
+			HandleException(ex)
 		End Try
 	End Sub
 
@@ -568,7 +569,7 @@ Public Class frmCheckingStatus
 			f.frmProjectConversionResults = Me.frmProjectConversionResults
 			f.Show()
 		Catch ex As Exception
-			ProjectHelpers.ShowError(ex)
+			HandleException(ex)
 		End Try
 	End Sub
 
@@ -582,12 +583,12 @@ Public Class frmCheckingStatus
 				If val = bwDx Then
 					val = bwGe
 				End If
-				AppSettings.SetAfterCheckingOption(val)
+				ApplicationSettings.SetAfterCheckingOption(val)
 
-				AppSettings.SaveOptions()
+				ApplicationSettings.SaveSettings()
 			End If
 		Catch ex As Exception
-			ProjectHelpers.ShowError(ex)
+			HandleException(ex)
 		End Try
 
 	End Sub

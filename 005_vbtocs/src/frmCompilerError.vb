@@ -21,7 +21,7 @@ Public Class frmCompilerError
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ProjectHelpers.ShowWaitCursor()
+        modVbtocs.MouseBusy()
 
         llLineFixHistory.Visible = False
 
@@ -65,14 +65,14 @@ Public Class frmCompilerError
 
         'set up sizes based on size of text
 
-        lblFile.Height = ProjectHelpers.MeasureLabelHeight(lblFile)
+        lblFile.Height = modVbtocs.FindLabelHeight(lblFile)
 
 
         ' lblFile must be measured first, because the description stacks 5 pixels below its new
         ' bottom.
         lblErrorTextPrompt.Top = lblFile.Top + lblFile.Height + 5
         lblDescription.Top = lblErrorTextPrompt.Top
-        lblDescription.Height = ProjectHelpers.MeasureLabelHeight(lblDescription)
+        lblDescription.Height = modVbtocs.FindLabelHeight(lblDescription)
 
         ' With no VB code the code panel collapses to zero height, so the form shrinks. This must
         ' run before the panel and form positions below, which use pnlCode.Height.
@@ -85,7 +85,7 @@ Public Class frmCompilerError
         ' = 370.
         Me.Height = pnlCode.Top + pnlCode.Height + FlowLayoutPanel1.Height + 52
 
-        ProjectHelpers.ShowDefaultCursor()
+        modVbtocs.MouseNormal()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -94,13 +94,13 @@ Public Class frmCompilerError
 
     Private Sub PrintPreview(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
 
-        Call ReportLauncher.GenerateReport(mCompilerErrorId)
+        Call ModPrintReports.PrintCompilerError(mCompilerErrorId)
 
     End Sub
 
     Private Sub PrintPreview2(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Call ReportLauncher.GenerateReport(mCompilerErrorId)
+        Call ModPrintReports.PrintCompilerError(mCompilerErrorId)
 
     End Sub
 

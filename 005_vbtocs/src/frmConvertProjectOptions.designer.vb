@@ -181,6 +181,8 @@ Partial Class frmConvertProjectOptions
         Me.OptionsPanel.Controls.Add(Me.OverrideRadioPanel)
         Me.OptionsPanel.Controls.Add(Me.OverrideTextPanel)
         Me.OptionsPanel.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.OptionsPanel.AutoSize = True
+        Me.OptionsPanel.WrapContents = False
         Me.OptionsPanel.Location = New System.Drawing.Point(6, 3)
         Me.OptionsPanel.Name = "flpOptions"
         Me.OptionsPanel.Size = New System.Drawing.Size(599, 137)

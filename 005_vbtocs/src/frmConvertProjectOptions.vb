@@ -12,13 +12,12 @@ Public Class frmConvertProjectOptions
         IsCancelled = False
         ProjectId = ModDatabaseCommon.InsertOrFindProject(ProjectFileName)
 
-        Dim obj As New ProjectFileReader(ProjectFileName)
-        obj.GetRecord()
+        Dim version As VisualStudioVersionEnum = ModCommon.ProjectFileVersion(ProjectFileName)
         Me.Text = "Project Options"
 
-        VersionComboBox.Text = VsToolHelpers.VersionToString(obj.CsVersion)
+        VersionComboBox.Text = ModCommon.VisualStudioVersionToString(version)
 
-        ProjectStore.GetTargetFolder(ProjectId, LastTargetFolderDefault, LastTargetFolderCustom, LastTargetFolderCoalesced, LastTargetFolderUseDefaultFlag)
+        ModDatabaseCommon.GetTargetFolder(ProjectId, LastTargetFolderDefault, LastTargetFolderCustom, LastTargetFolderCoalesced, LastTargetFolderUseDefaultFlag)
 
         ' A True flag means the custom folder was chosen last time, so the override radio is
         ' restored.
@@ -31,12 +30,12 @@ Public Class frmConvertProjectOptions
             UseDefaultFolderRadio.Checked = True
         End If
 
-        DefaultFolderTextBox.Text = VsToolHelpers.NormalizeAgainstDefaultBase(System.IO.Path.GetDirectoryName(ProjectFileName))
+        DefaultFolderTextBox.Text = ModCommon.DefaultTargetDirectory(ProjectFileName)
 
     End Sub
 
     Private Sub llChangeDefault_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        ProjectHelpers.ShowOptions()
+        modVbtocs.ChangeConversionOptions()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
@@ -69,26 +68,26 @@ Public Class frmConvertProjectOptions
             ' The setting is saved before the folder is checked, so it sticks even if the checks
             ' below keep the dialog open.
             If DontShowScreenCheckBox.Checked Then
-                AppSettings.ReuseOptionsForm = False
-                AppSettings.SaveSetting()
+                ApplicationSettings.ShowProjectConversionOptionsScreen = False
+                ApplicationSettings.SaveSettings()
             End If
 
             Dim TargetFolder As String
             TargetFolder = IIf(OverrideFolderRadio.Checked, OverrideFolderTextBox.Text, DefaultFolderTextBox.Text)
 
-            ' The empty check has to come before the backslash is added, or an empty box would
+            ' The empty check has to come before the separator is added, or an empty box would
             ' become "\" and get past it.
             If TargetFolder = String.Empty Then
                 MsgBox("The target folder is missing.", MsgBoxStyle.Critical, "Missing Target Folder")
                 Exit Sub
             End If
 
-            ' The saved folder always ends in a backslash, for example "C:\Out" becomes "C:\Out\".
-            If Strings.Right(TargetFolder, 1) <> "\" Then
-                TargetFolder = TargetFolder & "\"
+            ' The saved folder always ends in a path separator, for example "C:\Out" becomes "C:\Out\".
+            If Strings.Right(TargetFolder, 1) <> "\" AndAlso Strings.Right(TargetFolder, 1) <> IO.Path.DirectorySeparatorChar Then
+                TargetFolder = TargetFolder & IO.Path.DirectorySeparatorChar
             End If
 
-            If Not ProjectHelpers.IsValidPath(TargetFolder) Then
+            If Not modVbtocs.IsValidPath(TargetFolder) Then
                 MsgBox("The target folder is invalid.", MsgBoxStyle.Critical, "Invalid Target Folder")
                 Exit Sub
             End If
@@ -97,12 +96,13 @@ Public Class frmConvertProjectOptions
             ' Load reads it in.
             Dim SqlString As String = ("update Projects set CsVersion1 = {0}, UseDefaultFlag={1}, CustomTargetFolder={2} where id = {3}")
             SqlString = String.Format(SqlString, ModDatabaseCommon.SqlString(VersionComboBox.Text), ModDatabaseCommon.BoolToSql(OverrideFolderRadio.Checked), ModDatabaseCommon.SqlString(TargetFolder), ProjectId)
-            ProjectStore.RunActionQuery(SqlString)
+            ModOleDb.ExecSql(SqlString)
+            ModDatabaseCommon.UpdateProjectTargetDirectory(ProjectId, TargetFolder)
 
             IsCancelled = False
             Me.Close()
         Catch ex As System.Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -113,9 +113,9 @@ Public Class frmConvertProjectOptions
             f.InitialNode = "Default Target Folder"
             f.ShowDialog()
             ' The default is read again so that a change made in the options screen shows here.
-            DefaultFolderTextBox.Text = VsToolHelpers.NormalizeAgainstDefaultBase(System.IO.Path.GetDirectoryName(ProjectFileName))
+            DefaultFolderTextBox.Text = ModCommon.DefaultTargetDirectory(ProjectFileName)
         Catch ex As System.Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
     End Sub
 

@@ -10,7 +10,7 @@ Partial Public Class frmConverting
     Private projectStats As Hashtable
     Private projectId As Integer
     Private bConversionCanceled As Boolean = False
-    Private version As VisualStudioVersions.VisualStudioVersionEnum
+    Private version As VisualStudioVersionEnum
     Private _proc As Process
     Private bRecursiveEventDisable As Boolean
     Private statusBarTimeDisplayTime As DateTime
@@ -20,7 +20,7 @@ Partial Public Class frmConverting
     ''' dispatch message arrives.
     ''' </summary>
     Private cacheMsg As String
-    Private cacheConverstionEventType As VisualStudioVersions.ConversionEvent
+    Private cacheConverstionEventType As ConversionEvent
     Private cacheProjName As String
     Private cacheLogicalName As String
 
@@ -30,25 +30,25 @@ Partial Public Class frmConverting
         InitializeComponent()
     End Sub
 
-    Public Sub New(ByVal projectId As Integer, ByVal version As VisualStudioVersions.VisualStudioVersionEnum)
+    Public Sub New(ByVal projectId As Integer, ByVal version As VisualStudioVersionEnum)
         Me.New()
         Me.projectId = projectId
         Me.version = version
         ' The statistics loaded here are also read by the Activated handler before any event
         ' refreshes them.
-        Me.projectStats = DataAccess.RunQueryToHashtable(StringResources.GetString(729944726), projectId)
+        Me.projectStats = ModOleDb.GetRow(StringResources.GetString(729944726), projectId)
         ' These sizes shrink the form from its designer size to the compact layout used at run
         ' time.
         Me.Width = 470
         Me.Height = 360
         Me.lblConvertingProject.Text = "Converting " & Me.projectStats(StringResources.GetString(729944822)) & " to C#"
-        ErrorLogger.SetFontBold(Me.lblConvertingProject)
-        ErrorLogger.SetFontBold(Me.TotalTargetLinesLabel)
-        ErrorLogger.SetFontBold(Me.TargetLinesInErrorLabel)
-        ErrorLogger.SetFontBold(Me.ProjectBeingConvertedLabel)
-        ErrorLogger.SetFontBold(Me.CongratulationsLabel)
-        ErrorLogger.SetFontBold(Me.CongratulationsMessageLabel)
-        ErrorLogger.SetFontBold(Me.TargetCompilerErrorsLabel)
+        modVbtocs.SetFontBold(Me.lblConvertingProject)
+        modVbtocs.SetFontBold(Me.TotalTargetLinesLabel)
+        modVbtocs.SetFontBold(Me.TargetLinesInErrorLabel)
+        modVbtocs.SetFontBold(Me.ProjectBeingConvertedLabel)
+        modVbtocs.SetFontBold(Me.CongratulationsLabel)
+        modVbtocs.SetFontBold(Me.CongratulationsMessageLabel)
+        modVbtocs.SetFontBold(Me.TargetCompilerErrorsLabel)
 
         ' Each result panel is reparented and sized to match ConvertingPanel so it occupies the
         ' same spot. Visibility decides which one is shown.
@@ -84,9 +84,9 @@ Partial Public Class frmConverting
         Me.NoErrorsPanel.Visible = False
         Me.CompilerErrorsPanel.Visible = False
         Me.TrialLimitPanel.Visible = False
-        Me.CompilerErrorsPanel.BackColor = ErrorLogger.BackgroundColor
-        Me.NoErrorsPanel.BackColor = ErrorLogger.BackgroundColor
-        Me.ConvertingPanel.BackColor = ErrorLogger.BackgroundColor
+        Me.CompilerErrorsPanel.BackColor = modVbtocs.NAV_COLOR
+        Me.NoErrorsPanel.BackColor = modVbtocs.NAV_COLOR
+        Me.ConvertingPanel.BackColor = modVbtocs.NAV_COLOR
     End Sub
 
     Private Sub SetStatusBarMessage(ByVal msg As String)
@@ -144,25 +144,25 @@ Partial Public Class frmConverting
         Me.TimeLeftLabel.Refresh()
     End Sub
 
-    Public Sub ConversionEventHandler(ByVal eventtype As VisualStudioVersions.ConversionEvent, ByVal obj1 As Object, ByVal obj2 As Object, ByVal msg As String)
+    Public Sub ConversionEventHandler(ByVal eventtype As ConversionEvent, ByVal obj1 As Object, ByVal obj2 As Object, ByVal msg As String)
         ' Exceptions in event handling are swallowed, so a failing event leaves the display as it
         ' was.
         Try
             UpdateEstimatedTimeLeft()
 
             Select Case eventtype
-                Case VisualStudioVersions.ConversionEvent.FinalizationComplete
+                Case ConversionEvent.FinalizationComplete
                     Me.Close()
-                Case VisualStudioVersions.ConversionEvent.ProjectFileStatusChanged
+                Case ConversionEvent.ProjectFileStatusChanged
                     Me.ConvertingStatusPanel.Text = msg
-                Case VisualStudioVersions.ConversionEvent.ProjectFilesStarting
+                Case ConversionEvent.ProjectFilesStarting
                     Me.numberOfTargetErrors = 0
-                Case VisualStudioVersions.ConversionEvent.ProjectFilesComplete
+                Case ConversionEvent.ProjectFilesComplete
                 ' numberOfTargetErrors counts these events. ProjectFilesStarting resets the count,
                 ' and FinalizationComplete uses it to choose a panel.
-                Case VisualStudioVersions.ConversionEvent.ProjectFileComplete
+                Case ConversionEvent.ProjectFileComplete
                     Me.numberOfTargetErrors = Me.numberOfTargetErrors + 1
-                Case VisualStudioVersions.ConversionEvent.UserInputEncountered
+                Case ConversionEvent.UserInputEncountered
                     ' The canceled flag makes CloseConverting skip reloading the results form.
                     Me.bConversionCanceled = True
                     FinalizationComplete()
@@ -172,17 +172,17 @@ Partial Public Class frmConverting
                     ' that call made visible.
                     Me.TrialLimitPanel.Visible = True
                     SetStatusBarMessage("Project Conversion Complete")
-                    ErrorLogger.EndWait()
-                Case VisualStudioVersions.ConversionEvent.MsgBoxEncountered
+                    modVbtocs.MouseNormal()
+                Case ConversionEvent.MsgBoxEncountered
                     Me.numberOfVBErrors = Me.numberOfVBErrors + 1
                     Me.lblConversionNotes.Text = CStr(Me.numberOfVBErrors)
-                Case VisualStudioVersions.ConversionEvent.ApplicationException
-                Case VisualStudioVersions.ConversionEvent.FoundKeyErrorCount
+                Case ConversionEvent.ApplicationException
+                Case ConversionEvent.FoundKeyErrorCount
                     Me.CompilerErrorsLabel.Text = CStr(Me.numberOfTargetErrors)
                     Me.lblConversionNotes.Text = CStr(Me.numberOfVBErrors)
                     ' The statistics are re-queried because the stored figures change during
                     ' conversion.
-                    Me.projectStats = DataAccess.RunQueryToHashtable(StringResources.GetString(729944726), Me.projectId)
+                    Me.projectStats = ModOleDb.GetRow(StringResources.GetString(729944726), Me.projectId)
                     Me.VbLinesLabel.Text = CStr(Me.projectStats(StringResources.GetString(729965982)))
                     Me.CsLinesLabel.Text = CStr(Me.projectStats(StringResources.GetString(729966050)))
                     Me.CsLinesInErrorLabel.Text = CStr(Me.projectStats(StringResources.GetString(729966070)))
@@ -199,24 +199,24 @@ Partial Public Class frmConverting
                     SetStatusBarMessage("APIPleaseWaitMessage Complete")
                     If Me.frmMultipleProjects IsNot Nothing Then
                         Dim dclim As Integer = CInt(Me.projectStats(StringResources.GetString(729965873)))
-                        Me.frmMultipleProjects.UpdateProject(Me.projectId, VisualStudioVersions.GetVersionString(CType(dclim, VisualStudioVersions.ProjectKind)), CInt(Me.projectStats(StringResources.GetString(729965982))), CInt(Me.projectStats(StringResources.GetString(729966050))), DataAccess.QueryCount(Me.projectId), Me.numberOfVBErrors, Me.numberOfTargetErrors, CDbl(Me.projectStats(StringResources.GetString(729966041))), CDbl(Me.projectStats(StringResources.GetString(729954466))))
+                        Me.frmMultipleProjects.UpdateProject(Me.projectId, ModCommon.VisualStudioVersionToString(CType(dclim, VisualStudioVersionEnum)), CInt(Me.projectStats(StringResources.GetString(729965982))), CInt(Me.projectStats(StringResources.GetString(729966050))), ModDatabaseCommon.GetNbrProblemsForProject(Me.projectId), Me.numberOfVBErrors, Me.numberOfTargetErrors, CDbl(Me.projectStats(StringResources.GetString(729966041))), CDbl(Me.projectStats(StringResources.GetString(729954466))))
                     End If
                     Me.StopConvertingLink.Visible = False
                     ' In Automatic mode the form closes itself without waiting for the user.
-                    If AppState.ActiveConfigWriter = VisualStudioVersions.ConfigWriter.Automatic Then
+                    If ApplicationSettings.AfterConvertingAction = ConfigWriter.Automatic Then
                         CloseConverting()
                     End If
-                Case VisualStudioVersions.ConversionEvent.ProjectFilesProgressChanged
-                    Dim files As Integer = CInt(CType(ErrorLogger.FilesToConvert(CInt(obj1)), DataRow)(StringResources.GetString(729971201)))
+                Case ConversionEvent.ProjectFilesProgressChanged
+                    Dim files As Integer = CInt(CType(ModDatabaseCommon.GetProjectRow(CInt(obj1)), DataRow)(StringResources.GetString(729971201)))
                     If files = 1 Then
                         If Me.frmMultipleProjects IsNot Nothing Then
-                            Me.projectStats = DataAccess.RunQueryToHashtable(StringResources.GetString(729944726), Me.projectId)
+                            Me.projectStats = ModOleDb.GetRow(StringResources.GetString(729944726), Me.projectId)
                             Dim dclim As Integer = CInt(Me.projectStats(StringResources.GetString(729965873)))
-                            Me.frmMultipleProjects.UpdateProject(Me.projectId, VisualStudioVersions.GetVersionString(CType(dclim, VisualStudioVersions.ProjectKind)), CInt(Me.projectStats(StringResources.GetString(729965982))), CInt(Me.projectStats(StringResources.GetString(729966050))), DataAccess.QueryCount(Me.projectId), Me.numberOfVBErrors, Me.numberOfTargetErrors, CDbl(Me.projectStats(StringResources.GetString(729966041))), CDbl(Me.projectStats(StringResources.GetString(729954466))))
+                            Me.frmMultipleProjects.UpdateProject(Me.projectId, ModCommon.VisualStudioVersionToString(CType(dclim, VisualStudioVersionEnum)), CInt(Me.projectStats(StringResources.GetString(729965982))), CInt(Me.projectStats(StringResources.GetString(729966050))), ModDatabaseCommon.GetNbrProblemsForProject(Me.projectId), Me.numberOfVBErrors, Me.numberOfTargetErrors, CDbl(Me.projectStats(StringResources.GetString(729966041))), CDbl(Me.projectStats(StringResources.GetString(729954466))))
                         End If
                         CloseConverting()
                     End If
-                Case VisualStudioVersions.ConversionEvent.ConversionProgress
+                Case ConversionEvent.ConversionProgress
                     ' obj1 is a fraction of completion. For example, 0.996 becomes CInt(99.6) =
                     ' 100, which is then clamped to 99. The bar only reaches 100 when
                     ' FoundKeyErrorCount runs.
@@ -266,30 +266,31 @@ Partial Public Class frmConverting
             Exit Sub
         End If
         Me.bFirstTimeMessage = False
-        ErrorLogger.BeginWait()
+        modVbtocs.MouseBusy()
         ' The start time is set before the timer starts, so the first tick already has a valid
         ' base for the elapsed time.
         Me.converstionStartTime = Now
         Me.Timer1.Enabled = True
         Me.VbLinesLabel.Text = CStr(Me.projectStats(StringResources.GetString(729965982)))
         DisplayChangesDuringConversion()
-        ErrorLogger.EndWait()
+        modVbtocs.MouseNormal()
     End Sub
 
     Private Sub DisplayChangesDuringConversion()
-        Dim context As VisualStudioVersions.ConversionContext = Nothing
+        Dim context As ProblemTypes = Nothing
         Try
             ' The window handle is passed so the conversion can post its progress messages to this
             ' form's WndProc.
-            Me._proc = ErrorLogger.StartConversion(Me.projectId, Me.Handle.ToInt32(), Me.version, StringResources.GetString(729965846), context)
+            SentMessageTarget.Attach(Me.Handle)
+            Me._proc = modVbtocs.StartConverterProcess(Me.projectId, Me.Handle.ToInt32(), Me.version, StringResources.GetString(729965846), context)
             ' When no process is returned, the completion events are raised directly so the form
             ' still finishes and shows results.
             If Me._proc Is Nothing Then
-                ConversionEventHandler(VisualStudioVersions.ConversionEvent.ProjectFilesProgressChanged, context, Nothing, String.Empty)
-                ConversionEventHandler(VisualStudioVersions.ConversionEvent.FoundKeyErrorCount, Nothing, Nothing, String.Empty)
+                ConversionEventHandler(ConversionEvent.ProjectFilesProgressChanged, context, Nothing, String.Empty)
+                ConversionEventHandler(ConversionEvent.FoundKeyErrorCount, Nothing, Nothing, String.Empty)
             End If
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -308,37 +309,37 @@ Partial Public Class frmConverting
                 Case 23480
                     ' Each message carries one character code, so a name of n characters takes n
                     ' messages after the reset.
-                    Me.cacheProjName &= Chr(ErrorLogger.GetMessageValue(m.LParam.ToInt32()))
+                    Me.cacheProjName &= Chr(modVbtocs.ExtractParamDataFromMessage(m.LParam.ToInt32()))
                 Case 23482
                     Me.cacheLogicalName = String.Empty
                 Case 23483
-                    Me.cacheLogicalName &= Chr(ErrorLogger.GetMessageValue(m.LParam.ToInt32()))
+                    Me.cacheLogicalName &= Chr(modVbtocs.ExtractParamDataFromMessage(m.LParam.ToInt32()))
                 Case 23485
                     Me.cacheMsg = String.Empty
                 Case 23486
-                    Me.cacheMsg &= Chr(ErrorLogger.GetMessageValue(m.LParam.ToInt32()))
+                    Me.cacheMsg &= Chr(modVbtocs.ExtractParamDataFromMessage(m.LParam.ToInt32()))
                 Case 23488
-                    Me.cacheConverstionEventType = CType(ErrorLogger.GetMessageValue(m.LParam.ToInt32()), VisualStudioVersions.ConversionEvent)
+                    Me.cacheConverstionEventType = CType(modVbtocs.ExtractParamDataFromMessage(m.LParam.ToInt32()), ConversionEvent)
                 Case 23489
                     newProjectId = m.LParam.ToInt32()
                     Me.projectId = newProjectId
                 Case 23491
                     fileStatus = m.LParam.ToInt32()
-                    ErrorLogger.UpdateFileStatus(fileStatus, Me.projectId)
+                    modVbtocs.ProvideProjectIdToProcess(fileStatus, Me.projectId)
                 Case 23492
                     fileStarted = m.LParam.ToInt32()
-                    ErrorLogger.NotifyFileStarted(fileStarted)
+                    modVbtocs.RemoteExecuteSql(fileStarted)
                 Case 23493
                     fileCompleted = m.LParam.ToInt32()
-                    ErrorLogger.NotifyFileCompleted(fileCompleted)
+                    modVbtocs.RemoteExecuteSqlReturnDataTable(fileCompleted)
                 Case 23494
-                    ErrorLogger.NotifyProgress(m.LParam.ToInt32())
+                    modVbtocs.ProvideRequestedAssemblyId(m.LParam.ToInt32())
             End Select
             ' The base WndProc runs for every message, including the custom ones above, unless a
             ' handler throws first.
             MyBase.WndProc(m)
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -348,7 +349,7 @@ Partial Public Class frmConverting
 
     Private Sub CloseConverting()
         Try
-            ErrorLogger.BeginWait()
+            modVbtocs.MouseBusy()
 
             ' Loading brackets the reloads so the results form can tell its own data refresh apart
             ' from user changes.
@@ -365,10 +366,10 @@ Partial Public Class frmConverting
             End If
             Me.Close()
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         Finally
             ' EndWait in Finally matches the BeginWait above, even if a reload or Close throws.
-            ErrorLogger.EndWait()
+            modVbtocs.MouseNormal()
 
         End Try
     End Sub
@@ -390,7 +391,7 @@ Partial Public Class frmConverting
                         MsgBox("InvalidOperationException in frmConverting.", MsgBoxStyle.Information, "Stopping")
                         Exit Sub
                     Catch exproc As Exception
-                        ErrorLogger.LogError(exproc)
+                        HandleException(exproc)
                     End Try
                 End If
                 ' bConversionCanceled stays False here, so CloseConverting still reloads the
@@ -399,7 +400,7 @@ Partial Public Class frmConverting
                 SetStatusBarMessage("Conversion canceled")
                 Me.CompilerErrorsLabel.Text = CStr(Me.numberOfTargetErrors)
                 Me.lblConversionNotes.Text = CStr(Me.numberOfVBErrors)
-                Me.projectStats = DataAccess.RunQueryToHashtable(StringResources.GetString(729944726), Me.projectId)
+                Me.projectStats = ModOleDb.GetRow(StringResources.GetString(729944726), Me.projectId)
                 Me.VbLinesLabel.Text = CStr(Me.projectStats(StringResources.GetString(729965982)))
                 Me.CsLinesLabel.Text = CStr(Me.projectStats(StringResources.GetString(729966050)))
                 Me.CsLinesInErrorLabel.Text = CStr(Me.projectStats(StringResources.GetString(729966070)))
@@ -418,13 +419,13 @@ Partial Public Class frmConverting
                 Me.StoppedPanel.Visible = True
                 If Me.frmMultipleProjects IsNot Nothing Then
                     Dim dclim As Integer = CInt(Me.projectStats(StringResources.GetString(729965873)))
-                    Me.frmMultipleProjects.UpdateProject(Me.projectId, VisualStudioVersions.GetVersionString(CType(dclim, VisualStudioVersions.ProjectKind)), CInt(Me.projectStats(StringResources.GetString(729965982))), CInt(Me.projectStats(StringResources.GetString(729966050))), DataAccess.QueryCount(Me.projectId), Me.numberOfVBErrors, Me.numberOfTargetErrors, CDbl(Me.projectStats(StringResources.GetString(729966041))), CDbl(Me.projectStats(StringResources.GetString(729954466))))
+                    Me.frmMultipleProjects.UpdateProject(Me.projectId, ModCommon.VisualStudioVersionToString(CType(dclim, VisualStudioVersionEnum)), CInt(Me.projectStats(StringResources.GetString(729965982))), CInt(Me.projectStats(StringResources.GetString(729966050))), ModDatabaseCommon.GetNbrProblemsForProject(Me.projectId), Me.numberOfVBErrors, Me.numberOfTargetErrors, CDbl(Me.projectStats(StringResources.GetString(729966041))), CDbl(Me.projectStats(StringResources.GetString(729954466))))
                 End If
-                If AppState.ActiveConfigWriter = VisualStudioVersions.ConfigWriter.Automatic Then
+                If ApplicationSettings.AfterConvertingAction = ConfigWriter.Automatic Then
                     CloseConverting()
                 End If
             Catch ex As Exception
-                ErrorLogger.LogError(ex)
+                HandleException(ex)
             End Try
 
         End If
@@ -440,11 +441,11 @@ Partial Public Class frmConverting
             Else
                 Me.btnViewResults.Text = "Show Results..."
             End If
-            ErrorLogger.FillComboBoxObject(Me.AfterConvertingOptions, AppState.SearchLabels)
-            ErrorLogger.FillComboBoxObject(Me.AfterConvertingOptions, AppState.SearchLabels)
+            modVbtocs.LoadComboBox(Me.AfterConvertingOptions, ApplicationSettings.AfterConvertingOptions)
+            modVbtocs.LoadComboBox(Me.AfterConvertingOptions, ApplicationSettings.AfterConvertingOptions)
             ' The first entry is relabelled "Nothing", and a stored "None" selects it below.
             Me.AfterConvertingOptions.Items(0) = "Nothing"
-            Dim strDefaultCommand As String = AppState.GetDefaultaArgument()
+            Dim strDefaultCommand As String = ApplicationSettings.GetAfterConvertingOption()
             If strDefaultCommand = "None" Then
                 Me.AfterConvertingOptions.Text = "Nothing"
             Else
@@ -471,14 +472,14 @@ Partial Public Class frmConverting
             AutosizeLabelVertically(Me.RuntimeBehaviourLabel)
 
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
     Private Sub AutosizeLabelVertically(ByVal lbl As Label)
         Dim g As Graphics = Me.CreateGraphics
         ' Adds one text line of the label's own font to the height returned by GetLabelHeight.
-        lbl.Height = CInt(ErrorLogger.GetLabelHeight(lbl) + 1 * g.MeasureString("This is a sample string.", lbl.Font).Height)
+        lbl.Height = CInt(modVbtocs.FindLabelHeight(lbl) + 1 * g.MeasureString("This is a sample string.", lbl.Font).Height)
     End Sub
 
 
@@ -493,14 +494,14 @@ Partial Public Class frmConverting
             If strControl = "Do Nothing" Then
                 strControl = StringResources.GetString(729965637)
             End If
-            AppState.SetDefaultaArgument(strControl)
-            AppState.Save()
+            ApplicationSettings.SetAfterConvertingOption(strControl)
+            ApplicationSettings.SaveSettings()
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
     Private Sub PurchaseLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles PurchaseLink.LinkClicked
-        ErrorLogger.ShowPurchasePage()
+        modVbtocs.BuyProgram()
     End Sub
 End Class

@@ -23,7 +23,7 @@ Public NotInheritable Class frmEnterRegistrationCode
                             ByVal e As EventArgs) Handles OkButton.Click
         Try
             If (NameTextBox.Text.Trim() = String.Empty) Then
-                MsgBox("Registered Name is missing!", MsgBoxStyle.OkOnly, "Warning asdsfasdf")
+                MsgBox("Registered Name is missing!", MsgBoxStyle.OkOnly, "Warning")
                 NameTextBox.Focus()
                 Return
             End If
@@ -33,7 +33,7 @@ Public NotInheritable Class frmEnterRegistrationCode
                 Return
             End If
             If (EmailTextBox.Text.Trim() = String.Empty) Then
-                MsgBox("Email address missing!", MsgBoxStyle.OkOnly, "Warning aaa1")
+                MsgBox("Email address missing!", MsgBoxStyle.OkOnly, "Warning")
                 EmailTextBox.Focus()
                 Return
             End If
@@ -43,55 +43,42 @@ Public NotInheritable Class frmEnterRegistrationCode
                 Return
             End If
 
-            ProjectHelpers.ShowWaitCursor()
-            Dim str1 As List(Of String)
+            MouseBusy()
+            Dim style As String = "", type As String = "", dt As DateTime
             Dim blnFound As Boolean = False
-            str1 = ProjectHelpers.ReadLinesFromUrl("select * from tblLicense where LicenseName='" & Me.CodeTextBox.Text())
-            ProjectHelpers.ShowDefaultCursor()
-
-            If (str1.Count = 0) Then
-
-                MsgBox("Incorrect Serial Code", MsgBoxStyle.Critical, "Serial Code Error")
-                Exit Sub
-            End If
-
-            For Each cc As String In str1
-                If (cc.Trim() = "-1") Then
-                    blnFound = True
-                    Exit For
-                End If
-            Next
+            ' The code is checked online, then by the program's own check.
+            blnFound = ValidateKey(code, style, type, dt)
+            MouseNormal()
             If (blnFound) Then
-                ProjectHelpers.ShowWaitCursor()
-                AppSettings.blnIsRegistered = True
-                AppSettings.strRegisteredCode = Me.CodeTextBox.Text.Trim
-                AppSettings.strRegisteredName = NameTextBox.Text.Trim
-                AppSettings.strOrganizationName = OrganizationTextBox.Text.Trim
-                AppSettings.strOrganizationEmail = EmailTextBox.Text.Trim
-                AppSettings.dtRegisteredDate = Now
-                AppSettings.WriteRegistryInformation()
+                MouseBusy()
+                ApplicationSettings.Registered = True
+                ApplicationSettings.RegistrationCode = Me.CodeTextBox.Text.Trim
+                ApplicationSettings.RegistrationName = NameTextBox.Text.Trim
+                ApplicationSettings.OrganizationName = OrganizationTextBox.Text.Trim
+                ApplicationSettings.EmailAddress = EmailTextBox.Text.Trim
+                ApplicationSettings.SaveSettings()
                 Try
-                    ContentValidator.SendAppUserTracer(RequestKind.Registered, Nothing)
+                    Tracker.Track(TrackerMode.Register)
                 Catch ex As Exception
                 End Try
-                ProjectHelpers.ShowDefaultCursor()
+                MouseNormal()
                 MsgBox("Software is registered with your serial code", MsgBoxStyle.OkOnly, "Registered")
-                VsToolHelpers.IsReleaseBuild = False
+                ModCommon.IsTrialVersion = False
                 PollTimer.Enabled = False
                 Me.Close()
             Else
-                AppSettings.strRegisteredCode = Me.CodeTextBox.Text.Trim
+                ApplicationSettings.RegistrationCode = Me.CodeTextBox.Text.Trim
                 Try
-                    ContentValidator.SendAppUserTracer(RequestKind.TryRegister, Nothing)
+                    Tracker.Track(TrackerMode.InvalidRegistrationAttempt)
                 Catch ex As Exception
 
                 End Try
-                ProjectHelpers.ShowDefaultCursor()
+                MouseNormal()
                 MsgBox("Invalid Serial Code", MsgBoxStyle.Exclamation, "Serial Code Error")
             End If
 
         Catch ex As Exception
-            ProjectHelpers.ShowDefaultCursor()
+            MouseNormal()
             MsgBox(ex.ToString)
         End Try
 
@@ -100,7 +87,7 @@ Public NotInheritable Class frmEnterRegistrationCode
     Private Sub btnCancel_Click(ByVal sender As Object, _
                                 ByVal e As EventArgs) Handles CancelButton.Click
         Try
-            ProjectHelpers.ShowDefaultCursor()
+            MouseNormal()
             PollTimer.Enabled = False
             Me.Close()
         Catch
@@ -110,7 +97,7 @@ Public NotInheritable Class frmEnterRegistrationCode
 
     Private Sub llGetRegistrationCode_LinkClicked(ByVal sender As Object, _
                                                   ByVal e As LinkLabelLinkClickedEventArgs) Handles GetCodeLink.LinkClicked
-        ProjectHelpers.OpenHelpPage()
+        BuyProgram()
     End Sub
 
     Private Sub btnLicense_Click(ByVal sender As Object, _
@@ -142,12 +129,12 @@ Public NotInheritable Class frmEnterRegistrationCode
         If (_bvalue) Then
             _bvalue = False
             OkButton.Enabled = False
-            If (AppSettings.blnIsRegistered) Then
+            If (ApplicationSettings.Registered) Then
                 OkButton.Enabled = False
 
-                NameTextBox.Text = AppSettings.strRegisteredName
-                OrganizationTextBox.Text = AppSettings.strOrganizationName
-                EmailTextBox.Text = AppSettings.strOrganizationEmail
+                NameTextBox.Text = ApplicationSettings.RegistrationName
+                OrganizationTextBox.Text = ApplicationSettings.OrganizationName
+                EmailTextBox.Text = ApplicationSettings.EmailAddress
                 CodeTextBox.Text = "[Registered]"
                 CodeTextBox.Enabled = False
             End If

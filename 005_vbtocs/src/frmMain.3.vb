@@ -318,12 +318,14 @@ Partial Public Class frmMain
         If modVbtocs.Commands.Count = 0 Then
             Return
         End If
-        Dim item As Command = modVbtocs.Commands.Dequeue()
-        ' Only one item name triggers an action. Any other dequeued item is dropped without
-        ' effect.
+        Dim item As Command = modVbtocs.Commands.Peek()
+        ' Only one item name triggers an action; the dialog it opens takes the item off the queue
+        ' and reads its group name. Any other item is dropped without effect.
         Select Case item.d
             Case StringTable.GetString(2089391503)
                 modVbtocs.ConvertMultipleProjects()
+            Case Else
+                modVbtocs.Commands.Dequeue()
         End Select
     End Sub
 

@@ -22,7 +22,7 @@ Partial Public Class frmMain
 #Region "Constructor"
 
     ''' <summary>
-    ''' Every WithEvents field below stays Nothing until InitializeComponent returns. Code added to
+    ''' Every WithEvents field (frmMain.Designer.vb) stays Nothing until InitializeComponent returns. Code added to
     ''' this constructor that touches a control must therefore come after that call. Handles clauses
     ''' are attached to each field at the moment it is assigned.
     ''' </summary>

@@ -186,4 +186,443 @@ Partial Public Class frmMultipleProjects
 
 #End Region
 
+#Region " Project Group "
+
+    ''' <summary>
+    ''' Shows the projects of the group. A group id that does not exist shows an empty list under
+    ''' no name.
+    ''' </summary>
+    Private Sub EditExistingProjectGroup(ByVal projectGroupId As Integer)
+        Try
+            _groupId = projectGroupId
+            _listName = GetProjectGroupName(projectGroupId)
+            Me.Text = "Project Group: " & _listName
+            RefreshProjectList()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills the list from the database; the selection is kept by project id.
+    ''' </summary>
+    Private Sub RefreshProjectList()
+        Dim selected As New List(Of Integer)
+        For Each item As ListViewItem In lvProjects.SelectedItems
+            selected.Add(CInt(item.Tag))
+        Next
+        lvProjects.BeginUpdate()
+        Try
+            lvProjects.Items.Clear()
+            For Each row As DataRow In LoadProjectsInProjectGroup(_groupId)
+                Dim item As New ListViewItem
+                FillProjectItem(item, row)
+                lvProjects.Items.Add(item)
+                item.Selected = selected.Contains(CInt(item.Tag))
+            Next
+            lvProjects.SetColors()
+        Finally
+            lvProjects.EndUpdate()
+        End Try
+        UpdateStatusBar()
+    End Sub
+
+    ''' <summary>
+    ''' One row of LoadProjectsInProjectGroup in the list's column order; the compile columns keep
+    ''' what UpdateProject put there.
+    ''' </summary>
+    Private Sub FillProjectItem(ByVal item As ListViewItem, ByVal row As DataRow)
+        Dim values() As String = {modVbtocs.GetString(row, 2), GetInteger(row, 3).ToString, GetInteger(row, 4).ToString, GetInteger(row, 7).ToString, _
+            modVbtocs.GetString(row, 1), GetInteger(row, 5).ToString, GetInteger(row, 6).ToString, FormatNumber(GetDouble(row, 8), 1) & "%", _
+            modVbtocs.GetString(row, 9), modVbtocs.GetString(row, 10), "", "", TimeSpanShortDescription(TimeSpan.FromSeconds(GetDouble(row, 11))), modVbtocs.GetString(row, 12)}
+        item.Text = values(0)
+        For i As Integer = 1 To values.Length - 1
+            If item.SubItems.Count <= i Then
+                item.SubItems.Add(values(i))
+            ElseIf i <> chVBCompile.Index AndAlso i <> chCSharpCompile.Index Then
+                item.SubItems(i).Text = values(i)
+            End If
+        Next
+        item.Tag = GetInteger(row, 0)
+    End Sub
+
+    Private Sub UpdateStatusBar()
+        sbpNbrProjects.Text = lvProjects.Items.Count & " projects"
+        If lvProjects.SelectedItems.Count > 0 Then
+            sbpPathName.Text = lvProjects.SelectedItems(0).SubItems(chFullName.Index).Text
+        Else
+            sbpPathName.Text = ""
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Called by the conversion windows when a project of this group has been converted: its row
+    ''' is read again and the compile results are shown.
+    ''' </summary>
+    Public Sub UpdateProject(ByVal projectId As Integer, ByVal versionString As String, ByVal lines As Integer, ByVal csLines As Integer, ByVal count As Integer, ByVal vbErrors As Integer, ByVal targetErrors As Integer, ByVal pctAccurate As Double, ByVal time As Double)
+        Try
+            Dim item As ListViewItem = FindProjectItem(projectId)
+            If item Is Nothing Then Exit Sub
+            Dim rows As DataRowCollection = LoadProjectsInProjectGroup(_groupId, projectId)
+            If rows.Count > 0 Then FillProjectItem(item, rows(0))
+            item.SubItems(chVersion.Index).Text = versionString
+            item.SubItems(chLines.Index).Text = lines.ToString
+            item.SubItems(chCsLines.Index).Text = csLines.ToString
+            item.SubItems(chProblems.Index).Text = count.ToString
+            item.SubItems(chVBCompile.Index).Text = IIf(vbErrors = 0, "OK", vbErrors & " errors")
+            item.SubItems(chCSharpCompile.Index).Text = IIf(targetErrors = 0, "OK", targetErrors & " errors")
+            item.SubItems(chPctAccurate.Index).Text = FormatNumber(pctAccurate, 1) & "%"
+            item.SubItems(chConversionTime.Index).Text = TimeSpanShortDescription(TimeSpan.FromSeconds(time))
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Function FindProjectItem(ByVal projectId As Integer) As ListViewItem
+        For Each item As ListViewItem In lvProjects.Items
+            If CInt(item.Tag) = projectId Then Return item
+        Next
+        Return Nothing
+    End Function
+
+    Private Function SelectedProjectIds() As List(Of Integer)
+        Dim result As New List(Of Integer)
+        For Each item As ListViewItem In lvProjects.SelectedItems
+            result.Add(CInt(item.Tag))
+        Next
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' The first selected project, or 0 after telling the user to select one.
+    ''' </summary>
+    Private Function SelectedProjectId() As Integer
+        If lvProjects.SelectedItems.Count = 0 Then
+            MsgBox("Select a project first.", MsgBoxStyle.Information, "No Project Selected")
+            Return 0
+        End If
+        Return CInt(lvProjects.SelectedItems(0).Tag)
+    End Function
+
+    Private Sub AddProjects(ByVal projectFileNames As IEnumerable)
+        MouseBusy()
+        Try
+            For Each fileName As String In projectFileNames
+                InsertProjectGroupProject(_groupId, fileName)
+            Next
+            RefreshProjectList()
+        Finally
+            MouseNormal()
+        End Try
+    End Sub
+
+#End Region
+
+#Region " Menus and Buttons "
+
+    Private Sub lvProjects_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvProjects.SelectedIndexChanged
+        UpdateStatusBar()
+    End Sub
+
+    Private Sub AddProjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAddProjects.Click
+        Try
+            If ofdProject.ShowDialog(Me) = DialogResult.OK Then AddProjects(ofdProject.FileNames)
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub AddProjectsInFolder_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAddProjectsInFolderAndSubfolders.Click
+        Try
+            If fbdProjects.ShowDialog(Me) = DialogResult.OK Then
+                AddProjects(IO.Directory.GetFiles(fbdProjects.SelectedPath, "*.vbproj", IO.SearchOption.AllDirectories))
+            End If
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub AddProjectsInSolution_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAddProjectsInASolution.Click
+        Try
+            If ofdSolution.ShowDialog(Me) = DialogResult.OK Then
+                AddProjects(New SolutionFile(ofdSolution.FileName).VBProjectFileNames())
+            End If
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub AddAllProjectsInDatabase_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAddAllProjectsInDatabase.Click
+        Try
+            MouseBusy()
+            For Each row As DataRow In ExecSqlReturnDataRows("SELECT Id FROM Project")
+                InsertProjectGroupProject(_groupId, GetInteger(row, 0))
+            Next
+            RefreshProjectList()
+        Catch ex As Exception
+            HandleException(ex)
+        Finally
+            MouseNormal()
+        End Try
+    End Sub
+
+    Private Sub AddProjectsWithCompilerErrors_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAddExistingProjectsContainingCompilerErrors.Click
+        Try
+            MouseBusy()
+            For Each row As DataRow In ExecSqlReturnDataRows("SELECT Id FROM Project WHERE Errors > 0")
+                InsertProjectGroupProject(_groupId, GetInteger(row, 0))
+            Next
+            RefreshProjectList()
+        Catch ex As Exception
+            HandleException(ex)
+        Finally
+            MouseNormal()
+        End Try
+    End Sub
+
+    Private Sub RemoveSelectedProjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveSelectedProjectsToolStripMenuItem1.Click
+        Try
+            Dim ids As List(Of Integer) = SelectedProjectIds()
+            If ids.Count = 0 Then Exit Sub
+            If MsgBox("Remove the " & ids.Count & " selected projects from the group?", MsgBoxStyle.YesNo, "Remove Projects") <> MsgBoxResult.Yes Then Exit Sub
+            For Each id As Integer In ids
+                DeleteProjectGroupProject(_groupId, id)
+            Next
+            RefreshProjectList()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ConvertAllProjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConvertAllProjects.Click
+        Try
+            ConvertProjects(GetProjectsInProjectGroup(_groupId))
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ConvertSelectedProjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConvertSelectedProjects.Click, ConvertSelectedProjectsToolStripMenuItem1.Click
+        Try
+            Dim projects As New Dictionary(Of Integer, VisualStudioVersionEnum)
+            For Each item As ListViewItem In lvProjects.SelectedItems
+                projects.Add(CInt(item.Tag), VisualStudioVersionFromString(item.SubItems(chVersion.Index).Text))
+            Next
+            ConvertProjects(projects)
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ConvertProjects(ByVal projects As Dictionary(Of Integer, VisualStudioVersionEnum))
+        If projects.Count = 0 Then
+            MsgBox("There are no projects to convert.", MsgBoxStyle.Information, "Convert Projects")
+            Exit Sub
+        End If
+        Dim f As New frmConvertingMultipleProjects(projects, Me)
+        f.Show()
+    End Sub
+
+    Private Sub ProjectDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProjectDetails.Click, ProjectDetailsToolStripMenuItem1.Click, lvProjects.DoubleClick
+        Try
+            Dim id As Integer = SelectedProjectId()
+            If id = 0 Then Exit Sub
+            Dim f As New frmProjectConversionResults(id, VisualStudioVersionFromString(lvProjects.SelectedItems(0).SubItems(chVersion.Index).Text), InitialView.Files)
+            f.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The project file of the converted C# project of a project.
+    ''' </summary>
+    Private Function TargetProjectFileName(ByVal projectId As Integer) As String
+        Dim row As DataRow = GetProjectRow(projectId)
+        If row Is Nothing Then Return ""
+        Return modVbtocs.GetString(row, row.Table.Columns.IndexOf("TargetDirectory")) & modVbtocs.GetString(row, row.Table.Columns.IndexOf("TargetFileName"))
+    End Function
+
+    Private Sub OpenCSharpProject_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOpenCSharpProject.Click, OpenConvertedCProjectToolStripMenuItem1.Click
+        Try
+            Dim id As Integer = SelectedProjectId()
+            If id = 0 Then Exit Sub
+            Dim fileName As String = TargetProjectFileName(id)
+            If Not IO.File.Exists(fileName) Then
+                MsgBox("The project has not been converted yet.", MsgBoxStyle.Information, "No C# Project")
+                Exit Sub
+            End If
+            OpenVsProject(fileName, VisualStudioVersionFromString(lvProjects.SelectedItems(0).SubItems(chVersion.Index).Text))
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub OpenVBProject_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOpenVBProject.Click, OpenOriginalVBNetProjectToolStripMenuItem1.Click
+        Try
+            If SelectedProjectId() = 0 Then Exit Sub
+            OpenVsProject(lvProjects.SelectedItems(0).SubItems(chFullName.Index).Text, VisualStudioVersionFromString(lvProjects.SelectedItems(0).SubItems(chVersion.Index).Text))
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub OpenVBProjectFileInNotepad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOpenVBProjectFileInNotepad.Click
+        Try
+            If SelectedProjectId() = 0 Then Exit Sub
+            OpenInNotepad(lvProjects.SelectedItems(0).SubItems(chFullName.Index).Text)
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub OpenCSharpProjectFileInNotepad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOpenCSharpProjectFileInNotepad.Click
+        Try
+            Dim id As Integer = SelectedProjectId()
+            If id = 0 Then Exit Sub
+            OpenInNotepad(TargetProjectFileName(id))
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ExplorerVBFolder_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuExplorerHere.Click
+        Try
+            If SelectedProjectId() = 0 Then Exit Sub
+            StartFile(IO.Path.GetDirectoryName(lvProjects.SelectedItems(0).SubItems(chFullName.Index).Text))
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ExplorerCSharpFolder_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuExplorerHere1.Click
+        Try
+            Dim id As Integer = SelectedProjectId()
+            If id = 0 Then Exit Sub
+            StartFile(IO.Path.GetDirectoryName(TargetProjectFileName(id)))
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub AddComment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddCommentToolStripMenuItem1.Click
+        Try
+            Dim ids As List(Of Integer) = SelectedProjectIds()
+            If ids.Count = 0 Then Exit Sub
+            Dim comment As String = InputBox("Comment for the " & ids.Count & " selected projects:", "Add Comment", lvProjects.SelectedItems(0).SubItems(chComments.Index).Text)
+            For Each id As Integer In ids
+                ExecSql("UPDATE Project SET Comment = ? WHERE Id = ?", comment, id)
+            Next
+            RefreshProjectList()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub SetVersion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSet2003.Click, mnuSet2005.Click, mnuSet2008.Click, mnuSet2010.Click, mnu2013.Click
+        Try
+            Dim version As VisualStudioVersionEnum = VisualStudioVersionFromString(CType(sender, ToolStripMenuItem).Text)
+            For Each id As Integer In SelectedProjectIds()
+                UpdateProjectVisualStudioVersion(id, version)
+            Next
+            RefreshProjectList()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' One project file name a line.
+    ''' </summary>
+    Private Sub ExportProjectList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportProjectListToFileToolStripMenuItem.Click
+        Try
+            SaveFileDialog1.FileName = _listName & ".txt"
+            If SaveFileDialog1.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            Dim lines As New List(Of String)
+            For Each item As ListViewItem In lvProjects.Items
+                lines.Add(item.SubItems(chFullName.Index).Text)
+            Next
+            IO.File.WriteAllLines(SaveFileDialog1.FileName, lines.ToArray)
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ImportProjectList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImportProjectListFromFileToolStripMenuItem.Click
+        Try
+            If OpenFileDialog1.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            Dim fileNames As New List(Of String)
+            For Each line As String In IO.File.ReadAllLines(OpenFileDialog1.FileName)
+                If line.Trim <> "" Then fileNames.Add(line.Trim)
+            Next
+            AddProjects(fileNames)
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub DeleteThisProjectList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteThisProjectListToolStripMenuItem.Click
+        Try
+            If MsgBox("Delete the project group """ & _listName & """? Its projects stay in the database.", MsgBoxStyle.YesNo, "Delete Project Group") <> MsgBoxResult.Yes Then Exit Sub
+            DeleteProjectGroup(_groupId)
+            Me.Close()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ConversionOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConversionOptionsToolStripMenuItem1.Click
+        ChangeConversionOptions()
+    End Sub
+
+    Private Sub ProjectReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProjectsByProjectNameToolStripMenuItem.Click, ProjectsByProjectStatusToolStripMenuItem.Click, ProjectsByNumberOfPotentialProblemsToolStripMenuItem.Click, ProjectsBuNumberOfConversionNotesToolStripMenuItem.Click, mnuProjectsByCompilerErrors.Click
+        Try
+            Dim reportType As ProjectReportType = ProjectReportType.ByProjectName
+            If sender Is ProjectsByProjectStatusToolStripMenuItem Then reportType = ProjectReportType.ByProjectStatus
+            If sender Is ProjectsByNumberOfPotentialProblemsToolStripMenuItem Then reportType = ProjectReportType.ByNbrProblems
+            If sender Is ProjectsBuNumberOfConversionNotesToolStripMenuItem Then reportType = ProjectReportType.ByNbrNotes
+            If sender Is mnuProjectsByCompilerErrors Then reportType = ProjectReportType.ByNbrErrors
+            PrintProjectsInGroup(_groupId, reportType)
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub NotesReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConversionNotesInListBySeverityToolStripMenuItem.Click, ConversionNotesInListByTypeToolStripMenuItem.Click, ConversionNotesInListByProjectToolStripMenuItem.Click
+        Try
+            Dim reportType As GroupNotesReportType = GroupNotesReportType.ByProjectName
+            If sender Is ConversionNotesInListBySeverityToolStripMenuItem Then reportType = GroupNotesReportType.BySeverity
+            If sender Is ConversionNotesInListByTypeToolStripMenuItem Then reportType = GroupNotesReportType.ByType
+            PrintGroupNotes(_groupId, reportType)
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ErrorsReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CCompilerErrorsByProjectToolStripMenuItem.Click, CCompilerErrorsByErrorCodeToolStripMenuItem.Click
+        Try
+            If sender Is CCompilerErrorsByErrorCodeToolStripMenuItem Then
+                PrintGroupErrors(_groupId, GroupErrorsReportType.ByErrorCode)
+            Else
+                PrintGroupErrors(_groupId, GroupErrorsReportType.ByProjectName)
+            End If
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub AllIssuesReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAllIssuesByProject.Click, mnuAllIssuesBySeverity.Click
+        Try
+            If sender Is mnuAllIssuesBySeverity Then
+                PrintGroupAllIssues(_groupId, GroupAllIssuesReportType.BySeverity)
+            Else
+                PrintGroupAllIssues(_groupId, GroupAllIssuesReportType.ByProjectName)
+            End If
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+#End Region
+
 End Class

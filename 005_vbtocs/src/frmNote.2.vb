@@ -26,7 +26,7 @@ Public Class frmNote
         Me.New()
 
         ' Hole Infos zum Projekt:
-        Dim projectInfo As Hashtable = DataAccess.RunQueryToHashtable("SELECT ProjectDir, ProjectDesc FROM project WHERE ProjectId = {0}", projectId)
+        Dim projectInfo As Hashtable = ModOleDb.GetRow("SELECT ProjectDir, ProjectDesc FROM project WHERE ProjectId = {0}", projectId)
 
         ' Projekt-Directory 
         ProjectDir = projectInfo.Item("ProjectDir")
@@ -86,7 +86,7 @@ Public Class frmNote
         NoteTypeId = row.Item(10)
 
         ' Höhe neu berechnen (falls es z.B. eine Leerzeile gibt otder es in mehr als einer Zeile geht)
-        lblDescription.Height = ErrorLogger.GetTextHeight(lblDescription)
+        lblDescription.Height = modVbtocs.FindLabelHeight(lblDescription)
 
         ' If seVb holds only whitespace, the whole code panel, with both editors, collapses to
         ' zero height.
@@ -109,7 +109,7 @@ Public Class frmNote
     End Sub
 
     Private Sub GotoCode()
-        ReportCommands.ShowRecordSheet(CurrentNoteId)
+        ModPrintReports.PrintConversionNote(CurrentNoteId)
     End Sub
 
 #Region "Buttons Click"
@@ -130,19 +130,19 @@ Public Class frmNote
 
     Private Sub GotoVb(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        ReportCommands.ShowRecordSheet(CurrentNoteId)
+        ModPrintReports.PrintConversionNote(CurrentNoteId)
     End Sub
 
     Private Sub GotoCSharpReport(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ReportCommands.ShowCodedReport(CurrentProjectId, ProjectDir, 0)
+        ModPrintReports.PrintNotesBySeverity(CurrentProjectId, ProjectDir, 0)
     End Sub
 
     Private Sub GotoCSharp(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ReportCommands.ShowCodedList(CurrentProjectId, ProjectDir)
+        ModPrintReports.PrintNotesByFile(CurrentProjectId, ProjectDir)
     End Sub
 
     Private Sub GotoAlternateReport(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ReportCommands.ShowAlternateReport(CurrentProjectId, ProjectDir, 0)
+        ModPrintReports.PrintNotesByType(CurrentProjectId, ProjectDir, 0)
     End Sub
 
     Private Sub llEditNoteType_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llEditNoteType.LinkClicked

@@ -43,7 +43,7 @@ Partial Class frmOpenOrCreateProjectGroup
         Me.rbOpen.Size = New System.Drawing.Size(240, 24)
         Me.rbOpen.TabIndex = 1
         Me.rbOpen.TabStop = True
-        Me.rbOpen.Text = ""
+        Me.rbOpen.Text = "Open an existing project group:"
         '
         'rbCreate
         '
@@ -52,7 +52,7 @@ Partial Class frmOpenOrCreateProjectGroup
         Me.rbCreate.Name = "rbCreate"
         Me.rbCreate.Size = New System.Drawing.Size(240, 25)
         Me.rbCreate.TabIndex = 3
-        Me.rbCreate.Text = ""
+        Me.rbCreate.Text = "Create a new project group:"
         '
         'txtName
         '
@@ -71,7 +71,7 @@ Partial Class frmOpenOrCreateProjectGroup
         Me.btnOk.Name = "btnOk"
         Me.btnOk.Size = New System.Drawing.Size(56, 24)
         Me.btnOk.TabIndex = 5
-        Me.btnOk.Text = ""
+        Me.btnOk.Text = "OK"
         '
         'btnCancel
         '
@@ -81,7 +81,7 @@ Partial Class frmOpenOrCreateProjectGroup
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(58, 24)
         Me.btnCancel.TabIndex = 6
-        Me.btnCancel.Text = ""
+        Me.btnCancel.Text = "Cancel"
         '
         'FlowLayoutPanel1
         '
@@ -111,12 +111,12 @@ Partial Class frmOpenOrCreateProjectGroup
         '
         'ColumnHeader1
         '
-        Me.ColumnHeader1.Text = ""
+        Me.ColumnHeader1.Text = "Project Group"
         Me.ColumnHeader1.Width = 215
         '
         'ColumnHeader2
         '
-        Me.ColumnHeader2.Text = ""
+        Me.ColumnHeader2.Text = "Projects"
         Me.ColumnHeader2.Width = 118
         '
         'cmLvProjectList
@@ -127,18 +127,18 @@ Partial Class frmOpenOrCreateProjectGroup
         '
         'OpenToolStripMenuItem
         '
-        Me.OpenToolStripMenuItem.Image = ImageResources.OpenImage
+        Me.OpenToolStripMenuItem.Image = ImageResources.GetBitmap16()
         Me.OpenToolStripMenuItem.Name = "OpenToolStripMenuItem"
         Me.OpenToolStripMenuItem.Size = New System.Drawing.Size(131, 22)
-        Me.OpenToolStripMenuItem.Text = ""
+        Me.OpenToolStripMenuItem.Text = "Open"
         '
         'DeleteToolStripMenuItem
         '
-        Me.DeleteToolStripMenuItem.Image = ImageResources.DeleteImage
+        Me.DeleteToolStripMenuItem.Image = ImageResources.GetBitmap13()
         Me.DeleteToolStripMenuItem.Name = "DeleteToolStripMenuItem"
         Me.DeleteToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.Delete
         Me.DeleteToolStripMenuItem.Size = New System.Drawing.Size(131, 22)
-        Me.DeleteToolStripMenuItem.Text = ""
+        Me.DeleteToolStripMenuItem.Text = "Delete"
         '
         'frmOpenOrCreateProjectGroup
         '
@@ -154,7 +154,7 @@ Partial Class frmOpenOrCreateProjectGroup
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmOpenOrCreateProjectGroup"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = ""
+        Me.Text = "Open or Create a Project Group"
         Me.FlowLayoutPanel1.ResumeLayout(False)
         Me.FlowLayoutPanel1.PerformLayout()
         Me.cmLvProjectList.ResumeLayout(False)

@@ -72,37 +72,37 @@ Public Class frmOpenOrCreateProjectGroup
                     End If
                 End If
                 ' Runs after the radio state is set. It takes at most one queued command off
-                ' ErrorLogger.Work per call.
+                ' modVbtocs.Commands per call.
                 RefreshE3()
             End If
         Catch ex As Exception
-            ShowErrors(ex)
+            HandleException(ex)
         End Try
     End Sub
 
     Private Sub RefreshE3()
-        If ErrorLogger.Work.Count = 0 Then
+        If modVbtocs.Commands Is Nothing OrElse modVbtocs.Commands.Count = 0 Then
             Exit Sub
         End If
 
-        Dim w As KeyValueLine
-        w = ErrorLogger.Work.Dequeue
+        Dim w As Command
+        w = modVbtocs.Commands.Dequeue
 
-        Select Case w.Keyword
-            Case UICommands.NewProjectGroup
+        Select Case w.d
+            Case StringTable.GetString(2089391503)
                 Dim PGName As String
-                PGName = w.Arguments(0)
+                PGName = w.Options(0)
                 DoOpenProjectGroup(PGName)
         End Select
     End Sub
 
     Private Sub RefreshE2()
         lvProjectLists.Items.Clear()
-        sDataTable = GetProjectGroupList()
+        sDataTable = GetProjectGroups()
         For Each drow As DataRow In sDataTable
             Dim item As ListViewItem
-            item = New ListViewItem(CStr(drow(csProjectGroupName)))
-            item.SubItems.Add(drow(csProjectsCount))
+            item = New ListViewItem(CStr(drow("Name")))
+            item.SubItems.Add(CStr(drow("cnt")))
             lvProjectLists.Items.Add(item)
         Next
         ' Selecting the first row means OK opens something right away. Open mode is disabled when
@@ -168,7 +168,7 @@ Public Class frmOpenOrCreateProjectGroup
     End Function
 
     Private Sub DoOpenProjectGroup()
-        C_StartWaiting()
+        MouseBusy()
         Dim s As String
         If rbOpen.Checked Then
             If lvProjectLists.SelectedItems.Count > 0 Then
@@ -182,7 +182,7 @@ Public Class frmOpenOrCreateProjectGroup
         ' With no selection or a blank name, the dialog stays open and nothing is opened or
         ' created.
         If s = String.Empty Then
-            C_StopWaiting()
+            MouseNormal()
             Exit Sub
         End If
         DoOpenProjectGroup(s)
@@ -195,7 +195,7 @@ Public Class frmOpenOrCreateProjectGroup
     Private Sub DoOpenProjectGroup(ByVal s As String)
         ProjectGroupId = GetOrInsertProjectGroupNamed(s)
         If ProjectGroupId = 0 Then
-            C_StopWaiting()
+            MouseNormal()
             Exit Sub
         End If
         If mHideWhenDone Then
@@ -233,28 +233,27 @@ Public Class frmOpenOrCreateProjectGroup
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
         Try
-            C_StartWaiting()
+            MouseBusy()
 
             Dim lProjIds As List(Of Integer)
             lProjIds = GetOpenProjectIds()
             If lProjIds.Count = 0 Then
-                C_StopWaiting()
+                MouseNormal()
                 MsgBox("No Project Group Selected", MsgBoxStyle.Information, "No Project To Delete")
                 Exit Sub
             End If
             If MsgBox("Do you really want to DELETE the projectGroup?", MsgBoxStyle.YesNo, "Confirmation") = MsgBoxResult.No Then
+                MouseNormal()
                 Exit Sub
             End If
-            ' The loop variable is the public ProjectGroupId field, so after this loop it holds
-            ' the last deleted id rather than a chosen group.
-            For Each ProjectGroupId In lProjIds
-                DeleteProjectGroup(ProjectGroupId)
+            For Each deletedId As Integer In lProjIds
+                DeleteProjectGroup(deletedId)
             Next
             RefreshE2()
             MsgBox(lProjIds.Count & " deleted", MsgBoxStyle.Information, "Delete end")
-            C_StopWaiting()
+            MouseNormal()
         Catch ex As Exception
-            ShowErrors(ex)
+            HandleException(ex)
         End Try
     End Sub
 

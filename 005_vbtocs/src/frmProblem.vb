@@ -25,7 +25,7 @@ Public Class frmProblem
         Me.fProjectId = projectId
         Me.fProblemId = problemId
 
-        Dim dict As Hashtable = ProjectStore.GetProjectIdAndFolder("Select ProjectFolder From tblProject Where ProjectId = {0}", projectId)
+        Dim dict As Hashtable = ModOleDb.GetRow("Select ProjectFolder From tblProject Where ProjectId = {0}", projectId)
         Me.fProjectFolder = CStr(dict.Item("ProjectFolder"))
     End Sub
 
@@ -46,24 +46,24 @@ Public Class frmProblem
             ") Y On 1 = 1" & CStr(Me.fProblemId)
 
         Dim dt As DataRow = ModDatabaseCommon.ExecSqlReturnFirstRow(sExec)
-        Me.DescriptionLabel.Text = ProjectHelpers.GetStringValue(dt, 0)
-        Me.FileLabel.Text = ProjectHelpers.GetStringValue(dt, 1)
-        Me.VbEditor.Text = ProjectHelpers.GetStringValue(dt, 3)
+        Me.DescriptionLabel.Text = modVbtocs.GetString(dt, 0)
+        Me.FileLabel.Text = modVbtocs.GetString(dt, 1)
+        Me.VbEditor.Text = modVbtocs.GetString(dt, 3)
         ' A stored line number of "0" means the problem has none, so the number margin is hidden
         ' rather than showing a numbered line.
-        If ProjectHelpers.GetStringValue(dt, 2) <> "0" Then
-            Me.VbEditor.Document.Lines(0).CustomLineNumber = ProjectHelpers.GetStringValue(dt, 2)
+        If modVbtocs.GetString(dt, 2) <> "0" Then
+            Me.VbEditor.Document.Lines(0).CustomLineNumber = modVbtocs.GetString(dt, 2)
             Me.VbEditor.LineNumberMarginVisible = True
         Else
             Me.VbEditor.LineNumberMarginVisible = False
         End If
-        Me.ProblemLabel.Text = ProjectHelpers.GetStringValue(dt, 4)
-        Me.lblSeverity.Text = ProjectHelpers.GetStringValue(dt, 5)
+        Me.ProblemLabel.Text = modVbtocs.GetString(dt, 4)
+        Me.lblSeverity.Text = modVbtocs.GetString(dt, 5)
 
         ' This is kept for the link that opens the problem type editor.
         Me.fProblemTypeId = ModDatabaseCommon.GetInteger(dt, 7)
 
-        Me.DescriptionLabel.Height = ProjectHelpers.MeasureLabelHeight(Me.DescriptionLabel) + 10
+        Me.DescriptionLabel.Height = modVbtocs.FindLabelHeight(Me.DescriptionLabel) + 10
         ' With no flagged code, the panel collapses to zero height, so the buttons sit just below
         ' the description.
         If Me.VbEditor.Text.Trim.Length = 0 Then
@@ -87,7 +87,7 @@ Public Class frmProblem
     End Sub
 
     Private Sub ExecPrint()
-        ReportLauncher.PrintProblem(Me.fProblemId)
+        ModPrintReports.PrintProblem(Me.fProblemId)
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
@@ -104,15 +104,15 @@ Public Class frmProblem
     End Sub
 
     Private Sub btnBeforeCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ReportLauncher.ShowOriginal(Me.fProjectId, Me.fProjectFolder, 0)
+        ModPrintReports.PrintProblemsBySeverity(Me.fProjectId, Me.fProjectFolder, 0)
     End Sub
 
     Private Sub btnAfterCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ReportLauncher.ShowModified(Me.fProjectId, Me.fProjectFolder)
+        ModPrintReports.PrintProblemsByFile(Me.fProjectId, Me.fProjectFolder)
     End Sub
 
     Private Sub btnEitherCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ReportLauncher.ShowPreferred(Me.fProjectId, Me.fProjectFolder, 0)
+        ModPrintReports.PrintProblemsByType(Me.fProjectId, Me.fProjectFolder, 0)
     End Sub
 
     Private Sub llEditProblemType_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles EditProblemTypeLink.LinkClicked

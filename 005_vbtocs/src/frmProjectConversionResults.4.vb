@@ -12,7 +12,7 @@ Partial Public Class frmProjectConversionResults
         End If
 
         ' A theme value with no matching case leaves the current layout as it is.
-        Select Case AppState.ThemeOptions
+        Select Case ApplicationSettings.CodeLayout
             Case ViewMode.RightEditorOnly
                 ShowRightEditorOnly()
             Case ViewMode.Horizontal
@@ -35,7 +35,7 @@ Partial Public Class frmProjectConversionResults
         Dim csProjectPath As String
         Dim vbProjectPath As String = _currentFileName
         Dim filename = Path.GetDirectoryName(_projectPath)
-        Dim relativePath As String = VisualStudioVersions.GetRelativePath(vbProjectPath, filename)
+        Dim relativePath As String = ModCommon.GetRelativePath(vbProjectPath, filename)
 
         ' The two parts are joined by plain concatenation, so any path separator must come from
         ' one of them.
@@ -80,7 +80,7 @@ Partial Public Class frmProjectConversionResults
             If ResultsTabs.TabPages.Contains(LogTab) Then ResultsTabs.TabPages.Remove(LogTab)
 
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
     Public Sub ConfigureInitialViewNotes()
@@ -118,14 +118,14 @@ Partial Public Class frmProjectConversionResults
 
             ShowActiveTabContent()
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
     Public Sub LoadNotes()
         Dim nIndex As Integer
         Dim csNotes As DataRowCollection
 
-        csNotes = ProjectDataStore.GetProjectNotes(ProjectId)
+        csNotes = ModDatabase.GetNotesData(ProjectId)
 
         ' When the store returns Nothing, the list and the tab keep whatever they showed before.
         If csNotes Is Nothing Then Exit Sub

@@ -10,7 +10,7 @@ Partial Public Class frmProjectConversionResults
         Try
             GetWarningListView().Items.Clear()
 
-            Dim problems As System.Data.DataRowCollection = ProjectDataStore.GetProblems(ProjectId)
+            Dim problems As System.Data.DataRowCollection = ModDatabase.GetProblemData(ProjectId)
             If problems Is Nothing Then Exit Sub
 
             For Each row As DataRow In problems
@@ -59,7 +59,7 @@ Partial Public Class frmProjectConversionResults
 
             ' On failure the error is logged and the list keeps whatever rows were added before
             ' it.
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -84,7 +84,7 @@ Partial Public Class frmProjectConversionResults
 
         End Select
         ' An unmatched type is logged, and the function returns the Integer default of 0.
-        ErrorLogger.LogUnexpectedValue()
+        ShouldntGetHere()
     End Function
 
 #End Region
@@ -98,7 +98,7 @@ Partial Public Class frmProjectConversionResults
     Private Sub LoadNonConvertibleCode()
         GetInfoListView().Items.Clear()
 
-        Dim codeRows As System.Data.DataRowCollection = ProjectDataStore.GetNonConvertibleCode(ProjectId)
+        Dim codeRows As System.Data.DataRowCollection = ModDatabase.GetErrorsData(ProjectId)
         If codeRows Is Nothing Then Exit Sub
 
         For Each row As DataRow In codeRows
@@ -167,7 +167,7 @@ Partial Public Class frmProjectConversionResults
             GetProjectTree().Nodes.Clear()
             Dim nodCount As Integer = 0
 
-            Dim files As System.Data.DataRowCollection = ProjectDataStore.GetFiles(ProjectId)
+            Dim files As System.Data.DataRowCollection = ModDatabase.GetFileData(ProjectId)
             If files Is Nothing Then Exit Sub
 
             Dim projectIcon As Integer = GetFileIconIndex(_projectPath)
@@ -181,8 +181,8 @@ Partial Public Class frmProjectConversionResults
 
             For Each row As DataRow In files
                 Dim fileId As Integer = ModDatabaseCommon.GetInteger(row, 0)
-                Dim filePath As String = ErrorLogger.GetString(row, 1)
-                Dim fileExt As String = ErrorLogger.GetString(row, 2)
+                Dim filePath As String = modVbtocs.GetString(row, 1)
+                Dim fileExt As String = modVbtocs.GetString(row, 2)
                 Dim fileType As Integer = ModDatabaseCommon.GetInteger(row, 3)
 
                 Dim totalLines As Integer = ModDatabaseCommon.GetInteger(row, 4)
@@ -209,7 +209,7 @@ Partial Public Class frmProjectConversionResults
 
         Catch ex As Exception
 
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -220,7 +220,7 @@ Partial Public Class frmProjectConversionResults
             ' Icons are cached by upper-cased file name only, so same-named files in different
             ' folders share one image.
             If _fileIndexes.ContainsKey(fileName.ToUpper) = False Then
-                Dim fileIcon As Icon = IconLoader.GetFileIcon(filePath)
+                Dim fileIcon As Icon = ModIcons.GetIcon(filePath)
                 ' A missing icon is not cached, so it is looked up again on the next call. Missing
                 ' files also get image 0.
                 If fileIcon Is Nothing Then
@@ -281,11 +281,11 @@ Partial Public Class frmProjectConversionResults
         Catch ex As Exception
 
 
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
-    Private Sub ProjectTree_BeforeExpand(ByVal sender As Object, ByVal e As TreeViewCancelEventArgs)
+    Private Sub ProjectTree_BeforeExpand(ByVal sender As Object, ByVal e As TreeViewCancelEventArgs) Handles ProjectTree.BeforeExpand
         Try
             ' Nodes showing image 1 switch to image 0 while expanded. BeforeCollapse swaps them
             ' back, and any file node whose icon index is 0 or 1 swaps as well.
@@ -293,33 +293,33 @@ Partial Public Class frmProjectConversionResults
                 e.Node.ImageIndex = 0
             End If
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
-    Private Sub ProjectTree_BeforeCollapse(ByVal sender As Object, ByVal e As TreeViewCancelEventArgs)
+    Private Sub ProjectTree_BeforeCollapse(ByVal sender As Object, ByVal e As TreeViewCancelEventArgs) Handles ProjectTree.BeforeCollapse
         Try
             If e.Node.ImageIndex = 0 Then
                 e.Node.ImageIndex = 1
             End If
         Catch ex As Exception
 
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
-    Private Sub LogSplit_SplitterMoved(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs)
+    Private Sub LogSplit_SplitterMoved(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles LogSplit.SplitterMoved
         Try
             ' Keeps spnFileWindows 5 pixels right of the splitter.
             spnFileWindows.Left = GetLogSplit().SplitterDistance + 5
         Catch ex As Exception
 
 
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
-    Private Sub ProjectTree_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ProjectTree_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles ProjectTree.DoubleClick
         Try
 
             Dim selectedNode As TreeNode = GetProjectTree().SelectedNode
@@ -333,7 +333,7 @@ Partial Public Class frmProjectConversionResults
         Catch ex As Exception
 
 
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -357,7 +357,7 @@ Partial Public Class frmProjectConversionResults
                 LoadCodeFiles(filePath, fileScope)
             End If
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -389,30 +389,30 @@ Partial Public Class frmProjectConversionResults
             ' This must be set before GetTargetFilePath runs, because that method derives the
             ' converted path from _currentFileName.
             _currentFileName = filePath
-            GetSourceEditor().Text = ErrorLogger.ReadFileText(filePath)
+            GetSourceEditor().Text = modVbtocs.ReadCodeFile(filePath)
             GetSourceEditor().Document.Outlining.RootNode.ExpandDescendants()
         Catch ex As Exception
             ' If a read fails, the editor shows a message with the path and loading continues, so
             ' the other editor still fills.
             GetSourceEditor().Text = StringResources.GetString(730035832) + filePath
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
 
         Dim csFilePath As String = String.Empty
         Try
             csFilePath = GetTargetFilePath()
-            GetReportEditor().Text = ErrorLogger.ReadFileText(csFilePath)
+            GetReportEditor().Text = modVbtocs.ReadCodeFile(csFilePath)
             GetReportEditor().Document.Outlining.RootNode.ExpandDescendants()
         Catch ex As Exception
             GetReportEditor().Text = StringResources.GetString(730035832) + csFilePath
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
         ShowActiveTabContent()
 
         ' An existing entry for this file id is kept. ReloadCurrentCodeFiles removes it first so
         ' that a fresh IntPairIndex is built.
         If (Not _fileStateCache.ContainsKey(fileId)) Then
-            _fileStateCache.Add(fileId, New IntPairIndex(fileId))
+            _fileStateCache.Add(fileId, New FileLineCrossReference(fileId))
         End If
 
         ' Both editors now hold unedited text from disk, so there is nothing to save yet.
@@ -430,7 +430,7 @@ Partial Public Class frmProjectConversionResults
     End Sub
 
     Private Function GetTargetFilePath() As String
-        Dim targetPath As String = VisualStudioVersions.GetRelativePath(_currentFileName, Path.GetDirectoryName(_projectPath))
+        Dim targetPath As String = ModCommon.GetRelativePath(_currentFileName, Path.GetDirectoryName(_projectPath))
         ' Paths that do not match the pattern are placed under the base output path.
         If Not targetPath Like StringResources.GetString(730035779) Then
             targetPath = _baseOutputPath + targetPath
@@ -442,11 +442,11 @@ Partial Public Class frmProjectConversionResults
 
 #Region " ListView Double Click Events and Context Menus "
 
-    Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenuItem.Click
         Me.Close()
     End Sub
 
-    Private Sub FileWindows_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub FileWindows_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lvwFileWindows.DoubleClick
         OpenSelectedFileWindow()
     End Sub
 
@@ -483,7 +483,7 @@ Partial Public Class frmProjectConversionResults
         Return row
     End Function
 
-    Private Sub Problems_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Problems_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles WarningListView.DoubleClick
         'GOTO LINE NUMBER
         Dim row As DataRow = GetSelectedProblemRow()
         If row Is Nothing Then Exit Sub
@@ -528,7 +528,7 @@ Partial Public Class frmProjectConversionResults
         End Try
     End Sub
 
-    Private Sub Problems_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Problems_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles WarningListView.SelectedIndexChanged
         ShowProblemDetails()
     End Sub
 

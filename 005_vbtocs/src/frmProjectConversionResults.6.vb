@@ -12,8 +12,8 @@ Partial Public Class frmProjectConversionResults
 		GetProblemMessageLabel().Width = GetProblemCodeEditor().Width
 		' The label height follows its measured HTML content, plus 5 pixels, before the controls
 		' are stacked under it.
-		GetProblemMessageLabel().Height = ErrorLogger.GetControlHtmlHeight(GetProblemMessageLabel()) + 5
-		ErrorLogger.DespositeControls(GetProblemMessageLabel(), 10, GetProblemCodeCheck(), 1, GetProblemCodeEditor(), GetProblemOptionCheck())
+		GetProblemMessageLabel().Height = modVbtocs.FindLabelHeight(GetProblemMessageLabel()) + 5
+		modVbtocs.VerticallyStack(GetProblemMessageLabel(), 10, GetProblemCodeCheck(), 1, GetProblemCodeEditor(), GetProblemOptionCheck())
 		' With the option check shown, the help link sits to its right. Otherwise it goes 5 pixels
 		' below the message label.
 		If GetProblemOptionCheck().Visible Then
@@ -24,7 +24,7 @@ Partial Public Class frmProjectConversionResults
 			GetHelpLinkLabel().Left = GetProblemOptionCheck().Left
 		End If
 	End Sub
-	Private Sub ProblemLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+	Private Sub ProblemLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelViewErrorDetail.LinkClicked
 		OpenProblem()
 	End Sub
 	Private Sub OpenProblem()
@@ -70,7 +70,7 @@ Partial Public Class frmProjectConversionResults
 		End If
 
 	End Sub
-	Private Sub ShowNoteDetails(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ShowNoteDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResultsListView.SelectedIndexChanged
 		Dim dr As DataRow = GetSelectedNoteRow()
 		If dr Is Nothing Then Exit Sub
 
@@ -132,8 +132,8 @@ Partial Public Class frmProjectConversionResults
 
 		GetNoteSourceEditor().Width = GetNoteConvertedEditor().Width
 		GetNoteMessageLabel().Width = GetNoteConvertedEditor().Width
-		GetNoteMessageLabel().Height = ErrorLogger.GetControlHtmlHeight(GetNoteMessageLabel()) + 5
-		ErrorLogger.DespositeControls(GetNoteMessageLabel(), 10, GetNoteConvertedCheck(), 1, GetNoteConvertedEditor(), GetNoteSourceCheck(), 1, _
+		GetNoteMessageLabel().Height = modVbtocs.FindLabelHeight(GetNoteMessageLabel()) + 5
+		modVbtocs.VerticallyStack(GetNoteMessageLabel(), 10, GetNoteConvertedCheck(), 1, GetNoteConvertedEditor(), GetNoteSourceCheck(), 1, _
 		  GetNoteSourceEditor(), GetNoteOptionCheck())
 		GetNoteHelpLink().Top = GetNoteOptionCheck().Top
 		' Placement only depends on whether the option check is visible. The top always follows
@@ -145,7 +145,7 @@ Partial Public Class frmProjectConversionResults
 		End If
 
 	End Sub
-	Private Sub NoteLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+	Private Sub NoteLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 		OpenNote()
 	End Sub
 	Private Sub OpenNote()
@@ -191,11 +191,11 @@ Partial Public Class frmProjectConversionResults
 				End If
 			End If
 		Catch ex As Exception
-			ErrorLogger.LogError(ex)
+			HandleException(ex)
 		End Try
 
 	End Sub
-	Private Sub ShowCompilerErrorDetails(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ShowCompilerErrorDetails(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InfoListView.SelectedIndexChanged
 		Try
 			Dim dr As DataRow
 			dr = GetSelectedCompilerErrorRow()
@@ -203,7 +203,7 @@ Partial Public Class frmProjectConversionResults
 
 			GetCompilerErrorMessageLabel().Text = IIf(IsDBNull(dr(4)), String.Empty, dr(4))
 			GetCompilerErrorMessageLabel().Visible = True
-			GetCompilerErrorMessageLabel().Height = ErrorLogger.GetControlHtmlHeight(GetCompilerErrorMessageLabel())
+			GetCompilerErrorMessageLabel().Height = modVbtocs.FindLabelHeight(GetCompilerErrorMessageLabel())
 			' Provisional position. ArrangeCompilerErrorDetails moves the help link again from the
 			' option check.
 			GetCompilerErrorHelpLink().Top = GetCompilerErrorMessageLabel().Top + GetCompilerErrorMessageLabel().Height + 5
@@ -257,7 +257,7 @@ Partial Public Class frmProjectConversionResults
 
 			ArrangeCompilerErrorDetails()
 		Catch ex As Exception
-			ErrorLogger.LogError(ex)
+			HandleException(ex)
 		End Try
 	End Sub
 	Private Sub ArrangeCompilerErrorDetails()
@@ -267,8 +267,8 @@ Partial Public Class frmProjectConversionResults
 
 		GetCompilerErrorConvertedEditor().Width = GetCompilerErrorSourceEditor().Width
 		GetCompilerErrorMessageLabel().Width = GetCompilerErrorSourceEditor().Width
-		GetCompilerErrorMessageLabel().Height = ErrorLogger.GetControlHtmlHeight(GetCompilerErrorMessageLabel()) + 5
-		ErrorLogger.DespositeControls(GetCompilerErrorMessageLabel(), 10, GetCompilerErrorConvertedCheck(), 1, GetCompilerErrorConvertedEditor(), GetCompilerErrorSourceCheck(), _
+		GetCompilerErrorMessageLabel().Height = modVbtocs.FindLabelHeight(GetCompilerErrorMessageLabel()) + 5
+		modVbtocs.VerticallyStack(GetCompilerErrorMessageLabel(), 10, GetCompilerErrorConvertedCheck(), 1, GetCompilerErrorConvertedEditor(), GetCompilerErrorSourceCheck(), _
 		  1, GetCompilerErrorSourceEditor(), GetCompilerErrorOptionCheck())
 		GetCompilerErrorHelpLink().Top = GetCompilerErrorOptionCheck().Top
 		If GetCompilerErrorOptionCheck().Visible Then
@@ -277,7 +277,7 @@ Partial Public Class frmProjectConversionResults
 			GetCompilerErrorHelpLink().Left = GetCompilerErrorOptionCheck().Left
 		End If
 	End Sub
-	Private Sub CompilerErrorLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+	Private Sub CompilerErrorLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
 		OpenCompilerError()
 	End Sub
 	Private Sub OpenCompilerError()
@@ -326,10 +326,10 @@ Partial Public Class frmProjectConversionResults
 		End Try
 
 	End Sub
-	Private Sub ReportEditor_SelectionChanged(ByVal sender As Object, ByVal e As SelectionEventArgs)
+	Private Sub ReportEditor_SelectionChanged(ByVal sender As Object, ByVal e As SelectionEventArgs) Handles ReportEditor.SelectionChanged
 		ReportLineSelected(GetReportEditor().Document.OffsetToPosition(e.Selection.StartOffset).Line + 1)
 	End Sub
-	Private Sub SourceEditor_SelectionChanged(ByVal sender As Object, ByVal e As SelectionEventArgs)
+	Private Sub SourceEditor_SelectionChanged(ByVal sender As Object, ByVal e As SelectionEventArgs) Handles SourceEditor.SelectionChanged
 		SourceLineSelected(GetSourceEditor().Document.OffsetToPosition(e.Selection.StartOffset).Line + 1)
 	End Sub
 	Private Sub SourceLineSelected(ByVal LineNumber As Integer)
@@ -387,14 +387,14 @@ Partial Public Class frmProjectConversionResults
 		Dim ViewId As Integer = _currentFileId
 		If Not _fileStateCache.ContainsKey(ViewId) Then Return New List(Of Integer)
 
-		Return _fileStateCache(ViewId).GetTargets(LineNumber)
+		Return _fileStateCache(ViewId).MatchingCSharpLines(LineNumber)
 	End Function
 
 	Private Function GetSourceLines(ByVal LineNumber As Integer) As List(Of Integer)
 		Dim ViewId As Integer = _currentFileId
 		If Not _fileStateCache.ContainsKey(ViewId) Then Return New List(Of Integer)
 
-		Return _fileStateCache(ViewId).GetSources(LineNumber)
+		Return _fileStateCache(ViewId).MatchingVBLines(LineNumber)
 	End Function
 	''' <summary>
 	''' Starts with the clicked line, then adds every target line of every source line that maps to
@@ -488,37 +488,37 @@ Partial Public Class frmProjectConversionResults
 		Lines.Add(LineNumber)
 		HighlightLines(ctlEditor, Lines)
 	End Sub
-	Private Sub ProblemDetails_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ProblemDetails_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailSplit.SizeChanged
 		ArrangeProblemDetails()
 	End Sub
 	Private Sub ProblemDetails_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		ArrangeProblemDetails()
 	End Sub
-	Private Sub NoteSplit_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs)
+	Private Sub NoteSplit_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles sc4.SplitterMoved
 		ArrangeNoteDetails()
 	End Sub
-	Private Sub NoteDetails_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub NoteDetails_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sc4.SizeChanged
 		ArrangeNoteDetails()
 	End Sub
 	Private Sub NoteDetails_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 		ArrangeNoteDetails()
 	End Sub
-	Private Sub CompilerErrorSplit_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs)
+	Private Sub CompilerErrorSplit_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles sc3.SplitterMoved
 		ArrangeCompilerErrorDetails()
 	End Sub
-	Private Sub CompilerErrorDetails_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub CompilerErrorDetails_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sc3.SizeChanged
 		ArrangeCompilerErrorDetails()
 	End Sub
 	Private Sub CompilerErrorDetails_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 		ArrangeCompilerErrorDetails()
 	End Sub
-	Private Sub CompilerErrorLocationLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+	Private Sub CompilerErrorLocationLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
 		GoToCompilerErrorLocation()
 	End Sub
-	Private Sub NoteLocationLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+	Private Sub NoteLocationLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
 		GoToNoteLocation()
 	End Sub
-	Private Sub ProblemLocationLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+	Private Sub ProblemLocationLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HelpLinkLabel.LinkClicked
 		GoToProblemLocation()
 	End Sub
 	Private Sub GoToCompilerErrorLocationMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -539,7 +539,7 @@ Partial Public Class frmProjectConversionResults
 	Private Sub OpenProblemMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		OpenProblem()
 	End Sub
-	Private Sub ProblemSplit_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs)
+	Private Sub ProblemSplit_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles DetailSplit.SplitterMoved
 		ArrangeProblemDetails()
 	End Sub
 
@@ -552,63 +552,63 @@ Partial Public Class frmProjectConversionResults
 	Private Sub VerticalLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		' The layout is stored and saved before it is applied, so the choice carries over to later
 		' sessions.
-		AppState.ThemeOptions = ViewMode.Vertical
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.Vertical
+		ApplicationSettings.SaveSettings()
 		ShowVerticalLayout()
 	End Sub
 	Private Sub HorizontalLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.Horizontal
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.Horizontal
+		ApplicationSettings.SaveSettings()
 		ShowHorizontalLayout()
 	End Sub
 	Private Sub VerticalLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.Vertical
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.Vertical
+		ApplicationSettings.SaveSettings()
 		ShowVerticalLayout()
 	End Sub
 	Private Sub VerticalLeftLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.VerticalLeft
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.VerticalLeft
+		ApplicationSettings.SaveSettings()
 		ShowVerticalLeftLayout()
 	End Sub
 	Private Sub VerticalRightLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.VerticalRight
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.VerticalRight
+		ApplicationSettings.SaveSettings()
 		ShowVerticalRightLayout()
 	End Sub
 	Private Sub LeftEditorOnlyMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.LeftEditorOnly
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.LeftEditorOnly
+		ApplicationSettings.SaveSettings()
 		ShowLeftEditorOnly()
 	End Sub
 	Private Sub RightEditorOnlyMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.RightEditorOnly
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.RightEditorOnly
+		ApplicationSettings.SaveSettings()
 		ShowRightEditorOnly()
 	End Sub
 	Private Sub VerticalRightLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.VerticalRight
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.VerticalRight
+		ApplicationSettings.SaveSettings()
 		ShowVerticalRightLayout()
 	End Sub
 	Private Sub LeftEditorOnlyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.LeftEditorOnly
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.LeftEditorOnly
+		ApplicationSettings.SaveSettings()
 		ShowLeftEditorOnly()
 	End Sub
 	Private Sub HorizontalLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.Horizontal
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.Horizontal
+		ApplicationSettings.SaveSettings()
 		ShowHorizontalLayout()
 	End Sub
 	Private Sub VerticalLeftLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.VerticalLeft
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.VerticalLeft
+		ApplicationSettings.SaveSettings()
 		ShowVerticalLeftLayout()
 	End Sub
 	Private Sub RightEditorOnlyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		AppState.ThemeOptions = ViewMode.RightEditorOnly
-		AppState.SaveSettings()
+		ApplicationSettings.CodeLayout = ViewMode.RightEditorOnly
+		ApplicationSettings.SaveSettings()
 		ShowRightEditorOnly()
 	End Sub
 

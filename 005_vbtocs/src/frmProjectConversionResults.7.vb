@@ -97,7 +97,7 @@ Partial Public Class frmProjectConversionResults
     ''' This also handles Activated, so every time the form is activated the layout returns to the
     ''' right-only view and the menu check marks follow it.
     ''' </summary>
-    Private Sub ShowRightEditorOnly() Handles Me.Activated
+    Private Sub ShowRightEditorOnly()
         ApplyViewMode(ViewMode.RightOnly)
         GetReportEditor().Parent = GetLogSplit().Panel1
         GetReportEditor().Dock = DockStyle.Fill
@@ -150,7 +150,7 @@ Partial Public Class frmProjectConversionResults
                 GetProblemsViewItem().Checked = True
                 GetViewMenuItem().Checked = True
             Case Else
-                ErrorLogger.LogUnexpected()
+                ShouldntGetHere()
         End Select
     End Sub
 
@@ -158,7 +158,7 @@ Partial Public Class frmProjectConversionResults
     Sub LoadProjectData()
         Try
             ' Load the project data from the data
-            Dim Rows As DataRowCollection = ProjectDataStore.GetProjectData(ProjectId)
+            Dim Rows As DataRowCollection = ModDatabase.GetProjectData(ProjectId)
             ' With no row every field keeps its prior value, and the title below is still built
             ' from them.
             If Rows.Count > 0 Then
@@ -183,11 +183,11 @@ Partial Public Class frmProjectConversionResults
                 ' The version is looked up only while it is still Undetermined: first from the
                 ' stored row value, then by reading the project file. A detected value is written
                 ' back as its numeric enum value so later loads find it in the row.
-                If Version = VisualStudioVersions.VisualStudioVersionEnum.Undetermined Then
-                    Dim ver As VisualStudioVersions.VisualStudioVersionEnum = VisualStudioVersions.GetVisualStudioVersion(CStr(Row(StringResources.GetString(729957680))))
-                    If ver = VisualStudioVersions.VisualStudioVersionEnum.Undetermined Then
-                        Version = VisualStudioVersions.GetVisualStudioProjectVersion(_projectPath)
-                        DataAccess.UpdateText(ProjectId, CStr(CInt(Version)))
+                If Version = VisualStudioVersionEnum.Undetermined Then
+                    Dim ver As VisualStudioVersionEnum = ModCommon.VisualStudioVersionFromString(CStr(Row(StringResources.GetString(729957680))))
+                    If ver = VisualStudioVersionEnum.Undetermined Then
+                        Version = ModCommon.ProjectFileVersion(_projectPath)
+                        ModDatabaseCommon.UpdateProjectVisualStudioVersion(ProjectId, Version)
                     Else
                         Version = ver
                     End If
@@ -196,9 +196,9 @@ Partial Public Class frmProjectConversionResults
             End If
 
             ' The title is built even when the row lookup returned nothing.
-            Me.Text = _projectFilePath & StringResources.GetString(730035615) & VisualStudioVersions.GetVsVersionString(Version) & StringResources.GetString(730035680)
+            Me.Text = _projectFilePath & StringResources.GetString(730035615) & ModCommon.VisualStudioVersionToString(Version) & StringResources.GetString(730035680)
         Catch e As Exception
-            ErrorLogger.LogException(e)
+            HandleException(e)
         End Try
     End Sub
 
@@ -217,14 +217,14 @@ Partial Public Class frmProjectConversionResults
             End If
 
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
 
     End Sub
 
     ' Load project
     Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ErrorLogger.ShowWaitCursor()
+        modVbtocs.MouseBusy()
         Loading = True
         ' Remove the options tab page
         GetResultsTabs().TabPages.Remove(GetOptionsTab())
@@ -243,7 +243,7 @@ Partial Public Class frmProjectConversionResults
             ' later resolve against the project's folder. A failure is logged and loading goes on.
             Directory.SetCurrentDirectory(Path.GetDirectoryName(_projectPath))
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
 
         ' Load the files relevant to the form
@@ -260,13 +260,13 @@ Partial Public Class frmProjectConversionResults
 
         ' A missing icon leaves the existing images in place; one loaded bitmap is shared by all
         ' the controls listed.
-        icon = IconLoader.LoadIcon(StringResources.GetString(730003769))
+        icon = CType(ImageResources.GetResourceManager().GetObject(StringResources.GetString(730003769)), Bitmap)
         If icon IsNot Nothing Then
             GetConvertIconButton().Image = icon
             GetMenuItemSlot07().Image = icon
         End If
 
-        icon = IconLoader.LoadIcon(StringResources.GetString(729996980))
+        icon = CType(ImageResources.GetResourceManager().GetObject(StringResources.GetString(729996980)), Bitmap)
         If icon IsNot Nothing Then
             GetOutputIconButton().Image = icon
             GetMenuItemSlot08().Image = icon
@@ -287,10 +287,10 @@ Partial Public Class frmProjectConversionResults
         GetVBToolStrip().BackColor = GetMainToolStrip().BackColor
 
         Loading = False
-        ErrorLogger.ShowDefaultCursor()
+        modVbtocs.MouseNormal()
     End Sub
 
-    Private Sub OnPreviousNoteClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPreviousNoteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrevProblemButton.Click
         NavigatePrevious()
     End Sub
 
@@ -298,11 +298,11 @@ Partial Public Class frmProjectConversionResults
         NavigatePrevious()
     End Sub
 
-    Private Sub OnNextNoteClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNextNoteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NextProblemButton.Click
         NavigateNext()
     End Sub
 
-    Private Sub OnNextFileClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNextFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NextFileButton.Click
         NavigateNext()
     End Sub
 
@@ -422,7 +422,7 @@ Partial Public Class frmProjectConversionResults
             GetInfoListView().Items(index).EnsureVisible()
             DisplaySelectedFile()
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -433,7 +433,7 @@ Partial Public Class frmProjectConversionResults
             GetResultsListView().Items(index).EnsureVisible()
             DisplaySelectedNote()
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -449,7 +449,7 @@ Partial Public Class frmProjectConversionResults
             GetWarningListView().Items(index).EnsureVisible()
             DisplaySelectedProblem()
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -460,12 +460,12 @@ Partial Public Class frmProjectConversionResults
             GetOptionsListView().Items(index).EnsureVisible()
             DisplaySelectedOption()
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
     Private Sub OnHelpClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        ErrorLogger.ShowHelp()
+        modVbtocs.ShowHelp()
     End Sub
 
     Private Sub OnCheckClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -485,7 +485,7 @@ Partial Public Class frmProjectConversionResults
         ' Show is modeless, so this method returns while the check is still running; the
         ' back-reference lets the checking form reach this window.
         checkingForm.Show()
-        ErrorLogger.ShowDefaultCursor()
+        modVbtocs.MouseNormal()
     End Sub
 
     Private Function ConfirmContinueCheck() As Boolean
@@ -514,7 +514,7 @@ Partial Public Class frmProjectConversionResults
             Next
             Return False
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
             Return False
         End Try
     End Function
@@ -529,7 +529,7 @@ Partial Public Class frmProjectConversionResults
             End If
         End If
         Dim convertingForm As frmConverting
-        If AppState.WarnHighSeverity AndAlso HasFailedFile() Then
+        If ApplicationSettings.WarnConvertingHighSeverityProblems AndAlso HasFailedFile() Then
             Dim warningForm As New frmHighSeverityWarning()
             warningForm.ShowDialog()
             ' The answer is read from a shared member of the dialog class, not from the instance
@@ -551,7 +551,7 @@ Partial Public Class frmProjectConversionResults
         _isConverting = False
     End Sub
 
-    Private Sub OnConvertClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnConvertClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConvertIconButton.Click
         StartConversion()
     End Sub
 
@@ -567,11 +567,11 @@ Partial Public Class frmProjectConversionResults
         OpenProject()
     End Sub
 
-    Private Sub OnOpenOutputClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenOutputClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutputIconButton.Click
         OpenOutput()
     End Sub
 
-    Private Sub OnOpenOutputMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenOutputMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutputIconMenuItem.Click
         OpenOutput()
     End Sub
 
@@ -583,7 +583,7 @@ Partial Public Class frmProjectConversionResults
         If HasUnsavedOriginalChanges() AndAlso Not ConfirmContinueCheck() Then
             Return
         End If
-        ErrorLogger.OpenInVisualStudio(_projectPath, Version)
+        modVbtocs.OpenVsProject(_projectPath, Version)
     End Sub
 
     Private Sub OpenOutput()
@@ -598,14 +598,14 @@ Partial Public Class frmProjectConversionResults
             Return
         End If
         ' The compiler-error warning is offered only when the info list has entries.
-        If AppState.WarnCompilerErrors AndAlso GetInfoListView().Items.Count > 0 Then
+        If ApplicationSettings.WarnOpenCSharpProjectWithErrors AndAlso GetInfoListView().Items.Count > 0 Then
             Dim warningForm As New frmCompilerErrorWarning()
             warningForm.ShowDialog()
             If Not frmCompilerErrorWarning.ShouldOpen Then
                 Return
             End If
         End If
-        ErrorLogger.OpenInVisualStudio(outputFile, Version)
+        modVbtocs.OpenVsProject(outputFile, Version)
     End Sub
 
     Private Sub OnOpenProjectFolderClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -613,7 +613,7 @@ Partial Public Class frmProjectConversionResults
             MsgBox(StringResources.GetString(730037161), MsgBoxStyle.Exclamation, StringResources.GetString(730037124))
             Return
         End If
-        ErrorLogger.OpenFolder(_projectPath)
+        modVbtocs.StartFile(Path.GetDirectoryName(_projectPath))
     End Sub
 
     Private Sub OnOpenOutputFolderClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -622,7 +622,7 @@ Partial Public Class frmProjectConversionResults
             MsgBox(StringResources.GetString(730037240), MsgBoxStyle.Exclamation, StringResources.GetString(730037093))
             Return
         End If
-        ErrorLogger.OpenFolder(outputFile)
+        modVbtocs.StartFile(Path.GetDirectoryName(outputFile))
     End Sub
 
     Private Sub OnOpenCommandPromptClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -631,7 +631,7 @@ Partial Public Class frmProjectConversionResults
             ' the command window.
             Shell(StringResources.GetString(729996625) & Path.GetDirectoryName(_projectPath) & StringResources.GetString(729940025), AppWinStyle.NormalFocus, False, -1)
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -672,19 +672,19 @@ Partial Public Class frmProjectConversionResults
     End Sub
 
     Private Sub RunReconvert()
-        ReportCommands.ShowNamedReport(ProjectId, _projectPath, 0)
+        ModPrintReports.PrintProblemsBySeverity(ProjectId, _projectPath, 0)
     End Sub
 
     Private Sub OpenProjectFolderAction()
-        ReportCommands.ShowListing(ProjectId, _projectPath)
+        ModPrintReports.PrintProblemsByFile(ProjectId, _projectPath)
     End Sub
 
     Private Sub ShowProjectLogAction()
-        ReportCommands.ShowNamedListing(ProjectId, _projectPath, 0)
+        ModPrintReports.PrintProblemsByType(ProjectId, _projectPath, 0)
     End Sub
 
     Private Sub ShowProjectReportAction()
-        ReportCommands.ShowCodedReport(ProjectId, _projectPath, 0)
+        ModPrintReports.PrintNotesBySeverity(ProjectId, _projectPath, 0)
     End Sub
 
 End Class

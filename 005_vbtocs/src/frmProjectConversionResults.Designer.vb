@@ -7,6 +7,27 @@ Partial Class frmProjectConversionResults
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
+        Me.PrevProblemButton = New System.Windows.Forms.ToolStripButton()
+        Me.NextProblemButton = New System.Windows.Forms.ToolStripButton()
+        Me.NextFileButton = New System.Windows.Forms.ToolStripButton()
+        Me.ConvertIconButton = New System.Windows.Forms.ToolStripButton()
+        Me.OutputIconButton = New System.Windows.Forms.ToolStripButton()
+        Me.OutputIconMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.VerticalLeftViewItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HorizontalViewItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ProblemsViewItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NotesCaptionItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NotesOptionsItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NotesViewItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NotesFilterItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NoteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NotesCommandItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SecondTitleLabel = New System.Windows.Forms.Label()
+        Me.CSTitleLabel = New System.Windows.Forms.Label()
+        Me.lbl46 = New System.Windows.Forms.Label()
+        Me.spnFileWindows = New System.Windows.Forms.Label()
+        Me.tpgScannedFiles = New System.Windows.Forms.TabPage()
+        Me.lvwFileWindows = New ReportListView.ReportListView()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmProjectConversionResults))
         Dim Document1 As ActiproSoftware.SyntaxEditor.Document = New ActiproSoftware.SyntaxEditor.Document()
         Dim Document2 As ActiproSoftware.SyntaxEditor.Document = New ActiproSoftware.SyntaxEditor.Document()
@@ -1895,8 +1916,239 @@ Partial Class frmProjectConversionResults
         Me.ToolStrip5.PerformLayout()
         Me.StatusStrip1.ResumeLayout(False)
         Me.StatusStrip1.PerformLayout()
+        '
+        'Controls the form's code uses that the layout above lacks (created above)
+        '
+        Me.PrevProblemButton.Name = "PrevProblemButton"
+        Me.PrevProblemButton.Text = "Previous"
+        Me.NextProblemButton.Name = "NextProblemButton"
+        Me.NextProblemButton.Text = "Next"
+        Me.NextFileButton.Name = "NextFileButton"
+        Me.NextFileButton.Text = "Next File"
+        Me.ConvertIconButton.Name = "ConvertIconButton"
+        Me.ConvertIconButton.Text = "Convert"
+        Me.OutputIconButton.Name = "OutputIconButton"
+        Me.OutputIconButton.Text = "Open C# Project"
+        Me.ToolStrip5.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrevProblemButton, Me.NextProblemButton, Me.NextFileButton, Me.ConvertIconButton, Me.OutputIconButton})
+        Me.OutputIconMenuItem.Name = "OutputIconMenuItem"
+        Me.VerticalLeftViewItem.Name = "VerticalLeftViewItem"
+        Me.HorizontalViewItem.Name = "HorizontalViewItem"
+        Me.ProblemsViewItem.Name = "ProblemsViewItem"
+        Me.NotesCaptionItem.Name = "NotesCaptionItem"
+        Me.NotesOptionsItem.Name = "NotesOptionsItem"
+        Me.NotesViewItem.Name = "NotesViewItem"
+        Me.NotesFilterItem.Name = "NotesFilterItem"
+        Me.NoteToolStripMenuItem.Name = "NoteToolStripMenuItem"
+        Me.NotesCommandItem.Name = "NotesCommandItem"
+        Me.SecondTitleLabel.AutoSize = True
+        Me.SecondTitleLabel.Name = "SecondTitleLabel"
+        Me.SecondTitleLabel.Visible = False
+        Me.CSTitleLabel.AutoSize = True
+        Me.CSTitleLabel.Name = "CSTitleLabel"
+        Me.CSTitleLabel.Visible = False
+        Me.SummaryPanel.Controls.Add(Me.SecondTitleLabel)
+        Me.SummaryPanel.Controls.Add(Me.CSTitleLabel)
+        Me.lbl46.Name = "lbl46"
+        Me.spnFileWindows.Name = "spnFileWindows"
+        Me.tpgScannedFiles.Name = "tpgScannedFiles"
+        Me.lvwFileWindows.Name = "lvwFileWindows"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents VbLanguage As ActiproSoftware.SyntaxEditor.Addons.VB.VBSyntaxLanguage
+    Friend WithEvents CSharpLanguage As ActiproSoftware.SyntaxEditor.Addons.CSharp.CSharpSyntaxLanguage
+    Friend WithEvents MainImageList As System.Windows.Forms.ImageList
+    Friend WithEvents MainSplit As System.Windows.Forms.SplitContainer
+    Friend WithEvents ContentSplit As System.Windows.Forms.SplitContainer
+    Friend WithEvents LogSplit As System.Windows.Forms.SplitContainer
+    Friend WithEvents SourceEditor As ActiproSoftware.SyntaxEditor.SyntaxEditor
+    Friend WithEvents HintLabel As System.Windows.Forms.Label
+    Friend WithEvents ReportEditor As ActiproSoftware.SyntaxEditor.SyntaxEditor
+    Friend WithEvents SummaryPanel As System.Windows.Forms.Panel
+    Friend WithEvents CSToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents VBToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents SummaryLabel As System.Windows.Forms.Label
+    Friend WithEvents StatusLabel As System.Windows.Forms.Label
+    Friend WithEvents EmptyLabel As System.Windows.Forms.Label
+    Friend WithEvents ProjectTree As System.Windows.Forms.TreeView
+    Friend WithEvents SmallImageList As System.Windows.Forms.ImageList
+    Friend WithEvents ResultsTabs As System.Windows.Forms.TabControl
+    Friend WithEvents ProjectTab As System.Windows.Forms.TabPage
+    Friend WithEvents ErrorListView As ReportListView.ReportListView
+    Friend WithEvents NameColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TypeColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SourceColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TargetColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents StatusColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents MessageColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LineColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SummaryTab As System.Windows.Forms.TabPage
+    Friend WithEvents DetailSplit As System.Windows.Forms.SplitContainer
+    Friend WithEvents WarningListView As ReportListView.ReportListView
+    Friend WithEvents FileColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ProjectColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SeverityColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CodeColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ccms As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents miRetry As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miIgnore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ProblemMarkWorkedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProblemUnmarkWorkedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelSlot41 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabelViewErrorDetail As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents seUserNote As ActiproSoftware.SyntaxEditor.SyntaxEditor
+    Friend WithEvents HelpLinkLabel As System.Windows.Forms.LinkLabel
+    Friend WithEvents FooterLabel As System.Windows.Forms.Label
+    Friend WithEvents DetailsTab As System.Windows.Forms.TabPage
+    Friend WithEvents sc4 As System.Windows.Forms.SplitContainer
+    Friend WithEvents ResultsListView As ReportListView.ReportListView
+    Friend WithEvents ElapsedColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CountColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents PathColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents NoteColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents DateColumn As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cms As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents miRedo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miUndo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NotesMarkWorkedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotesUnmarkWorkedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelSlot42 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblFilename As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents seUserNotes As ActiproSoftware.SyntaxEditor.SyntaxEditor
+    Friend WithEvents seVBUserNotes As ActiproSoftware.SyntaxEditor.SyntaxEditor
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents LogTab As System.Windows.Forms.TabPage
+    Friend WithEvents sc3 As System.Windows.Forms.SplitContainer
+    Friend WithEvents InfoListView As ReportListView.ReportListView
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cmsRuleError As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents miCreateVBRuleFromCSError As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miCreateCSRuleFromVBError As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CompilerErrorFixesLineMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ErrorsMarkWorkedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ErrorsUnmarkWorkedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelSlot43 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents seCustomRuleVBUserNotes As ActiproSoftware.SyntaxEditor.SyntaxEditor
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents seCustomRuleCSUserNotes As ActiproSoftware.SyntaxEditor.SyntaxEditor
+    Friend WithEvents LinkLabel4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents MainMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorSlot06 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparatorSlot09 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparatorSlot12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparatorSlot14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItemSlot26 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot19 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorSlot30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparatorSlot50 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparatorSlot34 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeparatorSlot38 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItemSlot44 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorSlot51 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Separator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ShowMultiLineLambdasMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CompileExecutablesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip5 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsslCustomRuleFile As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsbtnVbLocatorTree As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnVbResultBreadcrumb As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnVbDifferenceNavigation As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnSynchCSScrolling As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmTypeConverter As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents MenuItemSlot01 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miTypeConverterVBExcelObject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorSlot02 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents miTypeConverterVBaseObject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot03 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorSlot20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItemSlot21 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot22 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSynchOriginalToM As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSynchMToOriginal As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveCSButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents UndoCSButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents RedoCSButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveVBButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents UndoVBButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents RedoVBButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents MenuItemSlot04 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot05 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot07 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot08 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot27 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot28 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorSlot16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItemSlot17 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot18 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparatorSlot23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuItemSlot24 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot25 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot29 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot48 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot49 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot31 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot32 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot33 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot35 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot36 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot37 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot39 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot40 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot45 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot46 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemSlot47 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditNoteTypesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditProblemTypesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditCompilerErrorTypesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VBCompilerErrorsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrevProblemButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NextProblemButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NextFileButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ConvertIconButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OutputIconButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OutputIconMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VerticalLeftViewItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HorizontalViewItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProblemsViewItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotesCaptionItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotesOptionsItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotesViewItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotesFilterItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NoteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NotesCommandItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SecondTitleLabel As System.Windows.Forms.Label
+    Friend WithEvents CSTitleLabel As System.Windows.Forms.Label
+    Friend WithEvents lbl46 As System.Windows.Forms.Label
+    Friend WithEvents spnFileWindows As System.Windows.Forms.Label
+    Friend WithEvents tpgScannedFiles As System.Windows.Forms.TabPage
+    Friend WithEvents lvwFileWindows As ReportListView.ReportListView
 End Class

@@ -189,7 +189,7 @@ Partial Public Class frmProjectConversionResults
     ''' <summary>
     ''' Undetermined whenever the caller omits the version argument.
     ''' </summary>
-    Public Version As VisualStudioVersions.VisualStudioVersionEnum
+    Public Version As VisualStudioVersionEnum
     Public frmMultipleProjects As frmMultipleProjects
     ''' <summary>
     ''' Files whenever the caller omits the initial view argument.
@@ -202,7 +202,7 @@ Partial Public Class frmProjectConversionResults
     ''' body, so these collections and flag defaults already exist while InitializeComponent runs
     ''' and raises any early control events.
     ''' </summary>
-    Private _fileStateCache As Dictionary(Of Integer, IntPairIndex) = New Dictionary(Of Integer, IntPairIndex)
+    Private _fileStateCache As Dictionary(Of Integer, FileLineCrossReference) = New Dictionary(Of Integer, FileLineCrossReference)
     ''' <summary>
     ''' Editors are keyed by instance, and Control does not override Equals, so a replacement editor
     ''' control gets no entry from the old one.
@@ -231,7 +231,7 @@ Partial Public Class frmProjectConversionResults
     ''' Default values of Optional parameters are compiled into each caller, so changing them here
     ''' does not affect callers in other assemblies until those are rebuilt.
     ''' </summary>
-    Public Sub New(ByVal projectIdValue As Integer, Optional ByVal versionValue As VisualStudioVersions.VisualStudioVersionEnum = VisualStudioVersions.VisualStudioVersionEnum.Undetermined, Optional ByVal initViewValue As InitialView = InitialView.Files)
+    Public Sub New(ByVal projectIdValue As Integer, Optional ByVal versionValue As VisualStudioVersionEnum = VisualStudioVersionEnum.Undetermined, Optional ByVal initViewValue As InitialView = InitialView.Files)
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()

@@ -12,18 +12,18 @@ Public Class frmRecentlyConvertedProjects
             ' Processes pending window messages so the form can paint before the query runs.
             Application.DoEvents()
 
-            ErrorLogger.StartTimer()
+            modVbtocs.MouseBusy()
 
             ' Clear the listview before populating it.
             lvProjects.Items.Clear()
             Dim rowCount As Integer = 0
-            ' Row columns are read by position: 0 id, 1 name, 2 conversion date, 3 path.
-            For Each dataRow As DataRow In ProjectDataStore.GetRecentlyConvertedProjects(-1)
+            ' Row columns are read by position: 0 id, 1 name, 2 conversion date, 9 full path.
+            For Each dataRow As DataRow In ModDatabase.GetMostRecentlyConvertedProjects(-1)
                 Dim projectId As Integer = CInt(dataRow(0))
                 Dim projectName As String = CStr(dataRow(1))
                 ' A null date becomes Date.MaxValue, which is then shown as an empty cell.
                 Dim convertedOnDate As Date = CDate(IIf(IsDBNull(dataRow(2)), Date.MaxValue, dataRow(2)))
-                Dim projectPath As String = CStr(IIf(IsDBNull(dataRow(3)), String.Empty, dataRow(3)))
+                Dim projectPath As String = CStr(IIf(IsDBNull(dataRow(9)), String.Empty, dataRow(9)))
                 ' Sub-items must follow the column order: Solution, Path, DB Converted On.
                 Dim item As New ListViewItem(projectName)
                 item.SubItems.Add(projectPath)
@@ -42,9 +42,9 @@ Public Class frmRecentlyConvertedProjects
             lvProjects.SetColors()
             lvProjects.EnableColumnSorting()
 
-            ErrorLogger.StopTimer()
+            modVbtocs.MouseNormal()
         Catch ex As Exception
-            ErrorLogger.WriteToLog(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -67,12 +67,12 @@ Public Class frmRecentlyConvertedProjects
             Dim projectId As Integer = CInt(item.Tag)
             If projectId = 0 Then Exit Sub
 
-            Dim frm As New frmProjectConversionResults(projectId, VisualStudioVersions.VisualStudioVersionEnum.Undetermined, InitialView.Notes)
+            Dim frm As New frmProjectConversionResults(projectId, VisualStudioVersionEnum.Undetermined, InitialView.Notes)
             frm.Show()
 
-            ErrorLogger.StopTimer()
+            modVbtocs.MouseNormal()
         Catch ex As Exception
-            ErrorLogger.WriteToLog(ex)
+            HandleException(ex)
         End Try
     End Sub
 End Class

@@ -5,7 +5,7 @@ Public Class frmSnippetConverter
 #Region "Member variables"
 
     Private m_strFileWithPath As String
-    Private m_oVirtualOpt As VsToolHelpers.CheckEventType
+    Private m_oVirtualOpt As CheckEventType
     Private m_strDefaultVbText As String
     Private m_strDefaultCsText As String
     Private m_blnVbClick As Boolean = False
@@ -34,9 +34,9 @@ Public Class frmSnippetConverter
     Private Sub frmSnippetConverter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ''show the ASPX check or enable it depending on the condition
-        Call AppSettings.AccessSetting(SettingKey.ScriptIsAspNet, False, AppSettings.ScriptIsAspNet)
+        Call ApplicationSettings.AccessSetting(ConverterSetting.ScriptIsAspNet, False, ApplicationSettings.ScriptIsAspNet)
         ' Restores the last script type choice saved by the script type handler.
-        If AppSettings.ScriptIsAspNet = True Then
+        If ApplicationSettings.ScriptIsAspNet = True Then
             ScriptTypeBox.Text = "ASPX script"
         Else
             ScriptTypeBox.Text = "VB Script"
@@ -63,7 +63,7 @@ Public Class frmSnippetConverter
                 Dim strFile As String = dlg.FileName
                 ' if nothing is selected then return
                 If strFile = String.Empty Then Return
-                Dim script As String = VsToolHelpers.ReadFileText(strFile)
+                Dim script As String = ModCommon.ReadFileToString(strFile)
                 VbEditor.Text = script
                 ' Marks the editor as already clicked, so the first click afterwards does not wipe
                 ' the loaded file.
@@ -71,7 +71,7 @@ Public Class frmSnippetConverter
 
                 ' select the script type combo 
                 ' according to the extension
-                If strFile.ToUpper() Like "" Then
+                If strFile.ToUpper() Like "*.VB" Then
                     ScriptTypeBox.Text = "VB Script"
                 Else
                     ScriptTypeBox.Text = "ASPX script"
@@ -80,7 +80,7 @@ Public Class frmSnippetConverter
             End If
 
         Catch ex As Exception
-            Call ProjectHelpers.ShowError(ex)
+            Call HandleException(ex)
         End Try
 
     End Sub
@@ -92,7 +92,7 @@ Public Class frmSnippetConverter
         Try
             VbEditor.Text = My.Computer.Clipboard.GetText()
         Catch ex As Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -100,7 +100,7 @@ Public Class frmSnippetConverter
         Try
             My.Computer.Clipboard.SetText(CSharpEditor.Text)
         Catch ex As Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -108,10 +108,10 @@ Public Class frmSnippetConverter
         Try
             Dim dlg As New SaveFileDialog
             If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                VsToolHelpers.WriteText(dlg.FileName, CSharpEditor.Text)
+                ModCommon.WriteStringToFile(dlg.FileName, CSharpEditor.Text)
             End If
         Catch ex As Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -122,36 +122,36 @@ Public Class frmSnippetConverter
 
         Dim strElapsedTime As String
         Dim oProc As System.Diagnostics.Process
-        Dim retOpt As VsToolHelpers.UpgradeIssueKind
+        Dim retOpt As ProblemTypes
         Dim oProcessRes As ArrayList
         Dim dtStart As Date
         Dim oTimeSpend As TimeSpan
-        Dim versionTarget As VsToolHelpers.VisualStudioVersionEnum
+        Dim versionTarget As VisualStudioVersionEnum
         Try
 
-            ' In release builds a VB document with more lines than VsToolHelpers.WaitTimeoutMs is
+            ' In release builds a VB document with more lines than ModCommon.TrialLines is
             ' refused here, before the wait cursor, the timer or any setting is touched.
-            If VsToolHelpers.IsReleaseBuild = True AndAlso VbEditor.Document.Lines.Count > VsToolHelpers.WaitTimeoutMs Then
+            If ModCommon.IsTrialVersion = True AndAlso VbEditor.Document.Lines.Count > ModCommon.TrialLines Then
                 ShowTooManyLines()
                 Return
             End If
 
-            ProjectHelpers.ShowWaitCursor()
+            modVbtocs.MouseBusy()
 
             dtStart = Now
 
             ' set the VBScript with all  the comments restored
-            AppSettings.VbScriptText = VbEditor.Text
+            ApplicationSettings.VbScriptText = VbEditor.Text
 
             ' set the version
-            versionTarget = VsToolHelpers.VisualStudioVersionEnum.Undetermined
+            versionTarget = VisualStudioVersionEnum.Undetermined
 
             ' Undetermined means the version text could not be used. Conversion then stops before
             ' any setting is saved or the converter is started.
-            versionTarget = VsToolHelpers.ParseVersionString(VersionBox.Text)
-            If versionTarget <> VsToolHelpers.VisualStudioVersionEnum.Undetermined Then
+            versionTarget = ModCommon.VisualStudioVersionFromString(VersionBox.Text)
+            If versionTarget <> VisualStudioVersionEnum.Undetermined Then
 
-                AppSettings.TargetVersion = VersionBox.Text.Trim()
+                ApplicationSettings.TargetVersion = VersionBox.Text.Trim()
 
             Else
 
@@ -164,14 +164,14 @@ Public Class frmSnippetConverter
 
             ' VbScriptText and TargetVersion are persisted by this save, so they must be assigned
             ' above it.
-            AppSettings.SaveSettings()
+            ApplicationSettings.SaveSettings()
             ''
             ' Do the conversion here and call 
             ' neccessary classes to get the 
             ' elapsed time '''''
             oProcessRes = New ArrayList()
             ' The form's window handle is passed to the converter as a 32-bit value.
-            oProc = ProjectHelpers.StartConverterProcess(oProcessRes, Me.Handle.ToInt32, versionTarget, "", retOpt)
+            oProc = modVbtocs.StartConverterProcess(oProcessRes, Me.Handle.ToInt32, versionTarget, "S", retOpt)
 
             ''
             'wait for the process to exit
@@ -179,8 +179,8 @@ Public Class frmSnippetConverter
 
             ' The C# result is read back only after WaitForExit, so it cannot be taken while the
             ' converter is still running.
-            AppSettings.AccessSetting(SettingKey.CsScriptText, String.Empty, AppSettings.CsScriptText)
-            CSharpEditor.Document.Text = AppSettings.CsScriptText.Trim()
+            ApplicationSettings.AccessSetting(ConverterSetting.CsScriptText, String.Empty, ApplicationSettings.CsScriptText)
+            CSharpEditor.Document.Text = ApplicationSettings.CsScriptText.Trim()
             ' The elapsed time covers the version check, the settings save, the converter run and
             ' the read-back.
             oTimeSpend = Now.Subtract(dtStart)
@@ -192,10 +192,10 @@ Public Class frmSnippetConverter
                                             oTimeSpend.TotalSeconds)
 
             ShowBlankStatus(strElapsedTime)
-            ProjectHelpers.ShowDefaultCursor()
+            modVbtocs.MouseNormal()
 
         Catch ex As Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -210,33 +210,33 @@ Public Class frmSnippetConverter
 
         Dim strPref As String = String.Empty
 
-        If VsToolHelpers.HasDotNet11 = True Then
-            VersionBox.Items.Add("")
-            strPref = ""
+        If ModCommon.DotNet11 = True Then
+            VersionBox.Items.Add("VS2003")
+            strPref = "VS2003"
         End If
 
-        If VsToolHelpers.HasDotNet20 = True Then
-            VersionBox.Items.Add("")
-            strPref = ""
+        If ModCommon.DotNet20 = True Then
+            VersionBox.Items.Add("VS2005")
+            strPref = "VS2005"
         End If
-        If VsToolHelpers.HasDotNet35 = True Then
-            VersionBox.Items.Add("")
-            strPref = ""
+        If ModCommon.DotNet35 = True Then
+            VersionBox.Items.Add("VS2008")
+            strPref = "VS2008"
         End If
-        If VsToolHelpers.HasDotNet40 = True Then
-            VersionBox.Items.Add("")
-            strPref = ""
+        If ModCommon.DotNet40 = True Then
+            VersionBox.Items.Add("VS2010")
+            strPref = "VS2010"
         End If
 
-        If VsToolHelpers.HasDotNet40Full = True Then
-            VersionBox.Items.Add("")
+        If ModCommon.DotNet45 = True Then
+            VersionBox.Items.Add("VS2012")
             If strPref = String.Empty Then
-                strPref = ""
+                strPref = "VS2012"
             End If
         End If
 
-        If AppSettings.TargetVersion <> String.Empty Then
-            strPref = AppSettings.TargetVersion
+        If ApplicationSettings.TargetVersion <> String.Empty Then
+            strPref = ApplicationSettings.TargetVersion
         End If
 
         VersionBox.Text = strPref
@@ -247,21 +247,21 @@ Public Class frmSnippetConverter
     ''' The checks run from newest to oldest, so the first runtime found decides the result. It
     ''' returns Undetermined when none is present.
     ''' </summary>
-    Private Function DetectCompilerVersion() As VsToolHelpers.VisualStudioVersionEnum
-        If VsToolHelpers.HasDotNet451 Then
-            Return VsToolHelpers.VisualStudioVersionEnum.VS2013
-        ElseIf VsToolHelpers.HasDotNet40Full Then
-            Return VsToolHelpers.VisualStudioVersionEnum.VS2012
-        ElseIf VsToolHelpers.HasDotNet40 Then
-            Return VsToolHelpers.VisualStudioVersionEnum.VS2010
-        ElseIf VsToolHelpers.HasDotNet35 Then
-            Return VsToolHelpers.VisualStudioVersionEnum.VS2008
-        ElseIf VsToolHelpers.HasDotNet20 Then
-            Return VsToolHelpers.VisualStudioVersionEnum.VS2005
-        ElseIf VsToolHelpers.HasDotNet11 Then
-            Return VsToolHelpers.VisualStudioVersionEnum.VS2003
+    Private Function DetectCompilerVersion() As VisualStudioVersionEnum
+        If ModCommon.DotNet451 Then
+            Return VisualStudioVersionEnum.VS2013
+        ElseIf ModCommon.DotNet45 Then
+            Return VisualStudioVersionEnum.VS2012
+        ElseIf ModCommon.DotNet40 Then
+            Return VisualStudioVersionEnum.VS2010
+        ElseIf ModCommon.DotNet35 Then
+            Return VisualStudioVersionEnum.VS2008
+        ElseIf ModCommon.DotNet20 Then
+            Return VisualStudioVersionEnum.VS2005
+        ElseIf ModCommon.DotNet11 Then
+            Return VisualStudioVersionEnum.VS2003
         End If
-        Return VsToolHelpers.VisualStudioVersionEnum.Undetermined
+        Return VisualStudioVersionEnum.Undetermined
     End Function
 
 
@@ -270,7 +270,7 @@ Public Class frmSnippetConverter
     End Sub
 
     ''' <summary>
-    ''' The message shows the current value of VsToolHelpers.WaitTimeoutMs as the line threshold.
+    ''' The message shows the current value of ModCommon.TrialLines as the line threshold.
     ''' </summary>
     Private Sub ShowTooManyLines()
 
@@ -278,18 +278,18 @@ Public Class frmSnippetConverter
 
             Dim strTooManyLines As String = "You have spcified more lines than the threshold." & _
                                             vbCrLf & _
-                                            "The line threshold is set to " & CStr(VsToolHelpers.WaitTimeoutMs) & _
+                                            "The line threshold is set to " & CStr(ModCommon.TrialLines) & _
                                             vbCrLf & _
                                             "You can change the threshold from the options menu from the toolbar." & _
                                             vbCrLf & _
                                             "Note that changing the number of lines will make the application slow to response."
 
             ShowBlankStatus("Too many lines")
-            ProjectHelpers.ShowDefaultCursor()
+            modVbtocs.MouseNormal()
             MsgBox(strTooManyLines, MsgBoxStyle.Information, "Too many lines")
 
         Catch ex As Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -297,7 +297,7 @@ Public Class frmSnippetConverter
 
 
     Private Sub ConversionOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConversionOptionsButton.Click
-        ProjectHelpers.ShowOptions()
+        modVbtocs.ChangeConversionOptions()
     End Sub
 
 
@@ -312,22 +312,22 @@ Public Class frmSnippetConverter
         Try
 
             If ScriptTypeBox.Text = "VB Script" Then
-                AppSettings.ScriptIsAspNet = False
+                ApplicationSettings.ScriptIsAspNet = False
             Else
-                AppSettings.ScriptIsAspNet = True
+                ApplicationSettings.ScriptIsAspNet = True
             End If
 
             ''persist it
-            AppSettings.AccessSetting(SettingKey.ScriptIsAspNet, CStr(AppSettings.ScriptIsAspNet))
+            ApplicationSettings.AccessSetting(ConverterSetting.ScriptIsAspNet, CStr(ApplicationSettings.ScriptIsAspNet))
 
         Catch ex As Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
 
     End Sub
 
     Private Sub btnDebug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DebugButton.Click
-        ProjectHelpers.SaveVersionAndLaunch(-1, String.Empty, VsToolHelpers.ParseVersionString(VersionBox.Text))
+        modVbtocs.DebugConversion(-1, String.Empty, ModCommon.VisualStudioVersionFromString(VersionBox.Text))
     End Sub
 
 #End Region
@@ -349,7 +349,7 @@ Public Class frmSnippetConverter
                     Dim MyFiles() As String
                     ' Assign the files to an array.   
                     MyFiles = CType(e.DataObject.GetData(DataFormats.FileDrop), String())
-                    VbEditor.Text = VsToolHelpers.ReadFileText(MyFiles(0))
+                    VbEditor.Text = ModCommon.ReadFileToString(MyFiles(0))
                     ' Same flag as after a file load, so a click after dropping a file keeps the
                     ' text.
                     Me.m_blnVbClick = True
@@ -357,7 +357,7 @@ Public Class frmSnippetConverter
                 End If
             End If
         Catch ex As Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
 
     End Sub

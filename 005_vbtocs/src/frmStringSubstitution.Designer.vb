@@ -138,18 +138,18 @@ Partial Class frmStringSubstitution
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(75, 23)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Replace"
+        Me.Label1.Text = "Only in"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'CboSearchType
         '
         Me.CboSearchType.FormattingEnabled = True
-        Me.CboSearchType.Items.AddRange(New Object() {"All", "Specific"})
+        Me.CboSearchType.Items.AddRange(New Object() {"Plain text", "Regular expression", "Wildcards (VB Like syntax)"})
         Me.CboSearchType.Location = New System.Drawing.Point(95, 3)
         Me.CboSearchType.Name = "cboSearchType"
         Me.CboSearchType.Size = New System.Drawing.Size(199, 21)
         Me.CboSearchType.TabIndex = 1
-        Me.CboSearchType.Text = "All"
+        Me.CboSearchType.Text = "Plain text"
         '
         'TxtFind
         '
@@ -164,7 +164,7 @@ Partial Class frmStringSubstitution
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(75, 23)
         Me.Label3.TabIndex = 4
-        Me.Label3.Text = "Only in"
+        Me.Label3.Text = "Replace"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'FlpCodeToSearch

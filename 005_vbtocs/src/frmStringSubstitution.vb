@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' Before showing, set IsAdd, plus ListView when adding or ListViewItem (with a StringSubstitution
+''' Before showing, set IsAdd, plus ListView when adding or ListViewItem (with a StringReplacement
 ''' Tag) when editing.
 ''' </summary>
 Public Class frmStringSubstitution
@@ -18,26 +18,26 @@ Public Class frmStringSubstitution
             Else
                 Me.Text = "Modify string substitution"
 
-                Dim mySubstitution As StringSubstitution = CType(ListViewItem.Tag, StringSubstitution)
+                Dim mySubstitution As StringReplacement = CType(ListViewItem.Tag, StringReplacement)
 
-                Me.CboSearchType.Text = mySubstitution.SearchIn
-                Me.CboVBCS.Text = mySubstitution.VbeCs
+                Me.CboSearchType.Text = mySubstitution.SearchType
+                Me.CboVBCS.Text = mySubstitution.VbCs
                 Me.TxtFind.Text = mySubstitution.Find
                 Me.TxtReplace.Text = mySubstitution.Replace
 
 
-                Me.ChkActive.Checked = mySubstitution.Active
+                Me.ChkActive.Checked = mySubstitution.IsActive
                 Me.ChkIncludeComments.Checked = mySubstitution.IncludeComments
                 Me.ChkIncludeStringLiterals.Checked = mySubstitution.IncludeStringLiterals
                 Me.ChkMatchCase.Checked = mySubstitution.MatchCase
                 Me.ChkMatchWord.Checked = mySubstitution.MatchWord
-                Me.ChkSearchWebFiles.Checked = mySubstitution.ApplyOnceOnly
+                Me.ChkSearchWebFiles.Checked = mySubstitution.SearchWebFiles
 
             End If
 
 
         Catch ex As Exception
-            ErrorLogger.DoError(ex)
+            HandleException(ex)
 
         End Try
 
@@ -48,7 +48,7 @@ Public Class frmStringSubstitution
         Try
             Me.Close()
         Catch ex As Exception
-            ErrorLogger.DoError(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -70,7 +70,7 @@ Public Class frmStringSubstitution
                 Return
             End If
 
-            If Me.CboSearchType.Text = "Specific" Then
+            If Me.CboSearchType.Text = "Regular expression" Then
                 Try
                     ' Only a pattern check, and the match result is unused. The Find text is the
                     ' pattern and ".*" the input, so an invalid pattern throws while the Regex is
@@ -85,26 +85,26 @@ Public Class frmStringSubstitution
 
 
 
-            Dim st As StringSubstitution
+            Dim st As StringReplacement
             If IsAdd Then
 
-                st = New StringSubstitution
+                st = New StringReplacement
 
 
             Else
-                ' Edits change the Tag object in place. The early returns above leave it untouched
-                ' because SetData runs only after validation.
-                st = CType(ListViewItem.Tag, StringSubstitution)
+                ' Edits change a copy of the Tag, which UpdateListViewItem puts back. The early
+                ' returns above leave it untouched because SetData runs only after validation.
+                st = CType(ListViewItem.Tag, StringReplacement)
             End If
 
             SetData(st)
 
             If IsAdd Then
 
-                ListView.Items.Add(st.ToListViewItem)
+                ListView.Items.Add(st.CreateListViewItem)
 
             Else
-                st.FillListViewItem(ListViewItem)
+                st.UpdateListViewItem(ListViewItem)
 
             End If
 
@@ -112,24 +112,24 @@ Public Class frmStringSubstitution
             Me.Close()
 
         Catch ex As Exception
-            ErrorLogger.DoError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
-    Private Sub SetData(ByRef st As StringSubstitution)
+    Private Sub SetData(ByRef st As StringReplacement)
 
-        st.SearchIn = Me.CboSearchType.Text
-        st.VbeCs = Me.CboVBCS.Text
+        st.SearchType = Me.CboSearchType.Text
+        st.VbCs = Me.CboVBCS.Text
         st.Find = Me.TxtFind.Text
         st.Replace = Me.TxtReplace.Text
-        st.Active = Me.ChkActive.Checked
+        st.IsActive = Me.ChkActive.Checked
         st.IncludeComments = Me.ChkIncludeComments.Checked
         st.IncludeStringLiterals = Me.ChkIncludeStringLiterals.Checked
         st.MatchCase = Me.ChkMatchCase.Checked
         st.MatchWord = Me.ChkMatchWord.Checked
-        ' The hidden "Search web files" box carries ApplyOnceOnly. The load step must read it from
-        ' the same box, or the flag will not round-trip.
-        st.ApplyOnceOnly = Me.ChkSearchWebFiles.Checked
+        ' The load step must read SearchWebFiles from the same box, or the flag will not
+        ' round-trip.
+        st.SearchWebFiles = Me.ChkSearchWebFiles.Checked
 
     End Sub
 
@@ -138,11 +138,11 @@ Public Class frmStringSubstitution
 
         s = Me.CboSearchType.Text
 
-        If s = "All" Then
+        If s = "Plain text" Then
             ChkMatchCase.Enabled = True
-        ElseIf s = "VB 6" Then
+        ElseIf s = "Wildcards (VB Like syntax)" Then
             ChkMatchCase.Enabled = True
-        ElseIf s = "Specific" Then
+        ElseIf s = "Regular expression" Then
             ChkMatchCase.Enabled = False
         End If
 
@@ -159,9 +159,9 @@ Public Class frmStringSubstitution
 
     Private Sub llTest_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LlTest.LinkClicked
         Try
-            Dim s As StringSubstitution
+            Dim s As StringReplacement
 
-            s = New StringSubstitution
+            s = New StringReplacement
             ' The test uses a fresh object built from the current fields, so trying a rule never
             ' changes the list item being edited.
             SetData(s)
@@ -174,7 +174,7 @@ Public Class frmStringSubstitution
                 lines.Add(line)
             Next
 
-            Dim i As Integer = VisualStudioVersions.ApplySubstitution(lines, s)
+            Dim i As Integer = ModCommon.ApplySubstitution(lines, s)
 
             TxtAfter.Text = String.Empty
             For Each line As String In lines
@@ -185,7 +185,7 @@ Public Class frmStringSubstitution
             LblSubstitutionResults.Visible = True
 
         Catch ex As Exception
-            ErrorLogger.DoError(ex)
+            HandleException(ex)
 
         End Try
     End Sub

@@ -366,20 +366,20 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
         ' process command line arguments
 
         For Each projectPath As String In projectPaths
-            ' Splits at the last backslash: "d:\code\*.vbproj" searches "d:\code\" for "*.vbproj".
-            Dim pathParts() As String = Split(projectPath, "\")
+            ' Splits at the last path separator: "d:\code\*.vbproj" searches "d:\code\" for "*.vbproj".
+            Dim pathParts() As String = Split(projectPath, IO.Path.DirectorySeparatorChar)
 
             searchPattern = pathParts(UBound(pathParts))
             pathParts(UBound(pathParts)) = ""
 
-            GetFiles(Trim(Join(pathParts, "\")), searchPattern, vbProjects)
+            GetFiles(Trim(Join(pathParts, IO.Path.DirectorySeparatorChar)), searchPattern, vbProjects)
 
         Next projectPath
     End Sub
 
     Private Sub GetFiles(ByVal path As String, ByVal searchPattern As String, ByVal list As List(Of String))
         Try
-            Dim paths() As String = IO.Directory.GetFiles(path, searchPattern, IIf(searchSubdirectories, IO.SearchOption.AllDirectories, IO.SearchOption.TopDirectoryOnly))
+            Dim paths() As String = IO.Directory.GetFiles(If(path = "", ".", path), searchPattern, IIf(searchSubdirectories, IO.SearchOption.AllDirectories, IO.SearchOption.TopDirectoryOnly))
 
             For Each projectPath As String In paths
                 list.Add(projectPath)
@@ -394,12 +394,12 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
 
     Private Sub ScanForSolutions()
         For Each solutionPath As String In solutionPaths
-            Dim pathParts() As String = Split(solutionPath, "\")
+            Dim pathParts() As String = Split(solutionPath, IO.Path.DirectorySeparatorChar)
             Dim searchPattern As String = pathParts(UBound(pathParts))
 
             pathParts(UBound(pathParts)) = ""
 
-            Dim pattern As String = Trim(Join(pathParts, "\"))
+            Dim pattern As String = Trim(Join(pathParts, IO.Path.DirectorySeparatorChar))
             Dim list As New List(Of String)
 
             GetFiles(pattern, searchPattern, list)
@@ -417,12 +417,12 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
 
     Private Sub ScanForVBFiles()
         For Each vbFilePath As String In vbFilePaths
-            Dim pathParts() As String = Split(vbFilePath, "\")
+            Dim pathParts() As String = Split(vbFilePath, IO.Path.DirectorySeparatorChar)
 
             Dim searchPattern As String = pathParts(UBound(pathParts))
             pathParts(UBound(pathParts)) = ""
 
-            GetFiles(Trim(Join(pathParts, "\")), searchPattern, vbFiles)
+            GetFiles(Trim(Join(pathParts, IO.Path.DirectorySeparatorChar)), searchPattern, vbFiles)
         Next vbFilePath
 
     End Sub

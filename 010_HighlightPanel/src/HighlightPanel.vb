@@ -293,7 +293,9 @@ Public Class HighlightPanel
     'Handle mouse leaving the panel
     Private Sub HighlightPanelMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
         ' Leaving clears the color, border and cursor even on a clicked panel. Only the Clicked
-        ' flag survives.
+        ' flag survives. A leave raised while the pointer is still inside (the border change of
+        ' Highlight re-enters the panel under Mono) is not a leave.
+        If ClientRectangle.Contains(PointToClient(Cursor.Position)) Then Exit Sub
         Unhighlight()
     End Sub
 

@@ -24,11 +24,14 @@ Public Class ArrayDefinitionTokenCollection
         Dim current As List(Of String) = Nothing
         Dim bound As New StringBuilder
         Dim depth As Integer = 0
+        ' A group that starts with Of holds type arguments (the type's own), not array bounds.
+        Dim isTypeArguments As Boolean = False
         For Each t As Token In Contents
             If t Is Nothing Then Continue For
             If t.IsLeftParenToken() Then
                 depth += 1
                 If depth = 1 Then
+                    isTypeArguments = t.NextLogicalToken() IsNot Nothing AndAlso t.NextLogicalToken().IsOfToken()
                     current = New List(Of String)
                     bound.Length = 0
                     Continue For
@@ -36,14 +39,15 @@ Public Class ArrayDefinitionTokenCollection
             ElseIf t.IsRightParenToken() Then
                 depth -= 1
                 If depth = 0 Then
-                    If current IsNot Nothing Then
+                    If current IsNot Nothing AndAlso Not isTypeArguments Then
                         current.Add(bound.ToString().Trim())
                         result.Add(current)
                     End If
                     current = Nothing
+                    isTypeArguments = False
                     Continue For
                 End If
-            ElseIf t.IsCommaToken() AndAlso depth = 1 Then
+            ElseIf t.IsCommaToken() AndAlso depth = 1 AndAlso current IsNot Nothing Then
                 current.Add(bound.ToString().Trim())
                 bound.Length = 0
                 Continue For

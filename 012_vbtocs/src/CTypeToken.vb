@@ -1,5 +1,5 @@
 ''' <summary>
-''' The conversion operator CType(expression, type); C# writes it as a cast, which the statement that holds it arranges.
+''' The conversion operator CType(expression, type): a System.Convert call for the built-in types ("CType(s, Integer)" gives "Convert.ToInt32(s)"), a cast otherwise ("((T)(x))").
 ''' </summary>
 Public NotInheritable Class CTypeToken
     Inherits ConversionFunctionToken
@@ -17,5 +17,18 @@ Public NotInheritable Class CTypeToken
             Return "CType"
         End Get
     End Property
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Dim tp As String = TypeArgumentText()
+        If TypeComma() Is Nothing Then Return Keyword
+        Dim conv As String = ConvertMethodFor(tp)
+        If conv <> "" Then Return conv
+        Return "((" & tp & ")"
+    End Function
+
+    Public Overrides Function TypeCommaText() As String
+        If ConvertMethodFor(TypeArgumentText()) <> "" Then Return ""
+        Return ")"
+    End Function
 
 End Class

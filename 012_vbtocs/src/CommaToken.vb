@@ -1,5 +1,5 @@
 ''' <summary>
-''' ",".
+''' ",". The comma between the expression and the type of a cast writes what the cast needs.
 ''' </summary>
 Public NotInheritable Class CommaToken
     Inherits KeywordToken
@@ -17,5 +17,65 @@ Public NotInheritable Class CommaToken
             Return ","
         End Get
     End Property
+
+    ''' <summary>
+    ''' The cast whose expression this comma ends; Nothing for any other comma.
+    ''' </summary>
+    Public Function CastOfComma() As ConversionFunctionToken
+        Dim depth As Integer = 0
+        Dim t As Token = PrevLogicalToken()
+        While t IsNot Nothing
+            If t.IsRightParenToken Then
+                depth += 1
+            ElseIf t.IsLeftParenToken Then
+                If depth = 0 Then
+                    Dim k As Token = t.PrevLogicalToken
+                    If k IsNot Nothing AndAlso k.IsConversionFunctionToken AndAlso CType(k, ConversionFunctionToken).IsCast Then
+                        Dim c As ConversionFunctionToken = CType(k, ConversionFunctionToken)
+                        If c.TypeComma() Is Me Then Return c
+                    End If
+                    Return Nothing
+                End If
+                depth -= 1
+            End If
+            t = t.PrevLogicalToken
+        End While
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The If() operator whose arguments this comma separates, with the comma's number (1 or 2);
+    ''' Nothing for any other comma.
+    ''' </summary>
+    Public Function IfOperatorOfComma(ByRef n As Integer) As IfToken
+        Dim depth As Integer = 0
+        n = 1
+        Dim t As Token = PrevLogicalToken()
+        While t IsNot Nothing
+            If t.IsRightParenToken Then
+                depth += 1
+            ElseIf t.IsLeftParenToken Then
+                If depth = 0 Then
+                    Dim k As Token = t.PrevLogicalToken
+                    If k IsNot Nothing AndAlso k.IsIfToken AndAlso CType(k, IfToken).IsOperator Then Return CType(k, IfToken)
+                    Return Nothing
+                End If
+                depth -= 1
+            ElseIf depth = 0 AndAlso t.IsCommaToken Then
+                n += 1
+            End If
+            t = t.PrevLogicalToken
+        End While
+        Return Nothing
+    End Function
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        Dim c As ConversionFunctionToken = CastOfComma()
+        If c IsNot Nothing Then Return c.TypeCommaText()
+        Dim n As Integer
+        Dim ift As IfToken = IfOperatorOfComma(n)
+        If ift IsNot Nothing Then Return ift.CommaText(n)
+        Return MyBase.ToTargetLanguage(qualifier)
+    End Function
 
 End Class

@@ -98,6 +98,11 @@ Public Class ConstructorLine
         If cl IsNot Nothing Then
             Dim init As String = cl.ClassVariableInitializationToTargetLanguage()
             If init <> "" Then s &= vbCrLf & init.TrimEnd()
+            ' Without InitializeComponent the constructor attaches the Handles subs.
+            If cl.InitializeComponentSubLine() Is Nothing Then
+                Dim wiring As String = SubLine.HandlesWiringToTargetLanguage(cl)
+                If wiring <> "" Then s &= vbCrLf & wiring
+            End If
         End If
         Return s
     End Function

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The conversion operator DirectCast(expression, type); C# writes it as a cast, which the statement that holds it arranges.
+''' The cast DirectCast(expression, type), written "((T)(x))".
 ''' </summary>
 Public NotInheritable Class DirectCastToken
     Inherits ConversionFunctionToken
@@ -17,5 +17,14 @@ Public NotInheritable Class DirectCastToken
             Return "DirectCast"
         End Get
     End Property
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If TypeComma() Is Nothing Then Return Keyword
+        Return "((" & TypeArgumentText() & ")"
+    End Function
+
+    Public Overrides Function TypeCommaText() As String
+        Return ")"
+    End Function
 
 End Class

@@ -1,5 +1,6 @@
 ''' <summary>
-''' "/", floating-point division.
+''' "/", floating-point division. Between two integral operands C# would divide integers, so the
+''' right operand is then made a double.
 ''' </summary>
 Public NotInheritable Class DivisionToken
     Inherits MathematicalOperatorToken
@@ -20,6 +21,12 @@ Public NotInheritable Class DivisionToken
 
     Public Overrides Function OperatorPrecedence() As Integer
         Return 3
+    End Function
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsInCastTypeArgument() Then Return ""
+        If IsIntegral(LeftOperandType()) AndAlso IsIntegral(RightOperandType()) Then Return "/ (double)"
+        Return "/"
     End Function
 
 End Class

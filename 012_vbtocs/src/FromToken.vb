@@ -1,5 +1,6 @@
 ''' <summary>
-''' "From" of a collection initializer or a query.
+''' "From" of a collection initializer, New List(Of Integer) From {1, 2} (C# writes the braces
+''' alone), or of a query, From x In list ... (from in C#).
 ''' </summary>
 Public NotInheritable Class FromToken
     Inherits KeywordToken
@@ -17,5 +18,19 @@ Public NotInheritable Class FromToken
             Return "From"
         End Get
     End Property
+
+    ''' <summary>
+    ''' True for the From that starts a query.
+    ''' </summary>
+    Public Function IsQuery() As Boolean
+        Dim n As Token = NextLogicalToken()
+        Return n IsNot Nothing AndAlso Not n.IsArrayStartToken
+    End Function
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsInCastTypeArgument() Then Return ""
+        If IsQuery() Then Return "from"
+        Return ""
+    End Function
 
 End Class

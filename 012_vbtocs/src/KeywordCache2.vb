@@ -23,7 +23,21 @@ Public Class KeywordCache2
     Public Sub PopulateFrom(ByVal pr As VBProjectFile) Implements IKeywordCache.PopulateFrom
         m_Keywords = New Hashtable
         If pr Is Nothing Then Return
-        For Each ar As AssemblyReference In pr.References.Contents
+        Dim refs As New ArrayList(pr.References.Contents)
+        ' Every VB project references the core library (System.Console, System.Math, ...)
+        ' without listing it.
+        Dim hasCore As Boolean = False
+        For Each ar As AssemblyReference In refs
+            If String.Compare(ar.AssemblyName, "mscorlib", True) = 0 OrElse String.Compare(ar.Name, "mscorlib", True) = 0 Then hasCore = True
+        Next
+        If Not hasCore Then
+            Dim core As New AssemblyReference
+            core.Name = "mscorlib"
+            core.AssemblyName = "mscorlib"
+            core.Project = pr
+            refs.Insert(0, core)
+        End If
+        For Each ar As AssemblyReference In refs
             Try
                 Dim ea As ExternalAssembly = ar.ExternalAssembly
                 If ea Is Nothing Then Continue For

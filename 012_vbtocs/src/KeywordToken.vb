@@ -24,6 +24,7 @@ Public MustInherit Class KeywordToken
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsInCastTypeArgument() Then Return ""
         Return Keyword
     End Function
 

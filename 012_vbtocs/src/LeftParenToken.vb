@@ -26,9 +26,25 @@ Public NotInheritable Class LeftParenToken
     Public Function IsIndexer() As Boolean
         Try
             Dim p As Token = PrevLogicalToken()
-            If p Is Nothing OrElse Not p.IsIdentifierReferenceToken OrElse p.IsTypeToken Then Return False
+            If p Is Nothing Then Return False
+            ' x(1)(2): what an index or call gives is indexed again (a jagged array, a list in a
+            ' dictionary).
+            If p.IsRightParenToken Then
+                Dim lp As LeftParenToken = CType(p, RightParenToken).MatchingLeftParenToken()
+                Return lp IsNot Nothing AndAlso Not lp.IsGenericList() AndAlso lp.PrevLogicalToken IsNot Nothing AndAlso
+                       lp.PrevLogicalToken.IsIdentifierReferenceToken AndAlso Not lp.PrevLogicalToken.IsTypeToken
+            End If
+            If Not p.IsIdentifierReferenceToken OrElse p.IsTypeToken Then Return False
             Dim def As IIdentifierDefinition = CType(p, IdentifierReferenceToken).Definition
             If def Is Nothing Then Return False
+            ' A variable holding a delegate is called, not indexed.
+            Try
+                If def.Type IsNot Nothing Then
+                    Dim st As System.Type = def.Type.SystemType()
+                    If st IsNot Nothing AndAlso GetType([Delegate]).IsAssignableFrom(st) Then Return False
+                End If
+            Catch ex As Exception
+            End Try
             If def.IsVariableNameToken OrElse def.IsArgumentNameToken OrElse TypeOf def Is VariableConstantNameToken Then Return True
             If def.IsPropertyNameToken Then
                 Dim args As ArgumentDefinitionCollection = def.Arguments
@@ -49,7 +65,32 @@ Public NotInheritable Class LeftParenToken
         End Try
     End Function
 
+    ''' <summary>
+    ''' True for the "(" of a generic type argument list, "(Of T)", written "&lt;T&gt;".
+    ''' </summary>
+    Public Function IsGenericList() As Boolean
+        Dim n As Token = NextLogicalToken()
+        Return n IsNot Nothing AndAlso n.IsOfToken
+    End Function
+
+    ''' <summary>
+    ''' True for the "()" of an array type created with its elements, "New Integer() {1, 2}",
+    ''' written "new int[] {1, 2}".
+    ''' </summary>
+    Public Function IsArrayTypeSuffix() As Boolean
+        Dim n As Token = NextLogicalToken()
+        If n Is Nothing OrElse Not n.IsRightParenToken Then Return False
+        Dim after As Token = n.NextLogicalToken
+        If after Is Nothing OrElse Not after.IsArrayStartToken Then Return False
+        Dim p As Token = PrevLogicalToken()
+        If p Is Nothing Then Return False
+        Return p.IsVBVariableTypeToken OrElse p.IsTypeToken OrElse p.IsRightParenToken OrElse p.IsIdentifierReferenceToken
+    End Function
+
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsInCastTypeArgument() Then Return ""
+        If IsArrayTypeSuffix() Then Return "["
+        If IsGenericList() Then Return "<"
         If IsIndexer() Then Return "["
         Return "("
     End Function

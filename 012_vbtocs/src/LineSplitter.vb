@@ -229,6 +229,9 @@ Public MustInherit Class LineSplitter
                     Case ")"c, "}"c : depth -= 1
                     Case "<"c : If angle > 0 Then angle += 1
                     Case ">"c : If angle > 0 Then angle -= 1
+                    Case "#"c
+                        ' A date literal such as #1/2/2003 4:05 PM# holds colons of its own.
+                        If PhysicalLine.IsDateLiteralAt(text, i) Then i = text.IndexOf("#"c, i + 1)
                     Case ":"c
                         If depth <= 0 AndAlso angle = 0 AndAlso Not (i + 1 < text.Length AndAlso text.Chars(i + 1) = "="c) Then result.Add(i)
                 End Select

@@ -129,7 +129,11 @@ Public MustInherit Class LogicalLine
     ''' </summary>
     Public Function OriginalLineNumber() As Integer
         If m_File IsNot Nothing AndAlso m_File.OriginalLineNbr.Contains(m_LineNumber) Then
-            Return CInt(m_File.OriginalLineNbr(m_LineNumber))
+            ' The file records the last VB line of a joined line; the statement starts as many
+            ' lines earlier as it was continued.
+            Dim n As Integer = CInt(m_File.OriginalLineNbr(m_LineNumber))
+            If m_PhysicalLine IsNot Nothing AndAlso m_PhysicalLine.Continuations IsNot Nothing Then n -= m_PhysicalLine.Continuations.Count
+            Return n
         End If
         Return m_LineNumber
     End Function
@@ -1080,10 +1084,18 @@ Public MustInherit Class LogicalLine
         Dim sb As New StringBuilder
         If startIndex < 0 Then startIndex = 0
         If endIndex > Tokens.ContentsCount - 1 Then endIndex = Tokens.ContentsCount - 1
+        Dim newWithoutArguments As Integer = -1
         For i As Integer = startIndex To endIndex
             Dim t As Token = Token(i)
             If Not IsLogical(t) Then Continue For
             Dim s As String = t.ToTargetLanguage("")
+            ' The type argument of CType/DirectCast/TryCast is written by the cast keyword; its
+            ' own tokens write "" (the parenthesis closing the cast writes ")").
+            If t.IsInCastTypeArgument() Then
+                If s Is Nothing OrElse s = "" Then Continue For
+                sb.Append(s)
+                Continue For
+            End If
             ' "(Of T, U)" is the generic argument list "<T, U>".
             If t.IsLeftParenToken Then
                 Dim ofToken As Token = t.NextLogicalToken
@@ -1092,9 +1104,19 @@ Public MustInherit Class LogicalLine
                     s = "<" & TokensToTargetLanguage(ofToken.LogicalLineIndex + 1, rp.LogicalLineIndex - 1) & ">"
                     sb.Append(s)
                     i = rp.LogicalLineIndex
+                    If i = newWithoutArguments Then sb.Append("()")
                     Continue For
                 End If
             End If
+            ' "New T" without arguments is "new T()" in C#.
+            If t.IsNewToken Then newWithoutArguments = NewWithoutArgumentsEnd(i)
+            ' Inside a function (or property Get) that keeps its result in returnValue, its own
+            ' name without arguments is that variable.
+            If t.IsIdentifierReferenceToken AndAlso IsReturnValueReference(t) Then s = "returnValue"
+            ' "a(1)" indexing an array or an indexable object is "a[1]": the parentheses write
+            ' the brackets themselves (LeftParenToken.IsIndexer).
+            ' What a token writes around itself, as "Math.Pow(" ... ")" for a power, or "ref ".
+            s = t.TargetPrefix() & s & t.TargetSuffix()
             If s Is Nothing OrElse s = "" Then Continue For
             If i > startIndex AndAlso t.IsFirstTokenAfterContinuation Then
                 sb.Append(vbCrLf)
@@ -1107,12 +1129,59 @@ Public MustInherit Class LogicalLine
                 If w IsNot Nothing Then sb.Append(w.WithObjectName())
             End If
             sb.Append(s)
+            If i = newWithoutArguments Then sb.Append("()")
         Next
         Return sb.ToString().Trim(" "c)
     End Function
 
+    ''' <summary>
+    ''' For the New at newIndex: the index of the last token of its type name (past a generic
+    ''' "(Of ...)") when no argument list or initializer follows, else -1.
+    ''' </summary>
+    Private Function NewWithoutArgumentsEnd(ByVal newIndex As Integer) As Integer
+        Dim typeIndex As Integer = NextLogicalTokenIndex(newIndex)
+        If typeIndex = -1 Then Return -1
+        Dim last As Integer = typeIndex
+        Dim nextIndex As Integer = NextLogicalTokenIndex(typeIndex)
+        If nextIndex <> -1 AndAlso Token(nextIndex).IsLeftParenToken Then
+            Dim ofToken As Token = Token(nextIndex).NextLogicalToken
+            Dim rp As RightParenToken = CType(Token(nextIndex), LeftParenToken).MatchingRightParenToken
+            If ofToken Is Nothing OrElse Not ofToken.IsOfToken OrElse rp Is Nothing Then Return -1
+            last = rp.LogicalLineIndex
+            nextIndex = NextLogicalTokenIndex(last)
+        End If
+        If nextIndex <> -1 Then
+            Dim v As String = Token(nextIndex).Value
+            If Token(nextIndex).IsLeftParenToken OrElse v = "{" OrElse v.ToUpper = "WITH" OrElse v.ToUpper = "FROM" Then Return -1
+        End If
+        Return last
+    End Function
+
     Public Function ContainingWithLine() As WithLine
         Return CType(FirstContainingLine(Function(l) l.IsWithLine), WithLine)
+    End Function
+
+    ''' <summary>
+    ''' True when t names the function (or the property whose Get holds this line) it is used in,
+    ''' without an argument list, and that routine keeps its result in a returnValue variable.
+    ''' </summary>
+    Private Function IsReturnValueReference(ByVal t As Token) As Boolean
+        If t.Value Is Nothing OrElse t.Value.Contains(".") Then Return False
+        Dim n As Token = t.NextLogicalToken
+        If n IsNot Nothing AndAlso n.IsLeftParenToken Then Return False
+        For Each l As LogicalLine In ContainingLines()
+            If l.IsFunctionLine Then
+                Dim fl As FunctionLine = CType(l, FunctionLine)
+                Return fl.GenerateReturnVariable AndAlso fl.GenerationNecessary AndAlso fl.Name IsNot Nothing AndAlso fl.Name.Value.ToUpper = t.Value.ToUpper
+            ElseIf l.IsPropertyGetLine Then
+                Dim gl As PropertyGetLine = CType(l, PropertyGetLine)
+                Dim pl As PropertyLine = gl.ContainingPropertyLine()
+                Return gl.GenerateReturnVariable AndAlso gl.GenerationNecessary AndAlso pl IsNot Nothing AndAlso pl.Name IsNot Nothing AndAlso pl.Name.Value.ToUpper = t.Value.ToUpper
+            ElseIf l.IsRoutineLineAbstract OrElse l.IsPropertyLine Then
+                Return False
+            End If
+        Next
+        Return False
     End Function
 
     ''' <summary>

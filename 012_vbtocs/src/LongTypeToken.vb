@@ -23,6 +23,7 @@ Public NotInheritable Class LongTypeToken
     End Function
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsInCastTypeArgument() Then Return ""
         Return "long"
     End Function
 

@@ -20,4 +20,101 @@ Public MustInherit Class MathematicalOperatorToken
         Return 6
     End Function
 
+    Protected Shared Function IsIntegral(ByVal targetType As String) As Boolean
+        Select Case targetType
+            Case "int", "long", "short", "byte", "sbyte", "uint", "ulong", "ushort"
+                Return True
+        End Select
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' The C# type of the operand before the operator: a literal, a name, or a parenthesized
+    ''' expression; "" when it cannot be told.
+    ''' </summary>
+    Protected Function LeftOperandType() As String
+        Dim p As Token = PrevLogicalToken()
+        If p Is Nothing Then Return ""
+        If p.IsRightParenToken Then
+            Dim lp As LeftParenToken = CType(p, RightParenToken).MatchingLeftParenToken()
+            If lp Is Nothing Then Return ""
+            ' A call or an index: the type of what is called.
+            Dim before As Token = lp.PrevLogicalToken
+            If before IsNot Nothing AndAlso (before.IsIdentifierReferenceToken OrElse before.IsConversionFunctionToken) Then Return OperandType(before)
+            Return ExpressionType(lp, CType(p, RightParenToken))
+        End If
+        Return OperandType(p)
+    End Function
+
+    Protected Function RightOperandType() As String
+        Dim n As Token = NextLogicalToken()
+        If n Is Nothing Then Return ""
+        If n.IsSubtractionToken OrElse n.IsAdditionToken Then n = n.NextLogicalToken
+        If n Is Nothing Then Return ""
+        If n.IsLeftParenToken Then
+            Dim rp As RightParenToken = CType(n, LeftParenToken).MatchingRightParenToken()
+            If rp Is Nothing Then Return ""
+            Return ExpressionType(CType(n, LeftParenToken), rp)
+        End If
+        ' A call's result type is only known for a few cases; an index of an integral array too.
+        Dim after As Token = n.NextLogicalToken
+        If after IsNot Nothing AndAlso after.IsLeftParenToken AndAlso Not n.IsConversionFunctionToken Then
+            If n.IsIdentifierReferenceToken AndAlso CType(after, LeftParenToken).IsIndexer() Then Return ElementType(n)
+            Return ""
+        End If
+        Return OperandType(n)
+    End Function
+
+    Protected Shared Function ExpressionType(ByVal lp As LeftParenToken, ByVal rp As RightParenToken) As String
+        Dim tc As LogicalLineTokenCollection = lp.LogicalLineTokenCollection
+        If tc Is Nothing OrElse rp.LogicalLineIndex - 1 < lp.LogicalLineIndex + 1 Then Return ""
+        Return New TokenCollection(tc, lp.LogicalLineIndex + 1, rp.LogicalLineIndex - 1).TypeToTargetType(True)
+    End Function
+
+    ''' <summary>
+    ''' The C# type of a single operand token.
+    ''' </summary>
+    Protected Shared Function OperandType(ByVal t As Token) As String
+        Try
+            If t.IsIntegerToken Then Return "int"
+            If t.IsFloatingPointToken Then Return "double"
+            If t.IsDecimalToken Then Return "decimal"
+            If t.IsConversionFunctionToken Then
+                Select Case t.Value.ToUpper
+                    Case "CINT" : Return "int"
+                    Case "CLNG" : Return "long"
+                    Case "CSHORT" : Return "short"
+                    Case "CBYTE" : Return "byte"
+                End Select
+                Return ""
+            End If
+            If t.IsIdentifierReferenceToken Then
+                Dim def As IIdentifierDefinition = CType(t, IdentifierReferenceToken).Definition
+                If def Is Nothing OrElse def.Type Is Nothing Then Return ""
+                If TypeOf def Is VariableConstantNameToken Then
+                    Dim vcd As VariableConstantDefinition = CType(def, VariableConstantNameToken).Definition
+                    If vcd IsNot Nothing AndAlso vcd.ArrayDefinition IsNot Nothing Then Return ""
+                End If
+                Return def.Type.ToTargetLanguage("")
+            End If
+        Catch ex As Exception
+        End Try
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The element type of an array variable indexed by a(i).
+    ''' </summary>
+    Protected Shared Function ElementType(ByVal t As Token) As String
+        Try
+            Dim def As IIdentifierDefinition = CType(t, IdentifierReferenceToken).Definition
+            If TypeOf def Is VariableConstantNameToken Then
+                Dim vcd As VariableConstantDefinition = CType(def, VariableConstantNameToken).Definition
+                If vcd IsNot Nothing AndAlso vcd.ArrayDefinition IsNot Nothing AndAlso vcd.Type IsNot Nothing Then Return vcd.Type.ToTargetLanguage("")
+            End If
+        Catch ex As Exception
+        End Try
+        Return ""
+    End Function
+
 End Class

@@ -115,6 +115,22 @@ Public Module ModIdentifierResolution
             Return SuperclassDefinition(cl.Superclass)
         End If
         If b.IsVBVariableTypeToken Then Return CType(b, VBVariableTypeToken).Type()
+        ' After a call "f(x).y" the name is a member of what the function returns: ResolveMember
+        ' follows the function's type.
+        If b.IsRightParenToken Then
+            Dim lp As LeftParenToken = CType(b, RightParenToken).MatchingLeftParenToken()
+            If lp Is Nothing OrElse lp.IsGenericList() Then Return Nothing
+            Dim f As Token = lp.PrevLogicalToken
+            If f Is Nothing OrElse Not f.IsIdentifierReferenceToken OrElse f.IsTypeToken Then Return Nothing
+            Dim idr As IdentifierReferenceToken = CType(f, IdentifierReferenceToken)
+            If idr.Definition Is Nothing Then idr.ResolveIdentifier(True)
+            Dim def As IIdentifierDefinition = idr.Definition
+            If def Is Nothing Then Return Nothing
+            Dim emi As ExternalMemberInfo = TryCast(def, ExternalMemberInfo)
+            If emi IsNot Nothing AndAlso TypeOf emi.MemberInfo Is System.Reflection.MethodInfo Then Return def
+            If emi Is Nothing AndAlso (def.IsRoutineNameToken OrElse def.IsMethod) Then Return def
+            Return Nothing
+        End If
         If b.IsIdentifierReferenceToken Then
             Dim idr As IdentifierReferenceToken = CType(b, IdentifierReferenceToken)
             If idr.Definition Is Nothing Then idr.ResolveIdentifier(True)

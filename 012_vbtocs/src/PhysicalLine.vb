@@ -423,7 +423,7 @@ Public Class PhysicalLine
     ''' <summary>
     ''' True when a date literal such as #1/31/2020# or #12:00 AM# starts at i.
     ''' </summary>
-    Private Shared Function IsDateLiteralAt(ByVal s As String, ByVal i As Integer) As Boolean
+    Friend Shared Function IsDateLiteralAt(ByVal s As String, ByVal i As Integer) As Boolean
         Dim j As Integer = s.IndexOf("#"c, i + 1)
         If j <= i + 1 Then Return False
         Dim inner As String = s.Substring(i + 1, j - i - 1)

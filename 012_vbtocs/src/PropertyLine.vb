@@ -121,6 +121,7 @@ Public Class PropertyLine
         Dim sb As New System.Text.StringBuilder
         Dim attrs As String = LeadingAttributesToTargetLanguage()
         If attrs <> "" Then sb.Append(attrs & vbCrLf)
+        sb.Append(TypeAttributesToTargetLanguage())
         If ContainingInterfaceLine() Is Nothing Then
             If Modifiers Is Nothing Then Modifiers = New ModifierTokenCollection
             If IsInModule() Then Modifiers.ForceShared()

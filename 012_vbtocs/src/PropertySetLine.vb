@@ -57,7 +57,7 @@ Public Class PropertySetLine
         Dim s As String = MyBase.ToTargetLanguageComplete()
         If s = "" OrElse Arguments Is Nothing OrElse Arguments.ContentsCount = 0 Then Return s
         Dim a As ArgumentDefinition = CType(Arguments(0), ArgumentDefinition)
-        If a.Name Is Nothing OrElse a.Name.Value.ToUpper = "VALUE" Then Return s
+        If a.Name Is Nothing OrElse a.Name.ToTargetLanguage("") = "value" Then Return s
         Dim t As String = ""
         Dim pl As PropertyLine = ContainingPropertyLine()
         If pl IsNot Nothing Then t = pl.TypeToTargetLanguage()

@@ -20,6 +20,20 @@ Public NotInheritable Class RightParenToken
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         Dim lp As LeftParenToken = MatchingLeftParenToken()
+        ' The parenthesis that closes a cast always closes it.
+        If lp IsNot Nothing Then
+            Dim k As Token = lp.PrevLogicalToken
+            If k IsNot Nothing AndAlso k.IsConversionFunctionToken AndAlso CType(k, ConversionFunctionToken).IsCast Then Return ")"
+        End If
+        If IsInCastTypeArgument() Then Return ""
+        If lp IsNot Nothing Then
+            Dim k As Token = lp.PrevLogicalToken
+            If k IsNot Nothing AndAlso k.IsIfToken AndAlso CType(k, IfToken).IsOperator Then Return "))"
+            ' The parameter list of a lambda: "(x) =>".
+            If k IsNot Nothing AndAlso ((k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda)) Then Return ") =>"
+        End If
+        If lp IsNot Nothing AndAlso lp.IsArrayTypeSuffix() Then Return "]"
+        If lp IsNot Nothing AndAlso lp.IsGenericList() Then Return ">"
         If lp IsNot Nothing AndAlso lp.IsIndexer() Then Return "]"
         Return ")"
     End Function

@@ -92,7 +92,10 @@ Public MustInherit Class RoutineLineAbstract
         If IsInModule() Then Modifiers.ForceShared()
         Modifiers.ForcePublicIfNoVisibilitySpecified()
         Dim s As String = Modifiers.ToTargetLanguage("")
-        If IsExternalRoutine AndAlso InStr(s, "extern") = 0 Then s = (s & " static extern").Trim
+        If IsExternalRoutine AndAlso InStr(s, "extern") = 0 Then
+            If InStr(" " & s & " ", " static ") = 0 Then s &= " static"
+            s = (s & " extern").Trim
+        End If
         Return s
     End Function
 
@@ -123,6 +126,8 @@ Public MustInherit Class RoutineLineAbstract
         Dim sb As New System.Text.StringBuilder
         Dim attrs As String = LeadingAttributesToTargetLanguage()
         If attrs <> "" Then sb.Append(attrs & vbCrLf)
+        ' "As <Attr> T": the return value's attributes ("[return: Attr]").
+        sb.Append(TypeAttributesToTargetLanguage())
         Dim mods As String = RoutineModifiersToTargetLanguage()
         If mods <> "" Then sb.Append(mods & " ")
         If returnType <> "" Then sb.Append(returnType & " ")

@@ -23,6 +23,7 @@ Public NotInheritable Class SByteTypeToken
     End Function
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsInCastTypeArgument() Then Return ""
         Return "sbyte"
     End Function
 

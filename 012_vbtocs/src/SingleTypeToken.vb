@@ -23,6 +23,7 @@ Public NotInheritable Class SingleTypeToken
     End Function
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsInCastTypeArgument() Then Return ""
         Return "float"
     End Function
 

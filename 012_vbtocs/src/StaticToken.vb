@@ -2,7 +2,7 @@
 ''' "Static" of a routine-local variable that keeps its value between calls.
 ''' </summary>
 Public NotInheritable Class StaticToken
-    Inherits KeywordToken
+    Inherits ModifierToken
 
     Public Sub New()
         MyBase.New()

@@ -70,6 +70,42 @@ Public Class SubLine
         Return HandlesClauses.Count > 0
     End Function
 
+    ''' <summary>
+    ''' The C# statements that attach the Subs with Handles clauses of the class (all its partial
+    ''' declarations) to their events: "this.Button1.Click += Button1_Click;". They go at the end
+    ''' of InitializeComponent, or into the constructors of a class that has none.
+    ''' </summary>
+    Public Shared Function HandlesWiringToTargetLanguage(ByVal cl As ClassLine) As String
+        Dim sb As New System.Text.StringBuilder
+        If cl Is Nothing Then Return ""
+        For Each part As ClassLine In cl.AllMatchingClassLines().Contents
+            For Each sl As SubLine In part.AllSubLines().Contents
+                If sl.HandlesClauses Is Nothing OrElse sl.ContainingClassLine() IsNot part Then Continue For
+                Dim isShared As Boolean = sl.Modifiers IsNot Nothing AndAlso sl.Modifiers.IsShared
+                For Each clause As String In sl.HandlesClauses
+                    Dim dot As Integer = clause.LastIndexOf("."c)
+                    If dot <= 0 Then Continue For
+                    Dim obj As String = clause.Substring(0, dot)
+                    Dim eventName As String = clause.Substring(dot + 1)
+                    Dim target As String
+                    Select Case obj.ToUpper
+                        Case "ME", "MYBASE", "MYCLASS"
+                            target = "this." & eventName
+                        Case Else
+                            If isShared Then
+                                target = obj & "." & eventName
+                            Else
+                                target = "this." & obj & "." & eventName
+                            End If
+                    End Select
+                    If sb.Length > 0 Then sb.Append(vbCrLf)
+                    sb.Append(target & " += " & sl.Name.ToTargetLanguage("") & ";")
+                Next
+            Next
+        Next
+        Return sb.ToString()
+    End Function
+
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         If IsMultiLineLambda Then Return "delegate(" & ArgumentsToTargetLanguage() & ")"
         If IsDestructorLine() Then

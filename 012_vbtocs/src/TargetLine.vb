@@ -6,6 +6,8 @@ Public Class TargetLine
     Inherits BasicTargetLine
 
     Public LogicalLine As LogicalLine
+    ' The collection of the whole file that made this line.
+    Friend Owner As TargetLineCollection
     Private m_Fixes As CompilerErrorFixCollection
 
     Public Sub New()

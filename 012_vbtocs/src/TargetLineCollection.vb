@@ -32,10 +32,15 @@ Public Class TargetLineCollection
     Public Function Add(ByVal text As String, ByVal logicalLine As LogicalLine) As TargetLine
         If text Is Nothing Then text = ""
         Dim tl As New TargetLine(text, logicalLine)
+        tl.Owner = Me
         Add(tl)
         If logicalLine IsNot Nothing Then
             Dim own As TargetLineCollection = logicalLine.TargetLines
-            If own IsNot Nothing AndAlso own IsNot Me Then own.Add(tl)
+            If own IsNot Nothing AndAlso own IsNot Me Then
+                ' Lines left there by an earlier conversion of the file are dropped first.
+                If own.ContentsCount > 0 AndAlso own(0).Owner IsNot Me Then own.Contents.Clear()
+                own.Add(tl)
+            End If
         End If
         Return tl
     End Function
@@ -69,6 +74,44 @@ Public Class TargetLineCollection
     ''' </summary>
     Public Sub SetPrevNext()
         ModFormatCSharpLines.SetPrevNext(Contents)
+    End Sub
+
+    ''' <summary>
+    ''' Gives each C# line its own TargetLine: a Text holding several lines (a block header with
+    ''' its "{", an event with its accessors) is cut at its line breaks, and the pieces follow the
+    ''' first one, with the same logical line, here and in that logical line's TargetLines. The
+    ''' indenter and brace placement (ModFormatCSharpLines) work one line at a time, so this runs
+    ''' before them. Links, renumbers and classifies the lines again.
+    ''' </summary>
+    Public Sub SeparateLines()
+        Dim result As New ArrayList
+        For Each tl As TargetLine In Contents
+            If tl.Text Is Nothing OrElse (InStr(tl.Text, vbCr) = 0 AndAlso InStr(tl.Text, vbLf) = 0) Then
+                result.Add(tl)
+                Continue For
+            End If
+            Dim parts() As String = Split(tl.Text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf), vbLf)
+            ' The first piece stays in the original object, which keeps its fixes.
+            tl.Text = parts(0)
+            result.Add(tl)
+            Dim pieces As New ArrayList
+            For i As Integer = 1 To UBound(parts)
+                Dim p As New TargetLine(parts(i), tl.LogicalLine)
+                p.Owner = tl.Owner
+                pieces.Add(p)
+            Next
+            result.AddRange(pieces)
+            If tl.LogicalLine IsNot Nothing Then
+                Dim own As TargetLineCollection = tl.LogicalLine.TargetLines
+                If own IsNot Nothing AndAlso own IsNot Me Then
+                    Dim k As Integer = own.Contents.IndexOf(tl)
+                    If k >= 0 Then own.Contents.InsertRange(k + 1, pieces)
+                End If
+            End If
+        Next
+        Contents = result
+        SetPrevNext()
+        ModFormatCSharpLines.ClassifyTargetLines(Contents)
     End Sub
 
     ''' <summary>

@@ -135,15 +135,15 @@ Public Class Term
     End Function
 
     ''' <summary>
-    ''' True when the term's token starts its line and an assignment operator follows it, as in
-    ''' "x = 5" or "x += 1".
+    ''' True when the term's token starts its line and "=" follows it, as in "x = 5". A compound
+    ''' assignment ("x += 1") reads the variable first, so it does not count.
     ''' </summary>
     Public Function IsAssignmentTarget() As Boolean
         If m_Token Is Nothing Then Return False
         Dim l As LogicalLine = m_Token.LogicalLine
         If l Is Nothing OrElse l.FirstLogicalToken() IsNot m_Token Then Return False
         Dim n As Token = m_Token.NextLogicalToken()
-        Return n IsNot Nothing AndAlso (n.IsEqualsToken() OrElse n.IsAssignmentToken())
+        Return n IsNot Nothing AndAlso n.IsEqualsToken()
     End Function
 
     ''' <summary>

@@ -201,6 +201,267 @@ Public MustInherit Class Token
         Return False
     End Function
 
+    ''' <summary>
+    ''' The CType, DirectCast or TryCast whose type argument (after its comma) holds this token;
+    ''' Nothing elsewhere. C# writes the type in front of the expression, so the tokens of the
+    ''' type argument write nothing in their place and the cast writes them.
+    ''' </summary>
+    Public Function CastOfTypeArgument() As ConversionFunctionToken
+        Dim depth As Integer = 0
+        Dim sawComma As Boolean = False
+        Dim t As Token = PrevLogicalToken()
+        While t IsNot Nothing
+            If t.IsRightParenToken Then
+                depth += 1
+            ElseIf t.IsLeftParenToken Then
+                If depth = 0 Then
+                    Dim k As Token = t.PrevLogicalToken
+                    If k IsNot Nothing AndAlso k.IsConversionFunctionToken AndAlso CType(k, ConversionFunctionToken).IsCast Then
+                        If sawComma Then Return CType(k, ConversionFunctionToken)
+                        Return Nothing
+                    End If
+                    ' The parenthesis of a generic or array type inside the argument, or of a
+                    ' call: look further out.
+                    sawComma = False
+                Else
+                    depth -= 1
+                End If
+            ElseIf depth = 0 AndAlso t.IsCommaToken Then
+                sawComma = True
+            End If
+            t = t.PrevLogicalToken
+        End While
+        Return Nothing
+    End Function
+
+    <ThreadStatic()> Private Shared m_WritingCastType As Integer
+
+    ''' <summary>
+    ''' True while a cast writes its type argument, so the argument's tokens write themselves.
+    ''' </summary>
+    Public Shared Property WritingCastType() As Boolean
+        Get
+            Return m_WritingCastType > 0
+        End Get
+        Set(ByVal Value As Boolean)
+            If Value Then
+                m_WritingCastType += 1
+            ElseIf m_WritingCastType > 0 Then
+                m_WritingCastType -= 1
+            End If
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' True when this token belongs to a cast's type argument and is not being written by the
+    ''' cast itself.
+    ''' </summary>
+    Public Function IsInCastTypeArgument() As Boolean
+        If WritingCastType Then Return False
+        Return CastOfTypeArgument() IsNot Nothing OrElse IsInLambdaParameterType()
+    End Function
+
+    ''' <summary>
+    ''' True for "As Type" of a lambda parameter, "Function(x As Integer) ...": C# infers the
+    ''' parameter types of a lambda, so they write nothing (and IsInCastTypeArgument is True for
+    ''' them, so every writer skips them alike).
+    ''' </summary>
+    Public Function IsInLambdaParameterType() As Boolean
+        Dim sawAs As Boolean = IsAsToken()
+        Dim depth As Integer = 0
+        Dim t As Token = PrevLogicalToken()
+        While t IsNot Nothing
+            If t.IsRightParenToken Then
+                depth += 1
+            ElseIf t.IsLeftParenToken Then
+                If depth = 0 Then
+                    If Not sawAs Then Return False
+                    Dim k As Token = t.PrevLogicalToken
+                    If k Is Nothing Then Return False
+                    Return (k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda)
+                End If
+                depth -= 1
+            ElseIf depth = 0 Then
+                If t.IsCommaToken Then
+                    If Not sawAs Then Return False
+                ElseIf t.IsAsToken Then
+                    sawAs = True
+                End If
+            End If
+            t = t.PrevLogicalToken
+        End While
+        Return False
+    End Function
+
+#End Region
+
+#Region " Operands "
+
+    ''' <summary>
+    ''' The first token of the operand that ends just before op (a literal, a name with its
+    ''' call or index parentheses and member accesses, or a parenthesized expression).
+    ''' </summary>
+    Public Shared Function OperandStartBefore(ByVal op As Token) As Token
+        Dim t As Token = op.PrevLogicalToken
+        If t Is Nothing Then Return Nothing
+        Dim start As Token = t
+        Do
+            If t.IsRightParenToken Then
+                Dim lp As LeftParenToken = CType(t, RightParenToken).MatchingLeftParenToken()
+                If lp Is Nothing Then Return start
+                start = lp
+                Dim b As Token = lp.PrevLogicalToken
+                ' f(x), a(1), CInt(x): the name belongs to the operand.
+                If b IsNot Nothing AndAlso (b.IsIdentifierToken OrElse b.IsConversionFunctionToken OrElse b.IsGetTypeToken) Then
+                    start = b
+                    t = b
+                Else
+                    t = lp
+                End If
+            Else
+                start = t
+            End If
+            ' x.y, f().z: the member access continues to the left.
+            Dim p As Token = t.PrevLogicalToken
+            If p IsNot Nothing AndAlso p.IsPeriodToken AndAlso p.PrevLogicalToken IsNot Nothing Then
+                t = p.PrevLogicalToken
+                Continue Do
+            End If
+            Exit Do
+        Loop
+        Return start
+    End Function
+
+    ''' <summary>
+    ''' The last token of the operand that starts just after op (a sign is part of it).
+    ''' </summary>
+    Public Shared Function OperandEndAfter(ByVal op As Token) As Token
+        Dim t As Token = op.NextLogicalToken
+        While t IsNot Nothing AndAlso (t.IsSubtractionToken OrElse t.IsAdditionToken)
+            t = t.NextLogicalToken
+        End While
+        If t Is Nothing Then Return Nothing
+        Dim last As Token = t
+        Do
+            If t.IsLeftParenToken Then
+                Dim rp As RightParenToken = CType(t, LeftParenToken).MatchingRightParenToken()
+                If rp Is Nothing Then Return last
+                last = rp
+            Else
+                last = t
+                Dim n0 As Token = t.NextLogicalToken
+                If n0 IsNot Nothing AndAlso n0.IsLeftParenToken AndAlso (t.IsIdentifierToken OrElse t.IsConversionFunctionToken OrElse t.IsGetTypeToken) Then
+                    Dim rp As RightParenToken = CType(n0, LeftParenToken).MatchingRightParenToken()
+                    If rp IsNot Nothing Then last = rp
+                End If
+            End If
+            Dim n As Token = last.NextLogicalToken
+            If n IsNot Nothing AndAlso n.IsPeriodToken AndAlso n.NextLogicalToken IsNot Nothing Then
+                t = n.NextLogicalToken
+                Continue Do
+            End If
+            Exit Do
+        Loop
+        Return last
+    End Function
+
+    ''' <summary>
+    ''' The exponentiations of this token's line that C# writes as Math.Pow calls.
+    ''' </summary>
+    Private Function PowerOperators() As List(Of ExponentiationToken)
+        Dim l As New List(Of ExponentiationToken)
+        Dim tc As LogicalLineTokenCollection = m_LogicalLineTokenCollection
+        If tc Is Nothing Then Return l
+        For i As Integer = 0 To tc.ContentsCount - 1
+            Dim t As Token = tc.Token(i)
+            If t IsNot Nothing AndAlso t.IsExponentiationToken AndAlso CType(t, ExponentiationToken).ConvertToMathPow() Then l.Add(CType(t, ExponentiationToken))
+        Next
+        Return l
+    End Function
+
+    ''' <summary>
+    ''' Text written in front of this token: "Math.Pow(" once for each exponentiation whose left
+    ''' operand starts here (a ^ b ^ c gives two). An exponentiation's left operand that is
+    ''' itself an exponentiation starts where that one's does.
+    ''' </summary>
+    Public Function TargetPrefix() As String
+        Dim s As String = ""
+        If Not IsLogical() Then Return s
+        s = ByRefArgumentPrefix()
+        For Each op As ExponentiationToken In PowerOperators()
+            Dim st As Token = OperandStartBefore(op)
+            ' Left-associative: (a ^ b) ^ c.
+            Dim p As Token = If(st Is Nothing, Nothing, st.PrevLogicalToken)
+            While st IsNot Nothing AndAlso p IsNot Nothing AndAlso p.IsExponentiationToken
+                st = OperandStartBefore(p)
+                p = If(st Is Nothing, Nothing, st.PrevLogicalToken)
+            End While
+            If st Is Me Then s &= "Math.Pow("
+        Next
+        Return s
+    End Function
+
+    ''' <summary>
+    ''' "ref " (or "out ") in front of a variable passed on its own to a ByRef parameter, as C#
+    ''' requires at the call; "" otherwise.
+    ''' </summary>
+    Private Function ByRefArgumentPrefix() As String
+        Try
+            If Not IsIdentifierReferenceToken() OrElse IsInAttribute Then Return ""
+            Dim p As Token = PrevLogicalToken()
+            Dim n As Token = NextLogicalToken()
+            If p Is Nothing OrElse Not (p.IsLeftParenToken OrElse p.IsCommaToken) Then Return ""
+            If n Is Nothing OrElse Not (n.IsRightParenToken OrElse n.IsCommaToken) Then Return ""
+            Dim def As IIdentifierDefinition = CType(Me, IdentifierReferenceToken).Definition
+            If def Is Nothing OrElse Not TypeOf def Is VariableConstantNameToken OrElse CType(def, Token).IsConstantNameToken Then Return ""
+            Dim refn As Integer
+            Dim rtn As IdentifierReferenceToken = Nothing
+            If Not IsArgumentInCallingRoutine(refn, rtn) OrElse rtn Is Nothing OrElse rtn.Definition Is Nothing Then Return ""
+            Dim emi As ExternalMemberInfo = TryCast(rtn.Definition, ExternalMemberInfo)
+            If emi IsNot Nothing Then
+                Dim pi As System.Reflection.ParameterInfo = ExternalParameter(emi, rtn.CallingArgumentsCount, refn)
+                If pi Is Nothing OrElse Not pi.ParameterType.IsByRef Then Return ""
+                If pi.IsOut Then Return "out "
+                Return TargetByRef & " "
+            End If
+            If Not rtn.Definition.IsMethod Then Return ""
+            Dim args As ArgumentDefinitionCollection = rtn.Definition.Arguments
+            If args Is Nothing OrElse refn > args.ContentsCount Then Return ""
+            Dim ad As ArgumentDefinition = TryCast(args.Contents(refn - 1), ArgumentDefinition)
+            If ad IsNot Nothing AndAlso ad.IsByRef Then Return TargetByRef & " "
+        Catch ex As Exception
+        End Try
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Parameter number refn (1-based) of the overload of emi's method that takes count
+    ''' arguments.
+    ''' </summary>
+    Private Shared Function ExternalParameter(ByVal emi As ExternalMemberInfo, ByVal count As Integer, ByVal refn As Integer) As System.Reflection.ParameterInfo
+        Dim mi As System.Reflection.MemberInfo = emi.MemberInfo
+        If mi Is Nothing OrElse mi.DeclaringType Is Nothing Then Return Nothing
+        For Each m As System.Reflection.MemberInfo In mi.DeclaringType.GetMember(mi.Name, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.Instance)
+            Dim mb As System.Reflection.MethodBase = TryCast(m, System.Reflection.MethodBase)
+            If mb Is Nothing Then Continue For
+            Dim ps As System.Reflection.ParameterInfo() = mb.GetParameters()
+            If ps.Length = count AndAlso refn <= ps.Length Then Return ps(refn - 1)
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Text written after this token: ")" for each exponentiation whose right operand ends here.
+    ''' </summary>
+    Public Function TargetSuffix() As String
+        Dim s As String = ""
+        If Not IsLogical() Then Return s
+        For Each op As ExponentiationToken In PowerOperators()
+            If OperandEndAfter(op) Is Me Then s &= ")"
+        Next
+        Return s
+    End Function
+
 #End Region
 
 #Region " Value and target text "
@@ -297,6 +558,26 @@ Public MustInherit Class Token
 #End Region
 
 #Region " Token kinds "
+
+    Public Overridable Function IsAscendingToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsByToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsDescendingToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsOrderToken() As Boolean
+        Return False
+    End Function
+
+    Public Overridable Function IsWhereToken() As Boolean
+        Return False
+    End Function
 
     Public Overridable Function IsAddHandlerToken() As Boolean
         Return False

@@ -80,6 +80,11 @@ Public Module TokenClassifier
         m_Keywords.Add("FOR", GetType(ForToken))
         m_Keywords.Add("FRIEND", GetType(FriendToken))
         m_ContextualKeywords.Add("FROM", GetType(FromToken))
+        m_ContextualKeywords.Add("WHERE", GetType(WhereToken))
+        m_ContextualKeywords.Add("ORDER", GetType(OrderToken))
+        m_ContextualKeywords.Add("BY", GetType(ByToken))
+        m_ContextualKeywords.Add("ASCENDING", GetType(AscendingToken))
+        m_ContextualKeywords.Add("DESCENDING", GetType(DescendingToken))
         m_Keywords.Add("FUNCTION", GetType(FunctionToken))
         m_Keywords.Add("GET", GetType(GetToken))
         m_Keywords.Add("GETTYPE", GetType(GetTypeToken))
@@ -361,6 +366,11 @@ Public Module TokenClassifier
                 Return prevText = "DECLARE"
             Case "ASSEMBLY"
                 Return previous IsNot Nothing AndAlso (previous.IsAttributeStartToken OrElse prevText = "<")
+            Case "WHERE", "ORDER", "ASCENDING", "DESCENDING"
+                ' Query clauses, after a From that starts a query in the same statement.
+                Return IsInQuery(previous)
+            Case "BY"
+                Return prevText = "ORDER" AndAlso IsInQuery(previous)
             Case "FROM"
                 ' A collection initializer (New List(Of Integer) From {1, 2}) or a query
                 ' (From x In list).
@@ -371,6 +381,15 @@ Public Module TokenClassifier
                 End If
                 Return False
         End Select
+        Return False
+    End Function
+
+    Private Function IsInQuery(ByVal previous As Token) As Boolean
+        Dim t As Token = previous
+        While t IsNot Nothing
+            If t.IsFromToken AndAlso CType(t, FromToken).IsQuery Then Return True
+            t = t.PrevLogicalToken
+        End While
         Return False
     End Function
 
@@ -450,6 +469,8 @@ Public Module TokenClassifier
             s = s.Substring(0, s.Length - 1)
         End If
         Dim r As String
+        ' A C# type keyword the converter wrote itself stays as it is.
+        If Array.IndexOf(m_TargetTypeKeywords, s) >= 0 Then Return s & nullable
         Select Case s.Trim("["c, "]"c).ToUpper
             Case "BOOLEAN" : r = TargetBooleanType
             Case "BYTE" : r = TargetByteType
@@ -472,11 +493,32 @@ Public Module TokenClassifier
         Return r & nullable
     End Function
 
+    Private ReadOnly m_TargetTypeKeywords As String() = {"bool", "byte", "char", "decimal", "double", "int", "long", "object",
+        "sbyte", "short", "float", "string", "uint", "ulong", "ushort"}
+
     ''' <summary>
     ''' The .NET type a Visual Basic type keyword stands for; Nothing for any other name.
     ''' </summary>
     Public Function SystemTypeFor(ByVal s As String) As System.Type
         If s Is Nothing Then Return Nothing
+        ' The C# names the converter itself writes into type names (int, string, bool ...).
+        Select Case s.TrimEnd("?"c)
+            Case "bool" : Return GetType(Boolean)
+            Case "byte" : Return GetType(Byte)
+            Case "char" : Return GetType(Char)
+            Case "decimal" : Return GetType(Decimal)
+            Case "double" : Return GetType(Double)
+            Case "int" : Return GetType(Integer)
+            Case "long" : Return GetType(Long)
+            Case "object" : Return GetType(Object)
+            Case "sbyte" : Return GetType(SByte)
+            Case "short" : Return GetType(Short)
+            Case "float" : Return GetType(Single)
+            Case "string" : Return GetType(String)
+            Case "uint" : Return GetType(UInteger)
+            Case "ulong" : Return GetType(ULong)
+            Case "ushort" : Return GetType(UShort)
+        End Select
         Select Case s.Trim("["c, "]"c).TrimEnd("?"c).ToUpper
             Case "BOOLEAN" : Return GetType(Boolean)
             Case "BYTE" : Return GetType(Byte)

@@ -197,6 +197,12 @@ Public Class TokenCollection
         Dim prevText As String = ""
         Dim prev As Token = Nothing
         Dim prevIsUnary As Boolean = False
+        ' For each open parenthesis: True when it opened a type argument list "(Of".
+        Dim parens As New Stack(Of Boolean)
+        Dim afterGenericOpen As Boolean = False
+        ' "New T" with no argument list gets "()" in C#: 1 = after New, 2 = after the type name.
+        Dim newState As Integer = 0
+        Dim newDepth As Integer = 0
         For Each t As Token In tokens
             If t Is Nothing Then Continue For
             If t.IsWhiteSpaceToken() Then
@@ -204,15 +210,57 @@ Public Class TokenCollection
                 prevText = ""
                 Continue For
             End If
-            Dim s As String = t.ToTargetLanguage(qualifier)
+            If Not IsLogical(t) Then
+                ' a comment or continuation leaves the New state as it is
+            ElseIf newState = 1 Then
+                newState = 2
+                newDepth = parens.Count
+            ElseIf newState = 2 AndAlso parens.Count = newDepth Then
+                If t.IsLeftParenToken() AndAlso t.NextLogicalToken() IsNot Nothing AndAlso t.NextLogicalToken().IsOfToken() Then
+                    ' the type's own (Of ...) list; the argument list may follow it
+                Else
+                    If Not (t.IsLeftParenToken() OrElse t.IsArrayStartToken() OrElse t.IsWithToken() OrElse t.IsFromToken() OrElse t.IsPeriodToken()) Then
+                        sb.Append("()")
+                        prevText = ")"
+                    End If
+                    newState = 0
+                End If
+            End If
+            If t.IsNewToken() Then newState = 1
+            Dim s As String
+            Dim genericBracket As Boolean = False
+            If IsLogical(t) AndAlso t.IsInCastTypeArgument() Then
+                ' The type argument of CType/DirectCast/TryCast is written by the cast keyword;
+                ' its own tokens write "" (the parenthesis closing the cast writes ")").
+                If t.IsLeftParenToken() Then parens.Push(False)
+                If t.IsRightParenToken() AndAlso parens.Count > 0 Then parens.Pop()
+                s = t.ToTargetLanguage(qualifier)
+            ElseIf t.IsLeftParenToken() AndAlso t.NextLogicalToken() IsNot Nothing AndAlso t.NextLogicalToken().IsOfToken() Then
+                parens.Push(True)
+                s = "<"
+                genericBracket = True
+            ElseIf t.IsOfToken() AndAlso parens.Count > 0 AndAlso parens.Peek() Then
+                Continue For
+            ElseIf t.IsRightParenToken() AndAlso parens.Count > 0 AndAlso parens.Pop() Then
+                s = ">"
+                genericBracket = True
+            Else
+                If t.IsLeftParenToken() Then parens.Push(False)
+                s = t.ToTargetLanguage(qualifier)
+            End If
+            ' What a token writes around itself, as "Math.Pow(" ... ")" for a power.
+            If IsLogical(t) Then s = t.TargetPrefix() & s & t.TargetSuffix()
             If s Is Nothing OrElse s = "" Then Continue For
             If sb.Length > 0 AndAlso prevText <> "" Then
                 If t.IsFirstTokenAfterContinuation Then
                     sb.Append(vbCrLf)
+                ElseIf genericBracket OrElse afterGenericOpen Then
+                    ' Type argument lists are written close: List<string>.
                 ElseIf NeedsSpace(prev, prevText, prevIsUnary, t, s) Then
                     sb.Append(" ")
                 End If
             End If
+            afterGenericOpen = genericBracket AndAlso s = "<"
             ' A sign is unary at the start, after an operator, "(" or ",".
             prevIsUnary = (s = "-" OrElse s = "+" OrElse s = "!" OrElse s = "~") AndAlso
                 (prevText = "" OrElse Not IsWordEnd(prevText) AndAlso Not prevText.EndsWith(")") AndAlso Not prevText.EndsWith("]"))
@@ -220,6 +268,7 @@ Public Class TokenCollection
             prevText = s
             prev = t
         Next
+        If newState = 2 AndAlso parens.Count = newDepth Then sb.Append("()")
         Return sb.ToString()
     End Function
 
@@ -230,6 +279,8 @@ Public Class TokenCollection
     End Function
 
     Private Shared Function NeedsSpace(ByVal prev As Token, ByVal prevText As String, ByVal prevIsUnary As Boolean, ByVal t As Token, ByVal s As String) As Boolean
+        If prevText.EndsWith("(") OrElse prevText.EndsWith("[") Then Return False
+        If s.StartsWith(")") OrElse s.StartsWith("]") OrElse s.StartsWith(",") OrElse s.StartsWith(";") Then Return False
         ' Two tokens of the same VB line keep the gap (or its absence) the VB text had.
         If prev IsNot Nothing AndAlso prev.LogicalLineTokenCollection IsNot Nothing AndAlso t.LogicalLineTokenCollection Is prev.LogicalLineTokenCollection AndAlso
             t.LogicalLineIndex > prev.LogicalLineIndex AndAlso prev.Value IsNot Nothing AndAlso t.PhysicalLinePos > prev.PhysicalLinePos Then

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The conversion operator TryCast(expression, type); C# writes it as a cast, which the statement that holds it arranges.
+''' The cast TryCast(expression, type), written "((x) as T)".
 ''' </summary>
 Public NotInheritable Class TryCastToken
     Inherits ConversionFunctionToken
@@ -17,5 +17,14 @@ Public NotInheritable Class TryCastToken
             Return "TryCast"
         End Get
     End Property
+
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If TypeComma() Is Nothing Then Return Keyword
+        Return "("
+    End Function
+
+    Public Overrides Function TypeCommaText() As String
+        Return ") as " & TypeArgumentText()
+    End Function
 
 End Class

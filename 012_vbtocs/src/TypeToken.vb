@@ -72,6 +72,7 @@ Public Class TypeToken
     ''' String is string, Date is DateTime...), others as names.
     ''' </summary>
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsInCastTypeArgument() Then Return ""
         Dim s As String = TokenClassifier.TargetTypeName(Value)
         If s = "" Then Return MyBase.ToTargetLanguage(qualifier)
         If NeedsQuestionMark() Then s &= "?"

@@ -23,6 +23,7 @@ Public NotInheritable Class ULongTypeToken
     End Function
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsInCastTypeArgument() Then Return ""
         Return "ulong"
     End Function
 

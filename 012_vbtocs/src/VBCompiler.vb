@@ -17,7 +17,6 @@ Public Class VBCompiler
 
     Public PassNbr As Integer = 0
     Private m_Project As VBProjectFile
-    Private m_ScriptSource As String
 
     Public Sub New(ByVal project As VBProjectFile)
         m_Project = project
@@ -73,15 +72,12 @@ Public Class VBCompiler
     End Sub
 
     ''' <summary>
-    ''' On a system whose separator is not "\", the part of the error's file name below the
-    ''' target folder is written with backslashes, as the project's file keys are, so that the
-    ''' error finds its VB file.
+    ''' On a system whose separator is not "\", the error's file name is written with
+    ''' backslashes, as the project's file keys are and as CompilerError.FindVBFile reads it.
     ''' </summary>
-    Private Sub ProjectStyleFileName(ByVal ce As System.CodeDom.Compiler.CompilerError)
+    Private Shared Sub ProjectStyleFileName(ByVal ce As System.CodeDom.Compiler.CompilerError)
         If Path.DirectorySeparatorChar = "\"c OrElse ce.FileName Is Nothing Then Return
-        Dim td As String = m_Project.TargetDirectory
-        If td = "" OrElse Not ce.FileName.StartsWith(td, StringComparison.OrdinalIgnoreCase) Then Return
-        ce.FileName = td & ce.FileName.Substring(td.Length).Replace(Path.DirectorySeparatorChar, "\"c)
+        ce.FileName = ce.FileName.Replace(Path.DirectorySeparatorChar, "\"c)
     End Sub
 
     Private Function ScriptSource() As String
@@ -114,7 +110,7 @@ Public Class VBCompiler
                     If Not ce.IsWarning Then
                         Dim cse As New CSharpCompilerError(ce, m_Project)
                         If cse.VBFile IsNot Nothing Then cse.VBFile.CompilerErrors.Add(cse)
-                        m_Project.RaiseConversionEvent(ConversionEventType.CompilerErrorFound, ce.ErrorNumber, Path.GetFileName(ce.FileName), ce.ErrorText)
+                        m_Project.RaiseConversionEvent(ConversionEventType.CompilerErrorFound, ce.ErrorNumber, Path.GetFileName(VBFileObject.LocalPath(If(ce.FileName, ""))), ce.ErrorText)
                     End If
                     errors.Add(CompilerError.CreateCompilerErrorClass(ce, m_Project))
                 Next

@@ -483,7 +483,7 @@ Public Class VBFile
         End If
         If Project.IsNotVS2003 Then
             ' Outside VS2003 projects, My Project output goes to Properties.
-            tfn = Replace(tfn, "\My Project\", "\Properties\")
+            tfn = Replace(Replace(tfn, "\My Project\", "\Properties\"), "/My Project/", "/Properties/")
         End If
         Return tfn
     End Function

@@ -22,13 +22,10 @@ Public Class VBProjectFile
     Public RootNamespace As String = ""
     ''' <summary>Startup object as the project names it; Nothing when it names none.</summary>
     Public StartupObject As String
-    Public AssemblyName As String = ""
     Public OutputType As String = ""
-    Public MyType As String = ""
     Public TargetFrameworkVersion As String = ""
     Public OptionExplicit As Boolean = True
     Public OptionStrict As Boolean = False
-    Public OptionCompareText As Boolean = False
     Public OptionInfer As Boolean = False
     Public VisualStudioVersion As VisualStudioVersions = VisualStudioVersions.VisualStudio2017
     Public IsCompactFramework As Boolean = False
@@ -315,11 +312,9 @@ Public Class VBProjectFile
         If settings IsNot Nothing Then
             RootNamespace = settings.GetAttribute("RootNamespace")
             StartupObject = settings.GetAttribute("StartupObject")
-            AssemblyName = settings.GetAttribute("AssemblyName")
             OutputType = settings.GetAttribute("OutputType")
             If settings.HasAttribute("OptionExplicit") Then OptionExplicit = settings.GetAttribute("OptionExplicit").ToUpper() = "ON"
             If settings.HasAttribute("OptionStrict") Then OptionStrict = settings.GetAttribute("OptionStrict").ToUpper() = "ON"
-            If settings.HasAttribute("OptionCompare") Then OptionCompareText = settings.GetAttribute("OptionCompare").ToUpper() = "TEXT"
             If settings.GetAttribute("PlatformFamilyName") <> "" Then IsCompactFramework = True
         End If
         Dim refs As XmlElement = FirstChild(FirstChild(vb, "Build"), "References")
@@ -336,7 +331,7 @@ Public Class VBProjectFile
                 If ar.Name <> "" Then References.Add(ar)
             Next
         End If
-        Dim importsElement As XmlElement = FirstChild(vb, "Imports")
+        Dim importsElement As XmlElement = FirstChild(FirstChild(vb, "Build"), "Imports")
         If importsElement IsNot Nothing Then
             For Each i As XmlElement In importsElement.GetElementsByTagName("Import")
                 AddProjectImport(i.GetAttribute("Namespace"))
@@ -365,12 +360,9 @@ Public Class VBProjectFile
                 Select Case p.LocalName
                     Case "RootNamespace" : If RootNamespace = "" Then RootNamespace = v
                     Case "StartupObject" : If StartupObject Is Nothing OrElse StartupObject = "" Then StartupObject = v
-                    Case "AssemblyName" : If AssemblyName = "" Then AssemblyName = v
                     Case "OutputType" : If OutputType = "" Then OutputType = v
-                    Case "MyType" : If MyType = "" Then MyType = v
                     Case "OptionExplicit" : OptionExplicit = v.ToUpper() = "ON"
                     Case "OptionStrict" : OptionStrict = v.ToUpper() = "ON"
-                    Case "OptionCompare" : OptionCompareText = v.ToUpper() = "TEXT"
                     Case "OptionInfer" : OptionInfer = v.ToUpper() = "ON"
                     Case "TargetFrameworkVersion" : If TargetFrameworkVersion = "" Then TargetFrameworkVersion = v
                     Case "ProductVersion" : productVersion = v
@@ -611,7 +603,10 @@ Public Class VBProjectFile
     ''' refuses a project of more lines than the trial allows and marks it so.
     ''' </summary>
     Public Overridable Sub DoConversion()
+        Dim savedDirectory As String = Environment.CurrentDirectory
         Try
+            ' Linked files are named relative to the project folder.
+            If Directory <> "" AndAlso IO.Directory.Exists(Directory) Then Environment.CurrentDirectory = Directory
             If IsTrialVersion AndAlso NbrVBLines() > TrialLines Then
                 m_TrialLimitExceeded = True
                 If Id <> 0 Then UpdateProjectStatus(Id, ProjectStatus.Trial_Limit_Exceeded)
@@ -629,6 +624,8 @@ Public Class VBProjectFile
                 Try
                     StatusMessage("Converting File: " & f.FileNameWithoutDirectory())
                     f.ConvertToTargetLanguageComplete()
+                    FormatTargetLines(f)
+                    f.RewriteTargetLines()
                     RaiseConversionEvent(ConversionEventType.FileConverted, f.FileNameWithoutDirectory(), f.NbrTargetLines(), "")
                 Catch ex As Exception
                     HandleException(Me, ex)
@@ -646,7 +643,19 @@ Public Class VBProjectFile
             CrossReferenceFileThread.Start()
         Catch ex As Exception
             HandleException(Me, ex)
+        Finally
+            Environment.CurrentDirectory = savedDirectory
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Indents the file's C# lines and places its braces as the formatting settings say.
+    ''' </summary>
+    Protected Shared Sub FormatTargetLines(ByVal f As VBFile)
+        Dim lines As ArrayList = f.TargetLines.Contents
+        FormatCSharpLines(lines)
+        f.TargetLines.Contents = lines
+        f.TargetLines.SetPrevNext()
     End Sub
 
     ''' <summary>
@@ -752,10 +761,11 @@ Public Class VBProjectFile
             cs.SetAttribute(a.Name, a.Value)
         Next
         For Each c As XmlNode In vb.ChildNodes.Cast(Of XmlNode)().ToList()
-            If c.LocalName = "Imports" Then Continue For
             cs.AppendChild(c)
         Next
         root.ReplaceChild(cs, vb)
+        Dim importsElement As XmlElement = FirstChild(FirstChild(cs, "Build"), "Imports")
+        If importsElement IsNot Nothing Then importsElement.ParentNode.RemoveChild(importsElement)
         Dim settings As XmlElement = FirstChild(FirstChild(cs, "Build"), "Settings")
         If settings IsNot Nothing Then
             For Each a As String In New String() {"OptionCompare", "OptionExplicit", "OptionStrict"}

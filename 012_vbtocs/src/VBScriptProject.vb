@@ -14,7 +14,7 @@ Public Class VBScriptProject
         ModMain.ExitAndContinueLines = New LogicalLineCollection
         OptionInfer = True
         OutputType = "Library"
-        For Each name As String In New String() {"System", "System.Data", "System.Drawing", "System.Windows.Forms", "System.Xml", "Microsoft.VisualBasic"}
+        For Each name As String In New String() {"System", "System.Core", "System.Data", "System.Drawing", "System.Windows.Forms", "System.Xml", "System.Xml.Linq", "Microsoft.VisualBasic"}
             Dim ar As New AssemblyReference
             ar.Name = name
             ar.AssemblyName = name
@@ -36,16 +36,35 @@ Public Class VBScriptProject
     Public Overrides Sub DoConversion()
         Try
             MainCreated = False
+            If ImportDefinitions.Count = 0 Then AddDefaultImports()
             PopulateKeywordCache()
             m_ScriptFile.Parse()
             Dim files As New ArrayList
             files.Add(m_ScriptFile)
             ResolveIdentifiers(files)
             m_ScriptFile.ConvertToTargetLanguage()
+            FormatTargetLines(m_ScriptFile)
             Compiler.CompileAndFix()
         Catch ex As Exception
             HandleException(Me, ex)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The imports a new VB project of the version has (without the Windows Forms ones).
+    ''' </summary>
+    Private Sub AddDefaultImports()
+        Dim names As New List(Of String)(New String() {"Microsoft.VisualBasic", "System", "System.Collections"})
+        If IsNotVS2003() Then names.Add("System.Collections.Generic")
+        names.Add("System.Data")
+        names.Add("System.Diagnostics")
+        If VisualStudioVersion >= VisualStudioVersions.VisualStudio2008 Then
+            names.Add("System.Linq")
+            names.Add("System.Xml.Linq")
+        End If
+        For Each n As String In names
+            ImportDefinitions.Add(n, n)
+        Next
     End Sub
 
     ''' <summary>

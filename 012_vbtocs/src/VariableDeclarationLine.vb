@@ -69,6 +69,13 @@ Public Class VariableDeclarationLine
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         If Definitions Is Nothing Then Return MyBase.ToTargetLanguage(qualifier)
+        ' A local declared without a type takes the type of its initial value (Option Infer);
+        ' names are resolved by now.
+        If IsLocalDeclaration() Then
+            For Each d As VariableConstantDefinition In Definitions.Contents
+                If d.IsInferredType AndAlso d.IsVariableDefinition Then CType(d, VariableDefinition).SetInferredType()
+            Next
+        End If
         Dim mods As String = DeclarationModifiersToTargetLanguage()
         Dim sb As New System.Text.StringBuilder
         Dim attrs As String = LeadingAttributesToTargetLanguage()

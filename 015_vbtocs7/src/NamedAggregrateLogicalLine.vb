@@ -216,8 +216,9 @@ Public MustInherit Class NamedAggregrateLogicalLine
 
         'Not Of...(), just a normal argument-list
         Me.Arguments = Nothing
-        ' Otherwise the first left paren on the line is taken as the argument list.
-        startArgumentList = Me.IndexOfFirstTokenType(GetType(LeftParenToken), 0)
+        ' Otherwise the first left paren after the keyword is taken as the argument list (not one
+        ' of an attribute before the modifiers).
+        startArgumentList = Me.IndexOfFirstTokenType(GetType(LeftParenToken), NameIndex)
         ' With no paren the values are -1 and 0, so the check below sees start = end - 1, treats
         ' it as an empty list and builds no arguments.
         rightParenIndex = 0

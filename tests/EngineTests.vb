@@ -1,0 +1,156 @@
+Imports System.CodeDom.Compiler
+Imports System.Reflection
+
+' The converter engine: VB source through ConvertText to C# that the C# compiler takes and that runs as the VB did.
+Public Class EngineTests
+
+    ''' <summary>
+    ''' Compiles C# text with CodeDom's C# compiler and runs its Main, returning what it printed.
+    ''' </summary>
+    Private Shared Function CompileAndRun(ByVal csharp As String) As String
+        Dim parameters As New CompilerParameters({"System.dll", "System.Core.dll", "System.Data.dll", "System.Xml.dll", "System.Xml.Linq.dll", "Microsoft.VisualBasic.dll"}) With {.GenerateExecutable = True, .GenerateInMemory = True}
+        Dim results As CompilerResults
+        Using provider As New Microsoft.CSharp.CSharpCodeProvider()
+            results = provider.CompileAssemblyFromSource(parameters, csharp)
+        End Using
+        Dim errors As String = String.Join(vbLf, results.Errors.Cast(Of System.CodeDom.Compiler.CompilerError).Where(Function(e) Not e.IsWarning).Select(Function(e) e.Line & ": " & e.ErrorText))
+        Assert.True(errors = "", errors & vbLf & csharp)
+        Dim saved As TextWriter = Console.Out
+        Dim output As New StringWriter
+        Console.SetOut(output)
+        Try
+            Dim main As MethodInfo = results.CompiledAssembly.EntryPoint
+            main.Invoke(Nothing, If(main.GetParameters().Length = 0, Nothing, New Object() {New String() {}}))
+        Finally
+            Console.SetOut(saved)
+        End Try
+        Return output.ToString().Replace(vbCrLf, vbLf)
+    End Function
+
+    <Fact>
+    Public Sub DeclarationsConvertToCSharpThatCompiles()
+        Dim vb As String = String.Join(vbCrLf, {
+            "Option Strict On",
+            "Imports System",
+            "Imports System.Collections.Generic",
+            "",
+            "' shapes and a calculator",
+            "Namespace Demo",
+            "    Module Module1",
+            "        Sub Main()",
+            "            Dim c As New Calc(3)",
+            "            Console.WriteLine(c.Add(2, 5))",
+            "            c.Base = 10",
+            "            Console.WriteLine(c.Name & "" "" & c.Base & "" "" & Color.Green)",
+            "        End Sub",
+            "    End Module",
+            "",
+            "    Public Class Calc",
+            "        Private m_Base As Integer",
+            "        Public Count As Integer = 0",
+            "        Dim label As String",
+            "",
+            "        Public Sub New(ByVal b As Integer)",
+            "            m_Base = b",
+            "        End Sub",
+            "",
+            "        Public Function Add(ByVal a As Integer, ByVal b As Integer) As Integer",
+            "            Return a + b + m_Base",
+            "        End Function",
+            "",
+            "        Public ReadOnly Property Name() As String",
+            "            Get",
+            "                Return ""calc""",
+            "            End Get",
+            "        End Property",
+            "",
+            "        Public Property Base() As Integer",
+            "            Get",
+            "                Return m_Base",
+            "            End Get",
+            "            Set(ByVal value As Integer)",
+            "                m_Base = value",
+            "            End Set",
+            "        End Property",
+            "    End Class",
+            "",
+            "    Public Enum Color",
+            "        Red",
+            "        Green = 5",
+            "    End Enum",
+            "",
+            "    Public Structure Point",
+            "        Public X As Integer",
+            "        Public Y As Integer",
+            "    End Structure",
+            "End Namespace"})
+
+        Dim csharp As String = ConvertText(vb, VisualStudioVersionEnum.VS2017)
+
+        Assert.Contains("namespace Demo", csharp)
+        Assert.Contains("public enum Color", csharp)
+        Assert.Contains("public struct Point", csharp)
+        Assert.Contains("// shapes and a calculator", csharp)
+        Assert.Equal("10" & vbLf & "calc 10 Green" & vbLf, CompileAndRun(csharp))
+    End Sub
+
+    <Fact>
+    Public Sub StatementsAndExpressionsRunAsTheVBDid()
+        Dim vb As String = String.Join(vbCrLf, {
+            "Module Module1",
+            "    Function Fact(ByVal n As Integer) As Long",
+            "        If n <= 1 Then",
+            "            Return 1",
+            "        ElseIf n = 2 Then",
+            "            Return 2",
+            "        Else",
+            "            Return n * Fact(n - 1)",
+            "        End If",
+            "    End Function",
+            "",
+            "    Sub Main()",
+            "        Dim total As Integer = 0",
+            "        For i As Integer = 1 To 10 Step 2",
+            "            total += i",
+            "        Next",
+            "        Dim names() As String = {""a"", ""b"", ""c""}",
+            "        For Each s As String In names",
+            "            If s = ""b"" AndAlso total > 3 Then Console.WriteLine(""found "" & s)",
+            "        Next",
+            "        Dim k As Integer = 0",
+            "        Do While k < 3",
+            "            k += 1",
+            "        Loop",
+            "        Do",
+            "            k -= 1",
+            "        Loop Until k = 1",
+            "        While k < 4",
+            "            k *= 2",
+            "        End While",
+            "        Select Case k",
+            "            Case 1, 2",
+            "                Console.WriteLine(""small"")",
+            "            Case Else",
+            "                Console.WriteLine(""k="" & k)",
+            "        End Select",
+            "        Try",
+            "            Throw New InvalidOperationException(""boom"")",
+            "        Catch ex As Exception",
+            "            Console.WriteLine(ex.Message)",
+            "        Finally",
+            "            Console.WriteLine(""done"")",
+            "        End Try",
+            "        Console.WriteLine(Fact(5))",
+            "        Console.WriteLine(10 \ 3 & "" "" & 10 Mod 3 & "" "" & 2 ^ 3)",
+            "        Dim o As Object = Nothing",
+            "        If o Is Nothing AndAlso Not (k <> 4) Then Console.WriteLine(""nothing"")",
+            "        Console.WriteLine(names(1) & total.ToString())",
+            "    End Sub",
+            "End Module"})
+
+        Dim output As String = CompileAndRun(ConvertText(vb, VisualStudioVersionEnum.VS2017))
+
+        Assert.Equal(String.Join(vbLf, {"found b", "k=4", "boom", "done", "120", "3 1 8", "nothing", "b25", ""}), output)
+    End Sub
+
+End Class
