@@ -4,7 +4,8 @@ Public Class ConsoleTests
     <Fact>
     Public Sub ALineConvertsToStandardOutput()
         Dim output As String = RunProgram("vbtocscmd.exe", """/L:Dim x As Integer = 5""")
-        Assert.Contains("C# int x = 5;", output)
+        Assert.Contains("C# ", output)
+        Assert.Contains(vbLf & "int x = 5;", output.Replace(vbCr, ""))
     End Sub
 
     <Fact>

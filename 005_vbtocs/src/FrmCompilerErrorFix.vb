@@ -14,16 +14,16 @@ Public Class frmCompilerErrorFix
         Dim row As DataRow
 
         row = ModDatabaseCommon.ExecSqlReturnFirstRow(sql)
-        seCSharpAfter.Text = CStr(row(0))
+        seCSharpAfter.Text = CStr(row(3))
         seCSharpBefore.Text = CStr(row(1))
-        lblCsLineNumberBefore.Text = CStr(row(2))
-        lblCsLineNumberAfter.Text = CStr(row(2))
-        txtErrorText.Text = CStr(row(3))
-        lblErrorCode.Text = CStr(row(4))
-        seVb.Text = CStr(row(5))
-        lblVbLineNumber.Text = CStr(row(6))
+        lblCsLineNumberBefore.Text = CStr(row(4))
+        lblCsLineNumberAfter.Text = CStr(row(7))
+        txtErrorText.Text = CStr(row(0))
+        lblErrorCode.Text = CStr(row(6))
+        seVb.Text = CStr(row(2))
+        lblVbLineNumber.Text = CStr(row(1))
 
-        lblSeverityPrompt.Text = CStr(row(8))
+        lblSeverityPrompt.Text = CStr(row(5))
 
         Dim points As Integer = (-1)
         Dim points2 As Integer = (-1)

@@ -1370,6 +1370,37 @@ Public Enum ConversionEvent As Integer
     FinalizationComplete = 101
     ApplicationException = 102
     ProjectFilesProgressChanged = 103
+    ' The same events as the window converting a group of projects names them (the project id
+    ' travels with each message); those above 100 are raised by that window itself.
+    cnSetTitlebarText = ModCommon.ConversionEventType.CheckBegin
+    cnShowInfo = ModCommon.ConversionEventType.StatusMessage
+    cnProgress = ModCommon.ConversionEventType.ConversionNote
+    cnError = ModCommon.ConversionEventType.ConversionStarting
+    cnProjectProgress = ModCommon.ConversionEventType.ConversionProgress
+    cnStarted = ModCommon.ConversionEventType.CompilerErrorFound
+    cnSaved = ModCommon.ConversionEventType.TrialLimitExceeded
+    cnFinished = ModCommon.ConversionEventType.ConversionComplete
+    cnGetProjectHandle = 104
+    cnTotalProgress = 105
+    cnSetTitlebarText2 = 106
+    cnStarting = 107
+    cnBusy = 108
+    cnClosed = 109
+    cnAskConvertForm = 110
+    cnAskShapeAddInForm = 111
+    cnAskMappingForm = 112
+    cnAskApplication = 113
+    cnUpgrade = 114
+    cnGetWarnings = 115
+    cnPurge = 116
+    cnReplaceAddInProgramIdWithAddInController = 117
+    AddRunTimeException = 118
+    cnSetOutputFilename = 119
+    cnActionF5 = 120
+    cnActionF17 = 121
+    cnActionF8 = 122
+    cnActionShiftF8 = 123
+    cnActionCtrlF9 = 124
 End Enum
 
 ''' <summary>

@@ -524,6 +524,54 @@ Public Module ModDatabaseCommon
         Return ExecSqlReturnFirstInt("SELECT COUNT(*) FROM Problem WHERE ProjectId = ?", projectId)
     End Function
 
+    ''' <summary>
+    ''' Number of conversion notes of the project's last conversion.
+    ''' </summary>
+    Public Function GetNbrNotesForProject(ByVal projectId As Integer) As Integer
+        Return ExecSqlReturnFirstInt("SELECT COUNT(*) FROM ConversionNote WHERE ProjectId = ?", projectId)
+    End Function
+
+    ''' <summary>
+    ''' Compiler errors (not warnings) left in the project's C# after its last compiler pass.
+    ''' </summary>
+    Public Function GetNbrCompilerErrorsForProject(ByVal projectId As Integer) As Integer
+        Return ExecSqlReturnFirstInt("SELECT COUNT(*) FROM CompilerError WHERE ProjectId = ? AND IsWarning = ?" &
+            " AND PassNbr = (SELECT MAX(PassNbr) FROM CompilerError WHERE ProjectId = ?)", projectId, False, projectId)
+    End Function
+
+    ''' <summary>
+    ''' The number of files of the project, and the C# lines and C# lines in error of its last
+    ''' conversion.
+    ''' </summary>
+    Public Sub GetProjectFilesLines(ByVal projectId As Integer, ByRef nbrFiles As Integer, ByRef csLines As Integer, ByRef csLinesInError As Integer)
+        nbrFiles = ExecSqlReturnFirstInt("SELECT COUNT(*) FROM ProjectFile WHERE ProjectId = ?", projectId)
+        Dim row As DataRow = ExecSqlReturnFirstRow("SELECT CSLinesOfCode, CSLinesInError FROM Project WHERE Id = ?", projectId)
+        csLines = GetInteger(row, 0)
+        csLinesInError = GetInteger(row, 1)
+    End Sub
+
+    ''' <summary>
+    ''' The project's file name without its folder, and its folder.
+    ''' </summary>
+    Public Sub GetProjectNameDirectory(ByVal projectId As Integer, ByRef projectName As String, ByRef projectDirectory As String)
+        Dim row As DataRow = ExecSqlReturnFirstRow("SELECT NameWithoutDirectory, Name FROM Project WHERE Id = ?", projectId)
+        projectName = StringOf(row, 0)
+        projectDirectory = IO.Path.GetDirectoryName(StringOf(row, 1))
+    End Sub
+
+    ''' <summary>
+    ''' The Visual Studio version stored for the project; when none was determined yet, the version
+    ''' its project file was written for.
+    ''' </summary>
+    Public Function GetProjectVisualStudioVersion(ByVal projectId As Integer) As VisualStudioVersionEnum
+        Dim row As DataRow = ExecSqlReturnFirstRow("SELECT VSVersion, Name FROM Project WHERE Id = ?", projectId)
+        Dim version As VisualStudioVersionEnum = VisualStudioVersionFromString(StringOf(row, 0))
+        If version = VisualStudioVersionEnum.Undetermined Then
+            version = ProjectFileVersion(StringOf(row, 1))
+        End If
+        Return version
+    End Function
+
 #End Region
 
 End Module

@@ -338,4 +338,38 @@ Public Module ModOleDb
 
 #End Region
 
+#Region "Query rows and connection strings"
+
+    ''' <summary>
+    ''' The first row a query returns as column name -> value (Nothing for nulls); Nothing when
+    ''' the query returns no row.
+    ''' </summary>
+    Public Function GetQueryRow(ByVal sql As String, ByVal ParamArray values() As Object) As Hashtable
+        Dim dt As DataTable = ExecSqlReturnDataTable(sql, values)
+        If dt.Rows.Count = 0 Then Return Nothing
+        Dim result As New Hashtable(StringComparer.OrdinalIgnoreCase)
+        For Each col As DataColumn In dt.Columns
+            Dim value As Object = dt.Rows(0)(col)
+            If IsDBNull(value) Then value = Nothing
+            result(col.ColumnName) = value
+        Next
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' The connection string of the Access data file, whichever back end is in use.
+    ''' </summary>
+    Public Function AccessConnectionString() As String
+        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DatabaseFileName() & ";"
+    End Function
+
+    ''' <summary>
+    ''' The connection string of the SQL Server database, whichever back end is in use.
+    ''' </summary>
+    Public Function SqlServerConnectionString() As String
+        Return "Provider=SQLOLEDB;Data Source=" & SqlServerName() & ";Initial Catalog=vbtocs;Integrated Security=SSPI;"
+    End Function
+
+#End Region
+
 End Module

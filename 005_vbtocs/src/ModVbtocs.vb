@@ -1027,11 +1027,21 @@ Module modVbtocs
     End Sub
 
     ' True if is a valid key
+    ''' <summary>
+    ''' The online key check: the KeyCheckUrl setting of the program's .config file when it is set,
+    ''' else the maker's page.
+    ''' </summary>
+    Private Function KeyCheckUrl() As String
+        Dim url As String = System.Configuration.ConfigurationManager.AppSettings("KeyCheckUrl")
+        If url Is Nothing OrElse url.Trim = "" Then Return "http://keys.lornerex.example/CheckKey.aspx"
+        Return url.Trim
+    End Function
+
     Public Function ValidateKey(ByVal key As String, ByRef style As String, ByRef type As String, ByRef dt As DateTime) As Boolean
         Dim result As Boolean = False
 
         ' try to get the right signature from the online database
-        Dim name As String = DownloadString("http://keys.lornerex.example/CheckKey.aspx?code=" & key)
+        Dim name As String = DownloadString(KeyCheckUrl() & "?code=" & key)
         If name = "" Then
             ' then try with what we have locally
             Dim name2 As String = ""
@@ -1100,5 +1110,14 @@ Module modVbtocs
 
 
     End Function
+
+    ' Opens the program's help at its table of contents, as the main window's help menu does
+    Public Sub ShowHelp()
+        Try
+            Help.ShowHelp(Form.ActiveForm, StringTable.ahu(2089391696), HelpNavigator.TableOfContents)
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
 
 End Module

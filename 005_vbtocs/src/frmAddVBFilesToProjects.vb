@@ -28,7 +28,7 @@ Public Class frmAddVBFilesToProjects
                     AddLog("　新規作成：" & VbFilePath)
                     Dim NewClassVBSection As String = NewClassVB(c)
                     Try
-                        VisualStudioVersions.Save(VbFilePath, NewClassVBSection)
+                        ModCommon.WriteStringToFile(VbFilePath, NewClassVBSection)
                     Catch ex As Exception
                         AddLog("　　　エラー：" & VbFilePath & vbCrLf & ex.ToString)
                         ' On a save failure the project-file edits are skipped, but the progress
@@ -65,7 +65,7 @@ NextClass:
             System.Windows.Forms.Application.DoEvents()
 
         Catch ex As Exception
-            ErrorLogger.ShowError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -78,7 +78,7 @@ NextClass:
         Dim path As String = subExtension
         Dim xFlag As Boolean = False
         Dim log As String = String.Empty
-        Dim CsLines As ArrayList = VisualStudioVersions.Load(path, xFlag, log)
+        Dim CsLines As ArrayList = ModCommon.ReadFileToLines(path, xFlag, log)
         Dim ConvertToCsLines As New ArrayList
         ' An empty load leaves the file untouched and stops the chain in btnAddGo_Click.
         If CsLines.Count = 0 Then

@@ -7,14 +7,14 @@ Public Class frmCompactDatabase
         Try
             ' Baseline kept for the reduction percentage after compacting.
             mintOriginalSize = MyOriginalSize()
-            FileNameLabel.Text = DataAccess.GetDataFilePath()
+            FileNameLabel.Text = ModOleDb.DatabaseFileName()
             SizeBeforeLabel.Text = MyOriginalSizeForShow()
             SizeAfterLabel.Text = String.Empty
             StatusLabel.Text = String.Empty
             ReductionLabel.Text = String.Empty
 
         Catch ex As Exception
-            ErrorLogger.LogEvent(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -22,7 +22,7 @@ Public Class frmCompactDatabase
         Return FormatNumber(MyOriginalSize, 0, TriState.False, TriState.False, TriState.True)
     End Function
     Private Function MyOriginalSize() As Integer
-        Dim fi As New FileInfo(DataAccess.GetDataFilePath())
+        Dim fi As New FileInfo(ModOleDb.DatabaseFileName())
         Return fi.Length
     End Function
 
@@ -34,31 +34,31 @@ Public Class frmCompactDatabase
         Try
             If DeleteDetailsCheckBox.Checked Then
                 MyShowStatus("Deleting content of details tables...")
-                DataAccess.WriteLog("")
+                ModOleDb.ExecSql("")
 
                 MyShowStatus("Deleting content of master lines tables...")
-                DataAccess.WriteLog("")
+                ModOleDb.ExecSql("")
 
                 MyShowStatus("Deleting content of periodical details tables...")
-                DataAccess.WriteLog("")
+                ModOleDb.ExecSql("")
 
                 MyShowStatus("Deleting content of print history table...")
-                DataAccess.WriteLog("")
+                ModOleDb.ExecSql("")
 
                 MyShowStatus("Deleting content of print invoice details tables...")
-                DataAccess.WriteLog("")
+                ModOleDb.ExecSql("")
 
             End If
 
             MyShowStatus("Compacting database, this operation may take about 5 minutes...")
             ' The connection is closed before the external tool starts so the program does not
             ' hold the file while it is compacted; it is reopened only after the new size is read.
-            DataAccess.CloseConnection()
+            ModOleDb.CloseDatabase()
             MyShowStatus("")
             Dim compactProcess As New Process()
-            compactProcess.StartInfo.FileName = ""
+            compactProcess.StartInfo.FileName = "Compact_Database.exe"
             compactProcess.StartInfo.WorkingDirectory = ""
-            compactProcess.StartInfo.Arguments = DataAccess.GetDataFilePath() & ""
+            compactProcess.StartInfo.Arguments = ModOleDb.DatabaseFileName() & ""
             compactProcess.Start()
             ' Blocks until the tool exits, so the size read next is that of the compacted file.
             compactProcess.WaitForExit()
@@ -68,10 +68,10 @@ Public Class frmCompactDatabase
             ' the regional default digit count.
             ReductionLabel.Text = FormatPercent((mintOriginalSize - MyOriginalSize()) / mintOriginalSize, -1, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
             MyShowStatus("Compaction completed successfully...")
-            DataAccess.TryOpenConnection()
+            ModOleDb.OpenDatabase()
             MyShowStatus("Reconnect to compacted database successfully")
         Catch ex As Exception
-            ErrorLogger.LogEvent(ex)
+            HandleException(ex)
         End Try
 
 

@@ -25,7 +25,7 @@ Public Class frmCompilerErrorsForType
             csq = String.Format(csq, ErrorTypeId)
 
             Dim firstRow As Boolean = True
-            For Each Row As DataRow In DataAccess.GetTable(csq).Rows
+            For Each Row As DataRow In ModOleDb.ExecSqlReturnDataTable(csq).Rows
                 ' The header labels are filled from the first row only, so every row is expected
                 ' to carry the same error-type columns. On an empty result they keep their
                 ' designer text.
@@ -61,7 +61,7 @@ Public Class frmCompilerErrorsForType
             ErrorsListView.EnableColumnSorting()
             StatusLabel.Text = String.Format("Count: {0:N0}", ErrorsListView.Items.Count)
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -81,7 +81,7 @@ Public Class frmCompilerErrorsForType
             CSharpAfterEditor.Text = lvi.SubItems(5).Text
 
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -94,11 +94,11 @@ Public Class frmCompilerErrorsForType
 
             Dim errorId As Integer = CInt(lvi.Tag)
             Dim projId As Integer = ProjectIdForErrors(errorId)
-            Dim pcr As New frmProjectConversionResults(projId, VisualStudioVersions.VisualStudioVersionEnum.Undetermined, InitialView.Errors)
+            Dim pcr As New frmProjectConversionResults(projId, VisualStudioVersionEnum.Undetermined, InitialView.Errors)
             pcr.Show()
 
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -110,6 +110,6 @@ Public Class frmCompilerErrorsForType
     End Sub
 
     Private Sub UrlLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles UrlLink.LinkClicked
-        ErrorLogger.OpenUrl(UrlLink.Text)
+        OpenWebPage(UrlLink.Text)
     End Sub
 End Class

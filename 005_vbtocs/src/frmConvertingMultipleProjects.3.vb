@@ -39,14 +39,14 @@ Partial Public Class frmConvertingMultipleProjects
 
         Try
             HideStartPanel()
-            CompilerErrorsPanel.BackColor = ErrorLogger.PanelBackColor
-            SuccessPanel.BackColor = ErrorLogger.PanelBackColor
-            ConvertingPanel.BackColor = ErrorLogger.PanelBackColor
+            CompilerErrorsPanel.BackColor = modVbtocs.NAV_COLOR
+            SuccessPanel.BackColor = modVbtocs.NAV_COLOR
+            ConvertingPanel.BackColor = modVbtocs.NAV_COLOR
             Dim currentPadding As Padding
             currentPadding = SummaryTableLayoutPanel.Padding
             SummaryTableLayoutPanel.Padding = New Padding(currentPadding.Left, currentPadding.Top, SystemInformation.VerticalScrollBarWidth, currentPadding.Bottom)
 
-            If (Not VisualStudioVersions.IsLicensed) Then
+            If (ModCommon.IsTrialVersion) Then
                 ProjectsExceedingTrialPromptLabel.Visible = True
                 ProjectsExceedingTrialLimitLabel.Visible = True
                 TrialNoticeLabel.Visible = True
@@ -69,7 +69,7 @@ Partial Public Class frmConvertingMultipleProjects
             ResizeListHeight()
             Dim measureGraphics As Graphics = SummaryTitleLabel.CreateGraphics()
             ' The bar sits one text line below the table, or two when unlicensed.
-            If (VisualStudioVersions.IsLicensed) Then
+            If (Not ModCommon.IsTrialVersion) Then
                 ConversionProgressBar.Top = SummaryTableLayoutPanel.Top + SummaryTableLayoutPanel.Height + (measureGraphics.MeasureString(StringResources.GetString(729965645), SummaryTitleLabel.Font).Height)
             Else
                 ConversionProgressBar.Top = SummaryTableLayoutPanel.Top + SummaryTableLayoutPanel.Height + 2 * (measureGraphics.MeasureString(StringResources.GetString(729965645), SummaryTitleLabel.Font).Height)
@@ -121,7 +121,7 @@ Partial Public Class frmConvertingMultipleProjects
             ResizeHeight()
 
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub HideStartPanel()
@@ -131,16 +131,16 @@ Partial Public Class frmConvertingMultipleProjects
     Private Sub CollectProjectsByVersion()
         Dim counter As Integer = 0
         For Each projectId As Integer In _projectVersions.Keys
-            Dim version As VisualStudioVersions.VisualStudioVersionEnum = _projectVersions(projectId)
+            Dim version As VisualStudioVersionEnum = _projectVersions(projectId)
 
             counter += 1
             ' Only projects without a known version are probed; the status bar shows the running
             ' counter against the total, and DoEvents lets it repaint.
-            If (version = VisualStudioVersions.VisualStudioVersionEnum.Undetermined) Then
+            If (version = VisualStudioVersionEnum.Undetermined) Then
                 SetStatusText(StringResources.GetString(729961214) & counter & StringResources.GetString(729961157) & _totalCount)
                 Application.DoEvents()
 
-                version = VisualStudioVersions.DetermineVersion(projectId)
+                version = ModDatabaseCommon.GetProjectVisualStudioVersion(projectId)
             End If
             ' Groups project ids by version; each id appears once because it comes from dictionary
             ' keys.
@@ -157,11 +157,11 @@ Partial Public Class frmConvertingMultipleProjects
         ' sequence runs once, even if DoEvents below reactivates the form.
         If (_isInitialized = True) Then
             _isInitialized = False
-            ErrorLogger.BeginConversion()
+            modVbtocs.MouseBusy()
 
             PrepareLayout()
             Application.DoEvents()
-            MaxProcessesNumericUpDown.Value = AppState.MaxItems
+            MaxProcessesNumericUpDown.Value = ApplicationSettings.NbrParallelProcesses
             SetStatusText(StringResources.GetString(729961170))
             _startTime = Now
             Timer1.Enabled = True
@@ -183,9 +183,9 @@ Partial Public Class frmConvertingMultipleProjects
         If (groupCount = 0) Then Return
 
         Dim projectCounts(groupCount - 1) As Integer
-        Dim versions(groupCount - 1) As VisualStudioVersions.VisualStudioVersionEnum
+        Dim versions(groupCount - 1) As VisualStudioVersionEnum
         Dim i As Integer = 0
-        For Each version As VisualStudioVersions.VisualStudioVersionEnum In _pendingIdsByVersion.Keys
+        For Each version As VisualStudioVersionEnum In _pendingIdsByVersion.Keys
             projectCounts(i) = _pendingIdsByVersion(version).Count
             versions(i) = version
             i += 1
@@ -195,14 +195,14 @@ Partial Public Class frmConvertingMultipleProjects
         Array.Sort(projectCounts, versions)
         Array.Reverse(projectCounts)
         Array.Reverse(versions)
-        Dim startedByVersion As New Dictionary(Of VisualStudioVersions.VisualStudioVersionEnum, Integer)
+        Dim startedByVersion As New Dictionary(Of VisualStudioVersionEnum, Integer)
         Dim versionIndex As Integer = 0
-        Dim context As VisualStudioVersions.ConversionContext
-        ' Fills only the free slots up to AppState.MaxItems, cycling through the versions.
+        Dim context As ProblemTypes
+        ' Fills only the free slots up to ApplicationSettings.NbrParallelProcesses, cycling through the versions.
         ' Example: MaxItems=4, nothing running, A=10 and B=3 start A, B, A, B. If no slot is free
         ' the loop does not run.
-        For slot As Integer = _instanceVersions.Count To AppState.MaxItems - 1
-            Dim currentVersion As VisualStudioVersions.VisualStudioVersionEnum = versions(versionIndex)
+        For slot As Integer = _instanceVersions.Count To ApplicationSettings.NbrParallelProcesses - 1
+            Dim currentVersion As VisualStudioVersionEnum = versions(versionIndex)
             Dim startedCount As Integer = 0
             If (startedByVersion.ContainsKey(currentVersion) = True) Then
                 startedCount = startedByVersion(currentVersion)
@@ -213,7 +213,7 @@ Partial Public Class frmConvertingMultipleProjects
             If (_pendingIdsByVersion.ContainsKey(currentVersion) = True AndAlso startedCount < _pendingIdsByVersion(currentVersion).Count) Then
                 Dim converterProcess As Process
                 Dim processId As Integer
-                converterProcess = ErrorLogger.StartConverterProcess(New ArrayList(), Handle.ToInt32(), currentVersion, StringResources.GetString(729971209), context)
+                converterProcess = modVbtocs.StartConverterProcess(New ArrayList(), Handle.ToInt32(), currentVersion, StringResources.GetString(729971209), context)
                 If (converterProcess IsNot Nothing) Then
                     processId = converterProcess.Id
                     If (_instanceVersions.ContainsKey(processId) = False) Then
@@ -234,18 +234,17 @@ Partial Public Class frmConvertingMultipleProjects
                         _currentProjectId = projectId
 
                         UpdateProgress(projectId)
-                        DataAccess.SetStatus(projectId)
+                        ModDatabaseCommon.UpdateProjectStatus(projectId, ProjectStatus.Not_Converted)
 
-                        DataAccess.ClearFlag(projectId)
+                        ModDatabaseCommon.DeleteProjectConversionResults(projectId)
                         ' Order matters: cnSetTitlebarText clears needsUpdate, cnGetProjectHandle
                         ' may set it from the project row, and cnTotalProgress acts on it.
-                        ConversionEventHandler(projectId, VisualStudioVersions.ConversionEvent.cnSetTitlebarText, Nothing, Nothing, String.Empty)
-                        ConversionEventHandler(projectId, VisualStudioVersions.ConversionEvent.cnGetProjectHandle, context, Nothing, String.Empty)
-                        DataAccess.UpdatePair(projectId, 2)
-                        ConversionEventHandler(projectId, VisualStudioVersions.ConversionEvent.cnTotalProgress, Nothing, Nothing, String.Empty)
+                        ConversionEventHandler(projectId, ConversionEvent.cnSetTitlebarText, Nothing, Nothing, String.Empty)
+                        ConversionEventHandler(projectId, ConversionEvent.cnGetProjectHandle, context, Nothing, String.Empty)
+                        ConversionEventHandler(projectId, ConversionEvent.cnTotalProgress, Nothing, Nothing, String.Empty)
 
                         Dim titleText As String = projectId & StringResources.GetString(729961021)
-                        ConversionEventHandler(projectId, VisualStudioVersions.ConversionEvent.cnSetTitlebarText2, Nothing, Nothing, titleText)
+                        ConversionEventHandler(projectId, ConversionEvent.cnSetTitlebarText2, Nothing, Nothing, titleText)
                     Next
 
                     _pendingIdsByVersion.Remove(currentVersion)
@@ -253,7 +252,7 @@ Partial Public Class frmConvertingMultipleProjects
                     ' Finishes once every project is counted in one of the five totals.
                     If (_totalCount = _processedProjectCount + _successfulProjectCount + _projectsWithErrorsCount + _errorCount + _killCount) Then
                         ShowFinalState()
-                        ErrorLogger.EndConversion()
+                        modVbtocs.MouseNormal()
                     End If
                 End If
             End If
@@ -270,7 +269,7 @@ Partial Public Class frmConvertingMultipleProjects
         Dim fileCount As Integer
         Dim lineCount As Integer
         Dim errorLineCount As Integer
-        DataAccess.LoadTriple(projectId, fileCount, lineCount, errorLineCount)
+        ModDatabaseCommon.GetProjectFilesLines(projectId, fileCount, lineCount, errorLineCount)
 
         ' The labels themselves hold the running totals; FormatCount output has to stay readable
         ' by CInt or these lines fail.
@@ -293,7 +292,7 @@ Partial Public Class frmConvertingMultipleProjects
 
         If (_totalCount = _processedProjectCount + _successfulProjectCount + _projectsWithErrorsCount + _errorCount + _killCount) Then
             ShowFinalState()
-            ErrorLogger.EndConversion()
+            modVbtocs.MouseNormal()
         End If
         UpdateElapsedTime()
     End Sub
@@ -334,8 +333,17 @@ Partial Public Class frmConvertingMultipleProjects
         Return _projectRecordsById(projectId)
     End Function
 
+    Private Function ProcessIdOfProject(ByVal projectId As Integer) As Integer
+        For Each processId As Integer In _itemsByProcessId.Keys
+            If CInt(_itemsByProcessId(processId).Tag) = projectId Then
+                Return processId
+            End If
+        Next
+        Return 0
+    End Function
+
     Public Sub ConversionEventHandler(ByVal projectId As Integer, _
-  ByVal eventtype As VisualStudioVersions.ConversionEvent, ByVal obj1 As Object, _
+  ByVal eventtype As ConversionEvent, ByVal obj1 As Object, _
   ByVal obj2 As Object, ByVal msg As String)
         Try
             Dim pref As ConversionState
@@ -344,23 +352,23 @@ Partial Public Class frmConvertingMultipleProjects
             UpdateEstimate(pref)
 
             Select Case (eventtype)
-                Case VisualStudioVersions.ConversionEvent.cnShowInfo
+                Case ConversionEvent.cnShowInfo
                     InfoPanel.Text = msg
-                Case VisualStudioVersions.ConversionEvent.cnError
+                Case ConversionEvent.cnError
                     ' cnError resets and cnStarted raises the count that cnFinished uses to sort
                     ' the project.
                     pref.pendingWarnings = 0
-                Case VisualStudioVersions.ConversionEvent.cnStarting
-                Case VisualStudioVersions.ConversionEvent.cnStarted
+                Case ConversionEvent.cnStarting
+                Case ConversionEvent.cnStarted
                     pref.pendingWarnings += 1
-                Case VisualStudioVersions.ConversionEvent.cnSaved
+                Case ConversionEvent.cnSaved
                     _errorCount += 1
                     ProjectsExceedingTrialLimitLabel.Text = FormatCount(_errorCount)
                     UpdateProjectCompletion(projectId)
-                Case VisualStudioVersions.ConversionEvent.cnProgress
+                Case ConversionEvent.cnProgress
                     _csLinesInErrorCount += 1
                     CsLinesInErrorLabel.Text = StringResources.GetString(729960981) & FormatCount(_csLinesInErrorCount) & StringResources.GetString(729953889)
-                Case VisualStudioVersions.ConversionEvent.cnFinished
+                Case ConversionEvent.cnFinished
                     ' A project with any cnStarted since its last cnError counts toward
                     ' _successfulProjectCount and ProjectsWithWarningsLabel; otherwise toward
                     ' _processedProjectCount.
@@ -372,7 +380,7 @@ Partial Public Class frmConvertingMultipleProjects
                         ProjectsSuccessfulLabel.Text = FormatCount(_processedProjectCount)
                     End If
                     UpdateProjectCompletion(projectId)
-                Case VisualStudioVersions.ConversionEvent.cnProjectProgress
+                Case ConversionEvent.cnProjectProgress
                     ' Progress events are ignored while the project's progress is hidden;
                     ' cnTotalProgress clears the flag.
                     If (pref.isProgressHidden = True) Then
@@ -380,13 +388,15 @@ Partial Public Class frmConvertingMultipleProjects
                     End If
                     Dim percent As Integer
                     Dim processId As Integer
-                    ' obj1 carries a fraction from 0 to 1; 0.42 becomes 42.
+                    ' obj1 carries a fraction from 0 to 1; 0.42 becomes 42. The converter's
+                    ' progress event carries no process id: the process is the one whose row
+                    ' shows the project.
                     percent = CDbl(obj1) * 100
-                    processId = CInt(obj2)
+                    processId = ProcessIdOfProject(projectId)
                     UpdateProjectProgress(projectId, processId, percent)
-                Case VisualStudioVersions.ConversionEvent.cnSetTitlebarText
+                Case ConversionEvent.cnSetTitlebarText
                     pref.needsUpdate = False
-                Case VisualStudioVersions.ConversionEvent.cnTotalProgress
+                Case ConversionEvent.cnTotalProgress
                     pref.isProgressHidden = False
                     UpdateElapsedTime()
 
@@ -400,24 +410,24 @@ Partial Public Class frmConvertingMultipleProjects
                         Dim record As Hashtable
                         Dim projectKind As Integer
 
-                        record = DataAccess.RunQueryToHashtable(StringResources.GetString(729944726), projectId)
+                        record = ModOleDb.GetRow(StringResources.GetString(729944726), projectId)
                         projectKind = CInt(record(StringResources.GetString(729965873)))
-                        _multipleProjectsForm.UpdateProject(_currentProjectId, VisualStudioVersions.DetermineVersion(CType(projectKind, VisualStudioVersions.ProjectKind)), CInt(record(StringResources.GetString(729965982))), CInt(record(StringResources.GetString(729966050))), DataAccess.QueryCount(projectId), DataAccess.QueryValue(projectId), DataAccess.QueryTotal(projectId), CDbl(record(StringResources.GetString(729966041))), CDbl(record(StringResources.GetString(729954466))))
+                        _multipleProjectsForm.UpdateProject(projectId, ModCommon.VisualStudioVersionToString(CType(projectKind, VisualStudioVersionEnum)), CInt(record(StringResources.GetString(729965982))), CInt(record(StringResources.GetString(729966050))), ModDatabaseCommon.GetNbrProblemsForProject(projectId), ModDatabaseCommon.GetNbrNotesForProject(projectId), ModDatabaseCommon.GetNbrCompilerErrorsForProject(projectId), CDbl(record(StringResources.GetString(729966041))), CDbl(record(StringResources.GetString(729954466))))
 
                         _projectRecordsById.Remove(projectId)
 
                         If (_totalCount = _processedProjectCount + _successfulProjectCount + _projectsWithErrorsCount + _errorCount) Then
                             ShowFinalState()
-                            ErrorLogger.EndConversion()
+                            modVbtocs.MouseNormal()
                         End If
                     End If
-                Case VisualStudioVersions.ConversionEvent.cnGetProjectHandle
+                Case ConversionEvent.cnGetProjectHandle
                     Dim projectHandle As Integer = CInt(obj1)
-                    Dim row As DataRow = CType(ErrorLogger.ProjectRows(projectHandle), DataRow)
+                    Dim row As DataRow = ModDatabaseCommon.GetProjectRow(projectHandle)
                     ' Without a row the missing project is reported and needsUpdate stays as it
                     ' was.
                     If (row Is Nothing = True) Then
-                        ErrorLogger.ReportMissingProject()
+                        ModMain.ShouldntGetHere()
                         Return
                     End If
                     Dim status As Integer
@@ -425,24 +435,24 @@ Partial Public Class frmConvertingMultipleProjects
                     If (status = 1) Then
                         pref.needsUpdate = True
                     End If
-                Case VisualStudioVersions.ConversionEvent.cnBusy
-                Case VisualStudioVersions.ConversionEvent.cnClosed
-                Case VisualStudioVersions.ConversionEvent.cnAskConvertForm
-                Case VisualStudioVersions.ConversionEvent.cnAskShapeAddInForm
-                Case VisualStudioVersions.ConversionEvent.cnAskMappingForm
-                Case VisualStudioVersions.ConversionEvent.cnAskApplication
-                Case VisualStudioVersions.ConversionEvent.cnUpgrade
-                Case VisualStudioVersions.ConversionEvent.cnGetWarnings
-                Case VisualStudioVersions.ConversionEvent.cnPurge
-                Case VisualStudioVersions.ConversionEvent.cnReplaceAddInProgramIdWithAddInController
-                Case VisualStudioVersions.ConversionEvent.AddRunTimeException
-                Case VisualStudioVersions.ConversionEvent.cnSetOutputFilename
-                Case VisualStudioVersions.ConversionEvent.cnActionF5
-                Case VisualStudioVersions.ConversionEvent.cnActionF17
-                Case VisualStudioVersions.ConversionEvent.cnActionF8
-                Case VisualStudioVersions.ConversionEvent.cnActionShiftF8
-                Case VisualStudioVersions.ConversionEvent.cnActionCtrlF9
-                Case VisualStudioVersions.ConversionEvent.cnSetTitlebarText2
+                Case ConversionEvent.cnBusy
+                Case ConversionEvent.cnClosed
+                Case ConversionEvent.cnAskConvertForm
+                Case ConversionEvent.cnAskShapeAddInForm
+                Case ConversionEvent.cnAskMappingForm
+                Case ConversionEvent.cnAskApplication
+                Case ConversionEvent.cnUpgrade
+                Case ConversionEvent.cnGetWarnings
+                Case ConversionEvent.cnPurge
+                Case ConversionEvent.cnReplaceAddInProgramIdWithAddInController
+                Case ConversionEvent.AddRunTimeException
+                Case ConversionEvent.cnSetOutputFilename
+                Case ConversionEvent.cnActionF5
+                Case ConversionEvent.cnActionF17
+                Case ConversionEvent.cnActionF8
+                Case ConversionEvent.cnActionShiftF8
+                Case ConversionEvent.cnActionCtrlF9
+                Case ConversionEvent.cnSetTitlebarText2
             End Select
         Catch ex As Exception
 
@@ -517,7 +527,7 @@ Partial Public Class frmConvertingMultipleProjects
         Me.Refresh()
         Application.DoEvents()
     End Sub
-    Private Sub OnTimerTick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnTimerTick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         UpdateElapsedTime()
     End Sub
     Private Sub UpdateElapsedTime()
@@ -527,7 +537,7 @@ Partial Public Class frmConvertingMultipleProjects
     Private Function GetElapsedText() As String
         Dim elapsed As TimeSpan = Now.Subtract(_startTime)
 
-        Return ErrorLogger.FormatTimeSpan(elapsed)
+        Return modVbtocs.TimeSpanShortDescription(elapsed)
     End Function
     Private Sub UpdateEstimate(ByVal state As ConversionState)
         ' Runs at most once a second. The timestamp is Shared, so the limit applies across all
@@ -616,7 +626,7 @@ Partial Public Class frmConvertingMultipleProjects
                 Case 23480
                     Dim key As Integer
                     Dim charCode As Integer
-                    ErrorLogger.SplitParameter(m.LParam.ToInt32, key, charCode)
+                    modVbtocs.ExtractMessageData(m.LParam.ToInt32, key, charCode)
                     If (_pendingMessages.ContainsKey(key)) Then
                         _pendingMessages(key).FirstText &= Chr(charCode)
                     End If
@@ -631,7 +641,7 @@ Partial Public Class frmConvertingMultipleProjects
                 Case 23483
                     Dim key As Integer
                     Dim charCode As Integer
-                    ErrorLogger.SplitParameter(m.LParam.ToInt32, key, charCode)
+                    modVbtocs.ExtractMessageData(m.LParam.ToInt32, key, charCode)
                     If (_pendingMessages.ContainsKey(key)) Then
                         _pendingMessages(key).SecondText &= Chr(charCode)
                     End If
@@ -646,7 +656,7 @@ Partial Public Class frmConvertingMultipleProjects
                 Case 23486
                     Dim key As Integer
                     Dim charCode As Integer
-                    ErrorLogger.SplitParameter(m.LParam.ToInt32, key, charCode)
+                    modVbtocs.ExtractMessageData(m.LParam.ToInt32, key, charCode)
                     If (_pendingMessages.ContainsKey(key)) Then
                         _pendingMessages(key).ThirdText &= Chr(charCode)
                     End If
@@ -654,9 +664,9 @@ Partial Public Class frmConvertingMultipleProjects
                 Case 23488
                     Dim key As Integer
                     Dim eventtype As Integer
-                    ErrorLogger.SplitParameter(m.LParam.ToInt32, key, eventtype)
+                    modVbtocs.ExtractMessageData(m.LParam.ToInt32, key, eventtype)
                     If (_pendingMessages.ContainsKey(key)) Then
-                        _pendingMessages(key).EventKind = CType(eventtype, VisualStudioVersions.ConversionEvent)
+                        _pendingMessages(key).EventKind = CType(eventtype, ConversionEvent)
                     End If
                 Case 23489
                     Dim projectId As Integer = m.LParam.ToInt32
@@ -667,19 +677,19 @@ Partial Public Class frmConvertingMultipleProjects
                     ConvertProject(projectId)
                 Case 23492
                     Dim value As Integer = m.LParam.ToInt32
-                    ErrorLogger.HandleSetEvent(value)
+                    modVbtocs.RemoteExecuteSql(value)
                 Case 23493
                     Dim value As Integer = m.LParam.ToInt32
-                    ErrorLogger.HandleSetProgress(value)
+                    modVbtocs.RemoteExecuteSqlReturnDataTable(value)
                 Case 23494
-                    ErrorLogger.HandleTerminate(m.LParam.ToInt32)
+                    modVbtocs.ProvideRequestedAssemblyId(m.LParam.ToInt32)
             End Select
 
             ' Every message, handled or not, still reaches the base window procedure.
             MyBase.WndProc(m)
 
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
             MyBase.WndProc(m)
         End Try
     End Sub
@@ -696,7 +706,7 @@ Partial Public Class frmConvertingMultipleProjects
                 ResizeHeight()
             End If
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
 
     End Sub

@@ -13,7 +13,7 @@ Partial Public Class frmConvertingMultipleProjects
     Private Sub ConvertProject(ByVal processId As Integer)
         Dim pendingIds As List(Of Integer)
         Dim projectId As Integer
-        Dim version As VisualStudioVersions.VisualStudioVersionEnum
+        Dim version As VisualStudioVersionEnum
         Dim item As ListViewItem
         Dim projectName As String
         Dim statusText As String
@@ -25,10 +25,10 @@ Partial Public Class frmConvertingMultipleProjects
             version = _instanceVersions(processId)
             pendingIds = New List(Of Integer)()
             ' A process gets no further project once the run is aborted, once more processes are
-            ' live than AppState.MaxItems allows, or after 200 projects. This is how lowering the
+            ' live than ApplicationSettings.NbrParallelProcesses allows, or after 200 projects. This is how lowering the
             ' parallel count shrinks the pool: surplus processes retire as they finish their
             ' current project.
-            If _pendingIdsByVersion.ContainsKey(version) AndAlso Not _isAborted AndAlso _instanceVersions.Count <= AppState.MaxItems AndAlso _attemptCounts(processId) < 200 Then
+            If _pendingIdsByVersion.ContainsKey(version) AndAlso Not _isAborted AndAlso _instanceVersions.Count <= ApplicationSettings.NbrParallelProcesses AndAlso _attemptCounts(processId) < 200 Then
                 ' This is the same list object as the dictionary entry, so the Remove below also
                 ' shrinks pendingIds.
                 pendingIds = _pendingIdsByVersion(version)
@@ -39,7 +39,7 @@ Partial Public Class frmConvertingMultipleProjects
                 _attemptCounts(processId) += 1
             Else
                 ' A projectId of 0 means the process was retired. It is still passed to
-                ' ErrorLogger.xp, but no row is updated for it.
+                ' ProvideProjectIdToProcess, but no row is updated for it.
                 projectId = 0
                 _instanceVersions.Remove(processId)
                 ' The final state is shown here only for an aborted run whose last live process
@@ -57,12 +57,12 @@ Partial Public Class frmConvertingMultipleProjects
                     ConvertProjectGroups()
                 End If
             End If
-            ErrorLogger.xp(processId, projectId)
+            modVbtocs.ProvideProjectIdToProcess(processId, projectId)
             If projectId <> 0 Then
                 projectName = String.Empty
                 projectPath = String.Empty
                 statusText = StringResources.ahu(729946057)
-                DataAccess.LoadNames(projectId, projectName, projectPath)
+                ModDatabaseCommon.GetProjectNameDirectory(projectId, projectName, projectPath)
                 item = Nothing
                 If _itemsByProcessId.ContainsKey(processId) Then
                     item = _itemsByProcessId(processId)
@@ -74,7 +74,7 @@ Partial Public Class frmConvertingMultipleProjects
                     item.SubItems.Add(String.Empty)
                     item.SubItems.Add(String.Empty)
                     item.SubItems.Add(String.Empty)
-                    listFileList.Items.Add(item)
+                    ProcessesListView.Items.Add(item)
                     ResizeListHeight()
                     ResizeHeight()
                     If Not _itemsByProcessId.ContainsKey(processId) Then
@@ -87,70 +87,70 @@ Partial Public Class frmConvertingMultipleProjects
                 item.SubItems(3).Text = statusText
             End If
         Catch ex As Exception
-            ErrorLogger.xp(ex)
+            HandleException(ex)
         End Try
     End Sub
 
     Private Sub ResizeListHeight()
         Dim firstTop As Integer
         Dim rowHeight As Integer
-        Dim rowCount As Integer = Convert.ToInt32(numericParalelExecution.Value)
-        If listFileList.Items.Count > rowCount Then
-            rowCount = listFileList.Items.Count
+        Dim rowCount As Integer = Convert.ToInt32(MaxProcessesNumericUpDown.Value)
+        If ProcessesListView.Items.Count > rowCount Then
+            rowCount = ProcessesListView.Items.Count
         End If
         Dim newHeight As Integer
         Dim addedPlaceholder As Boolean = False
         ' A temporary row is added so a row height can be measured on an empty list. Clear then
         ' removes only that row.
-        If listFileList.Items.Count = 0 Then
+        If ProcessesListView.Items.Count = 0 Then
             Dim placeholder As New ListViewItem(StringResources.ahu(729960813))
-            listFileList.Items.Add(placeholder)
+            ProcessesListView.Items.Add(placeholder)
             addedPlaceholder = True
         End If
-        rowHeight = listFileList.Items(0).GetBounds(ItemBoundsPortion.Entire).Height
-        firstTop = listFileList.TopItem.Bounds.Top
+        rowHeight = ProcessesListView.Items(0).GetBounds(ItemBoundsPortion.Entire).Height
+        firstTop = ProcessesListView.TopItem.Bounds.Top
         If rowHeight > 0 Then
             ' The list fits max(parallel count, row count) rows. For example, with rows 17 high, 4
             ' rows and a first row at 20, the height is 17*4+20+5 = 93.
             newHeight = rowHeight * rowCount + firstTop + 5
-            listFileList.Height = newHeight
-            listFileList.Refresh()
+            ProcessesListView.Height = newHeight
+            ProcessesListView.Refresh()
             Application.DoEvents()
         End If
         If addedPlaceholder Then
-            listFileList.Items.Clear()
+            ProcessesListView.Items.Clear()
         End If
     End Sub
 
     Private Sub UpdateProgress(ByVal processId As Integer)
         _completedCount += 1
-        GetProjectNoLabel().Text = FormatCount(_completedCount) & StringResources.ahu(729961157) & FormatCount(_totalCount)
-        GetProjectNoLabel().Refresh()
+        ProjectNoLabel.Text = FormatCount(_completedCount) & StringResources.ahu(729961157) & FormatCount(_totalCount)
+        ProjectNoLabel.Refresh()
         Dim state As ConversionState = GetOrCreateProjectState(processId)
         state.isProgressHidden = True
-        state.visualStudioVersion = VisualStudioVersions.akq(processId)
+        state.visualStudioVersion = ModDatabaseCommon.GetProjectVisualStudioVersion(processId)
     End Sub
 
-    Private Sub OnStopConversionClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OnStopConversionClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles StopConversionLinkLabel.LinkClicked
         If _isAborted Then
             Return
         End If
         If (MessageBox.Show(StringResources.ahu(729960826), StringResources.ahu(729960688), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) = DialogResult.No) Then
             Return
         End If
-        linkAbort.Enabled = False
-        linkAbort.Text = StringResources.ahu(729960491)
+        StopConversionLinkLabel.Enabled = False
+        StopConversionLinkLabel.Text = StringResources.ahu(729960491)
         ' Running processes are left alone. ConvertProject stops handing out projects once this
         ' flag is set.
         _isAborted = True
         Dim item As ListViewItem
-        For Each item In listFileList.Items
+        For Each item In ProcessesListView.Items
             Dim subItem As ListViewItem.ListViewSubItem = item.SubItems(1)
             subItem.Text = subItem.Text & StringResources.ahu(729960501)
         Next
     End Sub
 
-    Private Sub OnSettingsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSettingsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxProcessesNumericUpDown.ValueChanged
         Dim numeric As NumericUpDown
         Try
             ' Changes are applied only while _isInitialized is False. ConvertProjectGroups is then
@@ -159,16 +159,16 @@ Partial Public Class frmConvertingMultipleProjects
                 ResizeListHeight()
                 ResizeHeight()
                 numeric = DirectCast(sender, NumericUpDown)
-                AppState.MaxItems = Convert.ToInt32(numeric.Value)
-                AppState.hk()
+                ApplicationSettings.NbrParallelProcesses = Convert.ToInt32(numeric.Value)
+                ApplicationSettings.SaveSettings()
                 ConvertProjectGroups()
             End If
         Catch ex As Exception
-            ErrorLogger.xp(ex)
+            HandleException(ex)
         End Try
     End Sub
 
-    Private Sub OnClearAllLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OnClearAllLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llKillProcesses.LinkClicked
         If (MessageBox.Show(StringResources.ahu(729960454), StringResources.ahu(729962451), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) = DialogResult.No) Then
             Return
         End If
@@ -201,7 +201,7 @@ Partial Public Class frmConvertingMultipleProjects
                 item.SubItems(1).Text = StringResources.ahu(729962253)
                 item.SubItems(2).Text = String.Empty
                 item.SubItems(3).Text = String.Empty
-                listFileList.Refresh()
+                ProcessesListView.Refresh()
                 ' This lets the salmon row paint before WaitForExit blocks the UI thread.
                 Application.DoEvents()
 
@@ -214,7 +214,7 @@ Partial Public Class frmConvertingMultipleProjects
                         RemoveListItem(processId)
                     End If
                 Catch ex As System.Exception
-                    ErrorLogger.xp(ex)
+                    HandleException(ex)
                 End Try
             End If
             ' The process is dropped from the live set even when Kill or WaitForExit threw,
@@ -225,25 +225,25 @@ Partial Public Class frmConvertingMultipleProjects
     End Sub
 
 
-    Private Sub OnOpenLogLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        ErrorLogger.xx()
+    Private Sub OnOpenLogLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llLocks.LinkClicked
+        modVbtocs.ShowHelp()
     End Sub
-    Private Sub OnOpenHelpLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        ErrorLogger.xx()
+    Private Sub OnOpenHelpLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llExceptions.LinkClicked
+        modVbtocs.ShowHelp()
     End Sub
 
-    Private Sub OnCloseClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         Close()
     End Sub
 
-    Private Sub OnKillSelectedClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnKillSelectedClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KillSelectedButton.Click, KillProcessMenuItem.Click
         Dim item As ListViewItem
         Dim processId As Integer
-        If (listFileList.SelectedItems.Count = 0) Then
+        If (ProcessesListView.SelectedItems.Count = 0) Then
             Return
         End If
 
-        For Each item In listFileList.SelectedItems
+        For Each item In ProcessesListView.SelectedItems
             ' A row's text is its process id, as set when the row is created in ConvertProject.
             processId = CInt(item.Text)
             Me.KillProcess(processId)
@@ -256,70 +256,74 @@ Partial Public Class frmConvertingMultipleProjects
     End Sub
 
 
-    Private Sub RefreshStatusLayout(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshStatusLayout(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SummaryTableLayoutPanel.SizeChanged
         Dim graphic As System.Drawing.Graphics
         Try
-            graphic = GetProjectsSuccessfulLabel().CreateGraphics()
-            ' The form width is set to the right edge of panelBrowse plus the measured width of
+            graphic = ProjectsSuccessfulLabel.CreateGraphics()
+            ' The form width is set to the right edge of SummaryTableLayoutPanel plus the measured width of
             ' the text.
-            ResizeWidth(CInt(Me.panelBrowse.Left + Me.panelBrowse.Width + graphic.MeasureString(StringResources.ahu(729965645), GetProjectsSuccessfulLabel().Font).Width), True)
+            ResizeWidth(CInt(Me.SummaryTableLayoutPanel.Left + Me.SummaryTableLayoutPanel.Width + graphic.MeasureString(StringResources.ahu(729965645), ProjectsSuccessfulLabel.Font).Width), True)
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub CenterHorizontally(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CenterHorizontally(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConversionProgressBar.SizeChanged
 
         Try
             ' For example, with Left 10, Width 200 and an image 50 wide, the result is 10 + 75 =
             ' 85.
-            Me.picWait.Left = CInt(Me.spRecoveredFiles.Left + (Me.spRecoveredFiles.Width - Me.picWait.Width) / 2)
+            Me.CloseButton.Left = CInt(Me.ConversionProgressBar.Left + (Me.ConversionProgressBar.Width - Me.CloseButton.Width) / 2)
         Catch ex As Exception
         End Try
 
     End Sub
 
     Private Sub CenterVertically()
-        ' Centers picWait in the space between the bottom of panelBrowse and the status bar.
-        Me.picWait.Top = CInt(Me.panelBrowse.Top + Me.panelBrowse.Height + (Me.ClientSize.Height - (Me.panelBrowse.Top + Me.panelBrowse.Height) - GetStatusBar().Height - Me.picWait.Height) / 2)
+        ' Centers CloseButton in the space between the bottom of SummaryTableLayoutPanel and the status bar.
+        Me.CloseButton.Top = CInt(Me.SummaryTableLayoutPanel.Top + Me.SummaryTableLayoutPanel.Height + (Me.ClientSize.Height - (Me.SummaryTableLayoutPanel.Top + Me.SummaryTableLayoutPanel.Height) - StatusBar.Height - Me.CloseButton.Height) / 2)
     End Sub
 
-    Private Sub ResizeListWidth(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResizeListWidth(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessesListView.SizeChanged
         Try
             ' txtStatusOutput takes the width left over after the other three columns, minus 5.
-            Me.txtStatusOutput.Width = Me.listFileList.Width - Me.txtStatusInput.Width - Me.colStatus.Width - Me.colFileName.Width - 5
+            Me.PathColumnHeader.Width = Me.ProcessesListView.Width - Me.ProcessIdColumnHeader.Width - Me.PercentDoneColumnHeader.Width - Me.ProjectColumnHeader.Width - 5
         Catch ex As Exception
         End Try
 
 
     End Sub
 
-    Private Sub OnReconvertProjectsLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OnReconvertProjectsLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llReconvertProjectsWithErrors.LinkClicked
 
         Try
             ' The flag is Shared, so it keeps its value after this form closes.
             ReconvertProjectsWithErrors = True
             Close()
         Catch ex As System.Exception
-            ErrorLogger.xp(ex)
+            HandleException(ex)
         End Try
     End Sub
 
-    Private Sub OnReconvertVBProjectsLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OnReconvertVBProjectsLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llReconvertVBProjectsWithErrors.LinkClicked
 
 
         Try
             ReconvertVBProjectsWithErrors = True
             Close()
         Catch ex As System.Exception
-            ErrorLogger.xp(ex)
+            HandleException(ex)
         End Try
+    End Sub
+
+    Private Sub OnPurchaseLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llPurchase.LinkClicked, llBuy.LinkClicked
+        modVbtocs.BuyProgram()
     End Sub
 
 #End Region
 
     Private NotInheritable Class PendingMessage
         Public ThirdText As String
-        Public EventKind As VisualStudioVersions.ConversionEvent
+        Public EventKind As ConversionEvent
         Public FirstText As String
         Public SecondText As String
     End Class
@@ -329,11 +333,11 @@ Partial Public Class frmConvertingMultipleProjects
         Public needsUpdate As Boolean
         Public percentComplete As Integer
         Public isProgressHidden As Boolean = False
-        Public visualStudioVersion As VisualStudioVersions.VisualStudioVersionEnum
+        Public visualStudioVersion As VisualStudioVersionEnum
     End Class
 
     Private Structure VersionGroup
-        Public VisualStudioVersion As VisualStudioVersions.VisualStudioVersionEnum
+        Public VisualStudioVersion As VisualStudioVersionEnum
         Public Projects As ArrayList
     End Structure
 

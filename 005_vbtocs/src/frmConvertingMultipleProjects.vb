@@ -40,7 +40,7 @@ Partial Public Class frmConvertingMultipleProjects
 
     Private _isInitialized As Boolean = True
     Private _startTime As Date
-    Private _projectVersions As Dictionary(Of Integer, VisualStudioVersions.VisualStudioVersionEnum)
+    Private _projectVersions As Dictionary(Of Integer, VisualStudioVersionEnum)
     Private _processedProjectCount As Integer = 0
     Private _successfulProjectCount As Integer = 0
     Private _projectsWithErrorsCount As Integer = 0
@@ -52,8 +52,8 @@ Partial Public Class frmConvertingMultipleProjects
     Private _csLinesInErrorCount As Integer
     Private _multipleProjectsForm As frmMultipleProjects
     Private _runningProcess As Process
-    Private _pendingIdsByVersion As New Dictionary(Of VisualStudioVersions.VisualStudioVersionEnum, List(Of Integer))
-    Private _instanceVersions As New Dictionary(Of Integer, VisualStudioVersions.VisualStudioVersionEnum)
+    Private _pendingIdsByVersion As New Dictionary(Of VisualStudioVersionEnum, List(Of Integer))
+    Private _instanceVersions As New Dictionary(Of Integer, VisualStudioVersionEnum)
     Private _attemptCounts As New Dictionary(Of Integer, Integer)
     Private _isAborted As Boolean = False
     Private _itemsByProcessId As New Dictionary(Of Integer, ListViewItem)
@@ -78,17 +78,17 @@ Partial Public Class frmConvertingMultipleProjects
         InitializeComponent()
     End Sub
 
-    Public Sub New(ByVal projects As Dictionary(Of Integer, VisualStudioVersions.VisualStudioVersionEnum), ByVal frmMultipleProjects As frmMultipleProjects)
+    Public Sub New(ByVal projects As Dictionary(Of Integer, VisualStudioVersionEnum), ByVal frmMultipleProjects As frmMultipleProjects)
         ' Me.New() has to run first because it calls InitializeComponent, which creates the
-        ' controls passed to ErrorLogger.xt below. Before that call they are Nothing.
+        ' controls passed to SetLanguageName below. Before that call they are Nothing.
         Me.New()
-        ErrorLogger.xt(llStopConverting)
-        ErrorLogger.xt(llKillProcesses)
-        ErrorLogger.xt(llPurchase)
-        ErrorLogger.xt(llBuy)
-        ErrorLogger.xt(llLocks)
-        ErrorLogger.xt(llExceptions)
-        ErrorLogger.xt(llReconvertProjectsWithErrors)
+        modVbtocs.SetLanguageName(StopConversionLinkLabel)
+        modVbtocs.SetLanguageName(llKillProcesses)
+        modVbtocs.SetLanguageName(llPurchase)
+        modVbtocs.SetLanguageName(llBuy)
+        modVbtocs.SetLanguageName(llLocks)
+        modVbtocs.SetLanguageName(llExceptions)
+        modVbtocs.SetLanguageName(llReconvertProjectsWithErrors)
         ' Keeps a reference to the caller's dictionary rather than a copy, so a change made by
         ' either side is seen by both.
         _projectVersions = projects
@@ -97,7 +97,7 @@ Partial Public Class frmConvertingMultipleProjects
 
     ''' <summary>
     ''' Opens the form for a saved project group. Unlike the other constructor, it leaves
-    ''' _multipleProjectsForm as Nothing and does not call ErrorLogger.xt.
+    ''' _multipleProjectsForm as Nothing and does not call SetLanguageName.
     ''' </summary>
     Public Sub New(ByVal projectGroupId As Integer)
         Me.New()

@@ -5,8 +5,8 @@ Public Class frmCopyAccessToSqlServer
     ''' <summary>
     ''' Both connections stay open for the form's lifetime and are reused by every command.
     ''' </summary>
-    Private mAccessConnection As New OleDbConnection(DataAccess.BuildConnectionString())
-    Private mSqlServerConnection As New OleDbConnection(DataAccess.SelectConnectionString())
+    Private mAccessConnection As New OleDbConnection(ModOleDb.AccessConnectionString())
+    Private mSqlServerConnection As New OleDbConnection(ModOleDb.SqlServerConnectionString())
     Private mFormShowComplete As Boolean = False
 
     Public Sub New()
@@ -15,7 +15,7 @@ Public Class frmCopyAccessToSqlServer
 
     Private Sub frmCopyAccessToSqlServer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Me.lblFileName.Text = DataAccess.GetDataFilePath()
+            Me.lblFileName.Text = ModOleDb.DatabaseFileName()
             Me.lblSqlServerConnection.Text = mSqlServerConnection.ConnectionString
             AddLineToStatus("Opening Access Database")
             mAccessConnection.Open()

@@ -4,13 +4,13 @@ Public Class frmCreateVbtocsClean
 
     Private Sub frmCreateVbtocsClean_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            lblSourceDatabase.Text = DataAccess.GetDataFilePath()
-            lblTargetDatabase.Text = OrigFile
+            lblSourceDatabase.Text = ModOleDb.DatabaseFileName()
+            lblTargetDatabase.Text = ModOleDb.DatabaseTemplateFileName()
 
             Me.lblStatus.Text = String.Empty
 
         Catch ex As Exception
-            ErrorLogger.ErrMsg(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -22,51 +22,51 @@ Public Class frmCreateVbtocsClean
             StatusMsg(vbCrLf & "Closing the database connection")
             ' The shared connection has the source file open, so it is closed before that file is
             ' copied.
-            DataAccess.CloseConnection()
+            ModOleDb.CloseDatabase()
 
-            StatusMsg("Copying  'vbtocs.mdb.orig' to '" & OrigFile & "'")
+            StatusMsg("Copying  'vbtocs.mdb.orig' to '" & ModOleDb.DatabaseTemplateFileName() & "'")
             ' Any existing output file is overwritten.
             System.IO.File.Copy(lblSourceDatabase.Text, lblTargetDatabase.Text, True)
 
             ' From here the shared connection refers to the output copy, not the source database.
-            DataAccess.SharedConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & OrigFile & ";")
-            DataAccess.SharedConnection.Open()
+            ModOleDb.Con = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ModOleDb.DatabaseTemplateFileName() & ";")
+            ModOleDb.Con.Open()
 
             StatusMsg("Deleting stipulation selection")
-            DataAccess.WriteLog("Delete from fac_StipulationSelection")
+            ModOleDb.ExecSql("Delete from fac_StipulationSelection")
 
             StatusMsg("Deleting stipulation object constraint data")
-            DataAccess.WriteLog("Delete from ifsTrigger_StipulationObject")
+            ModOleDb.ExecSql("Delete from ifsTrigger_StipulationObject")
 
             StatusMsg("Deleting stipulation object")
-            DataAccess.WriteLog("Delete from axl_StipulationObject")
+            ModOleDb.ExecSql("Delete from axl_StipulationObject")
 
             StatusMsg("Deleting operation observation types")
-            DataAccess.WriteLog("Delete from axl_OperationObservationType")
+            ModOleDb.ExecSql("Delete from axl_OperationObservationType")
 
             StatusMsg("Deleting operation observers")
-            DataAccess.WriteLog("Delete from axl_OperationObserver")
+            ModOleDb.ExecSql("Delete from axl_OperationObserver")
 
             StatusMsg("Deleting operation mapping")
-            DataAccess.WriteLog("Delete from ifsTrigger_OperationMapping")
+            ModOleDb.ExecSql("Delete from ifsTrigger_OperationMapping")
 
             StatusMsg("Deleting operation parameters")
-            DataAccess.WriteLog("Delete from ifsTrigger_OperationParameter")
+            ModOleDb.ExecSql("Delete from ifsTrigger_OperationParameter")
 
             StatusMsg("Deleting operations")
-            DataAccess.WriteLog("Delete from axl_Operation")
+            ModOleDb.ExecSql("Delete from axl_Operation")
 
             StatusMsg("")
-            DataAccess.WriteLog("")
+            ModOleDb.ExecSql("")
 
             StatusMsg("")
-            DataAccess.WriteLog("")
+            ModOleDb.ExecSql("")
 
             StatusMsg("")
-            DataAccess.WriteLog("")
+            ModOleDb.ExecSql("")
 
             ' The copy is closed before compaction so this process no longer holds it open.
-            DataAccess.SharedConnection.Close()
+            ModOleDb.Con.Close()
 
             StatusMsg("Compacting the database")
 
@@ -75,7 +75,7 @@ Public Class frmCreateVbtocsClean
             CompactProcess.StartInfo.FileName = "Compact_Database.exe"
             CompactProcess.StartInfo.WorkingDirectory = "bin\Debug"
             ' The path is quoted so that one containing spaces reaches the tool as one argument.
-            CompactProcess.StartInfo.Arguments = """" & OrigFile & """"
+            CompactProcess.StartInfo.Arguments = """" & ModOleDb.DatabaseTemplateFileName() & """"
 
             CompactProcess.Start()
             ' This blocks until the tool exits, so the size below is read only after it has
@@ -83,16 +83,16 @@ Public Class frmCreateVbtocsClean
             CompactProcess.WaitForExit()
 
 
-            Dim f As New System.IO.FileInfo(OrigFile)
+            Dim f As New System.IO.FileInfo(ModOleDb.DatabaseTemplateFileName())
             ' The size has no decimals and grouped digits, so 1234567 shows as "1,234,567" with a
             ' comma separator.
             Dim size As String = FormatNumber(f.Length, 0, False, False, True)
 
-            DataAccess.TryOpenConnection()
-            StatusMsg("Finished creating '" & OrigFile & "', Size=" & size)
+            ModOleDb.OpenDatabase()
+            StatusMsg("Finished creating '" & ModOleDb.DatabaseTemplateFileName() & "', Size=" & size)
 
         Catch ex As Exception
-            ErrorLogger.ErrMsg(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Function sizeOfOrigFile() As String
@@ -100,7 +100,7 @@ Public Class frmCreateVbtocsClean
     End Function
 
     Private Function getSizeOfOrigFile() As Integer
-        Dim f As New System.IO.FileInfo(DataAccess.GetDataFilePath())
+        Dim f As New System.IO.FileInfo(ModOleDb.DatabaseFileName())
         Return f.Length
     End Function
 

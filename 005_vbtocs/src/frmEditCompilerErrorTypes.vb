@@ -9,7 +9,7 @@ Public Class frmEditCompilerErrorTypes
 
         Catch ex As Exception
             ' A failed load is only logged, leaving the list empty or partly filled.
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -25,7 +25,7 @@ Public Class frmEditCompilerErrorTypes
         ' SELECT * is read by position: column 0 is the id kept in Tag, column 1 fills the first
         ' column, and columns 2 to 6 fill the subitems in header order, so reordering table
         ' columns shifts the display.
-        For Each dr In DataAccess.GetTable(sSql).Rows
+        For Each dr In ModOleDb.ExecSqlReturnDataTable(sSql).Rows
             'add items
             itm = New ListViewItem(CStr(dr.Item(1)))
             With itm.SubItems
@@ -83,7 +83,7 @@ Public Class frmEditCompilerErrorTypes
             frm.Show()
 
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -111,7 +111,7 @@ Public Class frmEditCompilerErrorTypes
             frm.Show()
 
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 

@@ -11,7 +11,7 @@ Public Class frmEditErrorType
     Private Sub frmEditErrorType_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         'Populate the form with the data pertaining to the given ErrorTypeId
-        Dim aErrorType As Hashtable = DataAccess.RunQueryToHashtable("ErrorType", ErrorTypeId)
+        Dim aErrorType As Hashtable = ModOleDb.GetRow("ErrorType", ErrorTypeId)
         ErrorCodeTextBox.Text = CStr(aErrorType("ErrorCode"))
         ErrorMessageTextBox.Text = CStr(aErrorType("Message"))
         WarningLevelTextBox.Text = CStr(aErrorType("WarningLevel"))
@@ -20,7 +20,7 @@ Public Class frmEditErrorType
 
         'Lookup the enum in the severity table
         Dim iSeverity As Integer = CInt(aErrorType("Severity"))
-        Dim aSeverity As Hashtable = DataAccess.RunQueryToHashtable("Severity", iSeverity)
+        Dim aSeverity As Hashtable = ModOleDb.GetRow("Severity", iSeverity)
         If aSeverity Is Nothing Then
             MsgBox("Error: Severity not found with ID=" & CStr(iSeverity))
         Else
@@ -44,15 +44,15 @@ Public Class frmEditErrorType
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
         Try
             'Lookup the enum in the severity table
-            Dim sql As String = "SELECT id FROM Severity WHERE Name='" & SqlString(SeverityComboBox.Text.Trim)
+            Dim sql As String = "SELECT id FROM Severity WHERE Name=" & SqlString(SeverityComboBox.Text.Trim)
             Dim iSeverity As Integer = ExecSqlReturnFirstInt(sql)
 
             sql = "" _
                             & "UPDATE [ErrorType] " _
-                            & "SET [ErrorCode] = '{1}' " _
-                            & "   ,[Message] = '{2}' " _
-                            & "   ,[Url] = '{3}' " _
-                            & "   ,[WarningLevel] = '{4}' " _
+                            & "SET [ErrorCode] = {1} " _
+                            & "   ,[Message] = {2} " _
+                            & "   ,[Url] = {3} " _
+                            & "   ,[WarningLevel] = {4} " _
                             & "   ,[Severity] = {0} " _
                             & "WHERE Id={5}"
 
@@ -66,19 +66,19 @@ Public Class frmEditErrorType
                                  SqlString(WarningLevelTextBox.Text.Trim), _
                                   ErrorTypeId)
 
-            DataAccess.ExecuteText(sql)
+            ModOleDb.ExecSql(sql)
             ' This is set only after the update ran. If anything throws, the dialog stays open and
             ' the flag keeps its earlier value.
             OkPressed = True
             Me.Close()
         Catch ex As Exception
-            ErrorLogger.AppError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
     Private Sub linkUrl_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles UrlLink.LinkClicked
         If UrlTextBox.Text.Trim <> String.Empty Then
-            ErrorLogger.GoUrl(UrlTextBox.Text.Trim)
+            OpenWebPage(UrlTextBox.Text.Trim)
         End If
     End Sub
 
@@ -89,7 +89,7 @@ Public Class frmEditErrorType
             frm.ErrorTypeId = ErrorTypeId
             frm.Show()
         Catch ex As Exception
-            ErrorLogger.AppError(ex)
+            HandleException(ex)
         End Try
     End Sub
 End Class

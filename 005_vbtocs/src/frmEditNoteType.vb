@@ -19,7 +19,7 @@ Public Class frmEditNoteType
         Dim iSevNum As Integer
         Dim iCount As Integer
 
-        Dim ht As Hashtable = DataAccess.RunQueryToHashtable("select * from tNoteTypes where NoteTypeId = ", NoteTypeId)
+        Dim ht As Hashtable = ModOleDb.GetQueryRow("select * from tNoteTypes where NoteTypeId = ?", NoteTypeId)
         Me.ShortDescriptionBox.Text = CType(ht("ShortDescription"), String)
         Me.LongDescriptionBox.Text = CType(ht("LongDescription"), String)
 
@@ -75,7 +75,7 @@ Public Class frmEditNoteType
             sql = "update tNoteTypes set ShortDescription = " & SqlString(Me.ShortDescriptionBox.Text.Trim) & _
                 ", LongDescription = " & SqlString(Me.LongDescriptionBox.Text.Trim) & ", SeverityNumber = " & _
                 CType(iSevNum, String) & " where NoteTypeId = " & CType(NoteTypeId, String)
-            DataAccess.ExecuteText(sql)
+            ModOleDb.ExecSql(sql)
             ' Set only after the update returns; if it throws, the dialog stays open and the
             ' results keep their earlier values.
             OkPressed = True
@@ -85,7 +85,7 @@ Public Class frmEditNoteType
 
             Me.Close()
         Catch ex As Exception
-            ErrorLogger.DisplayExceptionErrorMessage(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -95,7 +95,7 @@ Public Class frmEditNoteType
             f.NoteTypeId = NoteTypeId
             f.Show()
         Catch ex As Exception
-            ErrorLogger.DisplayExceptionErrorMessage(ex)
+            HandleException(ex)
         End Try
     End Sub
 End Class

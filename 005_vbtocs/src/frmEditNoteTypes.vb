@@ -7,7 +7,7 @@ Public Class frmEditNoteTypes
             ' list may hold only the rows added before the failure.
             ToolStripStatusLabel1.Text = String.Format("{0} note types", lvNotes.Items.Count)
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -20,7 +20,7 @@ Public Class frmEditNoteTypes
 
         ' Cleared so that calling Populate again does not duplicate rows.
         lvNotes.Items.Clear()
-        For Each row As DataRow In DataAccess.GetTable(sql).Rows
+        For Each row As DataRow In ModOleDb.ExecSqlReturnDataTable(sql).Rows
             Dim lvw As New ListViewItem(CStr(row(3)))
             lvw.SubItems.Add(row(1))
             lvw.SubItems.Add(row(2))
@@ -61,7 +61,7 @@ Public Class frmEditNoteTypes
             ' Show is modeless, so several browse windows can be open at once.
             dlg.Show()
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -83,7 +83,7 @@ Public Class frmEditNoteTypes
             frm.NoteTypeId = ntId
             frm.ShowDialog()
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
 
     End Sub

@@ -16,7 +16,7 @@ Public Class frmEditProblemType
     Private Sub frmEditProblemType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         Dim nSeverity As Integer
-        Dim rc As Hashtable = DataAccess.RunQueryToHashtable("SELECT * FROM ProblemTypes where ID=", ProblemTypeId)
+        Dim rc As Hashtable = ModOleDb.GetQueryRow("SELECT * FROM ProblemTypes where ID=?", ProblemTypeId)
 
         txtShortDescription.Text = CStr(rc.Item("ShortDescription"))
         txtLongDescription.Text = CStr(rc.Item("LongDescription"))
@@ -75,7 +75,7 @@ Public Class frmEditProblemType
               ", LongDescription=" & ModDatabaseCommon.SqlString(txtLongDescription.Text.Trim) & _
               ", Severity=" & CStr(nSeverity) & _
               " where Id=" & CStr(ProblemTypeId)
-            DataAccess.ExecuteText(sSql)
+            ModOleDb.ExecSql(sSql)
 
             ' Reached only after the update succeeds; on an exception the error is logged and the
             ' form stays open.
@@ -87,7 +87,7 @@ Public Class frmEditProblemType
             Me.Close()
 
         Catch ex As Exception
-            ErrorLogger.xp(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -101,7 +101,7 @@ Public Class frmEditProblemType
             f.Show()
 
         Catch ex As Exception
-            ErrorLogger.xp(ex)
+            HandleException(ex)
         End Try
     End Sub
 

@@ -5,7 +5,7 @@ Public Class frmEditProblemTypes
             Call pLoadProblemsById()
             Me.ToolStripStatusLabel1.Text = String.Format("Items: {0}", Me.lvProblems.Items.Count)
         Catch ex As Exception
-            Call ErrorLogger.HandleException(ex)
+            Call HandleException(ex)
         End Try
     End Sub
 
@@ -17,7 +17,7 @@ Public Class frmEditProblemTypes
 
         Me.lvProblems.Items.Clear()
 
-        For Each dr As DataRow In DataAccess.GetTable(sSql).Rows
+        For Each dr As DataRow In ModOleDb.ExecSqlReturnDataTable(sSql).Rows
             ' Select * makes this mapping depend on the table's column order. Column 3 fills
             ' Problem Key, columns 1, 2 and 4 fill Type, Description and Entry Date, and column 0
             ' goes into Tag.
@@ -53,7 +53,7 @@ Public Class frmEditProblemTypes
             frm.Show()
 
         Catch ex As Exception
-            Call ErrorLogger.HandleException(ex)
+            Call HandleException(ex)
         End Try
 
     End Sub
@@ -75,7 +75,7 @@ Public Class frmEditProblemTypes
             dlg.ProblemTypeId = ProblemTypeId
             dlg.ShowDialog()
         Catch ex As Exception
-            Call ErrorLogger.HandleException(ex)
+            Call HandleException(ex)
         End Try
     End Sub
 
@@ -103,10 +103,10 @@ Public Class frmEditProblemTypes
             Dim nProblemKey As Integer = lvSelected.Tag
 
             Dim sSql As String = "delete from  dbo.osaProblemType  where ProblemTypeId=" & nProblemKey
-            DataAccess.WriteLog(sSql)
+            ModOleDb.ExecSql(sSql)
             Me.lvProblems.Items.Remove(lvSelected)
         Catch ex As Exception
-            Call ErrorLogger.HandleException(ex)
+            Call HandleException(ex)
         End Try
     End Sub
 End Class

@@ -12,7 +12,7 @@ Public Class frmExceptions
     Private _ProjectCounts As New Dictionary(Of String, Integer)
     Private _Text As String
     Private Sub frmExceptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        DoLoad(VisualStudioVersions.ExceptionLogPath)
+        DoLoad(ModCommon.ExceptionLogPath)
     End Sub
     Private Sub DoLoad(ByVal pName As String)
         Try
@@ -77,7 +77,7 @@ Public Class frmExceptions
             lvExceptions.SetColors()
             lvExceptions.EnableColumnSorting()
         Catch ex As Exception
-            ErrorLogger.Log(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub lvExceptions_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvExceptions.SelectedIndexChanged
@@ -99,7 +99,7 @@ Public Class frmExceptions
         Dim selectedItem As ListViewItem = lvProjects.SelectedItem()
         If selectedItem Is Nothing Then Return
         Dim lngId As Integer = ModDatabaseCommon.InsertOrFindProject(selectedItem.Text)
-        Dim frm As New frmProjectConversionResults(lngId, VisualStudioVersions.VisualStudioVersionEnum.Undetermined, InitialView.Files)
+        Dim frm As New frmProjectConversionResults(lngId, VisualStudioVersionEnum.Undetermined, InitialView.Files)
         frm.Show()
     End Sub
 
@@ -110,7 +110,7 @@ Public Class frmExceptions
                 DoLoad(strFileName)
             End If
         Catch ex As Exception
-            ErrorLogger.Log(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -125,7 +125,7 @@ Public Class frmExceptions
                 ToolStripStatusLabel1.Text = "Saved " + strFileName
             End If
         Catch ex As Exception
-            ErrorLogger.Log(ex)
+            HandleException(ex)
         End Try
     End Sub
 End Class

@@ -12,9 +12,9 @@ Public NotInheritable Class frmLineFixHistory
         MyClass.New()
         'Add any initialization after the InitializeComponent() call.
         With Me
-            ErrorLogger.ApplyTargetLanguage(.TargetLineNumberLabel)
-            ErrorLogger.ApplyTargetLanguage(.HeaderLineAfter)
-            ErrorLogger.ApplyTargetLanguage(.HeaderLineBefore)
+            SetLanguageName(.TargetLineNumberLabel)
+            SetLanguageName(.HeaderLineAfter)
+            SetLanguageName(.HeaderLineBefore)
             Dim sql As String
             Dim dr As DataRow
             sql = "SELECT Compiler_Error_Line_Text" _
@@ -36,13 +36,13 @@ Public NotInheritable Class frmLineFixHistory
             'Build a Listview line entry for each fix
             For Each resovedRow In ModDatabaseCommon.ExecSqlReturnDataRows(sql)
                 'Each selected column
-                lvTok(0) = resovedRow.Item(1)
-                lvTok(1) = resovedRow.Item(2)
-                lvTok(2) = resovedRow.Item(3)
-                lvTok(3) = resovedRow.Item(4)
-                lvTok(4) = resovedRow.Item(5)
-                lvTok(5) = resovedRow.Item(6)
-                lvTok(6) = resovedRow.Item(7)
+                lvTok(0) = resovedRow.Item(0)
+                lvTok(1) = resovedRow.Item(1)
+                lvTok(2) = resovedRow.Item(2)
+                lvTok(3) = resovedRow.Item(3)
+                lvTok(4) = resovedRow.Item(4)
+                lvTok(5) = resovedRow.Item(5)
+                lvTok(6) = resovedRow.Item(6)
                 ' Each row gets its own item, built from the strings now in lvTok, so the array
                 ' can be refilled for the next row.
                 lvItem = New ListViewItem(lvTok)
@@ -79,7 +79,7 @@ Public NotInheritable Class frmLineFixHistory
             resolvedError.Show()
         Catch exc As Exception
             ' Logged rather than rethrown, so a failed open does not escape the event handler.
-            ErrorLogger.LogEvent(exc)
+            HandleException(exc)
         End Try
     End Sub
 End Class

@@ -2,11 +2,11 @@ Public Class frmMoveDatabaseFile
 
     Private Sub frmMoveDatabaseFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            FromTextBox.Text = DataAccess.GetDataFilePath()
+            FromTextBox.Text = ModOleDb.DatabaseFileName()
             ToTextBox.Text = String.Empty
             Status(String.Empty)
         Catch excp As Exception
-            ErrorLogger.ExceptionMsgBox(excp)
+            HandleException(excp)
         End Try
     End Sub
 
@@ -26,11 +26,11 @@ Public Class frmMoveDatabaseFile
                     Exit Sub
             End If
 
-            AppState.ExportFolder = Replace(sTo, "Data Source=", String.Empty)
-            AppState.CloseConnection()
+            ApplicationSettings.DatabaseLocation = IO.Path.GetDirectoryName(Replace(sTo, "Data Source=", String.Empty))
+            ApplicationSettings.SaveSettings()
 
             Status("Closing database.....")
-            DataAccess.CloseConnection()
+            ModOleDb.CloseDatabase()
 
             Status("Copying database file...")
             ' The copy runs only after both connections are closed. It overwrites, since any
@@ -38,11 +38,11 @@ Public Class frmMoveDatabaseFile
             IO.File.Copy(sFrom, sTo, True)
 
             Status("Re-opening database...")
-            DataAccess.TryOpenConnection()
+            ModOleDb.OpenDatabase()
             Status("database re-opened.")
 
         Catch excp As Exception
-            ErrorLogger.ExceptionMsgBox(excp)
+            HandleException(excp)
         End Try
     End Sub
 

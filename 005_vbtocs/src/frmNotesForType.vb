@@ -3,6 +3,23 @@ Public Class frmNotesForType
     Public ProjectIdForNotes As New Dictionary(Of Int32, Int32)
     Public ProjectNameForNotes As New Dictionary(Of Int32, String)
     Dim ErrorTypeId As Integer
+    Private Const FORM_TITLE As String = "Notes for a note type "
+    Private Const FORM_TITLE_SHORT As String = "Note type "
+    Private Const TITLE_FOR_PROJECTS As String = " in "
+    Private Const STATUS_FOUND_NOTES As String = "Notes found: {0}"
+    ''' <summary>
+    ''' {0} is the note type id. Columns: 0 short description, 1 long description, 2 C# error
+    ''' code, 3 C# error message, 4 severity, 5 compiler error type id. A note type has no
+    ''' compiler error type of its own, so 2 and 3 are empty and 5 is 0.
+    ''' </summary>
+    Private Const SQL_GET_NOTE_TYPE_INFORMATION As String = "SELECT nt.ShortDescription, nt.LongDescription, NULL, NULL, ns.Description, 0" & _
+        " FROM ConversionNoteType nt LEFT JOIN ConversionNoteSeverity ns ON ns.Id = nt.ConversionNoteSeverityId WHERE nt.Id = {0}"
+    ''' <summary>
+    ''' {0} is the note type id. One row per note: 0 project id, 1 note id, 2 project name, 3 VB
+    ''' line, 4 C# line before, 5 C# line after, 6 project file.
+    ''' </summary>
+    Private Const SQL_GET_NOTES_FOR_TYPE As String = "SELECT p.Id, cn.Id, p.NameWithoutDirectory, cn.VBLineText, cn.BeforeLineText, cn.AfterLineText, p.Name" & _
+        " FROM ConversionNote cn INNER JOIN Project p ON p.Id = cn.ProjectId WHERE cn.ConversionNoteTypeId = {0} ORDER BY p.NameWithoutDirectory, cn.Id"
 
     Private Sub frmNotesForType_Load(ByVal sender As System.Object, _
                          ByVal e As System.EventArgs) Handles MyBase.Load
@@ -39,7 +56,7 @@ Public Class frmNotesForType
             ' =========== Step 1: Get the Project Ids that have this issue.
             sql = SQL_GET_NOTES_FOR_TYPE
             sql = String.Format(sql, NoteTypeId)
-            For Each row In DataAccess.GetTable(sql).Rows
+            For Each row In ModOleDb.ExecSqlReturnDataTable(sql).Rows
                 Dim lvi As New ListViewItem(CStr(row(2)))
                 lvi.SubItems.Add(row(3))
                 lvi.SubItems.Add(row(4))
@@ -57,7 +74,7 @@ Public Class frmNotesForType
 
         Catch ex As Exception
 
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -72,7 +89,7 @@ Public Class frmNotesForType
             seCSharpBefore.Text = lvi.SubItems(2).Text
             seCSharpAfter.Text = lvi.SubItems(3).Text
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -82,10 +99,10 @@ Public Class frmNotesForType
             If lvi Is Nothing Then Exit Sub
             Dim projectentityid As Integer = lvi.Tag
             Dim projectId As Integer = ProjectIdForNotes(projectentityid)
-            Dim frm As New frmProjectConversionResults(projectId, VisualStudioVersions.VisualStudioVersionEnum.Undetermined, InitialView.Notes)
+            Dim frm As New frmProjectConversionResults(projectId, VisualStudioVersionEnum.Undetermined, InitialView.Notes)
             frm.Show()
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -97,7 +114,7 @@ Public Class frmNotesForType
             ' reopened.
             frm.ShowDialog()
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -107,7 +124,7 @@ Public Class frmNotesForType
             frm.ErrorTypeId = ErrorTypeId
             frm.Show()
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -137,7 +154,7 @@ Public Class frmNotesForType
             frm = New frmMultipleProjects(projectgroupid)
             frm.Show()
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
         End Try
     End Sub
 

@@ -37,7 +37,7 @@ Public Class frmProblemsForType
 
             ' Columns used: 0 project id, 1 problem id, 2 details, 3 long description, 4 short
             ' description, 5 severity, 6 project name, 7 value.
-            For Each oRow As DataRow In DataAccess.GetTable(sSQL).Rows
+            For Each oRow As DataRow In ModOleDb.ExecSqlReturnDataTable(sSQL).Rows
                 ' Description and severity are taken from the first row only. If there are no
                 ' rows, the placeholder label texts stay.
                 If bFirst Then
@@ -72,7 +72,7 @@ Public Class frmProblemsForType
 
             ToolStripStatusLabel1.Text = String.Format("Problems found: {0}", lvProblems.Items.Count)
         Catch ex As Exception
-            ErrorLogger.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
     Private Sub lvProblem_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvProblems.SelectedIndexChanged
@@ -87,7 +87,7 @@ Public Class frmProblemsForType
             seVB.Text = olvi.SubItems(1).Text
 
         Catch ex As Exception
-            ErrorLogger.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -101,11 +101,11 @@ Public Class frmProblemsForType
             'The dictionary "ProjectIdForProblems" is keyed with the problem ID
             Dim iProjectId As Integer = ProjectIdForProblems(iProblemId)
 
-            Dim oFrm As New frmProjectConversionResults(iProjectId, VisualStudioVersions.VisualStudioVersionEnum.Undetermined, InitialView.Problems)
+            Dim oFrm As New frmProjectConversionResults(iProjectId, VisualStudioVersionEnum.Undetermined, InitialView.Problems)
             oFrm.Show()
 
         Catch ex As Exception
-            ErrorLogger.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -143,7 +143,7 @@ Public Class frmProblemsForType
             oFrm.Show()
 
         Catch ex As Exception
-            ErrorLogger.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 End Class

@@ -410,7 +410,7 @@ Partial Public Class frmProjectConversionResults
         ShowActiveTabContent()
 
         ' An existing entry for this file id is kept. ReloadCurrentCodeFiles removes it first so
-        ' that a fresh IntPairIndex is built.
+        ' that a fresh FileLineCrossReference is built.
         If (Not _fileStateCache.ContainsKey(fileId)) Then
             _fileStateCache.Add(fileId, New FileLineCrossReference(fileId))
         End If

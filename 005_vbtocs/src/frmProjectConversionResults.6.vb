@@ -38,7 +38,7 @@ Partial Public Class frmProjectConversionResults
 		Dim frm As New frmProblem(ProjectId, ViewId)
 		frm.ShowDialog()
 	End Sub
-	Private Sub NoteLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub NoteLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResultsListView.DoubleClick
 		GoToNoteLocation()
 	End Sub
 	Private Sub GoToNoteLocation()
@@ -158,7 +158,7 @@ Partial Public Class frmProjectConversionResults
 		Dim frm As New frmNote(ProjectId, ViewId)
 		frm.ShowDialog()
 	End Sub
-	Private Sub CompilerErrorLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub CompilerErrorLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InfoListView.DoubleClick
 		GoToCompilerErrorLocation()
 	End Sub
 	Private Sub GoToCompilerErrorLocation()
@@ -521,22 +521,22 @@ Partial Public Class frmProjectConversionResults
 	Private Sub ProblemLocationLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HelpLinkLabel.LinkClicked
 		GoToProblemLocation()
 	End Sub
-	Private Sub GoToCompilerErrorLocationMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub GoToCompilerErrorLocationMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miCreateCSRuleFromVBError.Click
 		GoToCompilerErrorLocation()
 	End Sub
-	Private Sub OpenCompilerErrorMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OpenCompilerErrorMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miCreateVBRuleFromCSError.Click
 		OpenCompilerError()
 	End Sub
-	Private Sub GoToNoteLocationMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub GoToNoteLocationMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miUndo.Click
 		GoToNoteLocation()
 	End Sub
-	Private Sub OpenNoteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OpenNoteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miRedo.Click
 		OpenNote()
 	End Sub
-	Private Sub GoToProblemLocationMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub GoToProblemLocationMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miIgnore.Click
 		GoToProblemLocation()
 	End Sub
-	Private Sub OpenProblemMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OpenProblemMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miRetry.Click
 		OpenProblem()
 	End Sub
 	Private Sub ProblemSplit_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles DetailSplit.SplitterMoved

@@ -174,8 +174,8 @@ Public Class frmSnippetConverter
             oProc = modVbtocs.StartConverterProcess(oProcessRes, Me.Handle.ToInt32, versionTarget, "S", retOpt)
 
             ''
-            'wait for the process to exit
-            oProc.WaitForExit()
+            'wait for the process to exit; the window keeps answering the converter's messages meanwhile
+            Do Until oProc.WaitForExit(100) : Application.DoEvents() : Loop
 
             ' The C# result is read back only after WaitForExit, so it cannot be taken while the
             ' converter is still running.

@@ -329,7 +329,7 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
                 Return False
             End If
 
-            CreateDirectoryIfNeeded(outputDir)
+            CreateDirectoryIfNeeded(outputDir & IO.Path.DirectorySeparatorChar)
 
             If Not IO.Directory.Exists(outputDir) Then
                 PrintCommandLineArgumentError("Error - Could Not create output directory " & outputDir)

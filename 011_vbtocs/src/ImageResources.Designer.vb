@@ -335,4 +335,9 @@ Friend NotInheritable Class ImageResources
         Dim obj As Object = GetResourceManager().GetObject("bullet", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
+
+    Friend Shared Function adm() As System.Drawing.Bitmap
+        Dim obj As Object = GetResourceManager().GetObject("adm", resourceCulture)
+        Return CType(obj, System.Drawing.Bitmap)
+    End Function
 End Class

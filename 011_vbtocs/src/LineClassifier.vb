@@ -224,7 +224,6 @@ Module LineClassifier
             If StructureLine.Match(ul) Then Return New StructureLine(ul)
             If InterfaceLine.Match(ul) Then Return New InterfaceLine(ul)
             If EnumLine.Match(ul) Then Return New EnumLine(ul)
-            If ClassLine.Match(ul) Then Return New ClassLine(ul)
             If InheritsLine.Match(ul) Then Return New InheritsLine(ul)
             If ImplementsLine.Match(ul) Then Return New ImplementsLine(ul)
             If DeclareLine.Match(ul) Then Return New DeclareLine(ul)
@@ -236,6 +235,8 @@ Module LineClassifier
             If PropertyLine.Match(ul) Then Return New PropertyLine(ul)
             If PropertyGetLine.Match(ul) Then Return New PropertyGetLine(ul)
             If PropertySetLine.Match(ul) Then Return New PropertySetLine(ul)
+            ' After the routines: "Sub S(Of T As Class)" holds the Class keyword too.
+            If ClassLine.Match(ul) Then Return New ClassLine(ul)
             If EventLine.Match(ul) Then Return New EventLine(ul)
 
             ' Exit statements.

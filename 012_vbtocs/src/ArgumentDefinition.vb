@@ -26,6 +26,8 @@ Public Class ArgumentDefinition
             If t.IsOptionalToken() Then m_IsOptional = True
             If t.IsParamArrayToken() Then m_IsParamArray = True
         Next
+        ' C# has no optional ref parameter; an Optional ByRef one is passed by value.
+        If m_IsOptional Then m_IsByRef = False
     End Sub
 
     ''' <summary>

@@ -120,6 +120,18 @@ Public Class AssignmentLine
         Dim op As String = AssignmentToken.Value
         Select Case op
             Case "="
+                ' An Object value put into a typed variable or property: VB converts it at run time.
+                Dim first As Integer = FirstStatementTokenIndex()
+                If WordAt(first) = "LET" OrElse WordAt(first) = "SET" Then first = NextLogicalTokenIndex(first)
+                Dim leftType As String = ModExpressionTypes.ExpressionTypeToTargetLanguage(Me, first, m_AssignmentIndex - 1)
+                Dim rightType As String = ModExpressionTypes.ExpressionTypeToTargetLanguage(Me, m_AssignmentIndex + 1, LastLogicalTokenIndex())
+                If rightType = "object" Then
+                    right = ModExpressionTypes.ConvertFromObject(right, leftType)
+                ElseIf leftType <> "" AndAlso rightType <> "" Then
+                    ' The conversions VB makes without being asked (Double to Integer, Integer to
+                    ' String, String to Integer), as a Dim with a value gets them.
+                    right = ConvertToTypeDontForce(right, leftType, rightType)
+                End If
             Case "&="
                 op = "+="
             Case "\="

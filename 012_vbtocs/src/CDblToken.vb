@@ -19,6 +19,7 @@ Public NotInheritable Class CDblToken
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If NegatesBoolean() Then Return "(-Convert.ToDouble"
         Return "Convert.ToDouble"
     End Function
 

@@ -19,6 +19,7 @@ Public NotInheritable Class CDecToken
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If NegatesBoolean() Then Return "(-Convert.ToDecimal"
         Return "Convert.ToDecimal"
     End Function
 

@@ -19,6 +19,7 @@ Public NotInheritable Class CIntToken
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If NegatesBoolean() Then Return "(-Convert.ToInt32"
         Return "Convert.ToInt32"
     End Function
 

@@ -19,6 +19,7 @@ Public NotInheritable Class CLngToken
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If NegatesBoolean() Then Return "(-Convert.ToInt64"
         Return "Convert.ToInt64"
     End Function
 

@@ -19,6 +19,7 @@ Public NotInheritable Class CSByteToken
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If NegatesBoolean() Then Return "(-Convert.ToSByte"
         Return "Convert.ToSByte"
     End Function
 

@@ -19,6 +19,7 @@ Public NotInheritable Class CShortToken
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If NegatesBoolean() Then Return "(-Convert.ToInt16"
         Return "Convert.ToInt16"
     End Function
 

@@ -19,6 +19,7 @@ Public NotInheritable Class CSngToken
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If NegatesBoolean() Then Return "(-Convert.ToSingle"
         Return "Convert.ToSingle"
     End Function
 

@@ -105,6 +105,7 @@ Public Class CaseLine
     ''' </summary>
     Private Function ConditionToTargetLanguage(ByVal expression As String) As String
         Dim parts As New List(Of String)
+        Dim isString As Boolean = IsStringSelect()
         For Each c As Integer() In Clauses()
             Dim toIndex As Integer = IndexOfWord("TO", c(0))
             If toIndex <> -1 AndAlso toIndex > c(1) Then toIndex = -1
@@ -115,14 +116,67 @@ Public Class CaseLine
                     Case "=" : opText = "=="
                     Case "<>" : opText = "!="
                 End Select
-                parts.Add(expression & " " & opText & " " & TokensToTargetLanguage(NextLogicalTokenIndex(op), c(1)))
+                parts.Add(Comparison(expression, opText, TokensToTargetLanguage(NextLogicalTokenIndex(op), c(1)), isString))
             ElseIf toIndex <> -1 Then
-                parts.Add("(" & expression & " >= " & TokensToTargetLanguage(c(0), toIndex - 1) & " && " & expression & " <= " & TokensToTargetLanguage(toIndex + 1, c(1)) & ")")
+                parts.Add("(" & Comparison(expression, ">=", TokensToTargetLanguage(c(0), toIndex - 1), isString) & " && " & Comparison(expression, "<=", TokensToTargetLanguage(toIndex + 1, c(1)), isString) & ")")
             Else
-                parts.Add(expression & " == " & TokensToTargetLanguage(c(0), c(1)))
+                Dim value As String = TokensToTargetLanguage(c(0), c(1))
+                If expression = "true" Then
+                    ' "Select Case True": each Case is a condition of its own.
+                    parts.Add("(" & value & ")")
+                ElseIf expression = "false" Then
+                    parts.Add("!(" & value & ")")
+                Else
+                    If HasOperator(c(0), c(1)) Then value = "(" & value & ")"
+                    parts.Add(expression & " == " & value)
+                End If
             End If
         Next
         Return String.Join(" || ", parts.ToArray())
+    End Function
+
+    ''' <summary>
+    ''' "a op b"; strings are ordered with string.CompareOrdinal (Option Compare Binary), as C#
+    ''' has no &lt; or &gt; for them.
+    ''' </summary>
+    Private Shared Function Comparison(ByVal expression As String, ByVal op As String, ByVal value As String, ByVal isString As Boolean) As String
+        If isString AndAlso op <> "==" AndAlso op <> "!=" Then Return "string.CompareOrdinal(" & expression & ", " & value & ") " & op & " 0"
+        Return expression & " " & op & " " & value
+    End Function
+
+    ''' <summary>
+    ''' True when the tokens first..last hold an operator outside parentheses, so that their C#
+    ''' text needs parentheses next to "==".
+    ''' </summary>
+    Private Function HasOperator(ByVal first As Integer, ByVal last As Integer) As Boolean
+        Dim depth As Integer = 0
+        For k As Integer = first To last
+            Dim t As Token = Token(k)
+            If t Is Nothing OrElse Not IsLogical(t) Then Continue For
+            If t.IsLeftParenToken Then
+                depth += 1
+            ElseIf t.IsRightParenToken Then
+                depth -= 1
+            ElseIf depth = 0 AndAlso k > first AndAlso (t.IsComparisonOperator OrElse t.IsLogicalOperator OrElse t.IsMathematicalOperatorToken OrElse t.IsConcatenationToken OrElse t.IsAdditionToken OrElse t.IsSubtractionToken) Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' True when the Select tests a String: a clause holds a string literal, or the tested
+    ''' expression is of type String.
+    ''' </summary>
+    Private Function IsStringSelect() As Boolean
+        For Each c As Integer() In Clauses()
+            For k As Integer = c(0) To c(1)
+                If Token(k) IsNot Nothing AndAlso Token(k).IsStringToken Then Return True
+            Next
+        Next
+        Dim sl As SelectLine = ContainingSelectLine
+        If sl Is Nothing Then Return False
+        Return sl.ExpressionTypeToTargetLanguage() = "string"
     End Function
 
     ''' <summary>

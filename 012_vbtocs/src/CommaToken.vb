@@ -69,9 +69,30 @@ Public NotInheritable Class CommaToken
         Return Nothing
     End Function
 
+    ''' <summary>
+    ''' The "(" whose list this comma separates; Nothing outside parentheses.
+    ''' </summary>
+    Public Function EnclosingParen() As LeftParenToken
+        Dim depth As Integer = 0
+        Dim t As Token = PrevLogicalToken()
+        While t IsNot Nothing
+            If t.IsRightParenToken Then
+                depth += 1
+            ElseIf t.IsLeftParenToken Then
+                If depth = 0 Then Return CType(t, LeftParenToken)
+                depth -= 1
+            End If
+            t = t.PrevLogicalToken
+        End While
+        Return Nothing
+    End Function
+
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         Dim c As ConversionFunctionToken = CastOfComma()
         If c IsNot Nothing Then Return c.TypeCommaText()
+        ' Between two bounds of an array creation, New Integer(2, 3) {}.
+        Dim lp As LeftParenToken = EnclosingParen()
+        If lp IsNot Nothing AndAlso lp.IsArrayBound() Then Return " + 1,"
         Dim n As Integer
         Dim ift As IfToken = IfOperatorOfComma(n)
         If ift IsNot Nothing Then Return ift.CommaText(n)

@@ -42,7 +42,7 @@ Public MustInherit Class ComparisonOperatorToken
     ''' no Not applies or the comparison has no inverse.
     ''' </summary>
     Public Function NegatingNotToken() As Token
-        If InverseOf(PlainTargetText()) = "" Then Return Nothing
+        If InverseOf(PlainTargetText()) = "" OrElse IsStringNothingTest() Then Return Nothing
         Dim depth As Integer = 0
         Dim t As Token = PrevLogicalToken()
         While t IsNot Nothing
@@ -78,7 +78,64 @@ Public MustInherit Class ComparisonOperatorToken
         Return Keyword
     End Function
 
+    ''' <summary>
+    ''' True for "s = Nothing" / "s &lt;&gt; Nothing" with a String s: Visual Basic treats "" and
+    ''' Nothing alike there, so C# tests string.IsNullOrEmpty(s) (the operand's first token writes
+    ''' the call, this token its closing parenthesis, Nothing writes nothing).
+    ''' </summary>
+    Public Function IsStringNothingTest() As Boolean
+        Try
+            If Not (IsEqualsToken() OrElse IsNotEqualsToken()) Then Return False
+            If IsEqualsToken() AndAlso CType(Me, EqualsToken).IsAssignment() Then Return False
+            Dim n As Token = NextLogicalToken()
+            If n Is Nothing OrElse Not n.IsNothingToken Then Return False
+            Dim p As Token = PrevLogicalToken()
+            If p Is Nothing OrElse Not p.IsIdentifierReferenceToken Then Return False
+            Dim pp As Token = p.PrevLogicalToken
+            If pp IsNot Nothing AndAlso (pp.IsPeriodToken OrElse pp.IsRightParenToken) Then Return False
+            Dim def As IIdentifierDefinition = CType(p, IdentifierReferenceToken).Definition
+            If def Is Nothing OrElse def.IsMethod OrElse def.Type Is Nothing Then Return False
+            Return def.Type.ToTargetLanguage("") = TargetStringType
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' True for &lt;, &gt;, &lt;= or &gt;= between two strings: C# has no such operators for strings,
+    ''' so "a &lt; b" is written string.CompareOrdinal(a, b) &lt; 0 (Option Compare Binary): the left
+    ''' operand's first token writes the call, this token the comma, the right operand's last
+    ''' token the rest (OrderingSuffix).
+    ''' </summary>
+    Public Function IsStringOrdering() As Boolean
+        If Not (IsLessThanToken() OrElse IsGreaterThanToken() OrElse IsLessThanOrEqualToken() OrElse IsGreaterThanOrEqualToken()) Then Return False
+        Return IsStringOperand(OperandStartBefore(Me), PrevLogicalToken()) AndAlso IsStringOperand(NextLogicalToken(), OperandEndAfter(Me))
+    End Function
+
+    Private Shared Function IsStringOperand(ByVal first As Token, ByVal last As Token) As Boolean
+        Try
+            If first Is Nothing OrElse last Is Nothing Then Return False
+            If first Is last AndAlso first.IsStringToken Then Return True
+            Dim tc As LogicalLineTokenCollection = first.LogicalLineTokenCollection
+            If tc Is Nothing OrElse last.LogicalLineIndex < first.LogicalLineIndex Then Return False
+            Return New TokenCollection(tc, first.LogicalLineIndex, last.LogicalLineIndex).TypeToTargetType(True) = TargetStringType
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' What follows the right operand of a string ordering: ") &lt; 0" (inverted under Not).
+    ''' </summary>
+    Public Function OrderingSuffix() As String
+        Dim op As String = PlainTargetText()
+        If NegatingNotToken() IsNot Nothing Then op = InverseOf(op)
+        Return ") " & op & " 0"
+    End Function
+
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If IsStringNothingTest() Then Return ")"
+        If IsStringOrdering() Then Return ","
         Dim s As String = PlainTargetText()
         If NegatingNotToken() IsNot Nothing Then Return InverseOf(s)
         Return s

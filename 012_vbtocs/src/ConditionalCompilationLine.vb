@@ -1,6 +1,6 @@
 ''' <summary>
 ''' A conditional compilation directive: #If/#ElseIf/#Else/#End If become #if/#elif/#else/#endif;
-''' #Const becomes a #define (or #undef) at the top of the C# file.
+''' #Const becomes a #define (or #undef) at the top of the C# file; #Disable/#Enable Warning a comment.
 ''' </summary>
 Public Class ConditionalCompilationLine
     Inherits NonAggregateLogicalLine
@@ -18,7 +18,7 @@ Public Class ConditionalCompilationLine
     Public Shared ReadOnly Property Match(ByVal u As UndefinedLine) As Boolean
         Get
             Select Case u.WordAt(u.FirstStatementTokenIndex())
-                Case "#IF", "#ELSEIF", "#ELSE", "#CONST", "#ENDIF"
+                Case "#IF", "#ELSEIF", "#ELSE", "#CONST", "#ENDIF", "#DISABLE", "#ENABLE"
                     Return True
                 Case "#END"
                     Return u.WordAt(u.NextLogicalTokenIndex(u.FirstStatementTokenIndex())) = "IF"
@@ -35,7 +35,26 @@ Public Class ConditionalCompilationLine
         Dim i As Integer = NextLogicalTokenIndex(FirstStatementTokenIndex())
         Dim last As Integer = LastLogicalTokenIndex()
         If WordAt(last) = "THEN" Then last -= 1
-        Return TokensToTargetLanguage(i, last)
+        ' Conditional compilation symbols keep their own spelling: C# symbols are case-sensitive
+        ' and are not names of the program ("DEBUG" is not System.Diagnostics.Debug).
+        Dim sb As New System.Text.StringBuilder
+        For k As Integer = i To last
+            Dim t As Token = Token(k)
+            If t Is Nothing OrElse Not IsLogical(t) Then Continue For
+            Dim s As String
+            If t.IsIdentifierToken OrElse t.IsIdentifierReferenceToken OrElse t.IsUndefinedToken Then
+                s = t.Value
+            Else
+                s = t.ToTargetLanguage("")
+            End If
+            If s Is Nothing OrElse s = "" Then Continue For
+            ' #if takes only the logical operators.
+            If s = "&" Then s = "&&"
+            If s = "|" Then s = "||"
+            If sb.Length > 0 AndAlso Not sb.ToString.EndsWith("(") AndAlso Not sb.ToString.EndsWith("!") AndAlso s <> ")" Then sb.Append(" ")
+            sb.Append(s)
+        Next
+        Return sb.ToString()
     End Function
 
     ''' <summary>
@@ -68,6 +87,8 @@ Public Class ConditionalCompilationLine
             Case "#IF" : Return "#if " & ConditionToTargetLanguage()
             Case "#ELSEIF" : Return "#elif " & ConditionToTargetLanguage()
             Case "#ELSE" : Return "#else"
+            ' "#Disable Warning BC40000": VB's warning numbers mean nothing to the C# compiler.
+            Case "#DISABLE", "#ENABLE" : Return "// " & Text.Trim
             Case Else : Return "#endif"
         End Select
     End Function

@@ -28,6 +28,36 @@ Public MustInherit Class ConversionFunctionToken
     End Function
 
     ''' <summary>
+    ''' True when the argument of this conversion is a Boolean: Visual Basic converts True to -1
+    ''' where System.Convert gives 1, so a signed conversion of a Boolean is negated.
+    ''' </summary>
+    Public Function ArgumentIsBoolean() As Boolean
+        Try
+            Dim lp As LeftParenToken = ArgumentsParen()
+            If lp Is Nothing Then Return False
+            Dim rp As RightParenToken = lp.MatchingRightParenToken()
+            If rp Is Nothing OrElse rp.LogicalLineIndex - 1 < lp.LogicalLineIndex + 1 Then Return False
+            Dim tc As LogicalLineTokenCollection = lp.LogicalLineTokenCollection
+            If tc Is Nothing Then Return False
+            Return New TokenCollection(tc, lp.LogicalLineIndex + 1, rp.LogicalLineIndex - 1).TypeToTargetType(True) = TargetBooleanType
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' True for CShort, CInt, CLng, CSng, CDbl, CDec and CSByte of a Boolean: written
+    ''' (-Convert.ToInt32(b)), the closing parenthesis of the argument list adding one ")".
+    ''' </summary>
+    Public Function NegatesBoolean() As Boolean
+        Select Case Keyword.ToUpper
+            Case "CSHORT", "CINT", "CLNG", "CSNG", "CDBL", "CDEC", "CSBYTE"
+                Return ArgumentIsBoolean()
+        End Select
+        Return False
+    End Function
+
+    ''' <summary>
     ''' The comma between the expression and the type of a cast.
     ''' </summary>
     Public Function TypeComma() As Token

@@ -38,6 +38,13 @@ Public Class ForLine
         Dim stepIndex As Integer = IndexOfWord("STEP", toIndex)
         Dim name As String = Token(nameIndex).ToTargetLanguage("")
         Dim variable As String = LoopVariableToTargetLanguage(nameIndex, eqIndex - 1, False)
+        ' "For i = 1 To n" with i declared nowhere: Option Infer makes it a variable of the loop,
+        ' typed by the start value.
+        If IsUndeclaredName(nameIndex, eqIndex) Then
+            Dim t As String = ModExpressionTypes.ExpressionTypeToTargetLanguage(Me, eqIndex + 1, toIndex - 1)
+            If t = "" OrElse t = "object" Then t = "var"
+            variable = t & " " & variable
+        End If
         Dim startValue As String = TokensToTargetLanguage(eqIndex + 1, toIndex - 1)
         Dim endValue As String
         Dim stepValue As String = ""
@@ -49,7 +56,10 @@ Public Class ForLine
         End If
         Dim down As Boolean = stepValue.StartsWith("-")
         Dim condition As String
-        If down Then
+        If stepValue <> "" AndAlso Not IsNumericLiteral(stepValue.TrimStart("-"c).Trim) Then
+            ' A step whose sign is known only when the loop runs: VB tests the end by that sign.
+            condition = "(" & stepValue & " >= 0 ? " & name & " <= " & endValue & " : " & name & " >= " & endValue & ")"
+        ElseIf down Then
             condition = name & " >= " & endValue
         Else
             condition = name & " <= " & endValue
@@ -65,6 +75,21 @@ Public Class ForLine
             increment = name & " += " & stepValue
         End If
         Return "for (" & variable & " = " & startValue & "; " & condition & "; " & increment & ")"
+    End Function
+
+    Private Function IsUndeclaredName(ByVal nameIndex As Integer, ByVal eqIndex As Integer) As Boolean
+        If NextLogicalTokenIndex(nameIndex) <> eqIndex Then Return False
+        Dim t As Token = Token(nameIndex)
+        If t Is Nothing OrElse Not t.IsIdentifierReferenceToken Then Return False
+        If File IsNot Nothing AndAlso Not File.OptionInfer Then Return False
+        Return CType(t, IdentifierReferenceToken).Definition Is Nothing AndAlso Not t.Value.Contains(".")
+    End Function
+
+    Private Shared Function IsNumericLiteral(ByVal s As String) As Boolean
+        If s = "" Then Return False
+        Dim digits As String = s.TrimEnd("F"c, "f"c, "D"c, "d"c, "M"c, "m"c, "L"c, "l"c, "U"c, "u"c)
+        Dim d As Double
+        Return Double.TryParse(digits, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, d)
     End Function
 
 End Class

@@ -7,6 +7,8 @@ Public Class GenericTypeDefinition
     Inherits VBConverterObject
 
     Public NameToken As Token
+    ' The tokens before "As": the parameter's name, or a whole type argument ("Integer()").
+    Private m_NameTokens As New ArrayList
     ' The C# text of each constraint.
     Public Constraints As New List(Of String)
 
@@ -33,8 +35,9 @@ Public Class GenericTypeDefinition
             If Not afterAs Then
                 If t.IsAsToken() Then
                     afterAs = True
-                ElseIf NameToken Is Nothing Then
-                    NameToken = t
+                Else
+                    If NameToken Is Nothing Then NameToken = t
+                    m_NameTokens.Add(t)
                 End If
                 Continue For
             End If
@@ -103,7 +106,7 @@ Public Class GenericTypeDefinition
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         If NameToken Is Nothing Then Return ""
-        Return NameToken.ToTargetLanguage("")
+        Return TokenCollection.JoinTokens(m_NameTokens, "", True).Trim()
     End Function
 
 End Class

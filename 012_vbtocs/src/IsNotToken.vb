@@ -1,5 +1,6 @@
 ''' <summary>
-''' "IsNot": reference inequality.
+''' "IsNot": reference inequality (!=), or the negated type test of TypeOf x IsNot T, written
+''' !(x is T).
 ''' </summary>
 Public NotInheritable Class IsNotToken
     Inherits ComparisonOperatorToken
@@ -18,7 +19,30 @@ Public NotInheritable Class IsNotToken
         End Get
     End Property
 
+    ''' <summary>
+    ''' The TypeOf this IsNot tests for; Nothing for a reference comparison.
+    ''' </summary>
+    Public Function TypeOfTest() As TypeOfToken
+        Dim t As Token = PrevLogicalToken()
+        Dim depth As Integer = 0
+        While t IsNot Nothing
+            If t.IsRightParenToken Then
+                depth += 1
+            ElseIf t.IsLeftParenToken Then
+                If depth = 0 Then Exit While
+                depth -= 1
+            ElseIf depth = 0 AndAlso t.IsTypeOfToken Then
+                Return CType(t, TypeOfToken)
+            ElseIf depth = 0 AndAlso (t.IsLogicalOperator OrElse t.IsComparisonOperator OrElse t.IsCommaToken) Then
+                Exit While
+            End If
+            t = t.PrevLogicalToken
+        End While
+        Return Nothing
+    End Function
+
     Public Overrides Function PlainTargetText() As String
+        If TypeOfTest() IsNot Nothing Then Return TargetIs
         Return "!="
     End Function
 

@@ -143,11 +143,12 @@ Public MustInherit Class LineSplitter
         Return Char.IsWhiteSpace(code.Chars(code.Length - 2))
     End Function
 
-    Private Shared ReadOnly m_ContinuingEnds As String() = {",", "(", "{", "&", "+", "-", "*", "/", "=", ":=", "AndAlso", "OrElse"}
+    Private Shared ReadOnly m_ContinuingEnds As String() = {",", "(", "{", "&", "+", "-", "*", "/", "\", "^", "=", ":=", ".", "AndAlso", "OrElse", "And", "Or", "Xor", "Mod", "Is", "IsNot", "Like", "Not"}
 
     ''' <summary>
     ''' The implicit line continuations: after a comma, an open parenthesis or brace, a binary
-    ''' operator or AndAlso/OrElse, and before a closing parenthesis or brace.
+    ''' operator (Mod, And, Or, Xor, Is, IsNot, Like, Not, AndAlso, OrElse), a member's period,
+    ''' and before a closing parenthesis or brace.
     ''' </summary>
     Private Shared Function IsImplicitlyContinued(ByVal code As String, ByVal nextText As String) As Boolean
         Dim t As String = code.Trim

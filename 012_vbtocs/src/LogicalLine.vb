@@ -1053,9 +1053,20 @@ Public MustInherit Class LogicalLine
     ''' </summary>
     Public Function IsInInlinedErrorHandler() As Boolean
         For Each r As OnErrorLineRange In OnErrorLineRange.RangesOf(Me)
-            If r.CanBeInlined AndAlso r.IsHandlerLine(Me) Then Return True
+            If (r.CanBeInlined OrElse r.ResumesNext) AndAlso r.IsHandlerLine(Me) Then Return True
         Next
         Return False
+    End Function
+
+    ''' <summary>
+    ''' The "On Error GoTo handler" range whose handler ends with Resume Next and that protects
+    ''' this line, if any.
+    ''' </summary>
+    Public Function ResumeNextHandlerRange() As OnErrorLineRange
+        For Each r As OnErrorLineRange In OnErrorLineRange.RangesOf(Me)
+            If r.ProtectsResumingNext(Me) Then Return r
+        Next
+        Return Nothing
     End Function
 
 #End Region
@@ -1096,6 +1107,15 @@ Public MustInherit Class LogicalLine
                 sb.Append(s)
                 Continue For
             End If
+            ' "Integer()" and "String(,)" after a type name are array types: "int[]", "string[,]".
+            If t.IsLeftParenToken AndAlso IsArrayRankAfterType(CType(t, LeftParenToken)) Then
+                Dim rp As RightParenToken = CType(t, LeftParenToken).MatchingRightParenToken
+                If rp.LogicalLineIndex <= endIndex Then
+                    sb.Append("[" & New String(","c, RankCommas(CType(t, LeftParenToken))) & "]")
+                    i = rp.LogicalLineIndex
+                    Continue For
+                End If
+            End If
             ' "(Of T, U)" is the generic argument list "<T, U>".
             If t.IsLeftParenToken Then
                 Dim ofToken As Token = t.NextLogicalToken
@@ -1108,11 +1128,19 @@ Public MustInherit Class LogicalLine
                     Continue For
                 End If
             End If
+            ' "New T With {.A = 1}" is "new T() {A = 1}"; "New With {...}" an anonymous "new {...}".
+            If t.IsWithToken AndAlso t.NextLogicalToken IsNot Nothing AndAlso t.NextLogicalToken.IsArrayStartToken Then Continue For
+            If s = "." AndAlso IsMemberOfObjectInitializer(t) Then Continue For
             ' "New T" without arguments is "new T()" in C#.
             If t.IsNewToken Then newWithoutArguments = NewWithoutArgumentsEnd(i)
             ' Inside a function (or property Get) that keeps its result in returnValue, its own
             ' name without arguments is that variable.
             If t.IsIdentifierReferenceToken AndAlso IsReturnValueReference(t) Then s = "returnValue"
+            ' ".member" inside a With block refers to the With object.
+            If s = "." AndAlso StartsMemberOfWithObject(t) Then
+                Dim w As WithLine = ContainingWithLine()
+                If w IsNot Nothing Then s = w.WithObjectName() & s
+            End If
             ' "a(1)" indexing an array or an indexable object is "a[1]": the parentheses write
             ' the brackets themselves (LeftParenToken.IsIndexer).
             ' What a token writes around itself, as "Math.Pow(" ... ")" for a power, or "ref ".
@@ -1122,11 +1150,6 @@ Public MustInherit Class LogicalLine
                 sb.Append(vbCrLf)
             ElseIf sb.Length > 0 Then
                 AppendSeparator(sb, s)
-            End If
-            ' ".member" inside a With block refers to the With object.
-            If s = "." AndAlso StartsMemberOfWithObject(t) Then
-                Dim w As WithLine = ContainingWithLine()
-                If w IsNot Nothing Then sb.Append(w.WithObjectName())
             End If
             sb.Append(s)
             If i = newWithoutArguments Then sb.Append("()")
@@ -1141,6 +1164,8 @@ Public MustInherit Class LogicalLine
     Private Function NewWithoutArgumentsEnd(ByVal newIndex As Integer) As Integer
         Dim typeIndex As Integer = NextLogicalTokenIndex(newIndex)
         If typeIndex = -1 Then Return -1
+        ' An anonymous type, "New With {...}", has no type to call.
+        If Token(typeIndex).IsWithToken Then Return -1
         Dim last As Integer = typeIndex
         Dim nextIndex As Integer = NextLogicalTokenIndex(typeIndex)
         If nextIndex <> -1 AndAlso Token(nextIndex).IsLeftParenToken Then
@@ -1157,6 +1182,67 @@ Public MustInherit Class LogicalLine
         Return last
     End Function
 
+    ''' <summary>
+    ''' True for "()" or "(,)" right after a type name (a type keyword, a name written as a type
+    ''' or a generic type's "(Of ...)"), not followed by the braces of an array's elements.
+    ''' </summary>
+    Private Shared Function IsArrayRankAfterType(ByVal lp As LeftParenToken) As Boolean
+        Dim rp As RightParenToken = lp.MatchingRightParenToken
+        If rp Is Nothing Then Return False
+        Dim t As Token = lp.NextLogicalToken
+        While t IsNot Nothing AndAlso t IsNot rp
+            If Not t.IsCommaToken Then Return False
+            t = t.NextLogicalToken
+        End While
+        Dim n As Token = rp.NextLogicalToken
+        If n IsNot Nothing AndAlso n.IsArrayStartToken Then Return False
+        Dim p As Token = lp.PrevLogicalToken
+        If p Is Nothing Then Return False
+        Dim typeToken As Token = Nothing
+        If p.IsTypeToken OrElse p.IsVBVariableTypeToken Then
+            typeToken = p
+        ElseIf p.IsRightParenToken Then
+            Dim glp As LeftParenToken = CType(p, RightParenToken).MatchingLeftParenToken()
+            If glp IsNot Nothing AndAlso glp.IsGenericList() Then typeToken = glp.PrevLogicalToken
+        End If
+        If typeToken Is Nothing Then Return False
+        ' "New T()" calls a constructor.
+        Dim beforeType As Token = typeToken.PrevLogicalToken
+        Return beforeType Is Nothing OrElse Not beforeType.IsNewToken
+    End Function
+
+    Private Shared Function RankCommas(ByVal lp As LeftParenToken) As Integer
+        Dim n As Integer = 0
+        Dim t As Token = lp.NextLogicalToken
+        While t IsNot Nothing AndAlso Not t.IsRightParenToken
+            n += 1
+            t = t.NextLogicalToken
+        End While
+        Return n
+    End Function
+
+    ''' <summary>
+    ''' True for the period of ".Name = x" directly inside the braces of "With {...}" (an object
+    ''' initializer), which C# writes without it.
+    ''' </summary>
+    Private Shared Function IsMemberOfObjectInitializer(ByVal period As Token) As Boolean
+        Dim p As Token = period.PrevLogicalToken
+        If p Is Nothing OrElse Not (p.IsArrayStartToken OrElse p.IsCommaToken) Then Return False
+        Dim depth As Integer = 0
+        While p IsNot Nothing
+            If p.IsArrayEndToken OrElse p.IsRightParenToken Then
+                depth += 1
+            ElseIf p.IsArrayStartToken OrElse p.IsLeftParenToken Then
+                If depth = 0 Then
+                    Return p.IsArrayStartToken AndAlso p.PrevLogicalToken IsNot Nothing AndAlso p.PrevLogicalToken.IsWithToken
+                End If
+                depth -= 1
+            End If
+            p = p.PrevLogicalToken
+        End While
+        Return False
+    End Function
+
     Public Function ContainingWithLine() As WithLine
         Return CType(FirstContainingLine(Function(l) l.IsWithLine), WithLine)
     End Function
@@ -1167,6 +1253,9 @@ Public MustInherit Class LogicalLine
     ''' </summary>
     Private Function IsReturnValueReference(ByVal t As Token) As Boolean
         If t.Value Is Nothing OrElse t.Value.Contains(".") Then Return False
+        ' A member after a period ("Me.GetType().Name") is not the function.
+        Dim p As Token = t.PrevLogicalToken
+        If p IsNot Nothing AndAlso p.IsPeriodToken Then Return False
         Dim n As Token = t.NextLogicalToken
         If n IsNot Nothing AndAlso n.IsLeftParenToken Then Return False
         For Each l As LogicalLine In ContainingLines()
@@ -1187,13 +1276,17 @@ Public MustInherit Class LogicalLine
     ''' <summary>
     ''' True when the period t has no object before it, as in ".Text = x" or "Return .Count".
     ''' </summary>
-    Private Shared Function StartsMemberOfWithObject(ByVal t As Token) As Boolean
+    Friend Shared Function StartsMemberOfWithObject(ByVal t As Token) As Boolean
         Dim prev As Token = t.PrevLogicalToken
         If prev Is Nothing OrElse prev.Value Is Nothing OrElse prev.Value = "" Then Return True
         Select Case prev.Value.ToUpper
             Case "ME", "MYBASE", "MYCLASS"
                 Return False
         End Select
+        ' After a call or index, "f(x).y" continues the expression.
+        If prev.IsRightParenToken OrElse prev.IsArrayEndToken Then Return False
+        ' A type keyword: "String.Format", "Integer.MaxValue".
+        If prev.IsVBVariableTypeToken Then Return False
         If TypeOf prev Is KeywordToken Then Return True
         Dim c As Char = prev.Value.Chars(prev.Value.Length - 1)
         Return Not (IsWordChar(c) OrElse c = ")"c OrElse c = "]"c OrElse c = "}"c)
@@ -1278,6 +1371,21 @@ Public MustInherit Class LogicalLine
                     End If
                 End If
             End If
+            If s.Trim <> "" AndAlso IsInResumeNextRange() Then
+                ' The error is dropped; a routine that reads Err (If Err.Number <> 0) finds it there.
+                Dim handler As String = "catch" & vbCrLf & "{" & vbCrLf & "}"
+                If RoutineUsesErr() Then handler = "catch (System.Exception resumeNextError)" & vbCrLf & "{" & vbCrLf & "Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(resumeNextError);" & vbCrLf & "}"
+                s = "try" & vbCrLf & "{" & vbCrLf & s & vbCrLf & "}" & vbCrLf & handler
+            ElseIf s.Trim <> "" AndAlso (IsCallLine() OrElse IsAssignmentLine()) Then
+                ' Under "On Error GoTo handler" whose handler ends with Resume Next, an error runs
+                ' the handler, then the next statement.
+                Dim rn As OnErrorLineRange = ResumeNextHandlerRange()
+                If rn IsNot Nothing Then
+                    Dim handlerText As String = rn.HandlerToTargetLanguage()
+                    s = "try" & vbCrLf & "{" & vbCrLf & s & vbCrLf & "}" & vbCrLf & "catch (System.Exception ex)" & vbCrLf & "{" & vbCrLf &
+                        "Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);" & If(handlerText <> "", vbCrLf & handlerText, "") & vbCrLf & "}"
+                End If
+            End If
             If ShouldHaveBraceAfterLine Then s &= vbCrLf & "{"
             If m_SubsequentLabels IsNot Nothing Then
                 For Each lbl As String In m_SubsequentLabels
@@ -1290,6 +1398,38 @@ Public MustInherit Class LogicalLine
             HandleException(ex)
             Return "// " & Text.Trim
         End Try
+    End Function
+
+    ''' <summary>
+    ''' True for a call or assignment statement that follows "On Error Resume Next" in its
+    ''' routine (with no other On Error between): an error in it goes on with the next statement,
+    ''' so its C# is wrapped in a try block with an empty catch.
+    ''' </summary>
+    Protected Function IsInResumeNextRange() As Boolean
+        If Not (IsCallLine() OrElse IsAssignmentLine()) Then Return False
+        Dim r As RoutineLineAbstract = ContainingRoutineLine()
+        If r Is Nothing Then Return False
+        Dim l As LogicalLine = PreviousLogicalLine
+        While l IsNot Nothing AndAlso l IsNot r
+            If l.IsOnErrorResumeNextLine() Then Return True
+            If l.IsOnErrorGotoLabelLine() OrElse l.IsOnErrorGotoZeroLine() Then Return False
+            l = l.PreviousLogicalLine
+        End While
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' True when the routine around this line reads the Err object.
+    ''' </summary>
+    Public Function RoutineUsesErr() As Boolean
+        Dim r As RoutineLineAbstract = ContainingRoutineLine()
+        If r Is Nothing Then Return False
+        For Each l As LogicalLine In r.AllLogicalLines.Contents
+            For Each t As IdentifierReferenceToken In l.IdentifierReferenceTokens.Contents
+                If t.Value IsNot Nothing AndAlso (t.Value.ToUpper = "ERR" OrElse t.Value.ToUpper.StartsWith("ERR.")) Then Return True
+            Next
+        Next
+        Return False
     End Function
 
     Protected Shared Function CommentOut(ByVal s As String) As String

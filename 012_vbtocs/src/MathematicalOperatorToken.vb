@@ -117,4 +117,18 @@ Public MustInherit Class MathematicalOperatorToken
         Return ""
     End Function
 
+    ''' <summary>
+    ''' True when an operand is a Double, Single or Decimal (integer division then converts both
+    ''' operands to Long first).
+    ''' </summary>
+    Public Function HasNonIntegralOperand() As Boolean
+        Select Case LeftOperandType()
+            Case "double", "float", "decimal" : Return True
+        End Select
+        Select Case RightOperandType()
+            Case "double", "float", "decimal" : Return True
+        End Select
+        Return False
+    End Function
+
 End Class

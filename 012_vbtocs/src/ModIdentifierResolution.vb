@@ -100,6 +100,13 @@ Public Module ModIdentifierResolution
     ''' </summary>
     Private Function DefinitionBeforePeriod(ByVal period As Token) As IIdentifierDefinition
         Dim b As Token = period.PrevLogicalToken
+        ' ".member" inside a With block: a member of the With object.
+        If LogicalLine.StartsMemberOfWithObject(period) Then
+            Dim w As WithLine = Nothing
+            If period.LogicalLine IsNot Nothing Then w = period.LogicalLine.ContainingWithLine()
+            If w Is Nothing Then Return Nothing
+            Return w.WithObjectDefinition()
+        End If
         If b Is Nothing Then Return Nothing
         If b.IsMeToken OrElse b.IsMyClassToken Then
             Dim cl As LogicalLine = ContainingTypeOf(b.LogicalLine)
@@ -121,6 +128,8 @@ Public Module ModIdentifierResolution
             Dim lp As LeftParenToken = CType(b, RightParenToken).MatchingLeftParenToken()
             If lp Is Nothing OrElse lp.IsGenericList() Then Return Nothing
             Dim f As Token = lp.PrevLogicalToken
+            ' GetType(T) gives a System.Type.
+            If f IsNot Nothing AndAlso f.IsGetTypeToken Then Return ExternalType.InstanceFor(GetType(System.Type))
             If f Is Nothing OrElse Not f.IsIdentifierReferenceToken OrElse f.IsTypeToken Then Return Nothing
             Dim idr As IdentifierReferenceToken = CType(f, IdentifierReferenceToken)
             If idr.Definition Is Nothing Then idr.ResolveIdentifier(True)
@@ -193,7 +202,8 @@ Public Module ModIdentifierResolution
         End If
 
         ' Declarations of the project, innermost scope first.
-        Dim def As DefiningIdentifierToken = FindLocal(ll, text)
+        ' A name written as a type (after As, New, Of, Inherits, ...) names no variable or member.
+        Dim def As DefiningIdentifierToken = FindLocal(ll, text, it.IsTypeToken)
         If def IsNot Nothing Then
             trm.Definition = def
             If def.IsArgumentNameToken Then
@@ -237,6 +247,16 @@ Public Module ModIdentifierResolution
                     trm.ResolutionType = ModResolutionTypes.ResolutionType.CONTAINING_IDENTIFIER
                     Return True
                 End If
+                ' The first part of a dotted namespace ("Tools" of Namespace Tools.Text).
+                If pr.Namespaces IsNot Nothing AndAlso it.Terms.ContentsCount > 1 Then
+                    For Each k As Object In pr.Namespaces.Contents.Keys
+                        Dim ns As String = CStr(k)
+                        If ns.StartsWith(text.ToUpper & ".") OrElse (pr.RootNamespace <> "" AndAlso ns.StartsWith((pr.RootNamespace & "." & text).ToUpper & ".")) Then
+                            isNamespace = True
+                            Return True
+                        End If
+                    Next
+                End If
             Catch ex As Exception
             End Try
         End If
@@ -256,7 +276,7 @@ Public Module ModIdentifierResolution
 
         ' The members of the Visual Basic runtime's modules (Len, Left, Now, ...), which every
         ' Visual Basic file reaches without qualification.
-        If resolveExternal Then
+        If resolveExternal AndAlso Not it.IsTypeToken Then
             Dim mi As System.Reflection.MemberInfo = RuntimeModuleMember(text)
             If mi IsNot Nothing Then
                 trm.Definition = New ExternalMemberInfo(mi)
@@ -320,7 +340,7 @@ Public Module ModIdentifierResolution
     ''' (the innermost wins), one inherited by a class around ll, or one visible in the whole
     ''' project (a type, or a member of a Module).
     ''' </summary>
-    Private Function FindLocal(ByVal ll As LogicalLine, ByVal text As String) As DefiningIdentifierToken
+    Private Function FindLocal(ByVal ll As LogicalLine, ByVal text As String, Optional ByVal typesOnly As Boolean = False) As DefiningIdentifierToken
         Dim pr As VBProjectFile = Nothing
         If ll IsNot Nothing Then pr = ll.Project
         If pr Is Nothing Then pr = CurrentProject
@@ -339,6 +359,9 @@ Public Module ModIdentifierResolution
         For Each o As Object In candidates
             Dim d As DefiningIdentifierToken = TryCast(o, DefiningIdentifierToken)
             If d Is Nothing Then Continue For
+            If typesOnly AndAlso (d.IsVariableNameToken OrElse d.IsArgumentNameToken OrElse TypeOf d Is VariableConstantNameToken OrElse
+                                  d.IsPropertyNameToken OrElse d.IsEnumMemberNameToken OrElse
+                                  (d.IsRoutineNameToken AndAlso Not TypeOf d.LogicalLine Is DelegateLine)) Then Continue For
             Dim scope As LogicalLine = ScopeOf(d)
             Dim depth As Integer = Array.IndexOf(around, scope)
             If scope Is Nothing Then
@@ -383,6 +406,8 @@ Public Module ModIdentifierResolution
         Dim dl As LogicalLine = d.LogicalLine()
         If dl Is Nothing Then Return Nothing
         If d.IsArgumentNameToken Then Return dl
+        ' The variable a For or For Each declares is seen inside the loop only.
+        If dl.IsForLineAbstract Then Return dl
         ' A named block's own name belongs to the block around it.
         Return dl.Parent
     End Function
@@ -598,6 +623,29 @@ Public Module ModIdentifierResolution
                 Return True
             End If
         Next
+        ' A member of a Module of that namespace ("Tools.Text.Twice" for Twice of Module
+        ' Strings2 in Namespace Tools.Text): C# reaches it through the module's class.
+        Dim nsName As String = ""
+        If qualified.Length > text.Length Then nsName = qualified.Substring(0, qualified.Length - text.Length - 1)
+        If nsName <> "" Then
+            For Each o As Object In pr.Identifiers.DefinitionsNamed(text)
+                Dim d As DefiningIdentifierToken = TryCast(o, DefiningIdentifierToken)
+                If d Is Nothing Then Continue For
+                Dim scope As LogicalLine = ScopeOf(d)
+                If scope Is Nothing OrElse Not scope.IsModuleLine Then Continue For
+                Dim ml As ModuleLine = CType(scope, ModuleLine)
+                If ml.Name Is Nothing Then Continue For
+                Dim mfq As String = ml.Name.FullyQualifiedName
+                If mfq Is Nothing OrElse mfq.LastIndexOf("."c) < 0 Then Continue For
+                Dim mns As String = mfq.Substring(0, mfq.LastIndexOf("."c))
+                If String.Compare(mns, nsName, True) = 0 OrElse (pr.RootNamespace <> "" AndAlso String.Compare(mns, pr.RootNamespace & "." & nsName, True) = 0) Then
+                    trm.Definition = d
+                    trm.ResolutionType = ModResolutionTypes.ResolutionType.CONTAINING_IDENTIFIER
+                    If trm.AltName Is Nothing OrElse trm.AltName = "" Then trm.AltName = ml.Name.ToTargetLanguage("") & "." & trm.ToTargetLanguage(True)
+                    Return True
+                End If
+            Next
+        End If
         If pr.Namespaces IsNot Nothing AndAlso (pr.Namespaces.Contains(qualified) OrElse (pr.RootNamespace <> "" AndAlso pr.Namespaces.Contains(pr.RootNamespace & "." & qualified))) Then
             isNamespace = True
             Return True

@@ -25,6 +25,8 @@ Public NotInheritable Class NothingToken
     ''' </summary>
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         Try
+            Dim p As Token = PrevLogicalToken()
+            If p IsNot Nothing AndAlso p.IsComparisonOperatorToken AndAlso CType(p, ComparisonOperatorToken).IsStringNothingTest() Then Return ""
             Dim tp As String = ValueTypeOfTarget()
             If tp <> "" Then Return "default(" & tp & ")"
         Catch ex As Exception
@@ -44,7 +46,10 @@ Public NotInheritable Class NothingToken
             If ll Is Nothing Then Return ""
             Dim r As LogicalLine = ll.ContainingRoutineLine
             If r Is Nothing OrElse Not r.IsNamedAggregateLogicalLine Then Return ""
-            Return ValueTypeName(CType(r, NamedAggregrateLogicalLine).Type)
+            ' The whole return type (an array or generic type is a reference type).
+            Dim full As String = ""
+            If r.IsRoutineLineAbstract Then full = CType(r, RoutineLineAbstract).ReturnTypeString()
+            Return ValueTypeName(CType(r, NamedAggregrateLogicalLine).Type, If(full = "", Nothing, full))
         End If
         If Not (p.IsEqualsToken OrElse p.IsNotEqualsToken) Then Return ""
         Dim q As Token = p.PrevLogicalToken
@@ -66,7 +71,7 @@ Public NotInheritable Class NothingToken
     Private Shared Function ValueTypeName(ByVal tp As IIdentifierDefinition, Optional ByVal text As String = Nothing) As String
         If tp Is Nothing Then Return ""
         If text Is Nothing Then text = tp.ToTargetLanguage("")
-        If text Is Nothing OrElse text = "" OrElse text.EndsWith("?") OrElse text.EndsWith("]") Then Return ""
+        If text Is Nothing OrElse text = "" OrElse text.EndsWith("?") OrElse text.EndsWith("]") OrElse text.EndsWith(">") Then Return ""
         If tp.IsStruct OrElse tp.IsEnum Then Return text
         Dim st As System.Type = tp.SystemType()
         If st IsNot Nothing AndAlso st.IsValueType Then Return text

@@ -54,6 +54,12 @@ Public Class OnErrorGotoLabelLine
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         If CanConvertToTargetLanguage() Then Return ""
+        Dim r As OnErrorLineRange = Range()
+        If r IsNot Nothing AndAlso r.ResumesNext Then
+            ' Each protected statement gets its own try block with the handler (then goes on).
+            Return "// " & Text.Trim & ": each following statement runs the handler on an error, then goes on" & vbCrLf &
+                "Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();"
+        End If
         Return "// LorneRex Note: " & Text.Trim & " could not be converted to a try/catch block."
     End Function
 

@@ -46,7 +46,81 @@ Public Class OnErrorLineRange
             If l.IsOnErrorGotoLabelLine Then m_CanBeInlined = False
             l = l.NextLogicalLine
         End While
+        ' A handler that ends with Resume Next is written into a catch block after each protected
+        ' statement instead.
+        m_ResumesNext = onErrorLine.Parent Is routine AndAlso StartingLine IsNot handlerLabel AndAlso HandlerEndsWithResumeNext()
+        If m_ResumesNext Then m_CanBeInlined = False
     End Sub
+
+    Private m_ResumesNext As Boolean
+    Private m_WritingHandler As Boolean
+
+    ''' <summary>
+    ''' True when the handler's only Resume is a Resume Next as its last statement, and it sets
+    ''' no other On Error.
+    ''' </summary>
+    Private Function HandlerEndsWithResumeNext() As Boolean
+        Dim lastSignificant As LogicalLine = Nothing
+        For Each l As LogicalLine In m_HandlerLines
+            If l.IsOnErrorGotoLabelLine OrElse l.IsOnErrorResumeNextLine Then Return False
+            If l Is HandlerLabel Then Continue For
+            If l.IsSignificant Then lastSignificant = l
+        Next
+        If lastSignificant Is Nothing OrElse Not lastSignificant.IsResumeLine OrElse Not CType(lastSignificant, ResumeLine).IsResumeNext() Then Return False
+        For Each l As LogicalLine In m_HandlerLines
+            If l.IsResumeLine AndAlso l IsNot lastSignificant Then Return False
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' True when the handler ends with Resume Next: an error in a protected statement runs the
+    ''' handler and goes on with the next statement.
+    ''' </summary>
+    Public ReadOnly Property ResumesNext() As Boolean
+        Get
+            Return m_ResumesNext
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' True for a line of the statements this Resume Next range protects.
+    ''' </summary>
+    Public Function ProtectsResumingNext(ByVal l As LogicalLine) As Boolean
+        If Not m_ResumesNext OrElse StartingLine Is Nothing OrElse LastProtectedLine Is Nothing Then Return False
+        If m_HandlerLines.Contains(l) OrElse l Is OnErrorLine Then Return False
+        Return l.LineNumber >= StartingLine.LineNumber AndAlso l.LineNumber <= LastProtectedLine.LineNumber
+    End Function
+
+    ''' <summary>
+    ''' True while the handler's lines are being written into a catch block.
+    ''' </summary>
+    Public ReadOnly Property IsWritingHandler() As Boolean
+        Get
+            Return m_WritingHandler
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The C# of the handler's statements, without its label and its final Resume Next.
+    ''' </summary>
+    Public Function HandlerToTargetLanguage() As String
+        Dim sb As New System.Text.StringBuilder
+        m_WritingHandler = True
+        Try
+            For Each l As LogicalLine In m_HandlerLines
+                If l Is HandlerLabel OrElse l.IsResumeLine Then Continue For
+                Dim s As String = l.ToTargetLanguageComplete()
+                If s.Trim <> "" Then
+                    If sb.Length > 0 Then sb.Append(vbCrLf)
+                    sb.Append(s)
+                End If
+            Next
+        Finally
+            m_WritingHandler = False
+        End Try
+        Return sb.ToString()
+    End Function
 
     Public ReadOnly Property CanBeInlined() As Boolean
         Get
@@ -100,9 +174,20 @@ Public Class OnErrorLineRange
 
     Public Sub AddStartOfTryBlockToTargetLines()
         If Not CanBeInlined Then Return
+        ' On Error resets the Err object the handler reads.
+        If HandlerUsesErr() Then TargetLines.Add("Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();", StartingLine)
         TargetLines.Add("try", StartingLine)
         TargetLines.Add("{", StartingLine)
     End Sub
+
+    Private Function HandlerUsesErr() As Boolean
+        For Each l As LogicalLine In m_HandlerLines
+            For Each t As IdentifierReferenceToken In l.IdentifierReferenceTokens.Contents
+                If t.Value IsNot Nothing AndAlso (t.Value.ToUpper = "ERR" OrElse t.Value.ToUpper.StartsWith("ERR.")) Then Return True
+            Next
+        Next
+        Return False
+    End Function
 
     ''' <summary>
     ''' Closes the try block and writes the handler's lines in a catch block.
@@ -112,6 +197,9 @@ Public Class OnErrorLineRange
         TargetLines.Add("}", LastProtectedLine)
         TargetLines.Add("catch (System.Exception ex)", HandlerLabel)
         TargetLines.Add("{", HandlerLabel)
+        ' A handler reading Err (Err.Number, Err.Description) sees the caught exception there, as
+        ' in VB.
+        If HandlerUsesErr() Then TargetLines.Add("Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);", HandlerLabel)
         For Each l As LogicalLine In m_HandlerLines
             If l Is HandlerLabel Then Continue For
             Dim s As String = l.ToTargetLanguageComplete()

@@ -29,7 +29,11 @@ Public Class OnErrorResumeNextLine
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
-        Return "// LorneRex Note: On Error Resume Next has no C# equivalent; errors are no longer ignored here."
+        ' The calls and assignments after it are each wrapped in try { } catch { }. Like every On
+        ' Error statement it resets the Err object.
+        Dim s As String = "// On Error Resume Next: each following statement ignores its errors"
+        If RoutineUsesErr() Then s &= vbCrLf & "Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();"
+        Return s
     End Function
 
 End Class

@@ -28,7 +28,36 @@ Public Class RaiseEventLine
         Dim args As String = "()"
         Dim lp As Integer = NextLogicalTokenIndex(i)
         If lp <> -1 AndAlso Token(lp).IsLeftParenToken Then args = TokensToTargetLanguage(lp, LastLogicalTokenIndex())
-        Return "if (" & name & "Event != null)" & vbCrLf & name & "Event" & args & ";"
+        ' An event declared "As SomeHandler" is a field-like C# event (EventLine), invoked by its
+        ' own name; one declared with its arguments has the NameEvent backing delegate.
+        Dim target As String = name & "Event"
+        Dim el As EventLine = DeclaringEventLine(Token(i))
+        If el Is Nothing Then el = EventLineNamed(Token(i).Value)
+        If el IsNot Nothing AndAlso el.Delegate IsNot Nothing Then target = name
+        Return "if (" & target & " != null)" & vbCrLf & target & args & ";"
+    End Function
+
+    ''' <summary>
+    ''' The Event declaration named name in the class (or module, structure) around this line:
+    ''' RaiseEvent raises only events of its own type.
+    ''' </summary>
+    Private Function EventLineNamed(ByVal name As String) As EventLine
+        If name Is Nothing Then Return Nothing
+        For Each l As LogicalLine In ContainingLines()
+            If Not (l.IsClassLine OrElse l.IsModuleLine OrElse l.IsStructureLine) Then Continue For
+            For Each m As LogicalLine In l.AllLogicalLines.Contents
+                If m.IsEventLine AndAlso CType(m, EventLine).Name IsNot Nothing AndAlso String.Compare(CType(m, EventLine).Name.Value, name, True) = 0 Then Return CType(m, EventLine)
+            Next
+            Exit For
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function DeclaringEventLine(ByVal t As Token) As EventLine
+        If Not TypeOf t Is IdentifierToken Then Return Nothing
+        Dim def As IIdentifierDefinition = CType(t, IdentifierToken).Definition
+        If def Is Nothing Then Return Nothing
+        Return TryCast(def.LogicalLine, EventLine)
     End Function
 
 End Class

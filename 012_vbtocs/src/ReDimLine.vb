@@ -74,6 +74,17 @@ Public Class ReDimLine
             If sb.Length > 0 Then sb.Append(vbCrLf)
             If preserve AndAlso bounds.Count = 1 Then
                 sb.Append("System.Array.Resize(ref " & name & ", " & bounds(0) & ");")
+            ElseIf preserve Then
+                ' Only the last bound may change: each run of elements along it is copied into the
+                ' new array (C# has no Array.Resize for more than one dimension).
+                Dim tmp As String = "redimTemp" & LineNumber.ToString()
+                Dim last As Integer = bounds.Count - 1
+                sb.Append(ElementType(Token(nameIndex).Value) & "[" & New String(","c, last) & "] " & tmp & " = new " & ElementType(Token(nameIndex).Value) & "[" & String.Join(", ", bounds.ToArray()) & "];" & vbCrLf)
+                sb.Append("if (" & name & " != null)" & vbCrLf & "{" & vbCrLf)
+                sb.Append("for (int redimRow = 0; redimRow < " & name & ".Length / " & name & ".GetLength(" & last & "); redimRow++)" & vbCrLf & "{" & vbCrLf)
+                sb.Append("System.Array.Copy(" & name & ", redimRow * " & name & ".GetLength(" & last & "), " & tmp & ", redimRow * " & tmp & ".GetLength(" & last & "), System.Math.Min(" & name & ".GetLength(" & last & "), " & tmp & ".GetLength(" & last & ")));" & vbCrLf)
+                sb.Append("}" & vbCrLf & "}" & vbCrLf)
+                sb.Append(name & " = " & tmp & ";")
             Else
                 sb.Append(name & " = new " & ElementType(Token(nameIndex).Value) & "[" & String.Join(", ", bounds.ToArray()) & "];")
             End If

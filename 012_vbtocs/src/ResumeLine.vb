@@ -31,6 +31,11 @@ Public Class ResumeLine
         Return Token(i).Value
     End Function
 
+    Public Function IsResumeNext() As Boolean
+        Dim i As Integer = NextLogicalTokenIndex(FirstStatementTokenIndex())
+        Return i <> -1 AndAlso WordAt(i) = "NEXT"
+    End Function
+
     Public Overrides Function IsValidCaseBlockTerminationLine() As Boolean
         Return LabelName() <> ""
     End Function

@@ -29,7 +29,13 @@ Public Class ReturnLine
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         Dim i As Integer = NextLogicalTokenIndex(FirstStatementTokenIndex())
         If i = -1 Then Return "return;"
-        Return "return " & TokensToTargetLanguage(i, LastLogicalTokenIndex()) & ";"
+        Dim value As String = TokensToTargetLanguage(i, LastLogicalTokenIndex())
+        ' An Object value returned from a typed function: VB converts it at run time.
+        If ModExpressionTypes.IsObjectExpression(Me, i, LastLogicalTokenIndex()) Then
+            Dim r As RoutineLineAbstract = ContainingRoutineLine()
+            If r IsNot Nothing AndAlso r.IsFunctionLine Then value = ModExpressionTypes.ConvertFromObject(value, r.ReturnTypeString())
+        End If
+        Return "return " & value & ";"
     End Function
 
 End Class

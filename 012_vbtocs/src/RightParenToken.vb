@@ -32,6 +32,9 @@ Public NotInheritable Class RightParenToken
             ' The parameter list of a lambda: "(x) =>".
             If k IsNot Nothing AndAlso ((k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda)) Then Return ") =>"
         End If
+        If lp IsNot Nothing AndAlso lp.IsArrayBound() Then Return " + 1]"
+        If lp IsNot Nothing AndAlso lp.IsEmptyPropertyParens() Then Return ""
+        If lp IsNot Nothing AndAlso lp.NamedDefaultProperty() IsNot Nothing Then Return "]"
         If lp IsNot Nothing AndAlso lp.IsArrayTypeSuffix() Then Return "]"
         If lp IsNot Nothing AndAlso lp.IsGenericList() Then Return ">"
         If lp IsNot Nothing AndAlso lp.IsIndexer() Then Return "]"

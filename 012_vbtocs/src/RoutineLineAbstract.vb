@@ -83,6 +83,35 @@ Public MustInherit Class RoutineLineAbstract
     End Property
 
     ''' <summary>
+    ''' A routine with Static locals: C# has none, so each becomes a field of the class, named
+    ''' after the routine (renamed by RenameForStatic), declared before the routine.
+    ''' </summary>
+    Public Overrides Function ToTargetLanguageComplete() As String
+        Dim s As String = MyBase.ToTargetLanguageComplete()
+        If s = "" OrElse Not HasStaticVariables OrElse IsDead Then Return s
+        Dim fields As String = StaticVariablesToTargetLanguage()
+        If fields = "" Then Return s
+        Return fields & vbCrLf & s
+    End Function
+
+    Private Function StaticVariablesToTargetLanguage() As String
+        Dim sb As New System.Text.StringBuilder
+        Dim isShared As Boolean = IsInModule() OrElse (Modifiers IsNot Nothing AndAlso Modifiers.IsShared)
+        Dim mods As String = "private"
+        If isShared Then mods &= " static"
+        For Each l As LogicalLine In AllLogicalLines.Contents
+            If Not l.IsVariableDeclarationLine Then Continue For
+            Dim vl As VariableDeclarationLine = CType(l, VariableDeclarationLine)
+            If Not vl.IsStatic() OrElse vl.Definitions Is Nothing Then Continue For
+            For Each d As VariableConstantDefinition In vl.Definitions.Contents
+                If sb.Length > 0 Then sb.Append(vbCrLf)
+                sb.Append(mods & " " & d.ToTargetLanguage(""))
+            Next
+        Next
+        Return sb.ToString()
+    End Function
+
+    ''' <summary>
     ''' The C# modifiers: none in an interface; VB's default Public made explicit; static in a
     ''' module.
     ''' </summary>

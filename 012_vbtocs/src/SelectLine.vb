@@ -45,6 +45,16 @@ Public Class SelectLine
         Return TokensToTargetLanguage(i, LastLogicalTokenIndex())
     End Function
 
+    ''' <summary>
+    ''' The C# type of the tested expression ("" when it cannot be told).
+    ''' </summary>
+    Public Function ExpressionTypeToTargetLanguage() As String
+        Dim i As Integer = NextLogicalTokenIndex(FirstStatementTokenIndex())
+        If WordAt(i) = "CASE" Then i = NextLogicalTokenIndex(i)
+        If i = -1 Then Return ""
+        Return ModExpressionTypes.ExpressionTypeToTargetLanguage(Me, i, LastLogicalTokenIndex())
+    End Function
+
     Public Function CaseLines() As ArrayList
         Dim cl As New ArrayList
         For Each l As LogicalLine In LogicalLines.Contents

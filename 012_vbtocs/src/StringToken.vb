@@ -86,7 +86,45 @@ Public NotInheritable Class StringToken
     End Function
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
-        Return """" & EscapeForTarget(Text(), """"c) & """"
+        Dim s As String = Text()
+        ' One character compared with or given to a Char is a char literal in C#.
+        If s.Length = 1 AndAlso IsWithChar() Then Return "'" & EscapeForTarget(s, "'"c) & "'"
+        Return """" & EscapeForTarget(s, """"c) & """"
+    End Function
+
+    ''' <summary>
+    ''' True when the other side of the "=", "&lt;&gt;" or comparison this literal stands on is a
+    ''' Char (a Char variable, a Char literal, or the Char type of a declaration).
+    ''' </summary>
+    Private Function IsWithChar() As Boolean
+        Try
+            Dim p As Token = PrevLogicalToken()
+            If p IsNot Nothing AndAlso p.IsComparisonOperatorToken Then
+                If IsCharOperand(p.PrevLogicalToken) Then Return True
+            End If
+            Dim n As Token = NextLogicalToken()
+            If n IsNot Nothing AndAlso n.IsComparisonOperatorToken AndAlso Not (n.IsEqualsToken AndAlso CType(n, EqualsToken).IsAssignment) Then
+                Dim o As Token = n.NextLogicalToken
+                If o IsNot Nothing AndAlso (o.NextLogicalToken Is Nothing OrElse o.NextLogicalToken.IsRightParenToken OrElse o.NextLogicalToken.IsLogicalToken OrElse o.NextLogicalToken.IsThenToken) Then
+                    Return IsCharOperand(o)
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+        Return False
+    End Function
+
+    Private Shared Function IsCharOperand(ByVal t As Token) As Boolean
+        If t Is Nothing Then Return False
+        If t.IsCharacterToken OrElse t.IsCharTypeToken Then Return True
+        If Not t.IsIdentifierReferenceToken Then Return False
+        Dim def As IIdentifierDefinition = CType(t, IdentifierReferenceToken).Definition
+        If def Is Nothing OrElse def.IsMethod OrElse def.Type Is Nothing Then Return False
+        If TypeOf def Is VariableConstantNameToken Then
+            Dim vcd As VariableConstantDefinition = CType(def, VariableConstantNameToken).Definition
+            If vcd IsNot Nothing AndAlso vcd.ArrayDefinition IsNot Nothing Then Return False
+        End If
+        Return def.Type.ToTargetLanguage("") = "char"
     End Function
 
 End Class

@@ -111,8 +111,8 @@ Public Class Term
     ''' <summary>
     ''' True when this reference reads the variable of vd before any value was put in it: the
     ''' variable has no initializer, this reference is not an assignment to it, and no earlier
-    ''' reference in the same routine assigns it. References in another routine, or in a loop
-    ''' that an earlier assignment might not precede, are not judged (False).
+    ''' assignment that always runs (one directly in the declaration's block) precedes it.
+    ''' References in another routine are not judged (False).
     ''' </summary>
     Public Function IsUsedBeforeInitialized(ByVal vd As VariableConstantDefinition) As Boolean
         Try
@@ -125,7 +125,10 @@ Public Class Term
             Dim myNbr As Integer = myLine.LineNumber
             For Each other As Term In vd.Name.References.Contents
                 If other Is Me OrElse other.LogicalLine Is Nothing Then Continue For
-                If other.LogicalLine.LineNumber <= myNbr AndAlso other.IsAssignmentTarget() Then Return False
+                ' Only an assignment that always runs counts: one directly in the declaration's
+                ' block, not inside an If, Select, loop or Try below it (C# definite assignment).
+                If other.LogicalLine.LineNumber <= myNbr AndAlso other.IsAssignmentTarget() AndAlso
+                    other.LogicalLine.Parent Is vd.Line.Parent Then Return False
             Next
             Return True
         Catch ex As Exception

@@ -366,6 +366,20 @@ Public MustInherit Class Token
     End Function
 
     ''' <summary>
+    ''' The tokens of class T in this token's line.
+    ''' </summary>
+    Private Function LineTokensOf(Of T As Token)() As List(Of T)
+        Dim l As New List(Of T)
+        Dim tc As LogicalLineTokenCollection = m_LogicalLineTokenCollection
+        If tc Is Nothing Then Return l
+        For i As Integer = 0 To tc.ContentsCount - 1
+            Dim x As T = TryCast(tc.Token(i), T)
+            If x IsNot Nothing Then l.Add(x)
+        Next
+        Return l
+    End Function
+
+    ''' <summary>
     ''' The exponentiations of this token's line that C# writes as Math.Pow calls.
     ''' </summary>
     Private Function PowerOperators() As List(Of ExponentiationToken)
@@ -388,6 +402,30 @@ Public MustInherit Class Token
         Dim s As String = ""
         If Not IsLogical() Then Return s
         s = ByRefArgumentPrefix()
+        For Each c As ConcatenationToken In LineTokensOf(Of ConcatenationToken)()
+            Dim f As Token = c.LeftOperandFirst()
+            If f Is Me AndAlso c.IsChainStart Then
+                If Not c.ChainStartsWithString Then s &= """"" + "
+                If ConcatenationToken.HasTopLevelAddition(f, c.PrevLogicalToken) Then s &= "("
+            End If
+            If c.NextLogicalToken Is Me AndAlso ConcatenationToken.HasTopLevelAddition(Me, c.RightOperandLast) Then s &= "("
+        Next
+        For Each lk As LikeToken In LineTokensOf(Of LikeToken)()
+            If OperandStartBefore(lk) Is Me Then s &= LikeToken.CallStart
+        Next
+        For Each ct As ComparisonOperatorToken In LineTokensOf(Of ComparisonOperatorToken)()
+            If OperandStartBefore(ct) Is Me AndAlso ct.IsStringOrdering() Then s &= TargetStringType & ".CompareOrdinal("
+            If ct.PrevLogicalToken Is Me AndAlso ct.IsStringNothingTest() Then
+                If ct.IsNotEqualsToken Then s &= "!"
+                s &= TargetStringType & ".IsNullOrEmpty("
+            End If
+        Next
+        For Each b As BackslashToken In LineTokensOf(Of BackslashToken)()
+            If b.HasNonIntegralOperand Then
+                If OperandStartBefore(b) Is Me Then s &= "Convert.ToInt64("
+                If b.NextLogicalToken Is Me Then s &= "Convert.ToInt64("
+            End If
+        Next
         For Each op As ExponentiationToken In PowerOperators()
             Dim st As Token = OperandStartBefore(op)
             ' Left-associative: (a ^ b) ^ c.
@@ -458,6 +496,30 @@ Public MustInherit Class Token
         If Not IsLogical() Then Return s
         For Each op As ExponentiationToken In PowerOperators()
             If OperandEndAfter(op) Is Me Then s &= ")"
+        Next
+        For Each b As BackslashToken In LineTokensOf(Of BackslashToken)()
+            If b.HasNonIntegralOperand Then
+                If b.PrevLogicalToken Is Me Then s &= ")"
+                If OperandEndAfter(b) Is Me Then s &= ")"
+            End If
+        Next
+        For Each lk As LikeToken In LineTokensOf(Of LikeToken)()
+            If OperandEndAfter(lk) Is Me Then s &= LikeToken.CallEnd
+        Next
+        For Each ct As ComparisonOperatorToken In LineTokensOf(Of ComparisonOperatorToken)()
+            If OperandEndAfter(ct) Is Me AndAlso ct.IsStringOrdering() Then s &= ct.OrderingSuffix()
+        Next
+        If IsRightParenToken() Then
+            Dim lp As LeftParenToken = CType(Me, RightParenToken).MatchingLeftParenToken()
+            If lp IsNot Nothing AndAlso lp.PrevLogicalToken IsNot Nothing AndAlso lp.PrevLogicalToken.IsConversionFunctionToken AndAlso
+               CType(lp.PrevLogicalToken, ConversionFunctionToken).NegatesBoolean() Then s &= ")"
+        End If
+        For Each tt As TypeOfToken In LineTokensOf(Of TypeOfToken)()
+            If tt.NeedsParentheses AndAlso tt.LastTypeToken Is Me Then s &= ")"
+        Next
+        For Each c As ConcatenationToken In LineTokensOf(Of ConcatenationToken)()
+            If c.RightOperandLast Is Me AndAlso ConcatenationToken.HasTopLevelAddition(c.NextLogicalToken, Me) Then s &= ")"
+            If c.PrevLogicalToken Is Me AndAlso c.IsChainStart AndAlso ConcatenationToken.HasTopLevelAddition(c.LeftOperandFirst, Me) Then s &= ")"
         Next
         Return s
     End Function

@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Text
 
 ''' <summary>
@@ -119,70 +120,221 @@ Public Class TokenCollection
     End Function
 
     ''' <summary>
-    ''' The C# type of the expression these tokens form, worked out from its first operand and its
-    ''' operators: literals give their own type, a comparison or logical operator gives bool, a
-    ''' string operand joined with &amp; gives string, New X gives X, an identifier gives the type of
-    ''' its definition. When the type cannot be told, "object" (or "" when emptyIfUnknown).
+    ''' The C# type of the expression these tokens form: a comparison or logical operator gives
+    ''' bool, &amp; gives string, / and ^ give double (decimal for decimal operands), \ an integral
+    ''' type, and +, -, *, Mod the widest type of their operands. An operand's type comes from a
+    ''' literal, New T, a conversion function, a member of a type keyword (String.Format), or the
+    ''' definition of an identifier (a function's return type for its name, a variable's declared
+    ''' type, an array's element type when indexed). When the type cannot be told, "object" (or ""
+    ''' when emptyIfUnknown).
     ''' </summary>
     Public Function TypeToTargetType(Optional ByVal emptyIfUnknown As Boolean = False) As String
         Try
-            Dim unknown As String = IIf(emptyIfUnknown, "", TargetObjectClass)
-            Dim first As Token = FirstLogicalToken()
-            If first Is Nothing Then Return unknown
-            Dim depth As Integer = 0
-            Dim hasConcatenation As Boolean = False
-            For Each t As Token In Contents
-                If Not IsLogical(t) Then Continue For
-                If t.IsLeftParenToken() Then
-                    depth += 1
-                ElseIf t.IsRightParenToken() Then
-                    depth -= 1
-                ElseIf depth = 0 Then
-                    If t.IsLogicalOperator() OrElse t.IsComparisonOperator() Then Return TargetBooleanType
-                    If t.IsConcatenationToken() Then hasConcatenation = True
-                End If
-            Next
-            If hasConcatenation Then Return TargetStringType
-            ' An expression in parentheses has the type of what is inside them.
-            If first.IsLeftParenToken() Then
-                Dim rp As RightParenToken = CType(first, LeftParenToken).MatchingRightParenToken()
-                If rp IsNot Nothing AndAlso rp.LogicalLineIndex - 1 > first.LogicalLineIndex Then
-                    Dim inner As New TokenCollection(Me, IndexOf(first) + 1, IndexOf(rp) - 1)
-                    Return inner.TypeToTargetType(emptyIfUnknown)
-                End If
-                Return unknown
-            End If
-            If first.IsSubtractionToken() AndAlso first.NextLogicalToken() IsNot Nothing Then first = first.NextLogicalToken()
-            If first.IsStringToken() Then Return TargetStringType
-            If first.IsCharacterToken() Then Return "char"
-            If first.IsIntegerToken() Then Return "int"
-            If first.IsDecimalToken() Then Return "decimal"
-            If first.IsFloatingPointToken() Then Return "double"
-            If first.IsDateToken() Then Return "DateTime"
-            If first.IsBooleanValueToken() Then Return TargetBooleanType
-            If first.IsNewToken() AndAlso first.NextLogicalToken() IsNot Nothing Then
-                Return first.NextLogicalToken().ToTargetLanguage("")
-            End If
-            If first.IsIdentifierReferenceToken() Then
-                Dim idr As IdentifierReferenceToken = CType(first, IdentifierReferenceToken)
-                Dim def As IIdentifierDefinition = idr.Definition
-                If def Is Nothing Then
-                    idr.ResolveIdentifier(True)
-                    def = idr.Definition
-                End If
-                If def IsNot Nothing Then
-                    If def.LogicalLine IsNot Nothing AndAlso def.LogicalLine.IsRoutineLineAbstract() Then
-                        Dim s As String = CType(def.LogicalLine, RoutineLineAbstract).ReturnTypeString
-                        If s <> "" Then Return s
-                    End If
-                    If def.Type IsNot Nothing Then Return CType(def.Type, IVBConverterObject).ToTargetLanguage("")
-                End If
-            End If
-            Return unknown
+            Dim s As String = ExpressionType(Contents)
+            If s = "" AndAlso Not emptyIfUnknown Then s = TargetObjectClass
+            Return s
         Catch ex As Exception
             HandleException(ex)
             Return TargetObjectClass
         End Try
+    End Function
+
+    Private Shared Function IsArithmeticOperator(ByVal t As Token) As Boolean
+        Return t.IsAdditionToken() OrElse t.IsSubtractionToken() OrElse t.IsMultiplicationToken() OrElse t.IsDivisionToken() OrElse
+            t.IsBackslashToken() OrElse t.IsModulusToken() OrElse t.IsExponentiationToken() OrElse t.IsShiftLeftToken() OrElse t.IsShiftRightToken()
+    End Function
+
+    ' The C# numeric types from narrowest to widest, as VB widens them in arithmetic.
+    Private Shared ReadOnly NumericOrder As String() = {"byte", "sbyte", "short", "ushort", "int", "uint", "long", "ulong", "decimal", "float", "double"}
+
+    ''' <summary>
+    ''' "" when the type cannot be told.
+    ''' </summary>
+    Private Shared Function ExpressionType(ByVal tokens As IList) As String
+        Dim list As New List(Of Token)
+        For Each t As Token In tokens
+            If IsLogical(t) Then list.Add(t)
+        Next
+        If list.Count = 0 Then Return ""
+        Dim depth As Integer = 0
+        Dim hasConcatenation As Boolean = False
+        Dim ops As New List(Of Token)
+        Dim operandStarts As New List(Of Integer)
+        operandStarts.Add(0)
+        For i As Integer = 0 To list.Count - 1
+            Dim t As Token = list(i)
+            If t.IsLeftParenToken() OrElse t.IsArrayStartToken() Then
+                depth += 1
+            ElseIf t.IsRightParenToken() OrElse t.IsArrayEndToken() Then
+                depth -= 1
+            ElseIf depth = 0 AndAlso i > 0 Then
+                If t.IsLogicalOperator() OrElse t.IsComparisonOperator() Then Return TargetBooleanType
+                Dim p As Token = list(i - 1)
+                ' A sign right after an operator or at the start is unary, not an operator here.
+                Dim afterOperand As Boolean = Not (IsArithmeticOperator(p) OrElse p.IsConcatenationToken() OrElse p.IsNotToken())
+                If t.IsConcatenationToken() AndAlso afterOperand Then
+                    hasConcatenation = True
+                ElseIf IsArithmeticOperator(t) AndAlso afterOperand AndAlso i + 1 < list.Count Then
+                    ops.Add(t)
+                    operandStarts.Add(i + 1)
+                End If
+            End If
+        Next
+        If hasConcatenation Then Return TargetStringType
+
+        Dim types As New List(Of String)
+        For Each start As Integer In operandStarts
+            types.Add(OperandType(list, start))
+        Next
+        If ops.Count = 0 Then Return types(0)
+
+        Dim allOps As New List(Of Token)(ops)
+        If allOps.Exists(Function(o) o.IsExponentiationToken()) Then Return "double"
+        If allOps.Exists(Function(o) o.IsDivisionToken()) Then
+            If types.TrueForAll(Function(x) x = "decimal") Then Return "decimal"
+            Return "double"
+        End If
+        If allOps.TrueForAll(Function(o) o.IsAdditionToken()) AndAlso types.Contains(TargetStringType) Then Return TargetStringType
+        If allOps.Exists(Function(o) o.IsBackslashToken()) Then
+            If types.Contains("long") OrElse types.Contains("ulong") Then Return "long"
+            Return "int"
+        End If
+        Dim widest As Integer = -1
+        For Each x As String In types
+            Dim k As Integer = Array.IndexOf(NumericOrder, x)
+            If k < 0 Then Return ""
+            widest = Math.Max(widest, k)
+        Next
+        ' VB widens Byte and Short arithmetic to Integer.
+        Return NumericOrder(Math.Max(widest, Array.IndexOf(NumericOrder, "int")))
+    End Function
+
+    ''' <summary>
+    ''' The type of the operand starting at list(start); "" when it cannot be told.
+    ''' </summary>
+    Private Shared Function OperandType(ByVal list As List(Of Token), ByVal start As Integer) As String
+        ' Unary signs and Not keep the type of their operand.
+        Do While start < list.Count - 1 AndAlso (list(start).IsSubtractionToken() OrElse list(start).IsAdditionToken() OrElse list(start).IsNotToken())
+            start += 1
+        Loop
+        If start >= list.Count Then Return ""
+        Dim first As Token = list(start)
+        Dim nextToken As Token = If(start + 1 < list.Count, list(start + 1), Nothing)
+
+        ' An expression in parentheses has the type of what is inside them.
+        If first.IsLeftParenToken() Then
+            Dim depth As Integer = 0
+            For j As Integer = start To list.Count - 1
+                If list(j).IsLeftParenToken() Then depth += 1
+                If list(j).IsRightParenToken() Then depth -= 1
+                If depth = 0 Then Return ExpressionType(list.GetRange(start + 1, j - start - 1))
+            Next
+            Return ""
+        End If
+
+        If first.IsStringToken() Then Return TargetStringType
+        If first.IsCharacterToken() Then Return "char"
+        If first.IsIntegerToken() Then Return "int"
+        If first.IsDecimalToken() Then Return "decimal"
+        If first.IsFloatingPointToken() Then Return "double"
+        If first.IsDateToken() Then Return "DateTime"
+        If first.IsBooleanValueToken() Then Return TargetBooleanType
+
+        ' New T(...): the type's text, with its (Of ...) list.
+        If first.IsNewToken() Then
+            Dim typeTokens As New ArrayList
+            Dim d As Integer = 0
+            For j As Integer = start + 1 To list.Count - 1
+                Dim t As Token = list(j)
+                If t.IsLeftParenToken() Then
+                    If d = 0 AndAlso Not (j + 1 < list.Count AndAlso list(j + 1).IsOfToken()) Then Exit For
+                    d += 1
+                ElseIf t.IsRightParenToken() Then
+                    d -= 1
+                ElseIf d = 0 AndAlso (t.IsArrayStartToken() OrElse t.IsWithToken() OrElse t.IsFromToken()) Then
+                    Exit For
+                End If
+                typeTokens.Add(t)
+            Next
+            Return JoinTokens(typeTokens).Trim()
+        End If
+
+        If first.IsConversionFunctionToken() Then
+            Select Case CType(first, KeywordToken).Keyword.ToUpper()
+                Case "CINT" : Return "int"
+                Case "CSTR" : Return TargetStringType
+                Case "CDBL" : Return "double"
+                Case "CBOOL" : Return TargetBooleanType
+                Case "CDATE" : Return "DateTime"
+                Case "CDEC" : Return "decimal"
+                Case "CLNG" : Return "long"
+                Case "CSHORT" : Return "short"
+                Case "CSNG" : Return "float"
+                Case "CBYTE" : Return "byte"
+                Case "CSBYTE" : Return "sbyte"
+                Case "CCHAR" : Return "char"
+                Case "CUINT" : Return "uint"
+                Case "CULNG" : Return "ulong"
+                Case "CUSHORT" : Return "ushort"
+                Case "COBJ" : Return TargetObjectClass
+            End Select
+            Return ""
+        End If
+
+        ' A member of a type keyword: String.Format(...), Integer.Parse(...).
+        If first.IsVBVariableTypeToken() AndAlso nextToken IsNot Nothing AndAlso nextToken.IsPeriodToken() AndAlso start + 2 < list.Count Then
+            Dim typeDef As IIdentifierDefinition = CType(first, VBVariableTypeToken).Type()
+            If typeDef Is Nothing Then Return ""
+            Return MemberChainType(typeDef.SystemType(), list(start + 2).Value)
+        End If
+
+        If first.IsIdentifierReferenceToken() Then
+            Dim idr As IdentifierReferenceToken = CType(first, IdentifierReferenceToken)
+            If idr.Definition Is Nothing Then idr.ResolveIdentifier(True)
+            Dim def As IIdentifierDefinition = Nothing
+            If idr.LastTerm() IsNot Nothing Then def = idr.LastTerm().Definition
+            If def Is Nothing Then def = idr.Definition
+            If def Is Nothing Then Return ""
+            Dim indexed As Boolean = nextToken IsNot Nothing AndAlso nextToken.IsLeftParenToken()
+            ' A function's own name gives its return type; its arguments are variables.
+            If def.IsRoutineNameToken() AndAlso def.LogicalLine IsNot Nothing AndAlso def.LogicalLine.IsRoutineLineAbstract() Then
+                Return CType(def.LogicalLine, RoutineLineAbstract).ReturnTypeString
+            End If
+            ' A variable: its declared type with the array part, or the element type when indexed.
+            Dim v As VariableConstantNameToken = TryCast(def, VariableConstantNameToken)
+            If v IsNot Nothing AndAlso v.Definition IsNot Nothing Then
+                Dim vcd As VariableConstantDefinition = v.Definition
+                If indexed AndAlso vcd.ArrayDefinition IsNot Nothing AndAlso vcd.Type IsNot Nothing Then
+                    Dim s As String = CType(vcd.Type, IVBConverterObject).ToTargetLanguage("")
+                    If vcd.GenericTypeValues IsNot Nothing Then s &= vcd.GenericTypeValues.ToTargetLanguage("")
+                    Return s
+                End If
+                Return vcd.TypeToTargetLanguage()
+            End If
+            If def.Type IsNot Nothing Then Return CType(def.Type, IVBConverterObject).ToTargetLanguage("")
+        End If
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The C# type of a dotted member access on t ("Format", "Now.Year"): each name is looked up
+    ''' as a method, property or field; "" when one is not found.
+    ''' </summary>
+    Private Shared Function MemberChainType(ByVal t As System.Type, ByVal names As String) As String
+        If t Is Nothing OrElse names Is Nothing Then Return ""
+        Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.IgnoreCase Or BindingFlags.FlattenHierarchy
+        For Each name As String In Split(names, ".")
+            Dim members() As MemberInfo = t.GetMember(name, flags)
+            If members.Length = 0 Then Return ""
+            Select Case members(0).MemberType
+                Case MemberTypes.Method : t = CType(members(0), MethodInfo).ReturnType
+                Case MemberTypes.Property : t = CType(members(0), PropertyInfo).PropertyType
+                Case MemberTypes.Field : t = CType(members(0), FieldInfo).FieldType
+                Case Else : Return ""
+            End Select
+        Next
+        If t Is GetType(Void) Then Return ""
+        Return ExternalType.InstanceFor(t).ToTargetLanguage("")
     End Function
 
     ''' <summary>
@@ -192,13 +344,13 @@ Public Class TokenCollection
     ''' space elsewhere. Where the VB line was continued (" _"), the text breaks there too.
     ''' White-space tokens, if any, give their own spacing.
     ''' </summary>
-    Public Shared Function JoinTokens(ByVal tokens As IList, Optional ByVal qualifier As String = "") As String
+    Public Shared Function JoinTokens(ByVal tokens As IList, Optional ByVal qualifier As String = "", Optional ByVal typeContext As Boolean = False) As String
         Dim sb As New StringBuilder
         Dim prevText As String = ""
         Dim prev As Token = Nothing
         Dim prevIsUnary As Boolean = False
-        ' For each open parenthesis: True when it opened a type argument list "(Of".
-        Dim parens As New Stack(Of Boolean)
+        ' For each open parenthesis: what it opened (ParenGroup, TypeArgumentList, ArrayRank).
+        Dim parens As New Stack(Of Integer)
         Dim afterGenericOpen As Boolean = False
         ' "New T" with no argument list gets "()" in C#: 1 = after New, 2 = after the type name.
         Dim newState As Integer = 0
@@ -210,6 +362,10 @@ Public Class TokenCollection
                 prevText = ""
                 Continue For
             End If
+            ' "With {" of an object initializer is written "{" in C#, and "New With {" (an
+            ' anonymous type) gets no "()".
+            Dim isInitializerWith As Boolean = IsLogical(t) AndAlso t.IsWithToken() AndAlso t.NextLogicalToken() IsNot Nothing AndAlso t.NextLogicalToken().IsArrayStartToken()
+            If isInitializerWith AndAlso newState = 1 Then newState = 0
             If Not IsLogical(t) Then
                 ' a comment or continuation leaves the New state as it is
             ElseIf newState = 1 Then
@@ -232,22 +388,32 @@ Public Class TokenCollection
             If IsLogical(t) AndAlso t.IsInCastTypeArgument() Then
                 ' The type argument of CType/DirectCast/TryCast is written by the cast keyword;
                 ' its own tokens write "" (the parenthesis closing the cast writes ")").
-                If t.IsLeftParenToken() Then parens.Push(False)
+                If t.IsLeftParenToken() Then parens.Push(ParenGroup)
                 If t.IsRightParenToken() AndAlso parens.Count > 0 Then parens.Pop()
                 s = t.ToTargetLanguage(qualifier)
             ElseIf t.IsLeftParenToken() AndAlso t.NextLogicalToken() IsNot Nothing AndAlso t.NextLogicalToken().IsOfToken() Then
-                parens.Push(True)
+                parens.Push(TypeArgumentList)
                 s = "<"
                 genericBracket = True
-            ElseIf t.IsOfToken() AndAlso parens.Count > 0 AndAlso parens.Peek() Then
+            ElseIf t.IsOfToken() AndAlso parens.Count > 0 AndAlso parens.Peek() = TypeArgumentList Then
                 Continue For
-            ElseIf t.IsRightParenToken() AndAlso parens.Count > 0 AndAlso parens.Pop() Then
-                s = ">"
+            ElseIf t.IsLeftParenToken() AndAlso IsArrayRankParen(t) AndAlso
+                (typeContext OrElse parens.Contains(TypeArgumentList) OrElse (prev IsNot Nothing AndAlso prev.IsVBVariableTypeToken())) Then
+                ' "()" or "(,)" after a type is its array rank: int[], int[,].
+                parens.Push(ArrayRank)
+                s = "["
+                genericBracket = True
+            ElseIf t.IsRightParenToken() AndAlso parens.Count > 0 AndAlso parens.Peek() <> ParenGroup Then
+                s = If(parens.Pop() = ArrayRank, "]", ">")
                 genericBracket = True
             Else
-                If t.IsLeftParenToken() Then parens.Push(False)
+                If t.IsLeftParenToken() Then parens.Push(ParenGroup)
+                If t.IsRightParenToken() AndAlso parens.Count > 0 Then parens.Pop()
                 s = t.ToTargetLanguage(qualifier)
             End If
+            If isInitializerWith Then s = ""
+            ' ".Name = x" inside an object initializer's braces is "Name = x" in C#.
+            If s = "." AndAlso IsMemberOfObjectInitializer(t) Then s = ""
             ' What a token writes around itself, as "Math.Pow(" ... ")" for a power.
             If IsLogical(t) Then s = t.TargetPrefix() & s & t.TargetSuffix()
             If s Is Nothing OrElse s = "" Then Continue For
@@ -270,6 +436,39 @@ Public Class TokenCollection
         Next
         If newState = 2 AndAlso parens.Count = newDepth Then sb.Append("()")
         Return sb.ToString()
+    End Function
+
+    ''' <summary>
+    ''' True for the "." that starts a member name right after "{" or "," in the braces of an
+    ''' object initializer ("With {.Name = x, .Age = y}").
+    ''' </summary>
+    Private Shared Function IsMemberOfObjectInitializer(ByVal period As Token) As Boolean
+        Dim p As Token = period.PrevLogicalToken()
+        If p Is Nothing OrElse Not (p.IsArrayStartToken() OrElse p.IsCommaToken()) Then Return False
+        Dim depth As Integer = 0
+        While p IsNot Nothing
+            If p.IsArrayEndToken() OrElse p.IsRightParenToken() Then
+                depth += 1
+            ElseIf p.IsArrayStartToken() OrElse p.IsLeftParenToken() Then
+                If depth = 0 Then Return p.IsArrayStartToken() AndAlso p.PrevLogicalToken() IsNot Nothing AndAlso p.PrevLogicalToken().IsWithToken()
+                depth -= 1
+            End If
+            p = p.PrevLogicalToken()
+        End While
+        Return False
+    End Function
+
+    Private Const ParenGroup As Integer = 0
+    Private Const TypeArgumentList As Integer = 1
+    Private Const ArrayRank As Integer = 2
+
+    ' True for a "(" holding nothing but commas up to its ")": "()" or "(,)".
+    Private Shared Function IsArrayRankParen(ByVal leftParen As Token) As Boolean
+        Dim t As Token = leftParen.NextLogicalToken()
+        While t IsNot Nothing AndAlso t.IsCommaToken()
+            t = t.NextLogicalToken()
+        End While
+        Return t IsNot Nothing AndAlso t.IsRightParenToken()
     End Function
 
     Private Shared Function IsWordEnd(ByVal s As String) As Boolean

@@ -24,12 +24,35 @@ Public Class UsingLine
 
     ''' <summary>
     ''' "Using x As New T(a)" gives "using (T x = new T(a))"; "Using x = e" gives "using (var x =
-    ''' e)"; "Using e" gives "using (e)".
+    ''' e)"; "Using e" gives "using (e)". Several resources ("Using a As New A, b As New B") give
+    ''' nested using statements sharing one block.
     ''' </summary>
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
-        Dim nameIndex As Integer = NextLogicalTokenIndex(FirstStatementTokenIndex())
+        Dim first As Integer = NextLogicalTokenIndex(FirstStatementTokenIndex())
         Dim last As Integer = LastLogicalTokenIndex()
+        If first = -1 Then Return "using ()"
+        Dim parts As New List(Of String)
+        Dim depth As Integer = 0
+        Dim start As Integer = first
+        For i As Integer = first To last
+            Dim t As Token = Token(i)
+            If Not IsLogical(t) Then Continue For
+            If t.IsLeftParenToken OrElse t.IsArrayStartToken Then
+                depth += 1
+            ElseIf t.IsRightParenToken OrElse t.IsArrayEndToken Then
+                depth -= 1
+            ElseIf depth = 0 AndAlso t.IsCommaToken Then
+                parts.Add(ResourceToTargetLanguage(start, i - 1))
+                start = NextLogicalTokenIndex(i)
+            End If
+        Next
+        If start <> -1 Then parts.Add(ResourceToTargetLanguage(start, last))
+        Return String.Join(vbCrLf, parts.ToArray())
+    End Function
+
+    Private Function ResourceToTargetLanguage(ByVal nameIndex As Integer, ByVal last As Integer) As String
         Dim asIndex As Integer = IndexOfWord("AS", nameIndex)
+        If asIndex > last Then asIndex = -1
         Dim eqIndex As Integer = -1
         For i As Integer = nameIndex To last
             If Token(i).IsEqualsToken OrElse Token(i).Value = "=" Then
@@ -43,15 +66,19 @@ Public Class UsingLine
             Dim typeStart As Integer = NextLogicalTokenIndex(asIndex)
             If WordAt(typeStart) = "NEW" Then
                 Dim typeIndex As Integer = NextLogicalTokenIndex(typeStart)
+                ' The type ends after its own "(Of ...)" list.
+                Dim typeEnd As Integer = typeIndex
                 Dim lp As Integer = NextLogicalTokenIndex(typeIndex)
-                Dim typeText As String = Token(typeIndex).ToTargetLanguage("")
-                Dim args As String = "()"
-                If lp <> -1 AndAlso Token(lp).IsLeftParenToken Then args = TokensToTargetLanguage(lp, last)
-                Return "using (" & typeText & " " & name & " = new " & typeText & args & ")"
+                If lp <> -1 AndAlso lp <= last AndAlso Token(lp).IsLeftParenToken AndAlso CType(Token(lp), LeftParenToken).IsGenericList() Then
+                    Dim rp As RightParenToken = CType(Token(lp), LeftParenToken).MatchingRightParenToken
+                    If rp IsNot Nothing Then typeEnd = rp.LogicalLineIndex
+                End If
+                Dim typeText As String = TokensToTargetLanguage(typeIndex, typeEnd)
+                Return "using (" & typeText & " " & name & " = " & TokensToTargetLanguage(typeStart, last) & ")"
             End If
-            Dim typeEnd As Integer = last
-            If eqIndex <> -1 Then typeEnd = eqIndex - 1
-            Dim t As String = TokensToTargetLanguage(typeStart, typeEnd)
+            Dim typeLast As Integer = last
+            If eqIndex <> -1 Then typeLast = eqIndex - 1
+            Dim t As String = TokensToTargetLanguage(typeStart, typeLast)
             If eqIndex = -1 Then Return "using (" & t & " " & name & ")"
             Return "using (" & t & " " & name & " = " & TokensToTargetLanguage(eqIndex + 1, last) & ")"
         End If

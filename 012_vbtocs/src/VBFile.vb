@@ -1103,9 +1103,9 @@ bottom:
                 For Each idRefToken As IdentifierReferenceToken In ll.IdentifierReferenceTokens.Contents
                     If idRefToken.Value Like "Global.*" OrElse idRefToken.IsTypeNameToken Then Continue For
                     Dim ppt = idRefToken.PrevLogicalToken
-                    ' Names used as types, after As, Of, AddressOf or New, or followed by "(" are
-                    ' not treated as return-value uses.
-                    If ppt IsNot Nothing AndAlso (ppt.IsAsToken OrElse ppt.IsOfToken OrElse ppt.IsAddressOfToken OrElse ppt.IsNewToken) Then Continue For
+                    ' Names used as types, after As, Of, AddressOf or New, members after a period,
+                    ' or followed by "(" are not treated as return-value uses.
+                    If ppt IsNot Nothing AndAlso (ppt.IsAsToken OrElse ppt.IsOfToken OrElse ppt.IsAddressOfToken OrElse ppt.IsNewToken OrElse ppt.IsPeriodToken) Then Continue For
                     Dim pnt = idRefToken.NextLogicalToken
                     If pnt IsNot Nothing AndAlso pnt.IsLeftParenToken Then Continue For
                     Dim idTerm As Term = idRefToken.FirstTerm

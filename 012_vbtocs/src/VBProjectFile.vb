@@ -652,6 +652,8 @@ Public Class VBProjectFile
     ''' Indents the file's C# lines and places its braces as the formatting settings say.
     ''' </summary>
     Protected Shared Sub FormatTargetLines(ByVal f As VBFile)
+        ' One target line per C# line, so that each gets its own indentation.
+        f.TargetLines.SeparateLines()
         Dim lines As ArrayList = f.TargetLines.Contents
         FormatCSharpLines(lines)
         f.TargetLines.Contents = lines
@@ -677,6 +679,18 @@ Public Class VBProjectFile
             For Each t As IdentifierReferenceToken In f.IdentifierReferenceTokens().Contents
                 Try
                     t.ResolveIdentifier(True)
+                Catch ex As Exception
+                    HandleException(Me, ex)
+                End Try
+            Next
+        Next
+        ' Static locals become fields named after their routine; their references follow.
+        For Each f As VBFile In files
+            For Each l As LogicalLine In f.AllLogicalLines.Contents
+                Try
+                    If l.IsVariableDeclarationLine AndAlso CType(l, VariableDeclarationLine).IsStatic() AndAlso l.ContainingRoutineLine() IsNot Nothing Then
+                        CType(l, VariableDeclarationLine).RenameForStatic()
+                    End If
                 Catch ex As Exception
                     HandleException(Me, ex)
                 End Try

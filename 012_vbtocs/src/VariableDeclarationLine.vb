@@ -46,6 +46,19 @@ Public Class VariableDeclarationLine
         End Get
     End Property
 
+    Private Function StaticInitializationToTargetLanguage() As String
+        Dim sb As New System.Text.StringBuilder
+        For Each d As VariableConstantDefinition In Definitions.Contents
+            If Not d.IsVariableDefinition Then Continue For
+            Dim vd As VariableDefinition = CType(d, VariableDefinition)
+            If Not vd.InitialValueSetFromLocalVars() Then Continue For
+            Dim n As String = vd.Name.ToTargetLanguage()
+            If sb.Length > 0 Then sb.Append(vbCrLf)
+            sb.Append("if (!" & n & "_Initialized)" & vbCrLf & "{" & vbCrLf & n & " = " & vd.InitialValueToTargetLanguage().Trim & ";" & vbCrLf & n & "_Initialized = true;" & vbCrLf & "}")
+        Next
+        Return sb.ToString()
+    End Function
+
     ''' <summary>
     ''' A declaration inside a routine or accessor is a local variable.
     ''' </summary>
@@ -69,6 +82,9 @@ Public Class VariableDeclarationLine
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         If Definitions Is Nothing Then Return MyBase.ToTargetLanguage(qualifier)
+        ' A Static local is a field declared before its routine (RoutineLineAbstract); here only
+        ' an initial value taken from the routine's own values is set, on the first run.
+        If IsStatic() AndAlso ContainingRoutineLine() IsNot Nothing Then Return StaticInitializationToTargetLanguage()
         ' A local declared without a type takes the type of its initial value (Option Infer);
         ' names are resolved by now.
         If IsLocalDeclaration() Then

@@ -363,6 +363,8 @@ Public MustInherit Class VariableConstantDefinition
 
                 idref.DeleteDefinition()
 
+                If TypeOf id Is VariableConstantNameToken AndAlso TakeTypeOfVariable(CType(id, VariableConstantNameToken), ct) Then Return
+
                 If id IsNot Nothing Then
 
                     '//hmm. Assume it is a type. 
@@ -412,6 +414,39 @@ Public MustInherit Class VariableConstantDefinition
 
 
     End Sub
+
+    ''' <summary>
+    ''' Takes the type of the variable v the initializer starts with: all of it (array part and
+    ''' type arguments too) for "Dim b = a", the element type for "Dim x = a(0)" (the array's
+    ''' type, or the last type argument of a generic collection). False when v has no type.
+    ''' </summary>
+    Protected Function TakeTypeOfVariable(ByVal v As VariableConstantNameToken, ByVal ct As Token) As Boolean
+        Dim src As VariableConstantDefinition = v.Definition
+        If src Is Nothing OrElse src.Type Is Nothing Then Return False
+        Dim n As Token = ct.NextLogicalToken
+        If n Is Nothing Then
+            Type = src.Type
+            ArrayDefinition = src.ArrayDefinition
+            GenericTypeValues = src.GenericTypeValues
+            Return True
+        End If
+        If Not n.IsLeftParenToken OrElse CType(n, LeftParenToken).MatchingRightParenToken() IsNot Line.Tokens.LastLogicalToken Then Return False
+        If src.ArrayDefinition IsNot Nothing Then
+            Type = src.Type
+            GenericTypeValues = src.GenericTypeValues
+            Return True
+        End If
+        If src.GenericTypeValues IsNot Nothing AndAlso src.GenericTypeValues.ContentsCount >= 4 Then
+            ' "(Of K, V)": the item type is the last argument, when it is a single name.
+            Dim last As Token = src.GenericTypeValues.Token(src.GenericTypeValues.ContentsCount - 2)
+            Dim before As Token = src.GenericTypeValues.Token(src.GenericTypeValues.ContentsCount - 3)
+            If last IsNot Nothing AndAlso before IsNot Nothing AndAlso (before.IsOfToken OrElse before.IsCommaToken) Then
+                Type = New TypeNameToken(last)
+                Return True
+            End If
+        End If
+        Return False
+    End Function
 
     Protected Sub New(ByVal pi As ParameterInfo)
 

@@ -74,8 +74,14 @@ Public MustInherit Class ExitAggregrateLine
         While l2 IsNot Nothing
             ' Looks for the closing line of the construct being exited, meaning a later closure
             ' whose start lies before this line.
-            If l2.IsAggregateClosureLine AndAlso CType(l2, AggregateClosureLine).StartingLine.CanBeExitedBy(Me) AndAlso
-CType(l2, AggregateClosureLine).StartingLine.LineNumber < LineNumber Then
+            ' End Try closes the last Catch or Finally block; the construct starts at its Try.
+            Dim startLine As AggregateLogicalLine = Nothing
+            If l2.IsAggregateClosureLine Then startLine = CType(l2, AggregateClosureLine).StartingLine
+            While TypeOf startLine Is TryBlockLineAbstract AndAlso CType(startLine, TryBlockLineAbstract).PreviousBlock IsNot Nothing
+                startLine = CType(startLine, TryBlockLineAbstract).PreviousBlock
+            End While
+            If startLine IsNot Nothing AndAlso startLine.CanBeExitedBy(Me) AndAlso
+startLine.LineNumber < LineNumber Then
                 ' An existing label right after the closure is reused instead of adding a second
                 ' one.
                 If l2.NextSigificantLine.IsLabelLine Then

@@ -307,7 +307,9 @@ Public Class VariableDefinition : Inherits VariableConstantDefinition
                     ' Type conversion applies only to non-array values that do not start with an
                     ' array literal.
                     If ArrayDefinition Is Nothing And Not (Not Value.FirstLogicalToken Is Nothing AndAlso Value.FirstLogicalToken.IsArrayStartToken) Then
-                        v = ConvertToTypeDontForce(v, TypeToTargetLanguage, Value.TypeToTargetType, Value.Type, Type)
+                        v = ConvertToTypeDontForce(v, TypeToTargetLanguage, ValueTypeToTargetType(), Value.Type, Type)
+                        ' An Object value in a typed variable: VB converts it at run time.
+                        If Not IsInferredType AndAlso IsObjectInitializer() Then v = ModExpressionTypes.ConvertFromObject(v, TypeToTargetLanguage)
                     End If
                     ' The match is case-insensitive. For example, "As T = Nothing" in a class
                     ' generic over T becomes "default(T)", since null is not valid for an
@@ -599,6 +601,14 @@ NextReference:
         Try
             If Value Is Nothing Then Exit Sub
             Dim def As IIdentifierDefinition = InitializerType()
+            If def Is Nothing Then
+                ' The type the initializer's tokens give ("" when they cannot tell).
+                Dim tt As String = Value.TypeToTargetType(True)
+                If tt <> "" AndAlso tt <> "object" AndAlso Name IsNot Nothing Then def = New vbtocs7.TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, tt, Name.IsInAttribute, Name.PhysicalLinePos)
+            End If
+            ' A local whose initializer's type cannot be told here is declared var: C# infers it
+            ' from the same initializer as VB does.
+            If def Is Nothing AndAlso CanBeVar() Then def = New vbtocs7.TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "var", Name.IsInAttribute, Name.PhysicalLinePos)
             If def Is Nothing Then def = Value.Type
             If def Is Nothing Then Exit Sub
             If def.IsVariableNameToken Then def = CType(def, VariableNameToken).Type
@@ -609,7 +619,12 @@ NextReference:
 
             If Not ArrayDefinition Is Nothing AndAlso
                 Not Name Is Nothing Then
-                def = New vbtocs7.TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, Value.ArrayInferredType, Name.IsInAttribute, Name.PhysicalLinePos)
+                If Value.FirstLogicalToken IsNot Nothing AndAlso Value.FirstLogicalToken.IsArrayStartToken Then
+                    def = New vbtocs7.TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, Value.ArrayInferredType, Name.IsInAttribute, Name.PhysicalLinePos)
+                ElseIf Type IsNot Nothing Then
+                    ' "Dim b = a" of an array a: element type and array part came from a already.
+                    def = Type
+                End If
             End If
 
             ' With Option Infer off, the declared type is replaced by object unless it is an enum,
@@ -644,6 +659,40 @@ NextReference:
     ''' name of a member chain, as String.Format(...) or s.Trim.Length). Nothing when it cannot be
     ''' told.
     ''' </summary>
+    ''' <summary>
+    ''' True for a local with an initializer C#'s var takes as VB does: not Nothing (var needs a
+    ''' type), not a lambda (var cannot hold one), not an array literal.
+    ''' </summary>
+    Private Function CanBeVar() As Boolean
+        If Name Is Nothing OrElse Value Is Nothing OrElse ArrayDefinition IsNot Nothing Then Return False
+        If Not TypeOf Line Is VariableDeclarationLine OrElse Not CType(Line, VariableDeclarationLine).IsLocalDeclaration() Then Return False
+        If CType(Line, VariableDeclarationLine).IsStatic() Then Return False
+        If Line.File IsNot Nothing AndAlso Not Line.File.OptionInfer Then Return False
+        Dim first As Token = Value.FirstLogicalToken
+        If first Is Nothing OrElse first.IsNothingToken OrElse first.IsArrayStartToken OrElse first.IsFunctionToken OrElse first.IsSubToken Then Return False
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The C# type of the initial value: the one its expression gives when that can be told,
+    ''' else the type the initializer tokens give.
+    ''' </summary>
+    Private Function ValueTypeToTargetType() As String
+        Dim d As IIdentifierDefinition = InitializerType()
+        If d IsNot Nothing Then
+            Dim s As String = CType(d, IVBConverterObject).ToTargetLanguage("")
+            If s IsNot Nothing AndAlso s <> "" Then Return s
+        End If
+        Return Value.TypeToTargetType
+    End Function
+
+    Private Function IsObjectInitializer() As Boolean
+        Dim d As IIdentifierDefinition = InitializerType()
+        If d Is Nothing Then Return False
+        Dim s As String = CType(d, IVBConverterObject).ToTargetLanguage("")
+        Return s = "object" OrElse s = "System.Object"
+    End Function
+
     Private Function InitializerType() As IIdentifierDefinition
         Try
             If Value Is Nothing OrElse Name Is Nothing Then Return Nothing
@@ -651,357 +700,10 @@ NextReference:
             For Each t As Token In Value.Contents
                 If t IsNot Nothing AndAlso t.IsLogical() Then toks.Add(t)
             Next
-            Return ExpressionType(toks, 0, toks.Count - 1)
+            Return ModExpressionTypes.ExpressionType(toks, 0, toks.Count - 1, Name)
         Catch ex As Exception
             Return Nothing
         End Try
-    End Function
-
-    Private Function TypeNamed(ByVal vbName As String) As IIdentifierDefinition
-        Return New vbtocs7.TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, vbName, Name.IsInAttribute, Name.PhysicalLinePos)
-    End Function
-
-    Private Shared Function IsBinaryOperator(ByVal t As Token, ByVal prev As Token) As Boolean
-        If t.IsNotToken Then Return False
-        If t.IsConcatenationToken OrElse t.IsComparisonOperator OrElse t.IsLogicalOperator Then Return True
-        If t.IsMathematicalOperatorToken OrElse t.IsAdditionToken OrElse t.IsSubtractionToken Then
-            ' A sign at the start or after another operator is unary.
-            If prev Is Nothing Then Return False
-            If prev.IsLeftParenToken OrElse prev.IsCommaToken Then Return False
-            If IsOperatorLike(prev) Then Return False
-            Return True
-        End If
-        Return False
-    End Function
-
-    Private Shared Function IsOperatorLike(ByVal t As Token) As Boolean
-        Return t.IsConcatenationToken OrElse t.IsComparisonOperator OrElse t.IsLogicalOperator OrElse t.IsNotToken OrElse
-            t.IsMathematicalOperatorToken OrElse t.IsAdditionToken OrElse t.IsSubtractionToken
-    End Function
-
-    ''' <summary>
-    ''' The type of the expression toks(first..last).
-    ''' </summary>
-    Private Function ExpressionType(ByVal toks As ArrayList, ByVal first As Integer, ByVal last As Integer) As IIdentifierDefinition
-        If first > last Then Return Nothing
-        ' Split at the binary operators outside parentheses.
-        Dim operands As New List(Of Integer())
-        Dim ops As New List(Of Token)
-        Dim depth As Integer = 0
-        Dim start As Integer = first
-        Dim prev As Token = Nothing
-        For i As Integer = first To last
-            Dim t As Token = CType(toks(i), Token)
-            If t.IsLeftParenToken OrElse t.IsArrayStartToken Then
-                depth += 1
-            ElseIf t.IsRightParenToken OrElse t.IsArrayEndToken Then
-                depth -= 1
-            ElseIf depth = 0 AndAlso IsBinaryOperator(t, prev) Then
-                operands.Add(New Integer() {start, i - 1})
-                ops.Add(t)
-                start = i + 1
-            End If
-            prev = t
-        Next
-        operands.Add(New Integer() {start, last})
-        If ops.Count = 0 Then Return OperandType(toks, first, last)
-
-        For Each op As Token In ops
-            If op.IsComparisonOperator OrElse op.IsAndAlsoToken OrElse op.IsOrElseToken OrElse op.IsIsToken OrElse op.IsIsNotToken OrElse op.IsLikeToken Then Return TypeNamed("Boolean")
-        Next
-        For Each op As Token In ops
-            If op.IsConcatenationToken Then Return TypeNamed("String")
-        Next
-        ' The operands' types, by their C# names.
-        Dim names As New List(Of String)
-        For Each r As Integer() In operands
-            Dim d As IIdentifierDefinition = OperandType(toks, r(0), r(1))
-            If d Is Nothing Then Return Nothing
-            Dim n As String = CSharpTypeKeyword(CType(d, IVBConverterObject).ToTargetLanguage(""))
-            If n = "" Then Return Nothing
-            names.Add(n)
-        Next
-        Dim widest As String = WidestNumericType(names)
-        For Each op As Token In ops
-            If op.IsExponentiationToken Then Return TypeNamed("Double")
-        Next
-        For Each op As Token In ops
-            If op.IsDivisionToken Then
-                If widest = "decimal" Then Return TypeNamed("Decimal")
-                If widest = "float" Then Return TypeNamed("Single")
-                Return TypeNamed("Double")
-            End If
-        Next
-        For Each op As Token In ops
-            If op.IsBackslashToken Then
-                If widest = "" Then Return Nothing
-                If widest = "decimal" OrElse widest = "float" OrElse widest = "double" OrElse widest = "long" Then Return TypeNamed("Long")
-                Return TypeNamed("Integer")
-            End If
-        Next
-        ' + with a string operand joins strings; And/Or/Xor of Booleans give a Boolean.
-        If names.Contains("string") Then
-            For Each op As Token In ops
-                If op.IsAdditionToken Then Return TypeNamed("String")
-            Next
-        End If
-        If names.TrueForAll(Function(x) x = "bool") Then Return TypeNamed("Boolean")
-        If widest = "" Then Return Nothing
-        Return TypeNamed(VBNameOf(widest))
-    End Function
-
-    ''' <summary>
-    ''' The C# keyword of a type name written either way ("int", "System.Int32", "Int32").
-    ''' </summary>
-    Private Shared Function CSharpTypeKeyword(ByVal typeText As String) As String
-        Dim s As String = If(typeText, "").Trim
-        If s.StartsWith("global::") Then s = s.Substring(8)
-        If s.StartsWith("System.") Then s = s.Substring(7)
-        Select Case s
-            Case "Byte" : Return "byte"
-            Case "SByte" : Return "sbyte"
-            Case "Int16" : Return "short"
-            Case "UInt16" : Return "ushort"
-            Case "Int32" : Return "int"
-            Case "UInt32" : Return "uint"
-            Case "Int64" : Return "long"
-            Case "UInt64" : Return "ulong"
-            Case "Decimal" : Return "decimal"
-            Case "Single" : Return "float"
-            Case "Double" : Return "double"
-            Case "String" : Return "string"
-            Case "Boolean" : Return "bool"
-            Case "Char" : Return "char"
-            Case "Object" : Return "object"
-        End Select
-        Return s
-    End Function
-
-    Private Shared ReadOnly NumericRanks() As String = {"byte", "sbyte", "short", "ushort", "int", "uint", "long", "ulong", "decimal", "float", "double"}
-
-    Private Shared Function WidestNumericType(ByVal names As List(Of String)) As String
-        Dim best As Integer = -1
-        For Each n As String In names
-            Dim r As Integer = Array.IndexOf(NumericRanks, n)
-            If r = -1 Then Return ""
-            If r > best Then best = r
-        Next
-        ' Byte and Short arithmetic gives Integer in C#; Integer holds what VB keeps as Short.
-        If best < 4 Then best = 4
-        Return NumericRanks(best)
-    End Function
-
-    Private Shared Function VBNameOf(ByVal csName As String) As String
-        Select Case csName
-            Case "byte" : Return "Byte"
-            Case "sbyte" : Return "SByte"
-            Case "short" : Return "Short"
-            Case "ushort" : Return "UShort"
-            Case "int" : Return "Integer"
-            Case "uint" : Return "UInteger"
-            Case "long" : Return "Long"
-            Case "ulong" : Return "ULong"
-            Case "decimal" : Return "Decimal"
-            Case "float" : Return "Single"
-            Case "double" : Return "Double"
-        End Select
-        Return csName
-    End Function
-
-    ''' <summary>
-    ''' The type of one operand: a literal, New T, a conversion function, an expression in
-    ''' parentheses, or the last name of a member chain ("String.Format(...)", "s.Trim.Length").
-    ''' </summary>
-    Private Function OperandType(ByVal toks As ArrayList, ByVal first As Integer, ByVal last As Integer) As IIdentifierDefinition
-        If first > last Then Return Nothing
-        Dim t As Token = CType(toks(first), Token)
-        ' Signs and Not keep the operand's type.
-        If (t.IsSubtractionToken OrElse t.IsAdditionToken OrElse t.IsNotToken) AndAlso first < last Then Return OperandType(toks, first + 1, last)
-        If t.IsLeftParenToken Then
-            Dim rp As RightParenToken = CType(t, LeftParenToken).MatchingRightParenToken
-            If rp IsNot Nothing AndAlso toks.IndexOf(rp) = last Then Return ExpressionType(toks, first + 1, last - 1)
-        End If
-        If first = last Then
-            If t.IsStringToken Then Return TypeNamed("String")
-            If t.IsCharacterToken Then Return TypeNamed("Char")
-            If t.IsIntegerToken Then Return TypeNamed(IntegerLiteralType(t.Value))
-            If t.IsDecimalToken Then Return TypeNamed("Decimal")
-            If t.IsFloatingPointToken Then Return TypeNamed(FloatingLiteralType(t.Value))
-            If t.IsDateToken Then Return TypeNamed("Date")
-            If t.IsBooleanValueToken Then Return TypeNamed("Boolean")
-        End If
-        If t.IsNewToken Then
-            ' New T(...), not an array created with its elements.
-            Dim n As Token = t.NextLogicalToken
-            If n Is Nothing Then Return Nothing
-            For i As Integer = first + 1 To last
-                If CType(toks(i), Token).IsArrayStartToken Then Return Nothing
-            Next
-            Return New vbtocs7.TypeNameToken(n)
-        End If
-        If t.IsConversionFunctionToken Then
-            Dim cf As ConversionFunctionToken = CType(t, ConversionFunctionToken)
-            Dim lp As LeftParenToken = cf.ArgumentsParen()
-            If lp IsNot Nothing AndAlso toks.IndexOf(lp.MatchingRightParenToken) = last Then
-                If cf.IsCast() Then
-                    Dim typeText As String = cf.TypeArgumentText()
-                    If typeText = "" Then Return Nothing
-                    Return TypeNamed(typeText)
-                End If
-                Dim vbName As String = ConversionResultType(t.Value)
-                If vbName <> "" Then Return TypeNamed(vbName)
-            End If
-            Return Nothing
-        End If
-        ' The last name of the chain outside parentheses; with "(...)" after it (arguments or an
-        ' index) only when it names a method or an indexed property.
-        Dim depth As Integer = 0
-        Dim lastName As IdentifierReferenceToken = Nothing
-        Dim indexedAfter As Boolean = False
-        For i As Integer = first To last
-            Dim tk As Token = CType(toks(i), Token)
-            If tk.IsLeftParenToken Then
-                If depth = 0 AndAlso lastName IsNot Nothing Then indexedAfter = True
-                depth += 1
-            ElseIf tk.IsRightParenToken Then
-                depth -= 1
-            ElseIf depth > 0 Then
-                ' inside an argument list
-            ElseIf tk.IsIdentifierReferenceToken AndAlso Not tk.IsTypeToken Then
-                lastName = CType(tk, IdentifierReferenceToken)
-                indexedAfter = False
-            ElseIf Not (tk.IsPeriodToken OrElse tk.IsMeToken OrElse tk.IsMyBaseToken OrElse tk.IsMyClassToken OrElse tk.IsVBVariableTypeToken OrElse tk.IsTypeToken) Then
-                Return Nothing
-            End If
-        Next
-        If lastName Is Nothing Then Return Nothing
-        If lastName.Definition Is Nothing Then lastName.ResolveIdentifier(True)
-        Dim def As IIdentifierDefinition = lastName.Definition
-        If def Is Nothing Then Return Nothing
-        If TypeOf def Is ExternalType OrElse def.IsTypeNameToken OrElse def.IsClassNameToken Then Return Nothing
-        If indexedAfter Then
-            ' An index of an array or of an indexable object gives its element, not the object.
-            Dim emi As ExternalMemberInfo = TryCast(def, ExternalMemberInfo)
-            If emi IsNot Nothing Then
-                Dim pi As System.Reflection.PropertyInfo = TryCast(emi.MemberInfo, System.Reflection.PropertyInfo)
-                If Not TypeOf emi.MemberInfo Is System.Reflection.MethodInfo AndAlso Not (pi IsNot Nothing AndAlso pi.GetIndexParameters().Length > 0) Then Return Nothing
-            ElseIf Not (def.IsRoutineNameToken OrElse def.IsMethod) Then
-                Return Nothing
-            End If
-        End If
-        ' An overloaded .NET method: the overload the arguments pick gives the type.
-        Dim emiCall As ExternalMemberInfo = TryCast(def, ExternalMemberInfo)
-        If emiCall IsNot Nothing AndAlso TypeOf emiCall.MemberInfo Is System.Reflection.MethodInfo Then
-            Dim rt As System.Type = OverloadReturnType(CType(emiCall.MemberInfo, System.Reflection.MethodInfo), toks, toks.IndexOf(lastName), last)
-            If rt Is Nothing Then Return Nothing
-            If rt Is GetType(System.Void) Then Return Nothing
-            Return ExternalType.InstanceFor(rt)
-        End If
-        Dim result As IIdentifierDefinition = Nothing
-        Try
-            result = def.Type
-        Catch ex As Exception
-            Return Nothing
-        End Try
-        If result Is Nothing Then Return Nothing
-        If TypeOf result Is ExternalType AndAlso CType(result, ExternalType).SystemType() Is GetType(System.Void) Then Return Nothing
-        Return result
-    End Function
-
-    ''' <summary>
-    ''' The return type of the overload of mi's method that a call with the argument list after
-    ''' toks(nameIndex) picks: the one overload with that many parameters, or the one whose
-    ''' parameter types are the arguments' types. Nothing when the overloads cannot be told apart.
-    ''' </summary>
-    Private Function OverloadReturnType(ByVal mi As System.Reflection.MethodInfo, ByVal toks As ArrayList, ByVal nameIndex As Integer, ByVal last As Integer) As System.Type
-        ' The arguments: ranges between the commas of the parentheses after the name.
-        Dim args As New List(Of Integer())
-        Dim lpIndex As Integer = nameIndex + 1
-        If lpIndex <= last AndAlso CType(toks(lpIndex), Token).IsLeftParenToken Then
-            Dim rp As RightParenToken = CType(toks(lpIndex), LeftParenToken).MatchingRightParenToken
-            Dim rpIndex As Integer = toks.IndexOf(rp)
-            If rpIndex = -1 Then Return Nothing
-            Dim depth As Integer = 0
-            Dim start As Integer = lpIndex + 1
-            For i As Integer = lpIndex + 1 To rpIndex - 1
-                Dim t As Token = CType(toks(i), Token)
-                If t.IsLeftParenToken OrElse t.IsArrayStartToken Then
-                    depth += 1
-                ElseIf t.IsRightParenToken OrElse t.IsArrayEndToken Then
-                    depth -= 1
-                ElseIf depth = 0 AndAlso t.IsCommaToken Then
-                    args.Add(New Integer() {start, i - 1})
-                    start = i + 1
-                End If
-            Next
-            If rpIndex - 1 >= lpIndex + 1 Then args.Add(New Integer() {start, rpIndex - 1})
-        End If
-        Dim candidates As New List(Of System.Reflection.MethodInfo)
-        For Each m As System.Reflection.MemberInfo In mi.DeclaringType.GetMember(mi.Name, System.Reflection.MemberTypes.Method, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.Instance)
-            Dim m2 As System.Reflection.MethodInfo = CType(m, System.Reflection.MethodInfo)
-            Dim ps() As System.Reflection.ParameterInfo = m2.GetParameters()
-            Dim isParamArray As Boolean = ps.Length > 0 AndAlso ps(ps.Length - 1).IsDefined(GetType(ParamArrayAttribute), False)
-            If ps.Length = args.Count OrElse (isParamArray AndAlso args.Count >= ps.Length - 1) Then candidates.Add(m2)
-        Next
-        If candidates.Count = 0 Then Return mi.ReturnType
-        Dim firstType As System.Type = candidates(0).ReturnType
-        If candidates.TrueForAll(Function(c) c.ReturnType Is firstType) Then Return firstType
-        ' The overload whose parameters are the arguments' own types.
-        Dim argTypes As New List(Of String)
-        For Each r As Integer() In args
-            Dim d As IIdentifierDefinition = ExpressionType(toks, r(0), r(1))
-            If d Is Nothing Then Return Nothing
-            argTypes.Add(CSharpTypeKeyword(CType(d, IVBConverterObject).ToTargetLanguage("")))
-        Next
-        For Each c As System.Reflection.MethodInfo In candidates
-            Dim ps() As System.Reflection.ParameterInfo = c.GetParameters()
-            If ps.Length <> argTypes.Count Then Continue For
-            Dim same As Boolean = True
-            For i As Integer = 0 To ps.Length - 1
-                If CSharpTypeKeyword(ps(i).ParameterType.FullName) <> argTypes(i) Then same = False
-            Next
-            If same Then Return c.ReturnType
-        Next
-        Return Nothing
-    End Function
-
-    Private Shared Function IntegerLiteralType(ByVal v As String) As String
-        Dim u As String = If(v, "").ToUpper
-        If u.EndsWith("UL") Then Return "ULong"
-        If u.EndsWith("UI") Then Return "UInteger"
-        If u.EndsWith("US") Then Return "UShort"
-        If u.EndsWith("L") OrElse u.EndsWith("&") Then Return "Long"
-        If u.EndsWith("S") Then Return "Short"
-        Return "Integer"
-    End Function
-
-    Private Shared Function FloatingLiteralType(ByVal v As String) As String
-        Dim u As String = If(v, "").ToUpper
-        If u.EndsWith("F") OrElse u.EndsWith("!") Then Return "Single"
-        If u.EndsWith("D") OrElse u.EndsWith("@") Then Return "Decimal"
-        Return "Double"
-    End Function
-
-    Private Shared Function ConversionResultType(ByVal keyword As String) As String
-        Select Case If(keyword, "").ToUpper
-            Case "CBOOL" : Return "Boolean"
-            Case "CBYTE" : Return "Byte"
-            Case "CCHAR" : Return "Char"
-            Case "CDATE" : Return "Date"
-            Case "CDBL" : Return "Double"
-            Case "CDEC" : Return "Decimal"
-            Case "CINT" : Return "Integer"
-            Case "CLNG" : Return "Long"
-            Case "COBJ" : Return "Object"
-            Case "CSBYTE" : Return "SByte"
-            Case "CSHORT" : Return "Short"
-            Case "CSNG" : Return "Single"
-            Case "CSTR" : Return "String"
-            Case "CUINT" : Return "UInteger"
-            Case "CULNG" : Return "ULong"
-            Case "CUSHORT" : Return "UShort"
-        End Select
-        Return ""
     End Function
 
 End Class

@@ -3,6 +3,8 @@
 // receives with its form fields, saves it as post-<n>.txt in the --out folder (the current folder unless
 // given) and answers "SQL EXECUTED", the reply Tracker.PostToLorneRex counts as success.
 // --count <n> ends it after n requests; without it, it runs until stopped.
+// It also stands in for the maker's online key check (CheckKey.aspx, which the KeyCheckUrl setting points
+// at): that one always refuses ("0,..."), so no key is ever accepted online.
 //
 //   mono stubs/tracker/bin/Debug/tracker.exe [--port 8731] [--out <folder>] [--count <n>]
 using System;
@@ -16,6 +18,7 @@ namespace TrackerStandIn
     internal static class Program
     {
         private const string Reply = "SQL EXECUTED";
+        private const string KeyRefused = "0,,,";
 
         private static int Main(string[] args)
         {
@@ -67,7 +70,8 @@ namespace TrackerStandIn
                 Console.Write(text.ToString());
                 Console.Out.Flush();
 
-                byte[] reply = Encoding.ASCII.GetBytes(Reply);
+                bool keyCheck = request.Url.AbsolutePath.EndsWith("CheckKey.aspx", StringComparison.OrdinalIgnoreCase);
+                byte[] reply = Encoding.ASCII.GetBytes(keyCheck ? KeyRefused : Reply);
                 context.Response.ContentType = "text/plain";
                 context.Response.ContentLength64 = reply.Length;
                 context.Response.OutputStream.Write(reply, 0, reply.Length);
