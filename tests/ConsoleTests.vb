@@ -39,6 +39,27 @@ Public Class ConsoleTests
     End Sub
 
     <Fact>
+    Public Sub TheVBProjectsOfASolutionConvert()
+        Dim folder As String = OpenNewSharedDatabase()
+        Try
+            Directory.CreateDirectory(Path.Combine(folder, "P1"))
+            WriteConsoleProject(Path.Combine(folder, "P1"))
+            File.WriteAllText(Path.Combine(folder, "X.sln"), String.Join(vbCrLf, {"",
+                "Microsoft Visual Studio Solution File, Format Version 12.00",
+                "# Visual Studio 15",
+                "Project(""{F184B08F-C81C-45F6-A57F-5ABD9991F28F}"") = ""Proj1"", ""P1\Proj1.vbproj"", ""{11111111-2222-3333-4444-555555555555}""",
+                "EndProject"}))
+            ModOleDb.CloseDatabase()
+
+            RunProgram("vbtocscmd.exe", "X.sln", folder)
+
+            Assert.True(File.Exists(Path.Combine(folder, "P1", "CS", "Shapes.cs")))
+        Finally
+            ForgetSharedDatabase()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AWrongOptionPrintsItsErrorAndTheUsageOnce()
         Dim output As String = RunProgram("vbtocscmd.exe", "/V:1999")
         Assert.Contains("Invalid Visual Studio version specified after /V 1999", output)

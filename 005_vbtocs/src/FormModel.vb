@@ -172,9 +172,9 @@ Public NotInheritable Class ProjectDefinition
                 s = "c:\inetpub\wwwroot\" & Mid(s, 18)
                 s = Replace(s, "/", "\")
             Else
-                ' Relative paths are joined to the solution folder as written, with any ".."
-                ' segments kept.
-                s = Me.SolutionFile.Directory & "\" & s
+                ' Relative paths are joined to the solution folder, with any ".." segments kept;
+                ' the solution's backslashes become this system's separator.
+                s = System.IO.Path.Combine(Me.SolutionFile.Directory, s.Replace("\"c, System.IO.Path.DirectorySeparatorChar))
             End If
             Me.ProjectFileName = s
         End If

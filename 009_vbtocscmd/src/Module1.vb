@@ -382,7 +382,7 @@ join dbo.project p2 on p1.id=p2.id and p2.id in ("
             Dim paths() As String = IO.Directory.GetFiles(If(path = "", ".", path), searchPattern, IIf(searchSubdirectories, IO.SearchOption.AllDirectories, IO.SearchOption.TopDirectoryOnly))
 
             For Each projectPath As String In paths
-                list.Add(projectPath)
+                list.Add(IO.Path.GetFullPath(projectPath))
             Next projectPath
 
         Catch ex As Exception
