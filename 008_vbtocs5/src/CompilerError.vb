@@ -573,7 +573,7 @@ Public MustInherit Class CompilerError
 	''' Only this overload skips designer files and creates the note with updateAfterFix True,
 	''' so UpdateFrom later copies the fixed text into it.
 	''' </summary>
-	Protected Sub InsertConversionNote(ByVal noteType As ConversionNoteType)
+	Protected Sub InsertConversionNote(ByVal noteType As ConversionMessageCode)
 
 		'Skip conversion notes for files that were generated from web files.
 		If Me.VBFile IsNot Nothing Then
@@ -587,7 +587,7 @@ Public MustInherit Class CompilerError
 		Me.Project.RaiseConversionEvent(ConversionEventType.ConversionNote, noteType, Nothing, "")
 	End Sub
 
-	Protected Sub InsertConversionNote(ByVal noteType As ConversionNoteType, ByVal afterLineText As String)
+	Protected Sub InsertConversionNote(ByVal noteType As ConversionMessageCode, ByVal afterLineText As String)
 		If Me.VBFile IsNot Nothing Then
 			If Me.VBFile.GeneratedFromWebFile Then Exit Sub
 		End If
@@ -597,7 +597,7 @@ Public MustInherit Class CompilerError
 		Me.Project.RaiseConversionEvent(ConversionEventType.ConversionNote, noteType, Nothing, "")
 	End Sub
 
-	Protected Sub InsertConversionNote(ByVal noteType As ConversionNoteType, ByVal fileId As Integer, _
+	Protected Sub InsertConversionNote(ByVal noteType As ConversionMessageCode, ByVal fileId As Integer, _
 		ByVal projectId As Integer, ByVal lineNbr As Integer, ByVal beforeLineText As String, _
 		ByVal afterLineText As String, ByVal vbLineNbr As Integer, ByVal vbLineText As String)
 		If Me.VBFile IsNot Nothing Then
@@ -608,7 +608,7 @@ Public MustInherit Class CompilerError
 		Me.Project.RaiseConversionEvent(ConversionEventType.ConversionNote, noteType, Nothing, "")
 	End Sub
 
-	Private Sub InsertConversionNote(ByVal conversionNoteTypeId As ConversionNoteType, ByVal fileId As Integer, _
+	Private Sub InsertConversionNote(ByVal conversionNoteTypeId As ConversionMessageCode, ByVal fileId As Integer, _
 		ByVal projectId As Integer, ByVal lineNbr As Integer, ByVal beforeLineText As String, _
 		ByVal afterLineText As String, ByVal vbLineNbr As Integer, ByVal vbLineText As String, _
 		ByVal updateAfterFix As Boolean)

@@ -6,7 +6,7 @@ Public Class ConversionNote
     Inherits VBConverterObject
 
     Public Id As Integer
-    Public ConversionNoteTypeId As ConversionNoteType
+    Public ConversionNoteTypeId As ConversionMessageCode
     Public FileId As Integer
     Public ProjectId As Integer
     Public LineNbr As Integer
@@ -19,7 +19,7 @@ Public Class ConversionNote
     ''' </summary>
     Public UpdateAfterFix As Boolean
 
-    Public Sub New(ByVal conversionNoteTypeId As ConversionNoteType, ByVal fileId As Integer, ByVal projectId As Integer, ByVal lineNbr As Integer, ByVal beforeLineText As String, ByVal afterLineText As String, ByVal vbLineNbr As Integer, ByVal vbLineText As String, ByVal updateAfterFix As Boolean)
+    Public Sub New(ByVal conversionNoteTypeId As ConversionMessageCode, ByVal fileId As Integer, ByVal projectId As Integer, ByVal lineNbr As Integer, ByVal beforeLineText As String, ByVal afterLineText As String, ByVal vbLineNbr As Integer, ByVal vbLineText As String, ByVal updateAfterFix As Boolean)
         Me.ConversionNoteTypeId = conversionNoteTypeId
         Me.FileId = fileId
         Me.ProjectId = projectId
