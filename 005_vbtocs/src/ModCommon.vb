@@ -1173,6 +1173,20 @@ Public Module ModCommon
             If IsNumericType(target) Then
                 If IsNumericType(source) Then
                     If IsImplicitNumericConversion(source, target) Then Return value
+                    ' A floating or decimal value rounds (to even) into an integral type, as CInt does;
+                    ' a C# cast would truncate.
+                    If IsIntegerType(target) AndAlso (IsDoubleType(source) OrElse IsDecimalType(source)) Then
+                        Select Case NumericKeyword(target)
+                            Case "int" : Return "System.Convert.ToInt32(" & v & ")"
+                            Case "long" : Return "System.Convert.ToInt64(" & v & ")"
+                            Case "short" : Return "System.Convert.ToInt16(" & v & ")"
+                            Case "byte" : Return "System.Convert.ToByte(" & v & ")"
+                            Case "sbyte" : Return "System.Convert.ToSByte(" & v & ")"
+                            Case "uint" : Return "System.Convert.ToUInt32(" & v & ")"
+                            Case "ulong" : Return "System.Convert.ToUInt64(" & v & ")"
+                            Case "ushort" : Return "System.Convert.ToUInt16(" & v & ")"
+                        End Select
+                    End If
                     Return CastTo(v, NumericKeyword(target))
                 End If
                 If IsStringType(source) Then Return NumericKeyword(target) & ".Parse(" & v & ")"

@@ -54,6 +54,14 @@ Public Class ExternalType
         If t Is Nothing Then Return ""
         If t.IsByRef Then t = t.GetElementType()
         If t.IsArray Then Return TargetTypeName(t.GetElementType()) & "[" & New String(","c, t.GetArrayRank() - 1) & "]"
+        ' A constructed generic type with its type arguments: System.Func<int, int>.
+        If t.IsGenericType AndAlso Not t.IsGenericTypeDefinition AndAlso Not t.IsNested Then
+            Dim args As New List(Of String)
+            For Each a As System.Type In t.GetGenericArguments()
+                args.Add(TargetTypeName(a))
+            Next
+            Return TypeFullName(t) & "<" & String.Join(", ", args.ToArray()) & ">"
+        End If
         Select Case TypeFullName(t)
             Case "System.Object" : Return TargetObjectClass
             Case "System.String" : Return TargetStringType

@@ -162,7 +162,8 @@ Public NotInheritable Class LeftParenToken
     ''' </summary>
     Public Function IsArrayBound() As Boolean
         Dim n As Token = NextLogicalToken()
-        If n Is Nothing OrElse n.IsRightParenToken OrElse n.IsOfToken Then Return False
+        ' "(,)" is a rank without bounds.
+        If n Is Nothing OrElse n.IsRightParenToken OrElse n.IsCommaToken OrElse n.IsOfToken Then Return False
         Dim rp As RightParenToken = MatchingRightParenToken()
         If rp Is Nothing Then Return False
         Dim after As Token = rp.NextLogicalToken

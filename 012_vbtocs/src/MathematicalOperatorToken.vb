@@ -90,7 +90,8 @@ Public MustInherit Class MathematicalOperatorToken
             End If
             If t.IsIdentifierReferenceToken Then
                 Dim def As IIdentifierDefinition = CType(t, IdentifierReferenceToken).Definition
-                If def Is Nothing OrElse def.Type Is Nothing Then Return ""
+                If def Is Nothing Then Return t.LambdaParameterType()
+                If def.Type Is Nothing Then Return ""
                 If TypeOf def Is VariableConstantNameToken Then
                     Dim vcd As VariableConstantDefinition = CType(def, VariableConstantNameToken).Definition
                     If vcd IsNot Nothing AndAlso vcd.ArrayDefinition IsNot Nothing Then Return ""
@@ -118,14 +119,98 @@ Public MustInherit Class MathematicalOperatorToken
     End Function
 
     ''' <summary>
+    ''' The last token of the operand after this operator as Visual Basic binds it: operators
+    ''' binding tighter than this one belong to it (a \ b * c is a \ (b * c), a Mod b \ c is
+    ''' a Mod (b \ c)). needsGrouping tells that the operand holds * / or \, which C# binds as
+    ''' tightly as \ and Mod (written / and %), so the operand needs parentheses there.
+    ''' </summary>
+    Public Function BoundRightOperandLast(ByRef needsGrouping As Boolean) As Token
+        needsGrouping = False
+        Dim own As Integer = OperatorPrecedence()
+        Dim last As Token = OperandEndAfter(Me)
+        While last IsNot Nothing
+            Dim n As Token = last.NextLogicalToken
+            If n Is Nothing OrElse Not n.IsMathematicalOperatorToken Then Exit While
+            Dim p As Integer = n.OperatorPrecedence()
+            If p >= own Then Exit While
+            Dim e As Token = OperandEndAfter(n)
+            If e Is Nothing Then Exit While
+            If p >= 3 Then needsGrouping = True
+            last = e
+        End While
+        Return last
+    End Function
+
+    ''' <summary>
+    ''' The first token of the operand before this operator as Visual Basic binds it: operators
+    ''' binding as tightly or tighter belong to it (a * b + c: a * b; a - b + c: a - b).
+    ''' </summary>
+    Public Function BoundLeftOperandFirst() As Token
+        Dim own As Integer = OperatorPrecedence()
+        Dim first As Token = OperandStartBefore(Me)
+        While first IsNot Nothing
+            Dim p As Token = first.PrevLogicalToken
+            If p Is Nothing OrElse Not p.IsMathematicalOperatorToken Then Exit While
+            Dim pp As Integer = p.OperatorPrecedence()
+            If pp > own Then Exit While
+            ' A sign belongs to its operand.
+            If (p.IsSubtractionToken OrElse p.IsAdditionToken) AndAlso pp = 2 Then
+                first = p
+                Continue While
+            End If
+            Dim st As Token = OperandStartBefore(p)
+            If st Is Nothing Then Exit While
+            first = st
+        End While
+        Return first
+    End Function
+
+    ''' <summary>
+    ''' The C# type of the operand first..last; "" when it cannot be told.
+    ''' </summary>
+    Protected Shared Function RangeType(ByVal first As Token, ByVal last As Token) As String
+        Try
+            If first Is Nothing OrElse last Is Nothing Then Return ""
+            If first Is last AndAlso first.IsStringToken Then Return TargetStringType
+            Dim tc As LogicalLineTokenCollection = first.LogicalLineTokenCollection
+            If tc Is Nothing OrElse last.LogicalLineIndex < first.LogicalLineIndex Then Return ""
+            Return New TokenCollection(tc, first.LogicalLineIndex, last.LogicalLineIndex).TypeToTargetType(True)
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
+
+    Protected Shared Function IsNumeric(ByVal targetType As String) As Boolean
+        Return IsIntegral(targetType) OrElse targetType = "double" OrElse targetType = "float" OrElse targetType = "decimal"
+    End Function
+
+    ''' <summary>
+    ''' True for \ or Mod whose right operand needs parentheses in C# (see BoundRightOperandLast).
+    ''' </summary>
+    Public Function RightOperandNeedsGrouping() As Boolean
+        If Not (IsBackslashToken() OrElse IsModulusToken()) Then Return False
+        Dim g As Boolean
+        BoundRightOperandLast(g)
+        Return g
+    End Function
+
+    ''' <summary>
     ''' True when an operand is a Double, Single or Decimal (integer division then converts both
     ''' operands to Long first).
     ''' </summary>
     Public Function HasNonIntegralOperand() As Boolean
+        Dim g As Boolean
         Select Case LeftOperandType()
             Case "double", "float", "decimal" : Return True
         End Select
         Select Case RightOperandType()
+            Case "double", "float", "decimal" : Return True
+        End Select
+        ' Operands of several tokens as Visual Basic binds them: a * 1.5 \ b, a \ b ^ 2.
+        Select Case RangeType(BoundLeftOperandFirst(), PrevLogicalToken())
+            Case "double", "float", "decimal" : Return True
+        End Select
+        Select Case RangeType(NextLogicalToken(), BoundRightOperandLast(g))
             Case "double", "float", "decimal" : Return True
         End Select
         Return False

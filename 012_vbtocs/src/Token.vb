@@ -262,35 +262,119 @@ Public MustInherit Class Token
     End Function
 
     ''' <summary>
-    ''' True for "As Type" of a lambda parameter, "Function(x As Integer) ...": C# infers the
-    ''' parameter types of a lambda, so they write nothing (and IsInCastTypeArgument is True for
-    ''' them, so every writer skips them alike).
+    ''' True for "As Type" of a lambda parameter, "Function(x As Integer) ...": the type is
+    ''' written in front of the parameter's name, "(int x) =>" (LambdaParameterTypeText), so these
+    ''' tokens write nothing where they stand (and IsInCastTypeArgument is True for them, so every
+    ''' writer skips them alike). The list's "," and ")" are no part of a type.
     ''' </summary>
     Public Function IsInLambdaParameterType() As Boolean
-        Dim sawAs As Boolean = IsAsToken()
+        Dim lp As LeftParenToken = EnclosingLambdaParameterList()
+        If lp Is Nothing Then Return False
+        Dim inType As Boolean = False
         Dim depth As Integer = 0
+        Dim t As Token = lp.NextLogicalToken
+        While t IsNot Nothing
+            If depth = 0 AndAlso t.IsCommaToken Then
+                inType = False
+            ElseIf depth = 0 AndAlso t.IsAsToken Then
+                inType = True
+            End If
+            If t Is Me Then Return inType AndAlso Not (depth = 0 AndAlso t.IsCommaToken)
+            If t.IsLeftParenToken Then
+                depth += 1
+            ElseIf t.IsRightParenToken Then
+                depth -= 1
+            End If
+            t = t.NextLogicalToken
+        End While
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' The parameter list "(" of the lambda whose parameter list holds this token (its closing
+    ''' ")" excluded); Nothing when the token is not in one.
+    ''' </summary>
+    Private Function EnclosingLambdaParameterList() As LeftParenToken
+        Dim depth As Integer = 0
+        If IsRightParenToken() Then depth = 1
         Dim t As Token = PrevLogicalToken()
         While t IsNot Nothing
             If t.IsRightParenToken Then
                 depth += 1
             ElseIf t.IsLeftParenToken Then
                 If depth = 0 Then
-                    If Not sawAs Then Return False
                     Dim k As Token = t.PrevLogicalToken
-                    If k Is Nothing Then Return False
-                    Return (k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda)
-                End If
-                depth -= 1
-            ElseIf depth = 0 Then
-                If t.IsCommaToken Then
-                    If Not sawAs Then Return False
-                ElseIf t.IsAsToken Then
-                    sawAs = True
+                    If k IsNot Nothing AndAlso ((k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda)) Then Return CType(t, LeftParenToken)
+                    ' "(Of T)" of a parameter's type: go on outwards.
+                Else
+                    depth -= 1
                 End If
             End If
             t = t.PrevLogicalToken
         End While
-        Return False
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' For the name of a typed lambda parameter ("x" of "Function(x As Integer)"): its C# type
+    ''' followed by a space, "int ", written in front of the name; "" for any other token.
+    ''' </summary>
+    Public Function LambdaParameterTypeText() As String
+        Dim n As Token = NextLogicalToken()
+        If n Is Nothing OrElse Not n.IsAsToken OrElse IsInCastTypeArgument() Then Return ""
+        If Not n.IsInLambdaParameterType() Then Return ""
+        Dim l As New ArrayList
+        Dim depth As Integer = 0
+        Dim t As Token = n.NextLogicalToken
+        While t IsNot Nothing
+            If depth = 0 AndAlso (t.IsCommaToken OrElse t.IsRightParenToken) Then Exit While
+            If t.IsLeftParenToken Then
+                depth += 1
+            ElseIf t.IsRightParenToken Then
+                depth -= 1
+            End If
+            l.Add(t)
+            t = t.NextLogicalToken
+        End While
+        If l.Count = 0 Then Return ""
+        WritingCastType = True
+        Try
+            Return TokenCollection.JoinTokens(l, "").Trim & " "
+        Finally
+            WritingCastType = False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' For a name used in the body of a lambda of this line that gives it a type
+    ''' ("x" in "Function(x As Integer) x * x"): that parameter's C# type; "" otherwise (the
+    ''' innermost such lambda before the name decides).
+    ''' </summary>
+    Public Function LambdaParameterType() As String
+        Try
+            If Not IsIdentifierReferenceToken() Then Return ""
+            Dim p As Token = PrevLogicalToken()
+            If p IsNot Nothing AndAlso p.IsPeriodToken Then Return ""
+            Dim k As Token = p
+            While k IsNot Nothing
+                If (k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda) Then
+                    Dim rp As RightParenToken = CType(k.NextLogicalToken, LeftParenToken).MatchingRightParenToken()
+                    If rp IsNot Nothing AndAlso rp.LogicalLineIndex < LogicalLineIndex Then
+                        Dim t As Token = k.NextLogicalToken.NextLogicalToken
+                        While t IsNot Nothing AndAlso t IsNot rp
+                            If String.Compare(t.Value, Value, True) = 0 AndAlso t.NextLogicalToken IsNot Nothing AndAlso t.NextLogicalToken.IsAsToken Then
+                                Return t.LambdaParameterTypeText().Trim
+                            End If
+                            t = t.NextLogicalToken
+                        End While
+                    End If
+                End If
+                k = k.PrevLogicalToken
+            End While
+            Return ""
+        Catch ex As Exception
+            Return ""
+        End Try
     End Function
 
 #End Region
@@ -401,7 +485,7 @@ Public MustInherit Class Token
     Public Function TargetPrefix() As String
         Dim s As String = ""
         If Not IsLogical() Then Return s
-        s = ByRefArgumentPrefix()
+        s = ByRefArgumentPrefix() & LambdaParameterTypeText()
         For Each c As ConcatenationToken In LineTokensOf(Of ConcatenationToken)()
             Dim f As Token = c.LeftOperandFirst()
             If f Is Me AndAlso c.IsChainStart Then
@@ -420,11 +504,25 @@ Public MustInherit Class Token
                 s &= TargetStringType & ".IsNullOrEmpty("
             End If
         Next
+        ' Additions that VB makes numeric or late-bound; the one enclosing the others goes first.
+        Dim adds As New List(Of KeyValuePair(Of Integer, String))
+        For Each a As AdditionToken In LineTokensOf(Of AdditionToken)()
+            Dim endsAt As Token = Nothing
+            Dim p As String = a.OperandPrefix(Me, endsAt)
+            If p <> "" Then adds.Add(New KeyValuePair(Of Integer, String)(If(endsAt Is Nothing, Integer.MaxValue, endsAt.LogicalLineIndex), p))
+        Next
+        adds.Sort(Function(x, y) y.Key.CompareTo(x.Key))
+        For Each kv As KeyValuePair(Of Integer, String) In adds
+            s &= kv.Value
+        Next
         For Each b As BackslashToken In LineTokensOf(Of BackslashToken)()
             If b.HasNonIntegralOperand Then
-                If OperandStartBefore(b) Is Me Then s &= "Convert.ToInt64("
+                If b.BoundLeftOperandFirst() Is Me Then s &= "Convert.ToInt64("
                 If b.NextLogicalToken Is Me Then s &= "Convert.ToInt64("
             End If
+        Next
+        For Each m As MathematicalOperatorToken In LineTokensOf(Of MathematicalOperatorToken)()
+            If m.NextLogicalToken Is Me AndAlso m.RightOperandNeedsGrouping() Then s &= "("
         Next
         For Each op As ExponentiationToken In PowerOperators()
             Dim st As Token = OperandStartBefore(op)
@@ -497,10 +595,18 @@ Public MustInherit Class Token
         For Each op As ExponentiationToken In PowerOperators()
             If OperandEndAfter(op) Is Me Then s &= ")"
         Next
+        For Each a As AdditionToken In LineTokensOf(Of AdditionToken)()
+            s &= a.OperandSuffix(Me)
+        Next
+        For Each m As MathematicalOperatorToken In LineTokensOf(Of MathematicalOperatorToken)()
+            Dim g As Boolean
+            If (m.IsBackslashToken OrElse m.IsModulusToken) AndAlso m.BoundRightOperandLast(g) Is Me AndAlso g Then s &= ")"
+        Next
         For Each b As BackslashToken In LineTokensOf(Of BackslashToken)()
             If b.HasNonIntegralOperand Then
                 If b.PrevLogicalToken Is Me Then s &= ")"
-                If OperandEndAfter(b) Is Me Then s &= ")"
+                Dim g As Boolean
+                If b.BoundRightOperandLast(g) Is Me Then s &= ")"
             End If
         Next
         For Each lk As LikeToken In LineTokensOf(Of LikeToken)()

@@ -85,6 +85,13 @@ Public MustInherit Class VariableConstantDefinition
         '//Identify the Name token
         Dim indexOfAsToken As Integer
         indexOfAsToken = line.IndexOfFirstTokenType(GetType(AsToken), startIndex)
+        ' An As after the initializer's "=" is the value's (Function(x As Integer) ...).
+        For i As Integer = startIndex To Math.Min(indexOfAsToken, endIndex)
+            If line.Token(i) IsNot Nothing AndAlso line.Token(i).IsEqualsToken() Then
+                indexOfAsToken = -1
+                Exit For
+            End If
+        Next
 
         Dim indexOfFirstNonModifierToken As Integer = 0
         Dim closingParenIndex As Integer
@@ -171,6 +178,22 @@ Public MustInherit Class VariableConstantDefinition
                             If Not indexOfFirstNonModifierToken + 4 >= endIndex Then
                                 Dim type0 As Token = line.Token(indexOfFirstNonModifierToken + 4)
                                 ParseGenericTypeValues(type0, GenericTypeValues)
+
+                                ' New T() {...} (or T(,), T()()): the variable is an array of T.
+                                Dim lp As Token = type0
+                                If lp IsNot Nothing AndAlso lp.IsLeftParenToken() AndAlso lp.NextLogicalToken IsNot Nothing AndAlso lp.NextLogicalToken.IsOfToken() Then
+                                    Dim rpOf As RightParenToken = CType(lp, LeftParenToken).MatchingRightParenToken()
+                                    lp = If(rpOf Is Nothing, Nothing, rpOf.NextLogicalToken)
+                                End If
+                                If lp IsNot Nothing AndAlso lp.IsLeftParenToken() Then
+                                    Dim lastRp As Integer = IndexOfClosingParen(line, lp.LogicalLineIndex)
+                                    Do While lastRp < endIndex AndAlso line.Token(lastRp + 1).IsLeftParenToken()
+                                        lastRp = IndexOfClosingParen(line, lastRp + 1)
+                                    Loop
+                                    If lastRp < endIndex AndAlso line.Token(lastRp + 1).IsArrayStartToken() Then
+                                        ArrayDefinition = New ArrayDefinitionTokenCollection(line.Tokens, lp.LogicalLineIndex, lastRp)
+                                    End If
+                                End If
                             End If
 
                             If asToken = False Then
@@ -404,6 +427,9 @@ Public MustInherit Class VariableConstantDefinition
             Catch ex As Exception
                 'is not resolved, thus no definition
             End Try
+        ElseIf LambdaDelegateType(ct) IsNot Nothing Then
+            ' Function(x As Integer) x * x: a Func (Sub: an Action) of the parameter types.
+            Type = New ExternalType(LambdaDelegateType(ct))
         Else
             'i.e. (x+y).tostring( ) (x+y).tostring.length 
 
@@ -414,6 +440,49 @@ Public MustInherit Class VariableConstantDefinition
 
 
     End Sub
+
+    ''' <summary>
+    ''' The delegate type Visual Basic infers for a lambda that starts at ct and gives all its
+    ''' parameters a type: Func of the parameter types and the body's type (Object when the body's
+    ''' type cannot be told), Action of the parameter types for a Sub; Nothing for anything else.
+    ''' </summary>
+    Protected Function LambdaDelegateType(ByVal ct As Token) As System.Type
+        Try
+            Dim isFunction As Boolean = ct.IsFunctionToken AndAlso CType(ct, FunctionToken).IsLambda
+            If Not isFunction AndAlso Not (ct.IsSubToken AndAlso CType(ct, SubToken).IsLambda) Then Return Nothing
+            Dim lp As LeftParenToken = CType(ct.NextLogicalToken, LeftParenToken)
+            Dim rp As RightParenToken = lp.MatchingRightParenToken()
+            If rp Is Nothing Then Return Nothing
+            Dim types As New List(Of System.Type)
+            Dim t As Token = lp.NextLogicalToken
+            While t IsNot rp
+                ' name As Type [,]
+                Dim a As Token = t.NextLogicalToken
+                If a Is Nothing OrElse Not a.IsAsToken Then Return Nothing
+                Dim tn As Token = a.NextLogicalToken
+                If tn Is Nothing Then Return Nothing
+                Dim after As Token = tn.NextLogicalToken
+                If after IsNot rp AndAlso Not after.IsCommaToken Then Return Nothing
+                Dim st As System.Type = TokenClassifier.SystemTypeFor(tn.Value)
+                If st Is Nothing AndAlso TypeOf tn Is IIdentifierDefinition Then st = CType(tn, IIdentifierDefinition).SystemType()
+                If st Is Nothing Then Return Nothing
+                types.Add(st)
+                t = If(after Is rp, rp, after.NextLogicalToken)
+            End While
+            If Not isFunction Then Return System.Linq.Expressions.Expression.GetActionType(types.ToArray())
+            Dim body As Token = rp.NextLogicalToken
+            Dim rt As System.Type = Nothing
+            If body IsNot Nothing Then
+                Dim bodyType As String = New TokenCollection(Line.Tokens, body.LogicalLineIndex, Line.Tokens.LastLogicalToken.LogicalLineIndex).TypeToTargetType(True)
+                rt = TokenClassifier.SystemTypeFor(bodyType)
+            End If
+            If rt Is Nothing Then rt = GetType(Object)
+            types.Add(rt)
+            Return System.Linq.Expressions.Expression.GetFuncType(types.ToArray())
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
 
     ''' <summary>
     ''' Takes the type of the variable v the initializer starts with: all of it (array part and
