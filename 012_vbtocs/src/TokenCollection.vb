@@ -194,7 +194,10 @@ Public Class TokenCollection
             If types.TrueForAll(Function(x) x = "decimal") Then Return "decimal"
             Return "double"
         End If
-        If allOps.TrueForAll(Function(o) o.IsAdditionToken()) AndAlso types.Contains(TargetStringType) Then Return TargetStringType
+        ' String + String joins; a String added to a number is added as Double (Strict Off).
+        If allOps.TrueForAll(Function(o) o.IsAdditionToken()) AndAlso types.TrueForAll(Function(x) x = TargetStringType) Then Return TargetStringType
+        If allOps.TrueForAll(Function(o) o.IsAdditionToken()) AndAlso types.Contains(TargetStringType) AndAlso
+            types.TrueForAll(Function(x) x = TargetStringType OrElse Array.IndexOf(NumericOrder, x) >= 0) Then Return "double"
         If allOps.Exists(Function(o) o.IsBackslashToken()) Then
             If types.Contains("long") OrElse types.Contains("ulong") Then Return "long"
             Return "int"
@@ -294,7 +297,8 @@ Public Class TokenCollection
             Dim def As IIdentifierDefinition = Nothing
             If idr.LastTerm() IsNot Nothing Then def = idr.LastTerm().Definition
             If def Is Nothing Then def = idr.Definition
-            If def Is Nothing Then Return ""
+            ' A typed parameter of a lambda on the same line has no definition of its own.
+            If def Is Nothing Then Return first.LambdaParameterType()
             Dim indexed As Boolean = nextToken IsNot Nothing AndAlso nextToken.IsLeftParenToken()
             ' A function's own name gives its return type; its arguments are variables.
             If def.IsRoutineNameToken() AndAlso def.LogicalLine IsNot Nothing AndAlso def.LogicalLine.IsRoutineLineAbstract() Then

@@ -1,8 +1,9 @@
 // Stand-in for ActiproSoftware SyntaxEditor: the view objects of an editor (EditorView, its Selection,
-// its display lines) and the collections the forms index (Views(0), DisplayLines(i)).
+// its display lines) and the collections the forms index (Views(0), DisplayLines(i)). The stand-in
+// shows one display line per document line.
 using System;
-using System.Collections;
 using System.Collections.Generic;
+using System.Collections.ObjectModel;
 
 namespace ActiproSoftware.SyntaxEditor
 {
@@ -10,84 +11,47 @@ namespace ActiproSoftware.SyntaxEditor
     public class EditorView
     {
         private readonly SyntaxEditor m_Editor;
-        private readonly Selection m_Selection;
-        private readonly DisplayLineCollection m_DisplayLines;
 
         internal EditorView(SyntaxEditor editor)
         {
             m_Editor = editor;
-            m_Selection = new Selection(editor);
-            m_DisplayLines = new DisplayLineCollection(editor);
+            Selection = new Selection(editor);
         }
 
-        public Selection Selection
-        {
-            get { return m_Selection; }
-        }
+        public Selection Selection { get; private set; }
 
-        /// <summary>The lines as shown: one per document line, more where a long line wraps.</summary>
         public DisplayLineCollection DisplayLines
         {
-            get { return m_DisplayLines; }
+            get { return new DisplayLineCollection(m_Editor.Document.Lines.Count); }
         }
 
-        /// <summary>Index of the display line at the top of the view; setting it scrolls.</summary>
         public int FirstVisibleDisplayLineIndex
         {
-            get { return m_Editor.FirstVisibleDisplayLine; }
-            set { m_Editor.FirstVisibleDisplayLine = value; }
+            get { return m_Editor.FirstVisibleLine; }
+            set { m_Editor.FirstVisibleLine = value; }
         }
 
-        /// <summary>How many whole display lines fit in the view.</summary>
         public int VisibleDisplayLineCount
         {
-            get { return m_Editor.VisibleDisplayLineCount; }
+            get { return m_Editor.VisibleLineCount; }
         }
 
-        /// <summary>
-        /// Puts the caret at the start of document line lineIndex (0-based) and scrolls so that
-        /// linesAbove display lines show above it.
-        /// </summary>
+        /// <summary>Puts the caret at the start of line lineIndex (0-based) with linesAbove lines above it.</summary>
         public void GoToLine(int lineIndex, int linesAbove)
         {
-            m_Editor.GoToLine(lineIndex, linesAbove);
+            int start = m_Editor.GetFirstCharIndexFromLine(Math.Max(0, Math.Min(lineIndex, m_Editor.Document.Lines.Count - 1)));
+            m_Editor.Select(Math.Max(0, start), 0);
+            FirstVisibleDisplayLineIndex = lineIndex - Math.Max(0, linesAbove);
         }
     }
 
-    public class EditorViewCollection : IEnumerable<EditorView>
+    public class EditorViewCollection : ReadOnlyCollection<EditorView>
     {
-        private readonly List<EditorView> m_Views = new List<EditorView>();
-
-        internal EditorViewCollection(EditorView view)
+        internal EditorViewCollection(EditorView view) : base(new[] { view })
         {
-            m_Views.Add(view);
-        }
-
-        public int Count
-        {
-            get { return m_Views.Count; }
-        }
-
-        public EditorView this[int index]
-        {
-            get { return m_Views[index]; }
-        }
-
-        public IEnumerator<EditorView> GetEnumerator()
-        {
-            return m_Views.GetEnumerator();
-        }
-
-        IEnumerator IEnumerable.GetEnumerator()
-        {
-            return GetEnumerator();
         }
     }
 
-    /// <summary>
-    /// The selection of a view: StartOffset is where it was anchored, the caret is at its other end.
-    /// An empty selection is just the caret.
-    /// </summary>
     public class Selection
     {
         private readonly SyntaxEditor m_Editor;
@@ -99,94 +63,33 @@ namespace ActiproSoftware.SyntaxEditor
 
         public int StartOffset
         {
-            get { return AnchorOffset; }
+            get { return m_Editor.SelectionStart; }
         }
 
-        internal int AnchorOffset { get; private set; }
-
-        internal int CaretOffset { get; private set; }
-
-        internal SelectionModes Mode { get; private set; }
-
-        internal int FirstOffset
-        {
-            get { return Math.Min(AnchorOffset, CaretOffset); }
-        }
-
-        internal int LastOffset
-        {
-            get { return Math.Max(AnchorOffset, CaretOffset); }
-        }
-
-        internal bool IsEmpty
-        {
-            get { return AnchorOffset == CaretOffset; }
-        }
-
-        /// <summary>Selects length characters from offset (a negative length selects backwards).</summary>
+        /// <summary>Selects length characters from offset; a block selection is shown as a stream.</summary>
         public void SelectRange(int offset, int length, SelectionModes mode)
         {
-            Set(offset, offset + length, mode);
-            m_Editor.EnsureCaretVisible();
-        }
-
-        internal void Set(int anchor, int caret, SelectionModes mode)
-        {
-            int max = m_Editor.Document.Length;
-            anchor = Math.Max(0, Math.Min(anchor, max));
-            caret = Math.Max(0, Math.Min(caret, max));
-            if (anchor == AnchorOffset && caret == CaretOffset && mode == Mode) return;
-            AnchorOffset = anchor;
-            CaretOffset = caret;
-            Mode = mode;
-            m_Editor.OnSelectionMoved();
+            if (length < 0) { offset += length; length = -length; }
+            m_Editor.Select(offset, length);
+            m_Editor.ScrollToCaret();
         }
     }
 
-    /// <summary>One line as shown on screen: a piece of a document line.</summary>
     public class DisplayLine
     {
-        internal DisplayLine(int documentLineIndex, int startCharacter, int length)
+        internal DisplayLine(int documentLineIndex)
         {
             DocumentLineIndex = documentLineIndex;
-            StartCharacter = startCharacter;
-            Length = length;
         }
 
         public int DocumentLineIndex { get; private set; }
-
-        internal int StartCharacter { get; private set; }
-
-        internal int Length { get; private set; }
     }
 
-    public class DisplayLineCollection : IEnumerable<DisplayLine>
+    public class DisplayLineCollection : ReadOnlyCollection<DisplayLine>
     {
-        private readonly SyntaxEditor m_Editor;
-
-        internal DisplayLineCollection(SyntaxEditor editor)
+        internal DisplayLineCollection(int count) : base(new List<DisplayLine>())
         {
-            m_Editor = editor;
-        }
-
-        public int Count
-        {
-            get { return m_Editor.DisplayLineList.Count; }
-        }
-
-        public DisplayLine this[int index]
-        {
-            get { return m_Editor.DisplayLineList[index]; }
-        }
-
-        public IEnumerator<DisplayLine> GetEnumerator()
-        {
-            return m_Editor.DisplayLineList.GetEnumerator();
-        }
-
-        IEnumerator IEnumerable.GetEnumerator()
-        {
-            return GetEnumerator();
+            for (int i = 0; i < count; i++) Items.Add(new DisplayLine(i));
         }
     }
 }

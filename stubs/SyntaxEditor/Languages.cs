@@ -8,13 +8,9 @@ namespace ActiproSoftware.SyntaxEditor
 {
     public class SyntaxLanguage : Component
     {
-        public SyntaxLanguage()
+        public SyntaxLanguage(IContainer container)
         {
             ErrorDisplayEnabled = true;
-        }
-
-        public SyntaxLanguage(IContainer container) : this()
-        {
             if (container != null) container.Add(this);
         }
 
@@ -25,13 +21,8 @@ namespace ActiproSoftware.SyntaxEditor
 
 namespace ActiproSoftware.SyntaxEditor.Addons.DotNet
 {
-    /// <summary>Base of the .NET languages.</summary>
     public class DotNetSyntaxLanguage : SyntaxLanguage
     {
-        public DotNetSyntaxLanguage()
-        {
-        }
-
         public DotNetSyntaxLanguage(IContainer container) : base(container)
         {
         }
@@ -42,10 +33,6 @@ namespace ActiproSoftware.SyntaxEditor.Addons.VB
 {
     public class VBSyntaxLanguage : ActiproSoftware.SyntaxEditor.Addons.DotNet.DotNetSyntaxLanguage
     {
-        public VBSyntaxLanguage()
-        {
-        }
-
         public VBSyntaxLanguage(IContainer container) : base(container)
         {
         }
@@ -56,10 +43,6 @@ namespace ActiproSoftware.SyntaxEditor.Addons.CSharp
 {
     public class CSharpSyntaxLanguage : ActiproSoftware.SyntaxEditor.Addons.DotNet.DotNetSyntaxLanguage
     {
-        public CSharpSyntaxLanguage()
-        {
-        }
-
         public CSharpSyntaxLanguage(IContainer container) : base(container)
         {
         }
