@@ -1,6 +1,3 @@
-Imports System.CodeDom.Compiler
-Imports System.Reflection
-
 ' The converter engine: VB source through ConvertText to C# that the C# compiler takes and that runs as the VB did.
 Public Class EngineTests
 

@@ -1,6 +1,3 @@
-Imports System.Text.RegularExpressions
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' Program-wide constants, Visual Studio and .NET detection, trial flags and file helpers shared
 ''' by the program, the converter engine and the side programs.

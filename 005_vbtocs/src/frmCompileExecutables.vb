@@ -1,6 +1,3 @@
-Imports System.CodeDom.Compiler
-Imports Microsoft.CSharp
-
 ''' <summary>
 ''' Compiles the converted C# projects again from their current source (a target may have been
 ''' edited since its conversion), each into a throw-away library, and shows for every project

@@ -1,5 +1,3 @@
-Imports ActiproSoftware.SyntaxEditor
-
 ''' <summary>
 ''' Members the form's code calls that none of its pieces holds: row and selection helpers, the
 ''' read/worked marks of list items, unsaved-edit tests, and the small actions behind menu items.
@@ -14,7 +12,7 @@ Partial Public Class frmProjectConversionResults
         Return CStr(row(columnName))
     End Function
 
-    Private Sub ScrollToLine(ByVal editor As SyntaxEditor, ByVal lineIndex As Integer)
+    Private Sub ScrollToLine(ByVal editor As ActiproSoftware.SyntaxEditor.SyntaxEditor, ByVal lineIndex As Integer)
         GoToEditorLine(editor, lineIndex)
     End Sub
 

@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' The arguments of a call or New expression, one CallingArgumentTokenCollection each, split at the
 ''' commas that are not inside parentheses or braces.

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Text
-
 ''' <summary>
 ''' One parameter of a Sub, Function, Property, Event or Delegate declaration, e.g. "ByRef x As
 ''' Integer" or "Optional n As Integer = 5". Built by ArgumentDefinitionCollection.

@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' The parenthesized array part of a declaration, e.g. "()", "(10)", "(,)" or "(3)()" for a
 ''' jagged array. VB gives upper bounds, C# lengths, so a bound n becomes a length n + 1.

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-
 ''' <summary>
 ''' A reference of the project to an assembly: Name as the project lists it, AssemblyName (the
 ''' simple name), FileName (the hint path, "" for framework assemblies).

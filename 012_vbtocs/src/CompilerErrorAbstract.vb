@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' A compiler error (of the VB project or of the converted C# code) tied to the VB file it came
 ''' from. The wrapped CodeDom error is CompilerError.

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' A loaded referenced assembly: its public types grouped by namespace, and the resolution of a
 ''' term to one of those types.

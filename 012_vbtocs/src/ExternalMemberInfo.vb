@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' A member (field, property, method, event, constructor) of a .NET type of a referenced
 ''' assembly as a definition. Its Type is the type of its value (a method's return type, an

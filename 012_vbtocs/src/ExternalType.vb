@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' A .NET type of a referenced assembly as a definition: names resolve through its members, and
 ''' it is written in C# by its full name (or its C# keyword).

@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' One type parameter of a generic declaration, e.g. "T" or "T As {IComparable, New}".
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' The type parameters of a generic declaration, from "(Of T, U As Class)": the range given may
 ''' start at "Of" and ends before the closing paren.

@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' The type arguments of a generic type as written in VB, "(Of Integer, List(Of String))",
 ''' parentheses included. The C# text uses angle brackets: "&lt;int, List&lt;string&gt;&gt;".

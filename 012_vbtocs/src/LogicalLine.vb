@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' One VB statement. A physical line gives one logical line per statement; each starts as an
 ''' UndefinedLine and is classified into a line class, whose constructor takes over the tokens and

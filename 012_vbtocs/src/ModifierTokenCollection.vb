@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' The modifier tokens in front of a declaration (Public, Shared, Overrides ...). A visibility or
 ''' Shared forced by the converter is kept beside the tokens and replaces the written visibility in

@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' One text line of a VB file (continued lines already joined into it). Parse splits it into
 ''' tokens and into statements at the colons, makes an UndefinedLine for each statement, classifies

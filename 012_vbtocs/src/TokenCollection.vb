@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Text
-
 ''' <summary>
 ''' An ordered list of tokens. A collection built from a range of another collection shares the
 ''' token objects; it does not copy them. Logical tokens are the tokens that carry code, that is

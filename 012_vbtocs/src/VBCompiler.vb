@@ -1,7 +1,3 @@
-Imports System.CodeDom.Compiler
-Imports System.IO
-Imports Microsoft.CSharp
-
 ''' <summary>
 ''' Compiles the converted C# of a project and fixes what the compiler reports, pass after pass:
 ''' each pass compiles, records every error (CompilerError rows of that PassNbr) and lets each

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' A VB source file held as its text lines. The lines are read once, when the object is built
 ''' (or by ReadFile), and parsing works on m_Lines from then on.

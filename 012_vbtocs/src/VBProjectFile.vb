@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Threading
-Imports System.Xml
-
 ''' <summary>
 ''' A VB project being converted: the project row of the database (by id), what its .vbproj says
 ''' (files, root namespace, startup object, options, imports, references), the definitions
@@ -35,7 +31,7 @@ Public Class VBProjectFile
     ''' <summary>Set by the worker when it converts projects one after another for one window.</summary>
     Public MultiProjectConversion As Boolean = False
     ''' <summary>Writes the line cross-reference files after the conversion; the worker joins it.</summary>
-    Public CrossReferenceFileThread As Thread
+    Public CrossReferenceFileThread As Threading.Thread
     ''' <summary>Folder of the converted project, ending with a directory separator.</summary>
     Public TargetDirectory As String = ""
     Public TargetProjectName As String = ""
@@ -44,7 +40,7 @@ Public Class VBProjectFile
 
     Private m_ProjectFileFound As Boolean = False
     Private m_ProjectFileValid As Boolean = False
-    Private m_ProjectXml As XmlDocument
+    Private m_ProjectXml As Xml.XmlDocument
     Private m_VbFiles As Hashtable
     Private m_VbFileKeys As ArrayList
     Private m_OtherFiles As ArrayList
@@ -287,7 +283,7 @@ Public Class VBProjectFile
         If localFile Is Nothing OrElse localFile = "" OrElse Not File.Exists(localFile) Then Return
         m_ProjectFileFound = True
         Try
-            m_ProjectXml = New XmlDocument
+            m_ProjectXml = New Xml.XmlDocument
             m_ProjectXml.Load(localFile)
         Catch ex As Exception
             m_ProjectXml = Nothing
@@ -639,7 +635,7 @@ Public Class VBProjectFile
             StatusMessage("Compiling")
             Compiler.CompileAndFix()
             RaiseConversionEvent(ConversionEventType.ConversionProgress, 1.0, Nothing, "")
-            CrossReferenceFileThread = New Thread(AddressOf CreateLineCrossReferenceFiles)
+            CrossReferenceFileThread = New Threading.Thread(AddressOf CreateLineCrossReferenceFiles)
             CrossReferenceFileThread.Start()
         Catch ex As Exception
             HandleException(Me, ex)
@@ -752,7 +748,7 @@ Public Class VBProjectFile
     Public Sub ConvertProjectFile()
         Try
             If m_ProjectXml Is Nothing OrElse TargetDirectory = "" Then Return
-            Dim doc As XmlDocument = CType(m_ProjectXml.Clone(), XmlDocument)
+            Dim doc As Xml.XmlDocument = CType(m_ProjectXml.Clone(), XmlDocument)
             Dim root As XmlElement = doc.DocumentElement
             If root.LocalName = "VisualStudioProject" Then
                 ConvertVS2003ProjectFile(doc, root)
@@ -767,7 +763,7 @@ Public Class VBProjectFile
         End Try
     End Sub
 
-    Private Sub ConvertVS2003ProjectFile(ByVal doc As XmlDocument, ByVal root As XmlElement)
+    Private Sub ConvertVS2003ProjectFile(ByVal doc As Xml.XmlDocument, ByVal root As XmlElement)
         Dim vb As XmlElement = FirstChild(root, "VisualBasic")
         If vb Is Nothing Then Return
         Dim cs As XmlElement = doc.CreateElement(TargetLanguageNameInProjectFile)
@@ -803,7 +799,7 @@ Public Class VBProjectFile
         Next
     End Sub
 
-    Private Sub ConvertMSBuildProjectFile(ByVal doc As XmlDocument, ByVal root As XmlElement)
+    Private Sub ConvertMSBuildProjectFile(ByVal doc As Xml.XmlDocument, ByVal root As XmlElement)
         Dim ns As String = root.NamespaceURI
         For Each pg As XmlElement In ChildElements(root, "PropertyGroup")
             For Each p As XmlElement In pg.ChildNodes.OfType(Of XmlElement)().ToList()
@@ -852,7 +848,7 @@ Public Class VBProjectFile
         Next
     End Sub
 
-    Private Shared Sub AddReferenceItem(ByVal doc As XmlDocument, ByVal group As XmlElement, ByVal ns As String, ByVal name As String)
+    Private Shared Sub AddReferenceItem(ByVal doc As Xml.XmlDocument, ByVal group As XmlElement, ByVal ns As String, ByVal name As String)
         Dim r As XmlElement = doc.CreateElement("Reference", ns)
         r.SetAttribute("Include", name)
         group.AppendChild(r)
