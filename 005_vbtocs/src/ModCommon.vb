@@ -1307,6 +1307,13 @@ Public Module ModCommon
 
 #End Region
 
+    ''' <summary>
+    ''' True on 32-bit Windows, where the 64-bit download of a framework does not apply.
+    ''' </summary>
+    Public Function Is32BitWindows() As Boolean
+        Return Not Environment.Is64BitOperatingSystem
+    End Function
+
 End Module
 
 ''' <summary>
