@@ -150,4 +150,52 @@ Public Class EngineTests
         Assert.Equal(String.Join(vbLf, {"found b", "k=4", "boom", "done", "120", "3 1 8", "nothing", "b25", ""}), output)
     End Sub
 
+    <Fact>
+    Public Sub MultiLineSubLambdaKeepsTheRestOfItsRoutine()
+        Dim script As New VBScriptProject({
+            "Module Module1",
+            "    Sub Main()",
+            "        Dim g = Sub(s As String)",
+            "                    Console.WriteLine(s)",
+            "                End Sub",
+            "        Dim t As String = ""5""",
+            "        g(t)",
+            "    End Sub",
+            "End Module"})
+        script.DoConversion()
+        Dim csharp As String = script.ConvertedText()
+
+        Assert.Contains("System.Action<string> g = (string s) =>", csharp)
+        Assert.Equal("5" & vbLf, CompileAndRun(csharp))
+        ' The formatter takes the lambda's closing line for the end of a lambda, not of Main.
+        Dim closing As TargetLine = CType(script.VbFiles("SCRIPT.VB"), VBFile).TargetLines.Contents.Cast(Of TargetLine).First(Function(tl) tl.Text.Trim = "};")
+        Assert.Equal(TargetLineType.END_MULTI_LINE_LAMBDA, closing.LineClassification)
+    End Sub
+
+    <Fact>
+    Public Sub MultiLineFunctionLambdaReturnsItsValue()
+        Dim vb As String = String.Join(vbCrLf, {
+            "Module Module1",
+            "    Sub Main()",
+            "        Dim f = Function(x As Integer)",
+            "                    Return x * 2",
+            "                End Function",
+            "        Dim t As String = ""5""",
+            "        Console.WriteLine(f(3) & t)",
+            "    End Sub",
+            "End Module"})
+
+        Dim csharp As String = ConvertText(vb, VisualStudioVersionEnum.VS2017)
+
+        Assert.Contains("(int x) =>", csharp)
+        Assert.Equal("65" & vbLf, CompileAndRun(csharp))
+    End Sub
+
+    <Fact>
+    Public Sub ArrayOfGenericTypeKeepsItsArrayPart()
+        Dim csharp As String = ConvertText("Dim lists() As List(Of Integer) = New List(Of Integer)(2) {}", VisualStudioVersionEnum.VS2017)
+
+        Assert.Contains("List<int>[] lists = new List<int>[2 + 1];", csharp)
+    End Sub
+
 End Class

@@ -24,9 +24,10 @@ Partial Public Module ModCommon
 
     ''' <summary>
     ''' When type0 opens "(Of ...)", the tokens from that parenthesis to its closing one become
-    ''' genericTypeValues; otherwise genericTypeValues is left as it is.
+    ''' genericTypeValues and type0 moves on to the token after them (an array part, "()", or the
+    ''' arguments of New); otherwise both are left as they are.
     ''' </summary>
-    Public Sub ParseGenericTypeValues(ByVal type0 As Token, ByRef genericTypeValues As GenericTypeTokenCollection)
+    Public Sub ParseGenericTypeValues(ByRef type0 As Token, ByRef genericTypeValues As GenericTypeTokenCollection)
         If type0 Is Nothing OrElse Not type0.IsLeftParenToken() Then Return
         Dim ofToken As Token = type0.NextLogicalToken()
         If ofToken Is Nothing OrElse Not ofToken.IsOfToken() Then Return
@@ -50,6 +51,7 @@ Partial Public Module ModCommon
             End If
         Next
         genericTypeValues = New GenericTypeTokenCollection(tokens, startIndex, endIndex)
+        type0 = tokens.Token(endIndex).NextLogicalToken()
     End Sub
 
     ''' <summary>

@@ -66,6 +66,8 @@ Public Class CallLine
             Dim t As Token = Token(i)
             If t.IsLeftParenToken Then
                 Dim rp As RightParenToken = CType(t, LeftParenToken).MatchingRightParenToken
+                ' "F(Sub(x)": the call goes on after a multi-line lambda, closed by its "End Sub)".
+                If rp Is Nothing AndAlso OpensMultiLineLambda() Then Return TokensToTargetLanguage(first, last) & ";"
                 If rp Is Nothing Then Exit While
                 calleeEnd = rp.LogicalLineIndex
                 i = NextLogicalTokenIndex(calleeEnd)

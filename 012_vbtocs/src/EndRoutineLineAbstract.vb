@@ -20,4 +20,32 @@ Public MustInherit Class EndRoutineLineAbstract
         Return True
     End Function
 
+    ' True when this End Sub or End Function ends a multi-line lambda (LogicalLine.OpensMultiLineLambda).
+    Public ClosesMultiLineLambda As Boolean
+
+    ''' <summary>
+    ''' A lambda still open in the routine is closed first; the routine stays open.
+    ''' </summary>
+    Protected Overrides Function FindStartingLine() As AggregateLogicalLine
+        Dim open As Integer = 0
+        Dim l As LogicalLine = PreviousLogicalLine
+        While l IsNot Nothing AndAlso l IsNot Parent
+            If l.OpensMultiLineLambda() Then open += 1
+            If l.IsEndRoutineLine AndAlso CType(l, EndRoutineLineAbstract).ClosesMultiLineLambda Then open -= 1
+            l = l.PreviousLogicalLine
+        End While
+        ClosesMultiLineLambda = open > 0
+        If ClosesMultiLineLambda Then Return Nothing
+        Return MyBase.FindStartingLine()
+    End Function
+
+    ''' <summary>
+    ''' The end of a lambda: its closing brace, then the rest of the statement, "End Sub)" -> "});".
+    ''' </summary>
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If Not ClosesMultiLineLambda Then Return MyBase.ToTargetLanguage(qualifier)
+        Dim i As Integer = NextLogicalTokenIndex(FirstStatementTokenIndex())
+        Return "}" & TokensToTargetLanguage(i + 1, LastLogicalTokenIndex()) & ";"
+    End Function
+
 End Class

@@ -929,9 +929,22 @@ Public MustInherit Class LogicalLine
 
     Public Overridable ReadOnly Property ShouldHaveBraceAfterLine() As Boolean
         Get
-            Return False
+            Return OpensMultiLineLambda()
         End Get
     End Property
+
+    ''' <summary>
+    ''' True when the line ends with the parameter list of a lambda, "Dim g = Sub(s As String)":
+    ''' the lambda's body follows on the next lines, up to its End Sub or End Function.
+    ''' </summary>
+    Public Function OpensMultiLineLambda() As Boolean
+        Dim t As Token = LastLogicalToken()
+        If t Is Nothing OrElse Not t.IsRightParenToken Then Return False
+        Dim lp As LeftParenToken = CType(t, RightParenToken).MatchingLeftParenToken()
+        If lp Is Nothing Then Return False
+        Dim k As Token = lp.PrevLogicalToken
+        Return k IsNot Nothing AndAlso ((k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda))
+    End Function
 
 #End Region
 
@@ -1356,6 +1369,8 @@ Public MustInherit Class LogicalLine
             If Not ShouldConvertToTargetLanguage Then Return ""
             Dim s As String = ToTargetLanguage("")
             If s Is Nothing Then s = ""
+            ' The statement goes on in the lambda's body: "(string s) =>", then the block.
+            If s.EndsWith(";") AndAlso OpensMultiLineLambda() Then s = s.Substring(0, s.Length - 1)
             Dim comment As String = TrailingCommentToTargetLanguage()
             If comment <> "" Then
                 If s.Trim = "" Then

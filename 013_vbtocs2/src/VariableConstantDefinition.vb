@@ -181,10 +181,6 @@ Public MustInherit Class VariableConstantDefinition
 
                                 ' New T() {...} (or T(,), T()()): the variable is an array of T.
                                 Dim lp As Token = type0
-                                If lp IsNot Nothing AndAlso lp.IsLeftParenToken() AndAlso lp.NextLogicalToken IsNot Nothing AndAlso lp.NextLogicalToken.IsOfToken() Then
-                                    Dim rpOf As RightParenToken = CType(lp, LeftParenToken).MatchingRightParenToken()
-                                    lp = If(rpOf Is Nothing, Nothing, rpOf.NextLogicalToken)
-                                End If
                                 If lp IsNot Nothing AndAlso lp.IsLeftParenToken() Then
                                     Dim lastRp As Integer = IndexOfClosingParen(line, lp.LogicalLineIndex)
                                     Do While lastRp < endIndex AndAlso line.Token(lastRp + 1).IsLeftParenToken()
@@ -271,7 +267,7 @@ Public MustInherit Class VariableConstantDefinition
                         Arguments = New ArgumentCollection(line.Tokens, index + 1, closingParenIndex - 1)
 
                     Else
-                        ArrayDefinition = New ArrayDefinitionTokenCollection(line.Tokens, defTypeNdx + 1, closingParenIndex)
+                        ArrayDefinition = New ArrayDefinitionTokenCollection(line.Tokens, type0.LogicalLineIndex, closingParenIndex)
                     End If
 
 
