@@ -17,7 +17,7 @@ Public Class CompileProgressForm
     ''' <summary>
     ''' Shared so callers can read the outcomes and ElapsedTime after the form has closed.
     ''' </summary>
-    Public Shared OutcomesByProcessId As New Dictionary(Of Integer, ErrorLogger.CompileOutcome)
+    Friend Shared OutcomesByProcessId As New Dictionary(Of Integer, CompileResult)
     Public Shared ElapsedTime As TimeSpan
 #Region "Private Variables"
     Dim ProcessesStarted As New List(Of Process)
@@ -61,7 +61,7 @@ Public Class CompileProgressForm
                     llKill.Text = "Cancel Registration"
                 End If
                 ' Cleared for each batch, so results from an earlier form are not kept.
-                OutcomesByProcessId = New Dictionary(Of Integer, ErrorLogger.CompileOutcome)
+                OutcomesByProcessId = New Dictionary(Of Integer, CompileResult)
                 processCount = PendingProcesses.Count
                 With Me.ProgressBar1
                     ' With Minimum and Value at 1, each started job steps the bar, and the value
@@ -116,7 +116,7 @@ Public Class CompileProgressForm
                         ' Preset to FailCode, so a job that is never recorded as finished stays a
                         ' failure. Add throws on a repeated code index, which ends the batch
                         ' through the outer Catch.
-                        OutcomesByProcessId.Add(GetCodeIndex(process1), ErrorLogger.CompileOutcome.FailCode)
+                        OutcomesByProcessId.Add(GetCodeIndex(process1), CompileResult.Not_Compiled)
 
                         CheckForDoneProcesses()
 
@@ -147,7 +147,7 @@ Public Class CompileProgressForm
             End If
 
         Catch ex As Exception
-            ErrorLogger.ExceptionMsg(ex)
+            HandleException(ex)
         End Try
     End Sub
     Function getFilesInProcess(ByVal myProcess As Process) As List(Of String)
@@ -155,17 +155,18 @@ Public Class CompileProgressForm
 
         Try
             Dim fileName As String = GetProcessFilePath(myProcess)
-            Dim tProject As ProjectFile
+            Dim tProject As ProjectFileReader
             Dim projectPath As String = getVBProj(fileName)
             ' Without a project the list is empty, so this job never waits on others.
             If projectPath = String.Empty Then Return files
-            tProject = New ProjectFile(projectPath)
-            For Each item As ProjectFileEntry In tProject.fItems
-                files.Add(VisualStudioVersions.ShortenFileName(item.fName))
+            tProject = New ProjectFileReader(projectPath)
+            tProject.PopulateStructure()
+            For Each item As String In tProject.SourceVbClass.Keys
+                files.Add(FileNameWithoutDirectory(item))
             Next
             getFilesInProcess = files
         Catch ex As Exception
-            ErrorLogger.ExceptionMsg(ex)
+            HandleException(ex)
             Return files
         End Try
 
@@ -200,7 +201,7 @@ Public Class CompileProgressForm
 
 
         Catch ex As Exception
-            ErrorLogger.ExceptionMsg(ex)
+            HandleException(ex)
             getVBProj = String.Empty
         End Try
     End Function
@@ -228,7 +229,7 @@ Public Class CompileProgressForm
     Private Function CouldBeDependencyRunning(ByVal myProcess As Process) As Boolean
         For Each item As String In getFilesInProcess(myProcess)
             For Each process1 As Process In ProcessesStarted
-                If item.ToUpper() = VisualStudioVersions.ShortenFileName(GetProcessFilePath(process1)).ToUpper Then
+                If item.ToUpper() = FileNameWithoutDirectory(GetProcessFilePath(process1)).ToUpper Then
                     Return True
                 End If
 
@@ -262,34 +263,34 @@ Public Class CompileProgressForm
                 End If
             Next
             For Each p As Process In processToRemove
-                Dim iExitCode As ErrorLogger.CompileOutcome
+                Dim iExitCode As CompileResult
 
                 ProcessesStarted.Remove(p)
                 UpdateTimeRemaining("Removed item")
                 lstProjects.Items.Remove(GetProcessFilePath(p))
                 Dim tInsNum As Integer = GetCodeIndex(p)
-                Dim icodeResultFile As String = VisualStudioVersions.ConvertNumToString(tInsNum)
+                Dim icodeResultFile As String = CompilerResultsFileName(tInsNum)
                 ' The job's result file decides the count. NoChangeCode is counted under Failed;
                 ' anything other than SucceedCode is counted under Not Compiled.
-                iExitCode = ErrorLogger.GetProcessExitCode(icodeResultFile)
-                If iExitCode = ErrorLogger.CompileOutcome.SucceedCode Then
+                iExitCode = CompileResultFromResultsFile(icodeResultFile)
+                If iExitCode = CompileResult.Success Then
                     lblSuccessful.Text = CStr(CInt(lblSuccessful.Text) + 1)
                     UpdateTimeRemaining(String.Format("Changed Successful: {0}", GetCodeIndex(p)))
-                    OutcomesByProcessId(GetCodeIndex(p)) = ErrorLogger.CompileOutcome.SucceedCode
-                ElseIf iExitCode = ErrorLogger.CompileOutcome.NoChangeCode Then
+                    OutcomesByProcessId(GetCodeIndex(p)) = CompileResult.Success
+                ElseIf iExitCode = CompileResult.Fail Then
                     lblFailed.Text = CStr(CInt(lblFailed.Text) + 1)
                     UpdateTimeRemaining(String.Format("Changed Failed: {0}", GetCodeIndex(p)))
-                    OutcomesByProcessId(GetCodeIndex(p)) = ErrorLogger.CompileOutcome.NoChangeCode
+                    OutcomesByProcessId(GetCodeIndex(p)) = CompileResult.Fail
                 Else
                     lblNotCompiled.Text = CStr(CInt(lblNotCompiled.Text) + 1)
                     UpdateTimeRemaining(String.Format("Nothing Happenned: {0}", GetCodeIndex(p)))
-                    OutcomesByProcessId(GetCodeIndex(p)) = ErrorLogger.CompileOutcome.FailCode
+                    OutcomesByProcessId(GetCodeIndex(p)) = CompileResult.Not_Compiled
                 End If
                 Try
                     ' Deleted so a later read for the same index does not see this result.
                     If IO.File.Exists(icodeResultFile) Then IO.File.Delete(icodeResultFile)
                 Catch ex As Exception
-                    ErrorLogger.ExceptionMsg(ex)
+                    HandleException(ex)
                 End Try
             Next
             If processToRemove.Count > 0 Then Return True
@@ -363,7 +364,7 @@ Public Class CompileProgressForm
             End If
             Return CInt(ans)
         Catch ex As Exception
-            ErrorLogger.ExceptionMsg(ex)
+            HandleException(ex)
         End Try
     End Function
 

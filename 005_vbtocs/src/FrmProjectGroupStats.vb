@@ -20,7 +20,7 @@ Public Class frmProjectGroupStats
         ' The placeholder is replaced in the field itself, so a second call would find none and
         ' reuse the first group id.
         sSqlStats = Replace(sSqlStats, "DSC_PRJ_GROUP", Me.ProjectGroupId)
-        Dim dt As DataTable = DataAccess.GetTable(sSqlStats)
+        Dim dt As DataTable = ModOleDb.ExecSqlReturnDataTable(sSqlStats)
         Dim sText As String = String.Empty
         Dim iFunctions As Integer
         Dim iProcedureWR As Integer = 0

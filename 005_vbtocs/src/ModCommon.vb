@@ -397,6 +397,14 @@ Public Module ModCommon
     End Function
 
     ''' <summary>
+    ''' File into which the build of a converted project writes its output (devenv /out), read
+    ''' back by CompileResultFromResultsFile; the project id follows the last underscore.
+    ''' </summary>
+    Public Function CompilerResultsFileName(ByVal projectId As Integer) As String
+        Return CommonApplicationDataPath() & "compilerresults_" & projectId & ".txt"
+    End Function
+
+    ''' <summary>
     ''' File of "vbLine,csLine" pairs for one converted file.
     ''' </summary>
     Public Function LineCrossReferenceFileName(ByVal fileId As Integer) As String
@@ -406,6 +414,13 @@ Public Module ModCommon
 #End Region
 
 #Region "Files"
+
+    ''' <summary>
+    ''' The name of a file without its folder, whether the path is written with / or \.
+    ''' </summary>
+    Public Function FileNameWithoutDirectory(ByVal fileName As String) As String
+        Return fileName.Substring(fileName.LastIndexOfAny(New Char() {"\"c, "/"c}) + 1)
+    End Function
 
     ''' <summary>
     ''' The whole file, or "" when it is missing. A file locked by another process is tried five

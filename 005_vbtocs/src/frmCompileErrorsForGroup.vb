@@ -68,7 +68,7 @@ Public Class frmCompileErrorsForGroup
         Catch ex As Exception
             ' Errors are logged, not thrown, so the form stays open with whatever rows were
             ' already added.
-            ErrorLogger.HandleException(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -124,7 +124,7 @@ Public Class frmCompileErrorsForGroup
             ' LoadErrorsForGroup.
             sqlStr = String.Format(sqlStr, mProjectGroupId, Replace(projectName, "'", "''"))
             Dim newListVwItem As ListViewItem
-            For Each myrow As DataRow In DataAccess.GetTable(sqlStr).Rows
+            For Each myrow As DataRow In ModOleDb.ExecSqlReturnDataTable(sqlStr).Rows
                 newListVwItem = New ListViewItem(CStr(myrow(1)))
                 newListVwItem.SubItems.Add(myrow(2))
                 newListVwItem.SubItems.Add(myrow(3))
@@ -140,7 +140,7 @@ Public Class frmCompileErrorsForGroup
             ' Shows the row count, e.g. "3 errors".
             ToolStripStatusLabel1.Text = String.Format("{0} errors", ErrorsListView.Items.Count)
         Catch ex As Exception
-            ErrorLogger.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -155,10 +155,10 @@ Public Class frmCompileErrorsForGroup
             ' opening a form.
             Dim projectId As Integer = CInt(lvItem.Tag)
             ' Opened modeless, so several result windows can be open alongside this one.
-            Dim myForm As New frmProjectConversionResults(projectId, VisualStudioVersions.VisualStudioVersionEnum.Undetermined, InitialView.Files)
+            Dim myForm As New frmProjectConversionResults(projectId, VisualStudioVersionEnum.Undetermined, InitialView.Files)
             myForm.Show()
         Catch ex As Exception
-            ErrorLogger.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -172,7 +172,7 @@ Public Class frmCompileErrorsForGroup
             Dim myForm As New frmCompilerError(errorId)
             myForm.Show()
         Catch ex As Exception
-            ErrorLogger.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 End Class

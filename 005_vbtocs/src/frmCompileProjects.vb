@@ -14,7 +14,7 @@ Public Class frmCompileProjects
     ''' Reset at the first activation and filled by project id, with every started project starting
     ''' as Not_Compiled.
     ''' </summary>
-    Public Shared CompilerResults As New Dictionary(Of Integer, CompileResult)
+    Friend Shared CompilerResults As New Dictionary(Of Integer, CompileResult)
     ''' <summary>
     ''' Must be filled before the form is activated. Processes are removed from it as they start.
     ''' </summary>

@@ -7,8 +7,19 @@ Public Class frmCompileVB
    ''' <summary>
    ''' This must be set before the form loads, because Load enumerates its keys.
    ''' </summary>
-   Public FileNames As Dictionary(Of String, VsToolHelpers.VisualStudioVersionEnum)
+   Public FileNames As Dictionary(Of String, VisualStudioVersionEnum)
    Private FinishedFiles As New Dictionary(Of String, String)
+   ' The item's text while and after a project builds; c_wrench & version & c_sStatus when that
+   ' Visual Studio is not installed.
+   Private Const c_wrench As String = "Visual Studio "
+   Private Const c_sStatus As String = " is not installed"
+   Private Const c_sStatusCompiling As String = "Compiling..."
+   Private Const c_sStatusCompiled As String = "Compiled"
+   Private Const c_sStatusError As String = "Errors"
+   ' devenv "<project>" /rebuild Debug /out "<log>"; the log says "0 failed" when all built.
+   Private Const c_sLogfileName As String = "\VBCompile.log"
+   Private Const c_sParameters As String = """ /rebuild Debug /out """
+   Private Const c_sCompiledOK As String = "0 failed"
 
 #End Region
 
@@ -28,14 +39,14 @@ Public Class frmCompileVB
             ' The full key stays in Tag. Compiling and log lookup both use it, not the shown name.
             lvItem.Tag = sKey
             lvItem.SubItems.Add(aList(UBound(aList)))
-            lvItem.SubItems.Add(VsToolHelpers.VersionToString(FileNames.Item(sKey)))
+            lvItem.SubItems.Add(VisualStudioVersionToString(FileNames.Item(sKey)))
             lvProjects.Items.Add(lvItem)
          Next
          lvProjects.SetColors()
          lblSelected.Text = lvProjects.Items.Count
 
       Catch ex As Exception
-         Call ProjectHelpers.ShowError(ex)
+         HandleException(ex)
       End Try
 
    End Sub
@@ -47,7 +58,7 @@ Public Class frmCompileVB
       Dim sFileName, sLogFile As String
       Dim sr As System.IO.StreamReader
       Dim sArguments, sResults As String
-      Dim eResultsVersion As VsToolHelpers.VisualStudioVersionEnum
+      Dim eResultsVersion As VisualStudioVersionEnum
 
       Try
 
@@ -68,11 +79,11 @@ Public Class frmCompileVB
          For Each lvItem In lvProjects.Items()
             lvItem.EnsureVisible()
             sFileName = CStr(lvItem.Tag)
-            eResultsVersion = VsToolHelpers.ParseVersionString(lvItem.SubItems(2).Text)
+            eResultsVersion = VisualStudioVersionFromString(lvItem.SubItems(2).Text)
             ' An Undetermined version in the column falls back to detecting the version from the
             ' project file.
-            If eResultsVersion = VsToolHelpers.VisualStudioVersionEnum.Undetermined Then eResultsVersion = VsToolHelpers.DetectVersionFromProject(sFileName)
-            sCommand = VsToolHelpers.GetInstallPath(eResultsVersion)
+            If eResultsVersion = VisualStudioVersionEnum.Undetermined Then eResultsVersion = ProjectFileVersion(sFileName)
+            sCommand = VisualStudioPath(eResultsVersion)
             If sCommand = String.Empty Then
                lvItem.Text = c_wrench & lvItem.SubItems(2).Text & c_sStatus
                lblUnsuccessful.Text = CInt(lblUnsuccessful.Text) + 1
@@ -113,7 +124,7 @@ Public Class frmCompileVB
          Application.DoEvents()
 
       Catch ex As Exception
-         Call ProjectHelpers.ShowError(ex)
+         HandleException(ex)
       End Try
 
    End Sub
@@ -135,7 +146,7 @@ Public Class frmCompileVB
       Try
          Me.Close()
       Catch ex As Exception
-         ProjectHelpers.ShowError(ex)
+         HandleException(ex)
       End Try
 
    End Sub
@@ -154,7 +165,7 @@ Public Class frmCompileVB
             txtResults.Text = String.Empty
          End If
       Catch ex As Exception
-         ProjectHelpers.ShowError(ex)
+         HandleException(ex)
       End Try
 
    End Sub
@@ -166,16 +177,16 @@ Public Class frmCompileVB
          Dim lvItem As ListViewItem = lvProjects.SelectedItem()
          If lvItem Is Nothing Then Exit Sub
          Dim sFileName As String = CStr(lvItem.Tag)
-         Dim eVersion As VsToolHelpers.VisualStudioVersionEnum = VsToolHelpers.ParseVersionString(lvItem.SubItems(2).Text)
-         ProjectHelpers.OpenProjectInVisualStudio(sFileName, eVersion)
+         Dim eVersion As VisualStudioVersionEnum = VisualStudioVersionFromString(lvItem.SubItems(2).Text)
+         OpenVsProject(sFileName, eVersion)
       Catch ex As Exception
-         ProjectHelpers.ShowError(ex)
+         HandleException(ex)
       End Try
    End Sub
    Private Sub RemoveSelectedProjectsFromListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveSelectedProjectsFromListToolStripMenuItem.Click
       Try
       Catch ex As Exception
-         ProjectHelpers.ShowError(ex)
+         HandleException(ex)
       End Try
    End Sub
 

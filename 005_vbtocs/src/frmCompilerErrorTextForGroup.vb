@@ -54,7 +54,7 @@ Public Class frmCompilerErrorTextForGroup
             lvErrorText.EnableColumnSorting()
             lblCompilerErrors.Text = CStr(compilerErrors)
         Catch ex As Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -121,7 +121,7 @@ Public Class frmCompilerErrorTextForGroup
                 LoadCompilerErrors()
             End If
         Catch ex As Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -145,7 +145,7 @@ Public Class frmCompilerErrorTextForGroup
             Dim form As frmCompilerErrorFix = New frmCompilerErrorFix(errorId)
             form.ShowDialog()
         Catch ex As Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -165,7 +165,7 @@ Public Class frmCompilerErrorTextForGroup
             Dim form As frmProjectConversionResults = New frmProjectConversionResults(projectId, ModCommon.VisualStudioVersionEnum.Undetermined, InitialView.Files)
             form.Show()
         Catch ex As Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -206,7 +206,7 @@ Public Class frmCompilerErrorTextForGroup
             Dim frm As frmMultipleProjects = New frmMultipleProjects(m_ProjectGroupId)
             frm.Show()
         Catch ex As Exception
-            modVbtocs.HandleException(ex)
+            HandleException(ex)
         End Try
     End Sub
 

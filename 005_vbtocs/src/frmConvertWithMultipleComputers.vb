@@ -25,7 +25,7 @@ Public Class frmConvertWithMultipleComputers
         Me.Text = Me.Text & StringResources.ahu(729954102) & projectGroupName
 
         Dim sSql As String = StringResources.ahu(729963417) & projectGroupId
-        DataAccess.WriteLog(sSql)
+        ExecSql(sSql)
 
         sSql = StringResources.ahu(729963493)
         ' If several rows come back, the last one wins. With none, both counts stay 0.
@@ -108,7 +108,7 @@ Public Class frmConvertWithMultipleComputers
         If mInitConvert Then
             'Start to convert.
             mInitConvert = False
-            ErrorLogger.xp()
+            MouseBusy()
             mStartTime = Now
             With pbStatus
                 .Minimum = 1
@@ -116,7 +116,7 @@ Public Class frmConvertWithMultipleComputers
                 .Value = 1
             End With
             Timer1.Enabled = True
-            ErrorLogger.xq()
+            MouseNormal()
         End If
     End Sub
 
@@ -128,7 +128,7 @@ Public Class frmConvertWithMultipleComputers
 
     Private Sub UpdateBackgroundConversionState()
         Dim sSql As String = StringResources.ahu(729963012) & mRemainProject
-        DataAccess.WriteLog(sSql)
+        ExecSql(sSql)
         ' The list is rebuilt on every tick from the current query result.
         lvComputer.Items.Clear()
         sSql = StringResources.ahu(729963130)
@@ -177,7 +177,7 @@ Public Class frmConvertWithMultipleComputers
 
     Private Sub ConversionFinish()
         Dim sSql As String = StringResources.ahu(729962989) & mRemainProject
-        DataAccess.WriteLog(sSql)
+        ExecSql(sSql)
         Timer1.Enabled = False
         pbStatus.Value = pbStatus.Maximum
         lblConverting.Text = String.Format(StringResources.ahu(729962946), mNumProjectInGroup)
@@ -210,7 +210,7 @@ Public Class frmConvertWithMultipleComputers
 
     Private Sub StopConversion()
         Dim sSql As String = StringResources.ahu(729962732) & mRemainProject
-        DataAccess.WriteLog(sSql)
+        ExecSql(sSql)
         Timer1.Enabled = False
         lblEstimatedTimeLeft.Text &= StringResources.ahu(729962701)
         mConverting = False

@@ -61,37 +61,37 @@ Public Class frmDetermineVBVersion
 
         'Cycle through the list of projects and change the 
         For Each projectGroupId As Integer In Me.ProjectGroupIds
-            Dim data As Hashtable = DataAccess.RunQueryToHashtable("ProjectGroups", projectGroupId)
-            Dim version As String = data("VisualStudioVersion")
-            Dim oldEnum As VisualStudioVersions.VisualStudioVersionEnum = VisualStudioVersions.StringToEnumConverter(data("VisualStudioVersion"))
-            Dim newEnum As VisualStudioVersions.VisualStudioVersionEnum = VisualStudioVersions.DetermineVisualStudioVersion(version)
+            Dim data As Hashtable = ModOleDb.GetRow("Project", projectGroupId)
+            Dim version As String = data("Name")
+            Dim oldEnum As VisualStudioVersionEnum = VisualStudioVersionFromString(data("VSVersion"))
+            Dim newEnum As VisualStudioVersionEnum = ProjectFileVersion(version)
             ' Only groups whose version changed are written back. Unchanged ones are left
             ' alone.
             If oldEnum <> newEnum Then
-                DataAccess.UpdateText(projectGroupId, VisualStudioVersions.EnumToStringConverter(newEnum))
+                UpdateProjectVisualStudioVersion(projectGroupId, newEnum)
             End If
 
             Select Case newEnum
-                Case VisualStudioVersions.VisualStudioVersionEnum.VS2003
+                Case VisualStudioVersionEnum.VS2003
                     Me.New2003 += 1
                     Me.LvVersions.Items(0).SubItems(2).Text = Me.New2003
-                Case VisualStudioVersions.VisualStudioVersionEnum.VS2005
+                Case VisualStudioVersionEnum.VS2005
                     Me.New2005 += 1
                     Me.LvVersions.Items(1).SubItems(2).Text = Me.New2005
-                Case VisualStudioVersions.VisualStudioVersionEnum.VS2008
+                Case VisualStudioVersionEnum.VS2008
                     Me.New2008 += 1
                     Me.LvVersions.Items(2).SubItems(2).Text = Me.New2008
-                Case VisualStudioVersions.VisualStudioVersionEnum.VS2010
+                Case VisualStudioVersionEnum.VS2010
                     Me.New2010 += 1
                     Me.LvVersions.Items(3).SubItems(2).Text = Me.New2010
-                Case VisualStudioVersions.VisualStudioVersionEnum.VS2012
+                Case VisualStudioVersionEnum.VS2012
                     Me.New2012 += 1
                     Me.LvVersions.Items(4).SubItems(2).Text = Me.New2012
-                Case VisualStudioVersions.VisualStudioVersionEnum.VS2013
+                Case VisualStudioVersionEnum.VS2013
                     Me.New2013 += 1
                     ' 2013 is row 6, not 5, because its row sits after Undetermined.
                     Me.LvVersions.Items(6).SubItems(2).Text = Me.New2013
-                Case VisualStudioVersions.VisualStudioVersionEnum.Undetermined
+                Case VisualStudioVersionEnum.Undetermined
                     Me.NewUndetermined += 1
                     Me.LvVersions.Items(5).SubItems(2).Text = Me.NewUndetermined
             End Select

@@ -54,7 +54,7 @@ Public Class frmExtractIntoNewProjectGroup
             ElseIf txt = "Source code" Then
                 opcions = ApplyCriteriaTo.ExtractProjectsWhereCodeMeetsCriteria
             Else
-                MsgBox("Unrecognized option: " & cboApplyCriteriaTo.Text, MsgBoxStyle.Critical, ModGlobals.errMsgTitleIntErr)
+                MsgBox("Unrecognized option: " & cboApplyCriteriaTo.Text, MsgBoxStyle.Critical, "Extract Into New Project Group")
                 Exit Sub
             End If
 
@@ -68,7 +68,7 @@ Public Class frmExtractIntoNewProjectGroup
                 ProgressBar1.Value += 1
 
                 If opcions = ApplyCriteriaTo.ExtractProjectsWhereCodeMeetsCriteria Then
-                    Dim prjContents As String = VisualStudioVersions.GetFileContents(vbprjPath)
+                    Dim prjContents As String = ReadFileToString(vbprjPath)
                     ' This branch tests the entire text of the file at vbprjPath as one string.
                     If prjContents.ToUpper Like criteria Then
                         ModDatabaseCommon.InsertProjectGroupProject(tStr, ModDatabaseCommon.FindProject(vbprjPath))
@@ -80,12 +80,12 @@ Public Class frmExtractIntoNewProjectGroup
 
                     ' The keys of SourceVbClass are appended to this folder path, ending in a
                     ' separator.
-                    Dim vbprjfullname As String = Path.GetDirectoryName(vbprjPath) & ModGlobals.BackSlash
+                    Dim vbprjfullname As String = Path.GetDirectoryName(vbprjPath) & Path.DirectorySeparatorChar
 
                     For Each key As String In tvbprj.SourceVbClass.Keys
                         lblNbrSourceVbFiles.Text = CInt(lblNbrSourceVbFiles.Text) + 1
                         Dim vbfullname As String = vbprjfullname & key
-                        Dim code As String = VisualStudioVersions.GetFileContents(vbfullname)
+                        Dim code As String = ReadFileToString(vbfullname)
 
                         ' Splitting on Cr alone leaves each Lf at the start of the next line.
                         ' FilterCode's Trim removes it.
@@ -114,7 +114,7 @@ LoopProject:
             ToolStripStatusLabel1.Text = "Done extracting the projects"
         Catch ex As Exception
             ' An exception stops the run. Projects inserted before it remain recorded.
-            ErrorLogger.LogError(ex)
+            HandleException(ex)
             Exit Sub
         End Try
     End Sub
@@ -127,11 +127,11 @@ LoopProject:
         If code.Trim.Length = 0 Then Return False
 
         ' Tabs become spaces, so a pattern written with spaces matches tab-indented lines.
-        Dim tCode As String = Replace(code.Trim, vbTab, vbSpace)
-        tCode = Replace(tCode, vbNewLine, vbSpace)
-        tCode = Replace(tCode, vbCr, vbSpace)
-        tCode = Replace(tCode, vbCr, vbSpace)
-        tCode = Replace(tCode, vbCr, vbSpace)
+        Dim tCode As String = Replace(code.Trim, vbTab, " ")
+        tCode = Replace(tCode, vbNewLine, " ")
+        tCode = Replace(tCode, vbCr, " ")
+        tCode = Replace(tCode, vbCr, " ")
+        tCode = Replace(tCode, vbCr, " ")
         tCode = tCode.ToUpper
         If tCode Like criteria Then Return True
 

@@ -23,7 +23,7 @@ Public Class frmFindMissingProjects
 
         Dim sql As String = "SELECT * FROM ProjectsInGroup WHERE ProjectGroupId = " & ProjectGroupId & " ORDER BY Name"
         Dim dt As DataTable = _
-            ProjectStore.GetDataTable(sql)
+            ModOleDb.ExecSqlReturnDataTable(sql)
 
         With ProgressBar1
             .Minimum = 0
@@ -107,7 +107,7 @@ Public Class frmFindMissingProjects
             lvProjects.Items.Clear()
             lblStatus.Text = "Process is complete"
         Catch ex As Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
 
     End Sub

@@ -82,7 +82,7 @@ Public Class frmFindReplaceProjectPath
             End If
 
             Dim x200 As String = String.Format("UPDATE Projects SET folder={0},parent={1},lastparent={2} WHERE projkey={3}", SqlString(newparent), SqlString(newlastparent), SqlString(newfilename), projkey)
-            DataAccess.WriteLog(x200)
+            ExecSql(x200)
 
             ProgressBar1.Value += 1
             lblProjectsUpdated.Text = ProgressBar1.Value

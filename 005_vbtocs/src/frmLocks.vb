@@ -28,7 +28,7 @@ Public Class frmLocks
     ''' </summary>
     Private Sub DoActivation()
         ' open locks files
-        Dim sr As New StreamReader(DataAccess.DefaultName)
+        Dim sr As New StreamReader(StringResources.ahu(730049348))
         ' read in whole file
         Dim fileText As String = sr.ReadToEnd()
         ' split with endlines
