@@ -998,7 +998,18 @@ Module modVbtocs
             ' The messages the process sends to the window wait for its answer.
             SentMessageTarget.Attach(New IntPtr(handle))
 
-            Dim startInfo As New ProcessStartInfo(ModCommon.ApplicationStartupPath() & "vbtocsexe.exe")
+            ' One worker for each Visual Studio version, named as the console converter names them.
+            Dim workerNumber As String = "8"
+            Select Case version
+                Case VisualStudioVersionEnum.VS2003 : workerNumber = ""
+                Case VisualStudioVersionEnum.VS2005 : workerNumber = "2"
+                Case VisualStudioVersionEnum.VS2008 : workerNumber = "3"
+                Case VisualStudioVersionEnum.VS2010 : workerNumber = "4"
+                Case VisualStudioVersionEnum.VS2012 : workerNumber = "5"
+                Case VisualStudioVersionEnum.VS2013 : workerNumber = "6"
+                Case VisualStudioVersionEnum.VS2015 : workerNumber = "7"
+            End Select
+            Dim startInfo As New ProcessStartInfo(ModCommon.ApplicationStartupPath() & "vbtocsexe" & workerNumber & ".exe")
             startInfo.CreateNoWindow = True
             startInfo.UseShellExecute = False
             startInfo.Arguments = command & " " & handle

@@ -240,7 +240,7 @@ Partial Public Class frmConvertingMultipleProjects
                         ' Order matters: cnSetTitlebarText clears needsUpdate, cnGetProjectHandle
                         ' may set it from the project row, and cnTotalProgress acts on it.
                         ConversionEventHandler(projectId, ConversionEvent.cnSetTitlebarText, Nothing, Nothing, String.Empty)
-                        ConversionEventHandler(projectId, ConversionEvent.cnGetProjectHandle, context, Nothing, String.Empty)
+                        ConversionEventHandler(projectId, ConversionEvent.cnGetProjectHandle, projectId, Nothing, String.Empty)
                         ConversionEventHandler(projectId, ConversionEvent.cnTotalProgress, Nothing, Nothing, String.Empty)
 
                         Dim titleText As String = projectId & StringResources.GetString(729961021)

@@ -194,6 +194,9 @@ Partial Public Class frmConvertingMultipleProjects
 
     Private Sub KillProcess(ByVal processId As Integer)
         Try
+            ' The count is raised before the process is looked up and killed, so a worker that
+            ' has already ended, or an attempt that throws, is still counted.
+            Me._killCount = Me._killCount + 1
             Dim processById As Process = Process.GetProcessById(processId)
             If (Not processById Is Nothing) Then
                 Dim item As ListViewItem = Me._itemsByProcessId(processId)
@@ -206,8 +209,6 @@ Partial Public Class frmConvertingMultipleProjects
                 Application.DoEvents()
 
                 Try
-                    ' The count is raised before Kill, so an attempt that throws is still counted.
-                    Me._killCount = Me._killCount + 1
                     processById.Kill()
                     processById.WaitForExit()
                     If (processById.HasExited) Then

@@ -57,6 +57,22 @@ Partial Class frmMultipleProjects
         Me.mnuAllIssuesByProject = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuAllIssuesBySeverity = New System.Windows.Forms.ToolStripMenuItem()
         Me.ConversionOptionsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.findReplaceInProjectPathToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.determineVbVersionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FindProjectPathsInListWhichDontExistToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExtractIntoNewProjectGroupcustomCriteriaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuCompileVBProjects = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuCompileCSharpProjects = New System.Windows.Forms.ToolStripMenuItem()
+        Me.compileExecutablesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.compilerErrorCodesInListToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.compilerErrorTextsInListToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuVBCompilerErrors = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator15 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator18 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator16 = New System.Windows.Forms.ToolStripSeparator()
+        Me.btnGroupStats = New System.Windows.Forms.ToolStripButton()
+        Me.btnConvertMultipleComputers = New System.Windows.Forms.ToolStripButton()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.btnAddProjectToList = New System.Windows.Forms.ToolStripDropDownButton()
@@ -173,10 +189,34 @@ Partial Class frmMultipleProjects
         Me.mnuAllIssuesByProject.Text = "All Issues by Project"
         Me.mnuAllIssuesBySeverity.Name = "mnuAllIssuesBySeverity"
         Me.mnuAllIssuesBySeverity.Text = "All Issues by Severity"
-        Me.mnuReports.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ProjectsByProjectNameToolStripMenuItem, Me.ProjectsByProjectStatusToolStripMenuItem, Me.ProjectsByNumberOfPotentialProblemsToolStripMenuItem, Me.ProjectsBuNumberOfConversionNotesToolStripMenuItem, Me.mnuProjectsByCompilerErrors, Me.ToolStripSeparator3, Me.ConversionNotesInListBySeverityToolStripMenuItem, Me.ConversionNotesInListByTypeToolStripMenuItem, Me.ConversionNotesInListByProjectToolStripMenuItem, Me.ToolStripSeparator4, Me.CCompilerErrorsByProjectToolStripMenuItem, Me.CCompilerErrorsByErrorCodeToolStripMenuItem, Me.ToolStripSeparator5, Me.mnuAllIssuesByProject, Me.mnuAllIssuesBySeverity})
+        Me.mnuReports.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ProjectsByProjectNameToolStripMenuItem, Me.ProjectsByProjectStatusToolStripMenuItem, Me.ProjectsByNumberOfPotentialProblemsToolStripMenuItem, Me.ProjectsBuNumberOfConversionNotesToolStripMenuItem, Me.mnuProjectsByCompilerErrors, Me.ToolStripSeparator3, Me.ConversionNotesInListBySeverityToolStripMenuItem, Me.ConversionNotesInListByTypeToolStripMenuItem, Me.ConversionNotesInListByProjectToolStripMenuItem, Me.ToolStripSeparator4, Me.CCompilerErrorsByProjectToolStripMenuItem, Me.CCompilerErrorsByErrorCodeToolStripMenuItem, Me.ToolStripSeparator5, Me.mnuAllIssuesByProject, Me.mnuAllIssuesBySeverity, Me.ToolStripSeparator16, Me.compilerErrorCodesInListToolStripMenuItem, Me.compilerErrorTextsInListToolStripMenuItem, Me.mnuVBCompilerErrors})
         Me.ConversionOptionsToolStripMenuItem1.Name = "ConversionOptionsToolStripMenuItem1"
         Me.ConversionOptionsToolStripMenuItem1.Text = "Conversion Options..."
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ConversionOptionsToolStripMenuItem1})
+        Me.findReplaceInProjectPathToolStripMenuItem.Name = "findReplaceInProjectPathToolStripMenuItem"
+        Me.findReplaceInProjectPathToolStripMenuItem.Text = "Find and Replace in Project Paths..."
+        Me.determineVbVersionToolStripMenuItem.Name = "determineVbVersionToolStripMenuItem"
+        Me.determineVbVersionToolStripMenuItem.Text = "Determine VB Version of the Projects..."
+        Me.FindProjectPathsInListWhichDontExistToolStripMenuItem.Name = "FindProjectPathsInListWhichDontExistToolStripMenuItem"
+        Me.FindProjectPathsInListWhichDontExistToolStripMenuItem.Text = "Find Projects Whose File Is Missing..."
+        Me.ExtractIntoNewProjectGroupcustomCriteriaToolStripMenuItem.Name = "ExtractIntoNewProjectGroupcustomCriteriaToolStripMenuItem"
+        Me.ExtractIntoNewProjectGroupcustomCriteriaToolStripMenuItem.Text = "Extract into a New Project Group (Custom Criteria)..."
+        Me.mnuCompileVBProjects.Name = "mnuCompileVBProjects"
+        Me.mnuCompileVBProjects.Text = "Compile VB Projects..."
+        Me.mnuCompileCSharpProjects.Name = "mnuCompileCSharpProjects"
+        Me.mnuCompileCSharpProjects.Text = "Compile C# Projects..."
+        Me.compileExecutablesToolStripMenuItem.Name = "compileExecutablesToolStripMenuItem"
+        Me.compileExecutablesToolStripMenuItem.Text = "Compile Executables..."
+        Me.compilerErrorCodesInListToolStripMenuItem.Name = "compilerErrorCodesInListToolStripMenuItem"
+        Me.compilerErrorCodesInListToolStripMenuItem.Text = "Compiler Error Codes in List"
+        Me.compilerErrorTextsInListToolStripMenuItem.Name = "compilerErrorTextsInListToolStripMenuItem"
+        Me.compilerErrorTextsInListToolStripMenuItem.Text = "Compiler Error Texts in List"
+        Me.mnuVBCompilerErrors.Name = "mnuVBCompilerErrors"
+        Me.mnuVBCompilerErrors.Text = "VB Compiler Errors"
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripSeparator15.Name = "ToolStripSeparator15"
+        Me.ToolStripSeparator18.Name = "ToolStripSeparator18"
+        Me.ToolStripSeparator16.Name = "ToolStripSeparator16"
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.findReplaceInProjectPathToolStripMenuItem, Me.determineVbVersionToolStripMenuItem, Me.FindProjectPathsInListWhichDontExistToolStripMenuItem, Me.ToolStripSeparator7, Me.ExtractIntoNewProjectGroupcustomCriteriaToolStripMenuItem, Me.ToolStripSeparator15, Me.mnuCompileVBProjects, Me.mnuCompileCSharpProjects, Me.compileExecutablesToolStripMenuItem, Me.ToolStripSeparator18, Me.ConversionOptionsToolStripMenuItem1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuProjects, Me.mnuReports, Me.mnuTools})
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.btnAddProjectToList.Name = "btnAddProjectToList"
@@ -193,7 +233,11 @@ Partial Class frmMultipleProjects
         Me.btnOpenVBProject.Name = "btnOpenVBProject"
         Me.btnOpenVBProject.Text = "Open VB Project"
         Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnAddProjectToList, Me.ToolStripSeparator6, Me.btnConvertAllProjects, Me.btnConvertSelectedProjects, Me.btnProjectDetails, Me.btnOpenCSharpProject, Me.btnOpenVBProject})
+        Me.btnGroupStats.Name = "btnGroupStats"
+        Me.btnGroupStats.Text = "Group Statistics"
+        Me.btnConvertMultipleComputers.Name = "btnConvertMultipleComputers"
+        Me.btnConvertMultipleComputers.Text = "Convert with Several Computers"
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnAddProjectToList, Me.ToolStripSeparator6, Me.btnConvertAllProjects, Me.btnConvertSelectedProjects, Me.btnProjectDetails, Me.btnOpenCSharpProject, Me.btnOpenVBProject, Me.btnGroupStats, Me.btnConvertMultipleComputers})
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ProjectDetailsToolStripMenuItem1.Name = "ProjectDetailsToolStripMenuItem1"
         Me.ProjectDetailsToolStripMenuItem1.Text = "Project Details"
@@ -294,4 +338,9 @@ Partial Class frmMultipleProjects
     Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSetVersion As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents findReplaceInProjectPathToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents determineVbVersionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents compileExecutablesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents compilerErrorCodesInListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents compilerErrorTextsInListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

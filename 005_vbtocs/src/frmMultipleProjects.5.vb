@@ -189,14 +189,21 @@ Partial Public Class frmMultipleProjects
 #Region " Project Group "
 
     ''' <summary>
-    ''' Shows the projects of the group. A group id that does not exist shows an empty list under
-    ''' no name.
+    ''' Takes the group whose projects the window shows when it loads. A group id that does not
+    ''' exist shows an empty list under no name.
     ''' </summary>
     Private Sub EditExistingProjectGroup(ByVal projectGroupId As Integer)
         Try
             _groupId = projectGroupId
             _listName = GetProjectGroupName(projectGroupId)
             Me.Text = "Project Group: " & _listName
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub frmMultipleProjects_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Try
             RefreshProjectList()
         Catch ex As Exception
             HandleException(ex)
@@ -233,7 +240,7 @@ Partial Public Class frmMultipleProjects
     ''' </summary>
     Private Sub FillProjectItem(ByVal item As ListViewItem, ByVal row As DataRow)
         Dim values() As String = {modVbtocs.GetString(row, 2), GetInteger(row, 3).ToString, GetInteger(row, 4).ToString, GetInteger(row, 7).ToString, _
-            modVbtocs.GetString(row, 1), GetInteger(row, 5).ToString, GetInteger(row, 6).ToString, FormatNumber(GetDouble(row, 8), 1) & "%", _
+            modVbtocs.GetString(row, 1), GetInteger(row, 5).ToString, GetInteger(row, 6).ToString, FormatPercent(GetDouble(row, 8), 1), _
             modVbtocs.GetString(row, 9), modVbtocs.GetString(row, 10), "", "", TimeSpanShortDescription(TimeSpan.FromSeconds(GetDouble(row, 11))), modVbtocs.GetString(row, 12)}
         item.Text = values(0)
         For i As Integer = 1 To values.Length - 1
@@ -271,7 +278,7 @@ Partial Public Class frmMultipleProjects
             item.SubItems(chProblems.Index).Text = count.ToString
             item.SubItems(chVBCompile.Index).Text = IIf(vbErrors = 0, "OK", vbErrors & " errors")
             item.SubItems(chCSharpCompile.Index).Text = IIf(targetErrors = 0, "OK", targetErrors & " errors")
-            item.SubItems(chPctAccurate.Index).Text = FormatNumber(pctAccurate, 1) & "%"
+            item.SubItems(chPctAccurate.Index).Text = FormatPercent(pctAccurate, 1)
             item.SubItems(chConversionTime.Index).Text = TimeSpanShortDescription(TimeSpan.FromSeconds(time))
         Catch ex As Exception
             HandleException(ex)
@@ -618,6 +625,159 @@ Partial Public Class frmMultipleProjects
             Else
                 PrintGroupAllIssues(_groupId, GroupAllIssuesReportType.ByProjectName)
             End If
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+#End Region
+
+#Region " Group Tools "
+
+    Private Sub GroupStats_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGroupStats.Click
+        Try
+            Dim f As New frmProjectGroupStats
+            f.ProjectGroupId = _groupId
+            f.ProjectGroupDescription = _listName
+            f.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ConvertMultipleComputers_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConvertMultipleComputers.Click
+        Try
+            Dim f As New frmConvertWithMultipleComputers(_groupId, _listName)
+            f.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub CompilerErrorCodes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles compilerErrorCodesInListToolStripMenuItem.Click
+        Try
+            Dim f As New frmCompileErrorsForGroup(_groupId)
+            f.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub CompilerErrorTexts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles compilerErrorTextsInListToolStripMenuItem.Click
+        Try
+            Dim f As New frmCompilerErrorTextForGroup(_groupId)
+            f.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub VBCompilerErrors_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuVBCompilerErrors.Click
+        Try
+            Dim f As New frmVBErrors(_groupId)
+            f.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub CompileExecutables_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles compileExecutablesToolStripMenuItem.Click
+        CompileExecutables()
+    End Sub
+
+    Private Sub CompileVBProjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCompileVBProjects.Click
+        Try
+            Dim f As New frmCompileVB
+            f.FileNames = New Dictionary(Of String, VisualStudioVersionEnum)
+            For Each item As ListViewItem In lvProjects.Items
+                f.FileNames(item.SubItems(chFullName.Index).Text) = VisualStudioVersionFromString(item.SubItems(chVersion.Index).Text)
+            Next
+            f.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Builds the converted C# project of each project with the devenv of its version; the
+    ''' outcome read from each project's results file shows in the C# Compile column.
+    ''' </summary>
+    Private Sub CompileCSharpProjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCompileCSharpProjects.Click
+        Try
+            Dim processes As New List(Of Process)
+            For Each item As ListViewItem In lvProjects.Items
+                Dim id As Integer = CInt(item.Tag)
+                Dim devenv As String = VisualStudioPath(VisualStudioVersionFromString(item.SubItems(chVersion.Index).Text))
+                If devenv <> "" AndAlso IO.File.Exists(TargetProjectFileName(id)) Then
+                    processes.Add(New Process With {.StartInfo = New ProcessStartInfo(devenv, """" & TargetProjectFileName(id) & """ /build Debug /out """ & CompilerResultsFileName(id) & """")})
+                End If
+            Next
+            If processes.Count = 0 Then
+                MsgBox("No converted C# project of this group can be compiled: its version of Visual Studio is not installed.", MsgBoxStyle.Information, "Compile C# Projects")
+                Exit Sub
+            End If
+            Dim f As New frmCompileProjects
+            f.ProcessList = processes
+            f.ShowDialog(Me)
+            For Each id As Integer In frmCompileProjects.CompilerResults.Keys
+                FindProjectItem(id).SubItems(chCSharpCompile.Index).Text = frmCompileProjects.CompilerResults(id).ToString
+            Next
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub DetermineVbVersion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles determineVbVersionToolStripMenuItem.Click
+        Try
+            Dim f As New frmDetermineVBVersion
+            For Each item As ListViewItem In lvProjects.Items
+                f.ProjectGroupIds.Add(CInt(item.Tag))
+                Select Case VisualStudioVersionFromString(item.SubItems(chVersion.Index).Text)
+                    Case VisualStudioVersionEnum.VS2003 : f.Old2003 += 1
+                    Case VisualStudioVersionEnum.VS2005 : f.Old2005 += 1
+                    Case VisualStudioVersionEnum.VS2008 : f.Old2008 += 1
+                    Case VisualStudioVersionEnum.VS2010 : f.Old2010 += 1
+                    Case VisualStudioVersionEnum.VS2012 : f.Old2012 += 1
+                    Case VisualStudioVersionEnum.VS2013 : f.Old2013 += 1
+                    Case Else : f.OldUndetermined += 1
+                End Select
+            Next
+            f.ShowDialog(Me)
+            If f.ScanPerformed Then RefreshProjectList()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ExtractIntoNewProjectGroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtractIntoNewProjectGroupcustomCriteriaToolStripMenuItem.Click
+        Try
+            Dim f As New frmExtractIntoNewProjectGroup
+            f.SourceProjectGroupName = _listName
+            For Each item As ListViewItem In lvProjects.Items
+                f.ProjectNames.Add(item.SubItems(chFullName.Index).Text)
+            Next
+            f.ShowDialog(Me)
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub FindMissingProjects_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FindProjectPathsInListWhichDontExistToolStripMenuItem.Click
+        Try
+            Dim f As New frmFindMissingProjects
+            f.ProjectGroupId = _groupId
+            f.ShowDialog(Me)
+            If f.ProjectsRemoved Then RefreshProjectList()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub FindReplaceProjectPath_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles findReplaceInProjectPathToolStripMenuItem.Click
+        Try
+            Dim f As New frmFindReplaceProjectPath
+            f.ShowDialog(Me)
+            If f.Changes Then RefreshProjectList()
         Catch ex As Exception
             HandleException(ex)
         End Try
