@@ -1,0 +1,76 @@
+' The project-group window as the program opens it on a group: its list, and the group tools of its menus and toolbar.
+Public Class GroupWindowTests
+
+    <Fact>
+    Public Sub TheGroupWindowsToolsOpenTheirScreensOnTheGroup()
+        OpenNewDatabase()
+        Dim groupId As Integer = GetOrInsertProjectGroupNamed("Calc group")
+        Dim converted As Integer = InsertOrFindProject(WriteConsoleProject(NewFolder()))
+        Dim goneFile As String = WriteConsoleProject(NewFolder())
+        InsertProjectGroupProject(groupId, converted)
+        InsertProjectGroupProject(groupId, InsertOrFindProject(goneFile))
+        ExecSql("UPDATE Project SET PctAccurate = 1 WHERE Id = ?", converted)
+        File.Delete(goneFile)
+
+        ' The modal tools are answered as a user would: the missing-projects screen scans and removes, the others are closed.
+        Dim opened As New List(Of Type)
+        Using closer As New Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                            If f.Modal Then
+                                                opened.Add(f.GetType())
+                                                If TypeOf f Is frmFindMissingProjects Then
+                                                    Field(Of Button)(f, "btnRescan").PerformClick()
+                                                    Field(Of Button)(f, "btnRemoveAll").PerformClick()
+                                                End If
+                                                f.Close()
+                                            End If
+                                        Next
+                                    End Sub
+            closer.Start()
+            Using group As New frmMultipleProjects(groupId)
+                group.Show()
+                Application.DoEvents()
+                Dim list As ListView = Field(Of ListView)(group, "lvProjects")
+                Assert.Equal(2, list.Items.Count)
+                Dim convertedRow As ListViewItem = list.Items.Cast(Of ListViewItem).First(Function(i) CInt(i.Tag) = converted)
+                Assert.Equal("100.0%", convertedRow.SubItems(Field(Of ColumnHeader)(group, "chPctAccurate").Index).Text)
+
+                For Each name As String In {"compilerErrorCodesInListToolStripMenuItem", "compilerErrorTextsInListToolStripMenuItem", "mnuVBCompilerErrors", "mnuCompileVBProjects",
+                                            "determineVbVersionToolStripMenuItem", "ExtractIntoNewProjectGroupcustomCriteriaToolStripMenuItem", "findReplaceInProjectPathToolStripMenuItem",
+                                            "FindProjectPathsInListWhichDontExistToolStripMenuItem"}
+                    Field(Of ToolStripMenuItem)(group, name).PerformClick()
+                    Application.DoEvents()
+                Next
+                Field(Of ToolStripButton)(group, "btnGroupStats").PerformClick()
+
+                Dim screens = Application.OpenForms.Cast(Of Form).ToList()
+                Assert.Contains(screens, Function(f) TypeOf f Is frmCompileErrorsForGroup)
+                Assert.Contains(screens, Function(f) TypeOf f Is frmCompilerErrorTextForGroup AndAlso f.Text.EndsWith("Calc group"))
+                Assert.Contains(screens, Function(f) TypeOf f Is frmVBErrors)
+                Assert.Equal({GetType(frmDetermineVBVersion), GetType(frmExtractIntoNewProjectGroup), GetType(frmFindReplaceProjectPath), GetType(frmFindMissingProjects)}, opened.ToArray())
+
+                ' Without Visual Studio here, the VB compile screen says so for each project.
+                Dim compile As Form = screens.First(Function(f) TypeOf f Is frmCompileVB)
+                Field(Of Button)(compile, "btnCompile").PerformClick()
+                Assert.Equal("2", Field(Of Label)(compile, "lblUnsuccessful").Text)
+                Assert.EndsWith("is not installed", Field(Of ListView)(compile, "lvProjects").Items(0).Text)
+
+                ' The project whose file was removed is gone from the group and from the list.
+                Assert.Equal(1, list.Items.Count)
+                Assert.Equal(1, GetProjectsInProjectGroup(groupId).Count)
+                For Each f As Form In screens.Where(Function(s) s IsNot group)
+                    f.Close()
+                Next
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A control of a window's designer, by its field name (Friend in the program).
+    ''' </summary>
+    Private Shared Function Field(Of T)(ByVal frm As Form, ByVal name As String) As T
+        Return CType(frm.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(frm), T)
+    End Function
+
+End Class
