@@ -33,6 +33,7 @@ Public Class frmDetermineVBVersion
         Me.LvVersions.Items(3).SubItems(1).Text = Old2010
         Me.LvVersions.Items(4).SubItems(1).Text = Old2012
         Me.LvVersions.Items(5).SubItems(1).Text = OldUndetermined
+        Me.LvVersions.Items(6).SubItems(1).Text = Old2013
     End Sub
 
     ''' <summary>
