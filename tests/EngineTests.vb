@@ -177,7 +177,7 @@ Public Class EngineTests
         Dim vb As String = String.Join(vbCrLf, {
             "Module Module1",
             "    Sub Main()",
-            "        Dim f = Function(x As Integer)",
+            "        Dim f = Function(x As Integer) As Integer",
             "                    Return x * 2",
             "                End Function",
             "        Dim t As String = ""5""",
@@ -187,7 +187,7 @@ Public Class EngineTests
 
         Dim csharp As String = ConvertText(vb, VisualStudioVersionEnum.VS2017)
 
-        Assert.Contains("(int x) =>", csharp)
+        Assert.Contains("System.Func<int, int> f = (int x) =>", csharp)
         Assert.Equal("65" & vbLf, CompileAndRun(csharp))
     End Sub
 

@@ -934,16 +934,31 @@ Public MustInherit Class LogicalLine
     End Property
 
     ''' <summary>
-    ''' True when the line ends with the parameter list of a lambda, "Dim g = Sub(s As String)":
+    ''' True when the line ends with the parameter list of a lambda, "Dim g = Sub(s As String)",
+    ''' or with its return type, "Function(x As Integer) As Integer" (LambdaReturnTypeAs):
     ''' the lambda's body follows on the next lines, up to its End Sub or End Function.
     ''' </summary>
     Public Function OpensMultiLineLambda() As Boolean
         Dim t As Token = LastLogicalToken()
+        If LambdaReturnTypeAs() IsNot Nothing Then t = LambdaReturnTypeAs().PrevLogicalToken
         If t Is Nothing OrElse Not t.IsRightParenToken Then Return False
         Dim lp As LeftParenToken = CType(t, RightParenToken).MatchingLeftParenToken()
         If lp Is Nothing Then Return False
         Dim k As Token = lp.PrevLogicalToken
         Return k IsNot Nothing AndAlso ((k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda))
+    End Function
+
+    ''' <summary>
+    ''' The line's last "As" when a ")" stands before it: in "Function(x As Integer) As Integer"
+    ''' the "As" of the lambda's return type (OpensMultiLineLambda tells whether it is one); Nothing otherwise.
+    ''' </summary>
+    Public Function LambdaReturnTypeAs() As Token
+        Dim a As Token = LastLogicalToken()
+        While a IsNot Nothing AndAlso Not a.IsAsToken
+            a = a.PrevLogicalToken
+        End While
+        If a Is Nothing OrElse a.PrevLogicalToken Is Nothing OrElse Not a.PrevLogicalToken.IsRightParenToken Then Return Nothing
+        Return a
     End Function
 
 #End Region

@@ -258,6 +258,9 @@ Public MustInherit Class Token
     ''' </summary>
     Public Function IsInCastTypeArgument() As Boolean
         If WritingCastType Then Return False
+        ' The return type a multi-line lambda's header ends in, "Function(x As Integer) As Integer", writes nothing either.
+        Dim ll As LogicalLine = LogicalLine()
+        If ll IsNot Nothing AndAlso ll.LambdaReturnTypeAs() IsNot Nothing AndAlso LogicalLineIndex >= ll.LambdaReturnTypeAs().LogicalLineIndex AndAlso ll.OpensMultiLineLambda() Then Return True
         Return CastOfTypeArgument() IsNot Nothing OrElse IsInLambdaParameterType()
     End Function
 

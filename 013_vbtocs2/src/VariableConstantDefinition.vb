@@ -468,7 +468,10 @@ Public MustInherit Class VariableConstantDefinition
             If Not isFunction Then Return System.Linq.Expressions.Expression.GetActionType(types.ToArray())
             Dim body As Token = rp.NextLogicalToken
             Dim rt As System.Type = Nothing
-            If body IsNot Nothing Then
+            ' Function(x As Integer) As Integer: the return type the multi-line lambda gives.
+            If body IsNot Nothing AndAlso body.IsAsToken Then
+                rt = TokenClassifier.SystemTypeFor(body.NextLogicalToken.Value)
+            ElseIf body IsNot Nothing Then
                 Dim bodyType As String = New TokenCollection(Line.Tokens, body.LogicalLineIndex, Line.Tokens.LastLogicalToken.LogicalLineIndex).TypeToTargetType(True)
                 rt = TokenClassifier.SystemTypeFor(bodyType)
             End If
