@@ -61,7 +61,7 @@ Public Class CompilerErrorsForm
             ErrorCountLabel.Text = nTotalErrors
 
         Catch ex As Exception
-            ErrorLogger.PrintException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -136,7 +136,7 @@ Public Class CompilerErrorsForm
                 UpdateList()
             End If
         Catch ex As Exception
-            ErrorLogger.PrintException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -161,7 +161,7 @@ Public Class CompilerErrorsForm
             ' modeless.
             frm.ShowDialog()
         Catch ex As Exception
-            ErrorLogger.PrintException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -178,10 +178,10 @@ Public Class CompilerErrorsForm
             Dim nVbprojID As Integer = str(1)
 
             Dim frm As frmProjectConversionResults
-            frm = New frmProjectConversionResults(nVbprojID, VisualStudioVersions.VisualStudioVersionEnum.Undetermined, InitialView.Files)
+            frm = New frmProjectConversionResults(nVbprojID, VisualStudioVersionEnum.Undetermined, InitialView.Files)
             frm.Show()
         Catch ex As Exception
-            ErrorLogger.PrintException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
@@ -220,11 +220,11 @@ Public Class CompilerErrorsForm
             frm = New frmMultipleProjects(m_projGroup)
             frm.Show()
         Catch ex As Exception
-            ErrorLogger.PrintException(ex)
+            HandleException(ex)
         End Try
     End Sub
 
     Private Sub CompileButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompileButton.Click
-        ErrorLogger.CompileAll()
+        modVbtocs.CompileExecutables()
     End Sub
 End Class

@@ -42,7 +42,7 @@ Public Class ErrorListForm
             lvErrors.EnableColumnSorting()
             SetStatus(lvErrors.Items.Count & " Rows Loaded")
         Catch ex As Exception
-            ProjectHelpers.ShowError(ex)
+            HandleException(ex)
         End Try
     End Sub
 

@@ -112,10 +112,10 @@ Public NotInheritable Class ErrorReportForm
             lvi = ProjectList.SelectedItem()
             If lvi Is Nothing Then Return
 
-            Dim fm As New vbtocs.frmProjectConversionResults(CType(lvi.Tag, Integer), VisualStudioVersions.VisualStudioVersionEnum.Undetermined, vbtocs.InitialView.Files)
+            Dim fm As New vbtocs.frmProjectConversionResults(CType(lvi.Tag, Integer), VisualStudioVersionEnum.Undetermined, vbtocs.InitialView.Files)
             fm.Show()
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
 
     End Sub
@@ -145,7 +145,7 @@ Public NotInheritable Class ErrorReportForm
             fm.Show()
 
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            HandleException(ex)
         End Try
     End Sub
 

@@ -295,11 +295,14 @@ Public Module ModOleDb
 
     ''' <summary>
     ''' The row of a table with the given Id as column name -> value (Nothing for nulls); an
-    ''' empty table when there is no such row.
+    ''' empty table when there is no such row. A select whose {0} stands for the id may be given
+    ''' in place of the table name.
     ''' </summary>
     Public Function GetRow(ByVal tableName As String, ByVal id As Integer) As Hashtable
         Dim result As New Hashtable(StringComparer.OrdinalIgnoreCase)
-        Dim dt As DataTable = ExecSqlReturnDataTable("SELECT * FROM [" & tableName & "] WHERE Id = ?", id)
+        Dim sql As String = "SELECT * FROM [" & tableName & "] WHERE Id = ?"
+        If tableName.Contains("{0}") Then sql = tableName.Replace("{0}", "?")
+        Dim dt As DataTable = ExecSqlReturnDataTable(sql, id)
         If dt.Rows.Count = 0 Then Return result
         For Each col As DataColumn In dt.Columns
             Dim value As Object = dt.Rows(0)(col)

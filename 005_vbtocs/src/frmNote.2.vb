@@ -57,33 +57,33 @@ Public Class frmNote
         Dim row As DataRow = ModDatabaseCommon.ExecSqlReturnFirstRow(sql)
 
         ' Quellcode ermitteln:
-        seCSharp.Text = row.Item(0)
+        seCSharp.Text = row.Item(3)
         ' Zeilennummer
-        seCSharp.Document.Lines(0).CustomLineNumber = row.Item(1)
-        CSharpLine = row.Item(1)
+        seCSharp.Document.Lines(0).CustomLineNumber = row.Item(4)
+        CSharpLine = row.Item(4)
 
         ' Immer sichtbar, ist einfacher:
         seCSharp.LineNumberMarginVisible = True
 
         lblFile.Text = row.Item(2)
 
-        seVb.Text = row.Item(3)
+        seVb.Text = row.Item(0)
         ' Zeilennummer
-        seVb.Document.Lines(0).CustomLineNumber = row.Item(4)
-        VbLine = row.Item(4)
+        seVb.Document.Lines(0).CustomLineNumber = row.Item(1)
+        VbLine = row.Item(1)
         ' Immer sichtbar, ist einfacher:
         seVb.LineNumberMarginVisible = True
 
-        lblNoteType.Text = row.Item(5)
+        lblNoteType.Text = row.Item(7)
 
         lblDescription.Text = row.Item(6)
 
-        lblSeverity.Text = row.Item(7)
+        lblSeverity.Text = row.Item(5)
 
         SeverityId = row.Item(9)
 
         'NoteType speichern im Form --> für Edit Form
-        NoteTypeId = row.Item(10)
+        NoteTypeId = row.Item(8)
 
         ' Höhe neu berechnen (falls es z.B. eine Leerzeile gibt otder es in mehr als einer Zeile geht)
         lblDescription.Height = modVbtocs.FindLabelHeight(lblDescription)

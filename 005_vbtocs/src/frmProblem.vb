@@ -32,7 +32,7 @@ Public Class frmProblem
     Private Sub GetDetails()
         Me.EditProblemTypeLink.Visible = False
 
-        Dim sExec As String = "Select Severity, ProblemType, FileName, Description, Line_num, Offending_line, Y.FileText, ProblemTypeId " & _
+        Dim sExec As String = String.Format("Select Severity, ProblemType, FileName, Description, Line_num, Offending_line, Y.FileText, ProblemTypeId " & _
             "from " & _
             "( " & _
             "  Select Severity, ProblemType, Description, Line_num, Offending_line, AutoIncrementOne, ProblemTypeId " & _
@@ -42,23 +42,23 @@ Public Class frmProblem
             ") X " & _
             "Inner Join " & _
             "( " & _
-            "  Select FileText, FileName From tblFile Where AutoIncrementOne = {0} " & _
-            ") Y On 1 = 1" & CStr(Me.fProblemId)
+            "  Select FileText, FileName, AutoIncrementOne From tblFile " & _
+            ") Y On Y.AutoIncrementOne = X.AutoIncrementOne", CStr(Me.fProblemId))
 
         Dim dt As DataRow = ModDatabaseCommon.ExecSqlReturnFirstRow(sExec)
-        Me.DescriptionLabel.Text = modVbtocs.GetString(dt, 0)
-        Me.FileLabel.Text = modVbtocs.GetString(dt, 1)
-        Me.VbEditor.Text = modVbtocs.GetString(dt, 3)
+        Me.DescriptionLabel.Text = modVbtocs.GetString(dt, 3)
+        Me.FileLabel.Text = modVbtocs.GetString(dt, 2)
+        Me.VbEditor.Text = modVbtocs.GetString(dt, 5)
         ' A stored line number of "0" means the problem has none, so the number margin is hidden
         ' rather than showing a numbered line.
-        If modVbtocs.GetString(dt, 2) <> "0" Then
-            Me.VbEditor.Document.Lines(0).CustomLineNumber = modVbtocs.GetString(dt, 2)
+        If modVbtocs.GetString(dt, 4) <> "0" Then
+            Me.VbEditor.Document.Lines(0).CustomLineNumber = modVbtocs.GetString(dt, 4)
             Me.VbEditor.LineNumberMarginVisible = True
         Else
             Me.VbEditor.LineNumberMarginVisible = False
         End If
-        Me.ProblemLabel.Text = modVbtocs.GetString(dt, 4)
-        Me.lblSeverity.Text = modVbtocs.GetString(dt, 5)
+        Me.ProblemLabel.Text = modVbtocs.GetString(dt, 1)
+        Me.lblSeverity.Text = modVbtocs.GetString(dt, 0)
 
         ' This is kept for the link that opens the problem type editor.
         Me.fProblemTypeId = ModDatabaseCommon.GetInteger(dt, 7)

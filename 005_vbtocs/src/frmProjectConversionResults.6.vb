@@ -549,64 +549,64 @@ Partial Public Class frmProjectConversionResults
 		If _isInitialized Then _isInitialized = False
 
 	End Sub
-	Private Sub VerticalLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub VerticalLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewMenuItem.Click
 		' The layout is stored and saved before it is applied, so the choice carries over to later
 		' sessions.
 		ApplicationSettings.CodeLayout = ViewMode.Vertical
 		ApplicationSettings.SaveSettings()
 		ShowVerticalLayout()
 	End Sub
-	Private Sub HorizontalLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub HorizontalLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportMenuItem.Click
 		ApplicationSettings.CodeLayout = ViewMode.Horizontal
 		ApplicationSettings.SaveSettings()
 		ShowHorizontalLayout()
 	End Sub
-	Private Sub VerticalLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub VerticalLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSlot01.Click
 		ApplicationSettings.CodeLayout = ViewMode.Vertical
 		ApplicationSettings.SaveSettings()
 		ShowVerticalLayout()
 	End Sub
-	Private Sub VerticalLeftLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub VerticalLeftLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSlot17.Click
 		ApplicationSettings.CodeLayout = ViewMode.VerticalLeft
 		ApplicationSettings.SaveSettings()
 		ShowVerticalLeftLayout()
 	End Sub
-	Private Sub VerticalRightLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub VerticalRightLayoutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSlot18.Click
 		ApplicationSettings.CodeLayout = ViewMode.VerticalRight
 		ApplicationSettings.SaveSettings()
 		ShowVerticalRightLayout()
 	End Sub
-	Private Sub LeftEditorOnlyMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub LeftEditorOnlyMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSlot24.Click
 		ApplicationSettings.CodeLayout = ViewMode.LeftEditorOnly
 		ApplicationSettings.SaveSettings()
 		ShowLeftEditorOnly()
 	End Sub
-	Private Sub RightEditorOnlyMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub RightEditorOnlyMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSlot25.Click
 		ApplicationSettings.CodeLayout = ViewMode.RightEditorOnly
 		ApplicationSettings.SaveSettings()
 		ShowRightEditorOnly()
 	End Sub
-	Private Sub VerticalRightLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub VerticalRightLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSlot03.Click
 		ApplicationSettings.CodeLayout = ViewMode.VerticalRight
 		ApplicationSettings.SaveSettings()
 		ShowVerticalRightLayout()
 	End Sub
-	Private Sub LeftEditorOnlyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub LeftEditorOnlyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSlot21.Click
 		ApplicationSettings.CodeLayout = ViewMode.LeftEditorOnly
 		ApplicationSettings.SaveSettings()
 		ShowLeftEditorOnly()
 	End Sub
-	Private Sub HorizontalLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub HorizontalLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miTypeConverterVBExcelObject.Click
 		ApplicationSettings.CodeLayout = ViewMode.Horizontal
 		ApplicationSettings.SaveSettings()
 		ShowHorizontalLayout()
 	End Sub
-	Private Sub VerticalLeftLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub VerticalLeftLayoutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miTypeConverterVBaseObject.Click
 		ApplicationSettings.CodeLayout = ViewMode.VerticalLeft
 		ApplicationSettings.SaveSettings()
 		ShowVerticalLeftLayout()
 	End Sub
-	Private Sub RightEditorOnlyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub RightEditorOnlyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemSlot22.Click
 		ApplicationSettings.CodeLayout = ViewMode.RightEditorOnly
 		ApplicationSettings.SaveSettings()
 		ShowRightEditorOnly()

@@ -252,6 +252,12 @@ Partial Public Class frmProjectConversionResults
         ' Load all problem information
         LoadProblems()
 
+        Try
+            LoadNonConvertibleCode()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+
         If InitView = InitialView.Problems Then
             ShowProblemsView()
         Else
@@ -290,19 +296,19 @@ Partial Public Class frmProjectConversionResults
         modVbtocs.MouseNormal()
     End Sub
 
-    Private Sub OnPreviousNoteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrevProblemButton.Click
+    Private Sub OnPreviousNoteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrevProblemButton.Click, btnSynchMToOriginal.Click
         NavigatePrevious()
     End Sub
 
-    Private Sub OnPreviousFileClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPreviousFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot27.Click
         NavigatePrevious()
     End Sub
 
-    Private Sub OnNextNoteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NextProblemButton.Click
+    Private Sub OnNextNoteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NextProblemButton.Click, btnSynchOriginalToM.Click
         NavigateNext()
     End Sub
 
-    Private Sub OnNextFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NextFileButton.Click
+    Private Sub OnNextFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NextFileButton.Click, MenuItemSlot28.Click
         NavigateNext()
     End Sub
 
@@ -468,11 +474,11 @@ Partial Public Class frmProjectConversionResults
         modVbtocs.ShowHelp()
     End Sub
 
-    Private Sub OnCheckClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCheckClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnVbLocatorTree.Click
         StartCheck()
     End Sub
 
-    Private Sub OnCheckMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCheckMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot04.Click
         StartCheck()
     End Sub
 
@@ -551,27 +557,27 @@ Partial Public Class frmProjectConversionResults
         _isConverting = False
     End Sub
 
-    Private Sub OnConvertClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConvertIconButton.Click
+    Private Sub OnConvertClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConvertIconButton.Click, tsbtnVbResultBreadcrumb.Click
         StartConversion()
     End Sub
 
-    Private Sub OnConvertMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnConvertMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot05.Click
         StartConversion()
     End Sub
 
-    Private Sub OnOpenProjectClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenProjectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnVbDifferenceNavigation.Click
         OpenProject()
     End Sub
 
-    Private Sub OnOpenProjectMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenProjectMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot07.Click
         OpenProject()
     End Sub
 
-    Private Sub OnOpenOutputClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutputIconButton.Click
+    Private Sub OnOpenOutputClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutputIconButton.Click, tsbtnSynchCSScrolling.Click
         OpenOutput()
     End Sub
 
-    Private Sub OnOpenOutputMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutputIconMenuItem.Click
+    Private Sub OnOpenOutputMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutputIconMenuItem.Click, MenuItemSlot08.Click
         OpenOutput()
     End Sub
 
@@ -608,7 +614,7 @@ Partial Public Class frmProjectConversionResults
         modVbtocs.OpenVsProject(outputFile, Version)
     End Sub
 
-    Private Sub OnOpenProjectFolderClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenProjectFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot13.Click
         If Not File.Exists(_projectPath) Then
             MsgBox(StringResources.GetString(730037161), MsgBoxStyle.Exclamation, StringResources.GetString(730037124))
             Return
@@ -639,27 +645,27 @@ Partial Public Class frmProjectConversionResults
         NavigateSelected()
     End Sub
 
-    Private Sub OnReconvertClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnReconvertClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot31.Click
         RunReconvert()
     End Sub
 
-    Private Sub OnReportClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnReportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot32.Click
         ShowProjectLogAction()
     End Sub
 
-    Private Sub OnLogClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnLogClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot33.Click
         OpenProjectFolderAction()
     End Sub
 
-    Private Sub OnOptionClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOptionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot35.Click
         ShowProjectReportAction()
     End Sub
 
-    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyMenuItem.Click
         ShowSettings()
     End Sub
 
-    Private Sub OnDetailsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDetailsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProblemMarkWorkedMenuItem.Click, NotesMarkWorkedMenuItem.Click, ErrorsMarkWorkedMenuItem.Click
         ShowDetails()
     End Sub
 

@@ -175,6 +175,7 @@ Partial Public Class frmProjectConversionResults
             LoadProjectData()
             LoadFiles()
             LoadProblems()
+            LoadNonConvertibleCode()
             LoadNotes()
             ReloadCurrentCodeFiles()
             Loading = False
@@ -219,5 +220,65 @@ Partial Public Class frmProjectConversionResults
     Private Sub CloseResults()
         Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' The project's screens of the Utility menu and of the compiler error list.
+    ''' </summary>
+    Private Sub EditNoteTypesMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditNoteTypesMenuItem.Click
+        Try
+            Dim frm As New frmEditNoteTypes
+            frm.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub EditProblemTypesMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditProblemTypesMenuItem.Click
+        Try
+            Dim frm As New frmEditProblemTypes
+            frm.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub EditCompilerErrorTypesMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditCompilerErrorTypesMenuItem.Click
+        Try
+            Dim frm As New frmEditCompilerErrorTypes
+            frm.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub ShowMultiLineLambdasMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowMultiLineLambdasMenuItem.Click
+        Try
+            Dim frm As New frmMultiLineLambdas(ProjectId)
+            frm.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
+    Private Sub CompileExecutablesMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompileExecutablesMenuItem.Click
+        modVbtocs.CompileExecutables()
+    End Sub
+
+    ''' <summary>
+    ''' The fixes of every compiler pass of the project, narrowed to the lines near the selected
+    ''' compiler error.
+    ''' </summary>
+    Private Sub CompilerErrorFixesLineMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompilerErrorFixesLineMenuItem.Click
+        Try
+            Dim row As DataRow = GetSelectedCompilerErrorRow()
+            If row Is Nothing Then Exit Sub
+            Dim frm As New frmAllLineFixes(ProjectId)
+            frm.Show()
+            frm.OnlyShowLinesCloseTo(IO.Path.GetFileName(CStr(row(3))), CInt(row(5)))
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
 
 End Class

@@ -184,7 +184,7 @@ Partial Public Class frmProjectConversionResults
     Private _projectPath As String
     Private _loadCount As Integer
     Private _sourceFolder As String
-    Private _baseOutputPath As String
+    Private _baseOutputPath As String = String.Empty
     Private _errorsFilter As String
     ''' <summary>
     ''' Undetermined whenever the caller omits the version argument.

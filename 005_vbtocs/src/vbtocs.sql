@@ -39,7 +39,11 @@ CREATE TABLE Project (
     LastConvertedDate DATETIME,
     FinalPassNbr INTEGER DEFAULT 0,
     Comment LONGTEXT COLLATE NOCASE,
-    Machine TEXT COLLATE NOCASE
+    Machine TEXT COLLATE NOCASE,
+    -- frmNote.2.vb reads these names of the project.
+    ProjectId INTEGER GENERATED ALWAYS AS (Id) VIRTUAL,
+    ProjectDir LONGTEXT GENERATED ALWAYS AS (Name) VIRTUAL,
+    ProjectDesc TEXT GENERATED ALWAYS AS (NameWithoutDirectory) VIRTUAL
 );
 CREATE INDEX Project_Name ON Project (Name);
 
@@ -404,6 +408,125 @@ INSERT INTO ConversionNoteType (Id, ShortDescription, LongDescription, Conversio
     (78, 'Struct changed to class 2', 'A struct was changed to a class.', 2);
 
 -- ---------------------------------------------------------------------------------------------------------
+-- Names that the detail and type screens read (their SQL stays as written): views over the tables the
+-- converter fills, with INSTEAD OF triggers where a screen writes. The three severity tables hold one
+-- scale (1 Critical .. 4 Low); the note and problem type editors count the other way (1 lowest .. 4
+-- highest), so their severity number is 5 - the severity id.
+-- ---------------------------------------------------------------------------------------------------------
+
+-- frmProblem.vb (the project's file name)
+CREATE VIEW tblProject AS
+SELECT Id AS ProjectId, Name AS ProjectFolder FROM Project;
+
+-- frmProblem.vb: a problem and its VB file.
+CREATE VIEW tblProblem AS
+SELECT pb.Id AS ProblemId, pb.FileId AS F_AutoIncrementOne, ps.Description AS Severity,
+       pt.ShortDescription AS ProblemType, coalesce(pb.LongDescription, pt.LongDescription) AS Description,
+       pb.LineNumber AS Line_num, ifnull(pb.Line, '') AS Offending_line, pb.ProblemTypeId
+FROM (Problem AS pb INNER JOIN ProblemType AS pt ON pt.Id = pb.ProblemTypeId)
+     LEFT JOIN ProblemSeverity AS ps ON ps.Id = pt.ProblemSeverityId;
+
+CREATE VIEW tblFile AS
+SELECT Id AS AutoIncrementOne, Name AS FileName, NULL AS FileText FROM [File];
+
+-- frmNote.2.vb (joined USING SeverityId and TypeId): a conversion note with its file and type.
+CREATE VIEW Note AS
+SELECT cn.Id AS NoteId, ifnull(cn.VBLineText, '') AS VbCode, cn.VBLineNbr AS VbLine, ifnull(f.Name, '') AS File,
+       ifnull(cn.AfterLineText, '') AS CsCode, cn.LineNbr AS CsLine, cn.ConversionNoteTypeId AS TypeId,
+       cnt.ConversionNoteSeverityId AS SeverityId, NULL AS TfsItemId, NULL AS TfsBlockId
+FROM (ConversionNote AS cn LEFT JOIN ConversionNoteType AS cnt ON cnt.Id = cn.ConversionNoteTypeId)
+     LEFT JOIN [File] AS f ON f.Id = cn.FileId;
+
+CREATE VIEW NoteType AS
+SELECT Id AS TypeId, ShortDescription AS TypeName, LongDescription AS Description FROM ConversionNoteType;
+
+-- frmNote.2.vb (SeverityId, SeverityDesc), frmEditErrorType.vb (Id, Name)
+CREATE VIEW Severity AS
+SELECT Id, Description AS Name, Id AS SeverityId, Description AS SeverityDesc FROM CompilerErrorSeverity;
+
+-- frmCompilerError.vb: a compiler error (code, C# text and line, text, VB text and line, file, severity).
+CREATE VIEW code_inspector_compiler_error AS
+SELECT c.Id AS code_inspector_compiler_error_id, ifnull(ct.ErrorCode, c.ErrorNumber) AS command_,
+       ifnull(c.BeforeLineText, '') AS arg_1, c.LineNbr AS arg_2, c.ErrorText AS arg_3,
+       ifnull(c.VBLineText, '') AS arg_4, c.VBLineNbr AS arg_5, c.FileName AS replacement_text,
+       ifnull(cs.Description, '') AS message_
+FROM (CompilerError AS c LEFT JOIN CompilerErrorType AS ct ON ct.Id = c.CompilerErrorTypeId)
+     LEFT JOIN CompilerErrorSeverity AS cs ON cs.Id = ct.CompilerErrorSeverityId;
+
+-- FrmCompilerErrorFix.vb: a compiler error and the C# line the fix left.
+CREATE VIEW vworkCompilerError AS
+SELECT c.Id AS compilerErrorId, ifnull(c.ErrorText, '') AS errorText, c.VBLineNbr AS vbLineNumber,
+       ifnull(c.VBLineText, '') AS vbCode, ifnull(c.AfterLineText, '') AS targetCode,
+       c.LineNbr AS csLineNumberBefore, c.LineNbr AS csLineNumberAfter, ifnull(cs.Description, '') AS severity,
+       ifnull(ct.ErrorCode, c.ErrorNumber) AS errorCode
+FROM (CompilerError AS c LEFT JOIN CompilerErrorType AS ct ON ct.Id = c.CompilerErrorTypeId)
+     LEFT JOIN CompilerErrorSeverity AS cs ON cs.Id = ct.CompilerErrorSeverityId;
+
+-- frmEditNoteTypes.vb (read by position: id shown first, name, description, severity, number of notes).
+CREATE VIEW notestypes AS
+SELECT nt.Id AS id, ifnull(nt.ShortDescription, '') AS notestypename, ifnull(nt.LongDescription, '') AS notestypedesc,
+       nt.Id AS notestypetemplatelayout,
+       (SELECT count(*) FROM ConversionNote AS cn WHERE cn.ConversionNoteTypeId = nt.Id) AS notestypetemplateplctext,
+       ns.Description AS notestypedefaulttitle, NULL AS notestypebktype, NULL AS notestypebkname,
+       NULL AS notestypediscipline, NULL AS notestypebkauthplc, nt.ConversionNoteSeverityId AS label_order
+FROM ConversionNoteType AS nt LEFT JOIN ConversionNoteSeverity AS ns ON ns.Id = nt.ConversionNoteSeverityId;
+
+-- frmEditNoteType.vb
+CREATE VIEW tNoteTypes AS
+SELECT Id AS NoteTypeId, ShortDescription, LongDescription, 5 - ConversionNoteSeverityId AS SeverityNumber
+FROM ConversionNoteType;
+
+CREATE TRIGGER tNoteTypes_Update INSTEAD OF UPDATE ON tNoteTypes
+BEGIN
+    UPDATE ConversionNoteType SET ShortDescription = NEW.ShortDescription, LongDescription = NEW.LongDescription,
+        ConversionNoteSeverityId = 5 - NEW.SeverityNumber WHERE Id = OLD.NoteTypeId;
+END;
+
+CREATE VIEW tnotes AS
+SELECT Id, ConversionNoteTypeId AS NoteTypeId FROM ConversionNote;
+
+-- frmEditProblemType.vb
+CREATE VIEW ProblemTypes AS
+SELECT Id, ShortDescription, LongDescription, 5 - ProblemSeverityId AS Severity FROM ProblemType;
+
+CREATE TRIGGER ProblemTypes_Update INSTEAD OF UPDATE ON ProblemTypes
+BEGIN
+    UPDATE ProblemType SET ShortDescription = NEW.ShortDescription, LongDescription = NEW.LongDescription,
+        ProblemSeverityId = 5 - NEW.Severity WHERE Id = OLD.Id;
+END;
+
+CREATE VIEW Problems AS
+SELECT Id, ProblemTypeId AS ProblemType FROM Problem;
+
+CREATE VIEW ProblemsView AS
+SELECT Id, Id AS IdProblem FROM Problem;
+
+-- frmEditCompilerErrorTypes.vb (SELECT *, read by position under the list's column headers): each C#
+-- error code with the number of VB and C# compiler errors of that number.
+CREATE VIEW ErrorTypes AS
+SELECT ct.Id, ct.ErrorCode AS ErrorType, '' AS VBLanguage,
+       (SELECT count(*) FROM VBCompilerError AS v WHERE v.ErrorNumber = ct.ErrorCode) AS VBErrors,
+       ifnull(cs.Description, '') AS VBDescription, '' AS VBRemarks,
+       (SELECT count(*) FROM CompilerError AS c WHERE c.CompilerErrorTypeId = ct.Id) AS CSErrors
+FROM CompilerErrorType AS ct LEFT JOIN CompilerErrorSeverity AS cs ON cs.Id = ct.CompilerErrorSeverityId;
+
+-- frmEditErrorType.vb: the code and severity are kept; the program keeps no message, URL or warning level.
+CREATE VIEW ErrorType AS
+SELECT ct.Id, ct.ErrorCode,
+       (SELECT c.ErrorText FROM CompilerError AS c WHERE c.CompilerErrorTypeId = ct.Id ORDER BY c.Id LIMIT 1) AS Message,
+       '' AS WarningLevel, '' AS Url, ct.CompilerErrorSeverityId AS Severity
+FROM CompilerErrorType AS ct;
+
+CREATE TRIGGER ErrorType_Update INSTEAD OF UPDATE ON ErrorType
+BEGIN
+    UPDATE CompilerErrorType SET ErrorCode = NEW.ErrorCode,
+        CompilerErrorSeverityId = coalesce(nullif(NEW.Severity, 0), CompilerErrorSeverityId) WHERE Id = OLD.Id;
+END;
+
+CREATE VIEW CompilerErrorData AS
+SELECT Id, CompilerErrorTypeId AS ErrorTypeId FROM CompilerError;
+
+-- ---------------------------------------------------------------------------------------------------------
 -- Tables that only some forms name (notes/database.md "SQL that does not fit"): each has the columns that
 -- form's SQL uses, so that its SQL finds them. Nothing else reads or writes them.
 -- ---------------------------------------------------------------------------------------------------------
@@ -439,19 +562,6 @@ CREATE TABLE ProjectErrorCodes (
     Entity TEXT COLLATE NOCASE
 );
 
--- frmCompilerError.vb
-CREATE TABLE code_inspector_compiler_error (
-    code_inspector_compiler_error_id INTEGER PRIMARY KEY AUTOINCREMENT,
-    command_ TEXT COLLATE NOCASE,
-    arg_1 LONGTEXT COLLATE NOCASE,
-    arg_2 LONGTEXT COLLATE NOCASE,
-    arg_3 LONGTEXT COLLATE NOCASE,
-    arg_4 LONGTEXT COLLATE NOCASE,
-    arg_5 LONGTEXT COLLATE NOCASE,
-    replacement_text LONGTEXT COLLATE NOCASE,
-    message_ LONGTEXT COLLATE NOCASE
-);
-
 -- frmCompilerError.2.vb, frmCompilerErrorFix.2.vb
 CREATE TABLE CompilerErrors (
     Id INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -478,19 +588,6 @@ CREATE TABLE ErrorResolutionFiles (
     Id INTEGER PRIMARY KEY AUTOINCREMENT,
     CompilerErrorId INTEGER,
     CodeSegment LONGTEXT COLLATE NOCASE
-);
-
--- FrmCompilerErrorFix.vb
-CREATE TABLE vworkCompilerError (
-    compilerErrorId INTEGER PRIMARY KEY AUTOINCREMENT,
-    errorText LONGTEXT COLLATE NOCASE,
-    vbLineNumber INTEGER DEFAULT 0,
-    vbCode LONGTEXT COLLATE NOCASE,
-    targetCode LONGTEXT COLLATE NOCASE,
-    csLineNumberBefore INTEGER DEFAULT 0,
-    csLineNumberAfter INTEGER DEFAULT 0,
-    severity TEXT COLLATE NOCASE,
-    errorCode TEXT COLLATE NOCASE
 );
 
 -- frmLineFixHistory.vb
@@ -605,128 +702,10 @@ CREATE TABLE syntax_errors (
     error_code TEXT COLLATE NOCASE
 );
 
--- frmEditCompilerErrorTypes.vb (SELECT *, read by position under the list's column headers)
-CREATE TABLE ErrorTypes (
-    Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    ErrorType TEXT COLLATE NOCASE,
-    VBLanguage TEXT COLLATE NOCASE,
-    VBErrors INTEGER DEFAULT 0,
-    VBDescription LONGTEXT COLLATE NOCASE,
-    VBRemarks LONGTEXT COLLATE NOCASE,
-    CSErrors INTEGER DEFAULT 0
-);
-
--- frmEditErrorType.vb
-CREATE TABLE ErrorType (
-    Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    ErrorCode TEXT COLLATE NOCASE,
-    Message LONGTEXT COLLATE NOCASE,
-    WarningLevel TEXT COLLATE NOCASE,
-    Url LONGTEXT COLLATE NOCASE,
-    Severity INTEGER DEFAULT 0
-);
-
--- frmEditErrorType.vb (Id, Name), frmNote.2.vb (joined USING SeverityId)
-CREATE TABLE Severity (
-    Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    Name TEXT COLLATE NOCASE,
-    SeverityId INTEGER,
-    SeverityDesc TEXT COLLATE NOCASE
-);
-
-CREATE TABLE CompilerErrorData (
-    Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    ErrorTypeId INTEGER
-);
-
--- frmEditNoteTypes.vb
-CREATE TABLE notestypes (
-    id INTEGER PRIMARY KEY AUTOINCREMENT,
-    notestypename TEXT COLLATE NOCASE,
-    notestypedesc LONGTEXT COLLATE NOCASE,
-    notestypetemplatelayout LONGTEXT COLLATE NOCASE,
-    notestypetemplateplctext LONGTEXT COLLATE NOCASE,
-    notestypedefaulttitle TEXT COLLATE NOCASE,
-    notestypebktype TEXT COLLATE NOCASE,
-    notestypebkname TEXT COLLATE NOCASE,
-    notestypediscipline TEXT COLLATE NOCASE,
-    notestypebkauthplc TEXT COLLATE NOCASE,
-    label_order INTEGER DEFAULT 0
-);
-
--- frmEditNoteType.vb
-CREATE TABLE tNoteTypes (
-    NoteTypeId INTEGER PRIMARY KEY AUTOINCREMENT,
-    ShortDescription TEXT COLLATE NOCASE,
-    LongDescription LONGTEXT COLLATE NOCASE,
-    SeverityNumber INTEGER DEFAULT 0
-);
-
-CREATE TABLE tnotes (
-    Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    NoteTypeId INTEGER
-);
-
--- frmEditProblemType.vb
-CREATE TABLE ProblemTypes (
-    Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    ShortDescription TEXT COLLATE NOCASE,
-    LongDescription LONGTEXT COLLATE NOCASE,
-    Severity INTEGER DEFAULT 0
-);
-
-CREATE TABLE Problems (
-    Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    ProblemType INTEGER
-);
-
-CREATE TABLE ProblemsView (
-    Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    IdProblem INTEGER
-);
-
 -- frmDetermineVBVersion.vb
 CREATE TABLE ProjectGroups (
     Id INTEGER PRIMARY KEY AUTOINCREMENT,
     VisualStudioVersion TEXT COLLATE NOCASE
-);
-
--- frmNote.2.vb (joined USING SeverityId and TypeId)
-CREATE TABLE Note (
-    NoteId INTEGER PRIMARY KEY AUTOINCREMENT,
-    VbCode LONGTEXT COLLATE NOCASE,
-    VbLine INTEGER DEFAULT 0,
-    File LONGTEXT COLLATE NOCASE,
-    CsCode LONGTEXT COLLATE NOCASE,
-    CsLine INTEGER DEFAULT 0,
-    Description LONGTEXT COLLATE NOCASE,
-    TypeId INTEGER,
-    SeverityId INTEGER,
-    TfsItemId INTEGER,
-    TfsBlockId INTEGER
-);
-
-CREATE TABLE NoteType (
-    TypeId INTEGER PRIMARY KEY AUTOINCREMENT,
-    TypeName TEXT COLLATE NOCASE
-);
-
--- frmProblem.vb
-CREATE TABLE tblProblem (
-    ProblemId INTEGER PRIMARY KEY AUTOINCREMENT,
-    F_AutoIncrementOne INTEGER,
-    Severity TEXT COLLATE NOCASE,
-    ProblemType TEXT COLLATE NOCASE,
-    Description LONGTEXT COLLATE NOCASE,
-    Line_num INTEGER DEFAULT 0,
-    Offending_line LONGTEXT COLLATE NOCASE,
-    ProblemTypeId INTEGER
-);
-
-CREATE TABLE tblFile (
-    AutoIncrementOne INTEGER PRIMARY KEY AUTOINCREMENT,
-    FileName LONGTEXT COLLATE NOCASE,
-    FileText LONGTEXT COLLATE NOCASE
 );
 
 -- frmCreateVbtocsClean.vb (only emptied there)
