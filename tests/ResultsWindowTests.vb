@@ -81,16 +81,18 @@ Public Class ResultsWindowTests
     ''' </summary>
     Private Shared Sub SelectRow(ByVal item As ListViewItem)
         Dim c As Control = item.ListView
-        Do Until TypeOf c Is TabPage
+        Do Until c Is Nothing OrElse TypeOf c Is TabPage
             c = c.Parent
         Loop
-        ' Mono shows a page only when the selection moves to it: the test moves it as a click on
-        ' another tab and back would.
-        Dim tabs As TabControl = CType(c.Parent, TabControl)
-        tabs.SelectedIndex = (tabs.TabPages.IndexOf(CType(c, TabPage)) + 1) Mod tabs.TabPages.Count
-        Application.DoEvents()
-        tabs.SelectedTab = CType(c, TabPage)
-        Application.DoEvents()
+        If c IsNot Nothing Then
+            ' Mono shows a page only when the selection moves to it: the test moves it as a click
+            ' on another tab and back would.
+            Dim tabs As TabControl = CType(c.Parent, TabControl)
+            tabs.SelectedIndex = (tabs.TabPages.IndexOf(CType(c, TabPage)) + 1) Mod tabs.TabPages.Count
+            Application.DoEvents()
+            tabs.SelectedTab = CType(c, TabPage)
+            Application.DoEvents()
+        End If
         item.ListView.SelectedItems.Clear()
         item.Selected = True
         Application.DoEvents()
@@ -141,6 +143,63 @@ Public Class ResultsWindowTests
             Assert.Equal(CStr(problem(1)), Field(Of Label)(f, "ProblemLabel").Text)
             Assert.EndsWith("Shapes.vb", Field(Of Label)(f, "FileLabel").Text)
         End Using
+    End Sub
+
+
+    <Fact>
+    Public Sub TheEditTypesItemsListTheProgramsTypesAndAnEditShowsInTheListsThatUseIt()
+        Dim projectId As Integer = ConvertedProject(OpenNewDatabase())
+        Try
+            Using results As New frmProjectConversionResults(projectId, VisualStudioVersionEnum.Undetermined, InitialView.Notes)
+                results.Show()
+                Application.DoEvents()
+
+                ' Note types: the list holds the program's types; an edit from it shows in the notes list.
+                Click(results, "EditNoteTypesMenuItem")
+                Dim noteTypes As ListView = Field(Of ListView)(OpenForm(Of frmEditNoteTypes)(), "lvNotes")
+                Assert.Equal(ExecSqlReturnFirstInt("SELECT count(*) FROM ConversionNoteType"), noteTypes.Items.Count)
+                SelectRow(noteTypes.Items.Cast(Of ListViewItem).First(Function(i) CInt(i.Tag) = 75))
+                WithModal(Of frmEditNoteType)(Sub() Click(OpenForm(Of frmEditNoteTypes)(), "EditNoteTypeToolStripMenuItem"),
+                                              Sub(f)
+                                                  Field(Of TextBox)(f, "ShortDescriptionBox").Text = "Late-bound call"
+                                                  Field(Of Button)(f, "OkButton").PerformClick()
+                                              End Sub)
+                results.LoadNotes()
+                Assert.Equal("Late-bound call", Field(Of ListView)(results, "ResultsListView").Items(0).SubItems(1).Text)
+                Using notesForType As New frmNotesForType With {.NoteTypeId = 75}
+                    notesForType.Show()
+                    Assert.Equal(1, Field(Of ListView)(notesForType, "lvNotes").Items.Count)
+                    Assert.Equal("Late-bound call", Field(Of Label)(notesForType, "lblShortDescription").Text)
+                End Using
+
+                ' Compiler error types: one per C# error number met, each listing its errors.
+                Click(results, "EditCompilerErrorTypesMenuItem")
+                Dim errorTypes As ListView = Field(Of ListView)(OpenForm(Of frmEditCompilerErrorTypes)(), "lvErrors")
+                Assert.Equal(ExecSqlReturnFirstInt("SELECT count(*) FROM CompilerErrorType"), errorTypes.Items.Count)
+                Dim cs1061 As ListViewItem = errorTypes.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "CS1061")
+                Using errorsForType As New frmCompilerErrorsForType With {.ErrorTypeId = CInt(cs1061.Tag)}
+                    errorsForType.Show()
+                    Assert.Equal(1, Field(Of ListView)(errorsForType, "ErrorsListView").Items.Count)
+                End Using
+
+                ' Problem types: the list of the problem type screen is SQL Server's; a type edited
+                ' on its own screen shows in the list of its problems.
+                Click(results, "EditProblemTypesMenuItem")
+                Assert.NotNull(OpenForm(Of frmEditProblemTypes)())
+                Using edit As New frmEditProblemType With {.ProblemTypeId = 3}
+                    edit.Show()
+                    Field(Of TextBox)(edit, "txtShortDescription").Text = "Strict off in a file"
+                    Field(Of Button)(edit, "btnOk").PerformClick()
+                End Using
+                Using problemsForType As New frmProblemsForType With {.ProblemTypeId = 3}
+                    problemsForType.Show()
+                    Assert.Equal(1, Field(Of ListView)(problemsForType, "lvProblems").Items.Count)
+                    Assert.Equal("Strict off in a file", Field(Of Label)(problemsForType, "lblShortDescription").Text)
+                End Using
+            End Using
+        Finally
+            CloseAll()
+        End Try
     End Sub
 
 End Class
