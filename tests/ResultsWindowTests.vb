@@ -37,12 +37,12 @@ Public Class ResultsWindowTests
     ''' <summary>
     ''' Runs an action that opens a modal window of type T and hands that window to inspect, then closes it.
     ''' </summary>
-    Private Shared Sub WithModal(Of T As Form)(ByVal action As Action, ByVal inspect As Action(Of T))
+    Private Shared Sub WithModal(Of T As Form)(ByVal action As Action, ByVal inspect As Action(Of T), Optional ByVal title As String = Nothing)
         Dim seen As Boolean = False
         Using closer As New Timer With {.Interval = 100}
             AddHandler closer.Tick, Sub()
                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                            If TypeOf f Is T AndAlso Not seen Then
+                                            If f.GetType() Is GetType(T) AndAlso (title Is Nothing OrElse f.Text = title) AndAlso Not seen Then
                                                 seen = True
                                                 Try
                                                     inspect(CType(f, T))
@@ -196,6 +196,41 @@ Public Class ResultsWindowTests
                     Assert.Equal(1, Field(Of ListView)(problemsForType, "lvProblems").Items.Count)
                     Assert.Equal("Strict off in a file", Field(Of Label)(problemsForType, "lblShortDescription").Text)
                 End Using
+            End Using
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+
+    <Fact>
+    Public Sub PrintingAListShowsItsRowsAndTheMenuItemsOpenTheirScreens()
+        Dim projectId As Integer = ConvertedProject(OpenNewDatabase())
+        Try
+            Using results As New frmProjectConversionResults(projectId, VisualStudioVersionEnum.Undetermined, InitialView.Notes)
+                results.Show()
+                Application.DoEvents()
+
+                ' Reports > notes by severity: the report window (FastReport's stand-in) with the note.
+                WithModal(Of Form)(Sub() Click(results, "MenuItemSlot35"),
+                                   Sub(f)
+                                       Dim pages = f.Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)()
+                                       Assert.Equal("printTable (1)", pages.First().Text)
+                                   End Sub, "Notes")
+
+                Click(results, "ShowMultiLineLambdasMenuItem")
+                Assert.Equal(projectId, OpenForm(Of frmMultiLineLambdas)().ProjectId)
+
+                Click(results, "CompileExecutablesMenuItem")
+                Assert.Equal(1, Field(Of ListView)(OpenForm(Of frmCompileExecutables)(), "lvProjects").Items.Count)
+
+                ' The compiler error list's "fixes for this line": the fixes of every pass near that line.
+                Dim errors As ListView = Field(Of ListView)(results, "InfoListView")
+                SelectRow(errors.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "CS1061"))
+                Click(results, "CompilerErrorFixesLineMenuItem")
+                Dim fixes As ListView = Field(Of ListView)(OpenForm(Of frmAllLineFixes)(), "lvErrors")
+                Assert.True(fixes.Items.Count > 0)
+                Assert.True(fixes.Items.Cast(Of ListViewItem).All(Function(i) i.SubItems(3).Text = "Shapes.cs"))
             End Using
         Finally
             CloseAll()

@@ -272,9 +272,11 @@ Partial Public Class frmProjectConversionResults
         Try
             Dim row As DataRow = GetSelectedCompilerErrorRow()
             If row Is Nothing Then Exit Sub
+            ' The list names files by what follows the last backslash of their stored path.
+            Dim csName() As String = Split(CStr(row(3)), "\")
             Dim frm As New frmAllLineFixes(ProjectId)
             frm.Show()
-            frm.OnlyShowLinesCloseTo(IO.Path.GetFileName(CStr(row(3))), CInt(row(5)))
+            frm.OnlyShowLinesCloseTo(csName(UBound(csName)), CInt(row(5)))
         Catch ex As Exception
             HandleException(ex)
         End Try
