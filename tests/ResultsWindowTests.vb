@@ -118,7 +118,7 @@ Public Class ResultsWindowTests
                                   Sub(f)
                                       Assert.Equal("Return o.Width * w", Field(Of Control)(f, "seVb").Text)
                                       Assert.Equal("((dynamic)o).Width * w", Field(Of Control)(f, "seCSharp").Text)
-                                      Assert.Equal("Late binding", Field(Of Label)(f, "lblNoteType").Text)
+                                      Assert.Equal("Late binding is used.", Field(Of Label)(f, "lblDescription").Text)
                                   End Sub)
             Assert.False(results.IsDisposed)
 

@@ -74,11 +74,11 @@ Public Class frmNote
         ' Immer sichtbar, ist einfacher:
         seVb.LineNumberMarginVisible = True
 
-        lblNoteType.Text = row.Item(7)
+        lblNoteType.Text = row.Item(5)
 
         lblDescription.Text = row.Item(6)
 
-        lblSeverity.Text = row.Item(5)
+        lblSeverity.Text = row.Item(7)
 
         SeverityId = row.Item(9)
 
