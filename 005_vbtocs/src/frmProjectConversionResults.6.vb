@@ -491,7 +491,7 @@ Partial Public Class frmProjectConversionResults
 	Private Sub ProblemDetails_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailSplit.SizeChanged
 		ArrangeProblemDetails()
 	End Sub
-	Private Sub ProblemDetails_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ProblemDetails_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailSplit.VisibleChanged
 		ArrangeProblemDetails()
 	End Sub
 	Private Sub NoteSplit_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles sc4.SplitterMoved
@@ -500,7 +500,7 @@ Partial Public Class frmProjectConversionResults
 	Private Sub NoteDetails_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sc4.SizeChanged
 		ArrangeNoteDetails()
 	End Sub
-	Private Sub NoteDetails_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub NoteDetails_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sc4.VisibleChanged
 		ArrangeNoteDetails()
 	End Sub
 	Private Sub CompilerErrorSplit_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles sc3.SplitterMoved
@@ -509,7 +509,7 @@ Partial Public Class frmProjectConversionResults
 	Private Sub CompilerErrorDetails_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sc3.SizeChanged
 		ArrangeCompilerErrorDetails()
 	End Sub
-	Private Sub CompilerErrorDetails_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub CompilerErrorDetails_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles sc3.VisibleChanged
 		ArrangeCompilerErrorDetails()
 	End Sub
 	Private Sub CompilerErrorLocationLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked

@@ -661,7 +661,7 @@ Partial Public Class frmProjectConversionResults
         ShowProjectReportAction()
     End Sub
 
-    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyMenuItem.Click
+    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot15.Click
         ShowSettings()
     End Sub
 
@@ -673,7 +673,7 @@ Partial Public Class frmProjectConversionResults
         RefreshResults()
     End Sub
 
-    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyMenuItem.Click
         CloseResults()
     End Sub
 
