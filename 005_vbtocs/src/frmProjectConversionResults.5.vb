@@ -442,7 +442,7 @@ Partial Public Class frmProjectConversionResults
 
 #Region " ListView Double Click Events and Context Menus "
 
-    Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FileMenuItem.Click
+    Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As EventArgs)
         Me.Close()
     End Sub
 

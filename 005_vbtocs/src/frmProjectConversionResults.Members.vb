@@ -260,6 +260,15 @@ Partial Public Class frmProjectConversionResults
         End Try
     End Sub
 
+    Private Sub VBCompilerErrorsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles VBCompilerErrorsMenuItem.Click
+        Try
+            Dim frm As New frmVBErrorsForProject(ProjectId, Path.GetFileName(_projectPath))
+            frm.Show()
+        Catch ex As Exception
+            HandleException(ex)
+        End Try
+    End Sub
+
     Private Sub CompileExecutablesMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompileExecutablesMenuItem.Click
         modVbtocs.CompileExecutables()
     End Sub
