@@ -7,25 +7,44 @@ Public Class GroupWindowTests
         Dim groupId As Integer = GetOrInsertProjectGroupNamed("Calc group")
         Dim converted As Integer = InsertOrFindProject(WriteConsoleProject(NewFolder()))
         Dim goneFile As String = WriteConsoleProject(NewFolder())
+        Dim gone As Integer = InsertOrFindProject(goneFile)
         InsertProjectGroupProject(groupId, converted)
-        InsertProjectGroupProject(groupId, InsertOrFindProject(goneFile))
+        InsertProjectGroupProject(groupId, gone)
         ExecSql("UPDATE Project SET PctAccurate = 1 WHERE Id = ?", converted)
         File.Delete(goneFile)
+        ' A compiler error of the group's project, and one of a project outside the group.
+        InsertCompilerError(converted, 0, GetCompilerErrorTypeId("CS0103", False), 0, 0, "CS0103", "The name 'x' does not exist", "Module1.cs", False, 3, 3, "x", "x;", "x;", 0, 0, 0)
+        InsertCompilerError(InsertOrFindProject(WriteConsoleProject(NewFolder())), 0, GetCompilerErrorTypeId("CS1002", False), 0, 0, "CS1002", "; expected", "Other.cs", False, 1, 1, "", "", "", 0, 0, 0)
 
-        ' The modal tools are answered as a user would: the missing-projects screen scans and removes, the others are closed.
+        ' The modal tools are answered as a user would: the missing-projects screen scans and removes, the path screen
+        ' replaces the removed project's folder name (its message boxes answered Yes/OK), the others are closed.
         Dim opened As New List(Of Type)
+        Dim replaced As Boolean = False
         Using closer As New Timer With {.Interval = 200}
             AddHandler closer.Tick, Sub()
-                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                            If f.Modal Then
-                                                opened.Add(f.GetType())
-                                                If TypeOf f Is frmFindMissingProjects Then
-                                                    Field(Of Button)(f, "btnRescan").PerformClick()
-                                                    Field(Of Button)(f, "btnRemoveAll").PerformClick()
-                                                End If
-                                                f.Close()
+                                        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(m) m.Modal)
+                                        If f Is Nothing Then Exit Sub
+                                        If f.GetType().Assembly Is GetType(Form).Assembly Then
+                                            f.AcceptButton.PerformClick()
+                                            Exit Sub
+                                        ElseIf TypeOf f Is frmFindReplaceProjectPath AndAlso Not replaced Then
+                                            ' Replace runs after this tick, so that the next ticks answer its message boxes.
+                                            If Field(Of TextBox)(f, "txtReplaceWith").Text = "" Then
+                                                Field(Of TextBox)(f, "txtSearchFor").Text = Path.GetFileName(Path.GetDirectoryName(goneFile))
+                                                Field(Of TextBox)(f, "txtReplaceWith").Text = "moved"
+                                                f.BeginInvoke(New MethodInvoker(Sub()
+                                                                                    Field(Of Button)(f, "btnReplace").PerformClick()
+                                                                                    replaced = True
+                                                                                End Sub))
                                             End If
-                                        Next
+                                            Exit Sub
+                                        End If
+                                        opened.Add(f.GetType())
+                                        If TypeOf f Is frmFindMissingProjects Then
+                                            Field(Of Button)(f, "btnRescan").PerformClick()
+                                            Field(Of Button)(f, "btnRemoveAll").PerformClick()
+                                        End If
+                                        f.Close()
                                     End Sub
             closer.Start()
             Using group As New frmMultipleProjects(groupId)
@@ -45,7 +64,9 @@ Public Class GroupWindowTests
                 Field(Of ToolStripButton)(group, "btnGroupStats").PerformClick()
 
                 Dim screens = Application.OpenForms.Cast(Of Form).ToList()
-                Assert.Contains(screens, Function(f) TypeOf f Is frmCompileErrorsForGroup)
+                Dim codes As ListView = Field(Of ListView)(screens.First(Function(f) TypeOf f Is frmCompileErrorsForGroup), "ErrorCodesListView")
+                Assert.Equal({"CS0103"}, codes.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+                Assert.EndsWith(Path.Combine("moved", "Proj1.vbproj"), ExecSqlReturnFirstString("SELECT Name FROM Project WHERE Id = ?", gone))
                 Assert.Contains(screens, Function(f) TypeOf f Is frmCompilerErrorTextForGroup AndAlso f.Text.EndsWith("Calc group"))
                 Assert.Contains(screens, Function(f) TypeOf f Is frmVBErrors)
                 Assert.Equal({GetType(frmDetermineVBVersion), GetType(frmExtractIntoNewProjectGroup), GetType(frmFindReplaceProjectPath), GetType(frmFindMissingProjects)}, opened.ToArray())

@@ -40,6 +40,10 @@ CREATE TABLE Project (
     FinalPassNbr INTEGER DEFAULT 0,
     Comment LONGTEXT COLLATE NOCASE,
     Machine TEXT COLLATE NOCASE,
+    -- frmConvertProjectOptions.vb keeps these (through the Projects view): the C# version chosen and
+    -- whether the folder typed was chosen over the default one.
+    CsVersion1 TEXT COLLATE NOCASE,
+    UseDefaultFlag BOOLEAN DEFAULT 0,
     -- frmNote.2.vb reads these names of the project.
     ProjectId INTEGER GENERATED ALWAYS AS (Id) VIRTUAL,
     ProjectDir LONGTEXT GENERATED ALWAYS AS (Name) VIRTUAL,
@@ -526,6 +530,33 @@ END;
 CREATE VIEW CompilerErrorData AS
 SELECT Id, CompilerErrorTypeId AS ErrorTypeId FROM CompilerError;
 
+-- frmFindReplaceProjectPath.vb finds and replaces in the paths of the projects (folder: the VB project's
+-- path, parent: its target folder, lastparent: its target file name; projkey: the project);
+-- frmCompileErrorsForGroup.vb reads ProjectId, Name and ProjectGroupUid (one row for each group the
+-- project is in); frmConvertProjectOptions.vb writes CsVersion1 and UseDefaultFlag by Id
+-- (CustomTargetFolder is the target folder, which that screen writes into Project itself next).
+CREATE VIEW Projects AS
+SELECT p.Id, p.Id AS ProjectId, p.Name, pgp.ProjectGroupId AS ProjectGroupUid, p.Id AS projkey,
+       p.Name AS folder, p.TargetDirectory AS parent, p.TargetFileName AS lastparent, p.CsVersion1,
+       p.UseDefaultFlag, p.TargetDirectory AS CustomTargetFolder
+FROM Project AS p LEFT JOIN ProjectGroupProject AS pgp ON pgp.ProjectId = p.Id;
+
+CREATE TRIGGER Projects_Update INSTEAD OF UPDATE ON Projects
+BEGIN
+    UPDATE Project SET Name = NEW.folder, TargetDirectory = NEW.parent, TargetFileName = NEW.lastparent,
+        CsVersion1 = NEW.CsVersion1, UseDefaultFlag = NEW.UseDefaultFlag WHERE Id = OLD.Id;
+END;
+
+-- frmCompileErrorsForGroup.vb: the C# compiler errors of each project's final pass, as the results window
+-- lists them; ErrorMessage is the error code the screen groups them by, RawError the compiler's text,
+-- Body the C# line and Entity the VB line.
+CREATE VIEW ProjectErrorCodes AS
+SELECT c.Id AS ProjectErrorCodeId, c.ProjectId, ifnull(ct.ErrorCode, c.ErrorNumber) AS ErrorMessage,
+       ifnull(c.FileName, '') AS FileName, ifnull(c.BeforeLineText, '') AS Body, c.ErrorText AS RawError,
+       ifnull(c.VBLineText, '') AS Entity
+FROM (CompilerError AS c INNER JOIN Project AS p ON p.Id = c.ProjectId AND c.PassNbr = p.FinalPassNbr)
+     LEFT JOIN CompilerErrorType AS ct ON ct.Id = c.CompilerErrorTypeId;
+
 -- ---------------------------------------------------------------------------------------------------------
 -- Tables that only some forms name (notes/database.md "SQL that does not fit"): each has the columns that
 -- form's SQL uses, so that its SQL finds them. Nothing else reads or writes them.
@@ -534,32 +565,6 @@ SELECT Id, CompilerErrorTypeId AS ErrorTypeId FROM CompilerError;
 -- ProjectHelpers.vb (SELECT * FROM Version, keyed by Version_Key)
 CREATE TABLE Version (
     Version_Key INTEGER PRIMARY KEY AUTOINCREMENT
-);
-
--- frmCompileErrorsForGroup.vb, frmFindReplaceProjectPath.vb, frmConvertProjectOptions.vb
-CREATE TABLE Projects (
-    Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    ProjectId INTEGER,
-    Name LONGTEXT COLLATE NOCASE,
-    ProjectGroupUid INTEGER,
-    projkey INTEGER,
-    folder LONGTEXT COLLATE NOCASE,
-    parent LONGTEXT COLLATE NOCASE,
-    lastparent LONGTEXT COLLATE NOCASE,
-    CsVersion1 TEXT COLLATE NOCASE,
-    UseDefaultFlag BOOLEAN DEFAULT 0,
-    CustomTargetFolder LONGTEXT COLLATE NOCASE
-);
-
--- frmCompileErrorsForGroup.vb
-CREATE TABLE ProjectErrorCodes (
-    ProjectErrorCodeId INTEGER PRIMARY KEY AUTOINCREMENT,
-    ProjectId INTEGER,
-    ErrorMessage LONGTEXT COLLATE NOCASE,
-    FileName LONGTEXT COLLATE NOCASE,
-    Body LONGTEXT COLLATE NOCASE,
-    RawError LONGTEXT COLLATE NOCASE,
-    Entity TEXT COLLATE NOCASE
 );
 
 -- frmCompilerError.2.vb, frmCompilerErrorFix.2.vb
