@@ -63,14 +63,15 @@ namespace ActiproSoftware.SyntaxEditor
 
         public int StartOffset
         {
-            get { return m_Editor.SelectionStart; }
+            get { return m_Editor.ToOffset(m_Editor.SelectionStart); }
         }
 
         /// <summary>Selects length characters from offset; a block selection is shown as a stream.</summary>
         public void SelectRange(int offset, int length, SelectionModes mode)
         {
             if (length < 0) { offset += length; length = -length; }
-            m_Editor.Select(offset, length);
+            int start = m_Editor.ToIndex(offset);
+            m_Editor.Select(start, m_Editor.ToIndex(offset + length) - start);
             m_Editor.ScrollToCaret();
         }
     }

@@ -1,7 +1,9 @@
 // Stand-in for ActiproSoftware SyntaxEditor: the SyntaxEditor code editor control. A plain RichTextBox
 // whose text is its Document's; the margins, renderer, split and outlining settings are kept as values.
 // It raises SelectionChanged when the selection moves and PasteDragDrop before text is pasted or dropped.
-// It colours no syntax and draws no line colours or line numbers.
+// It colours no syntax and draws no line colours or line numbers. Its Text has CRLF line ends, as the
+// SyntaxEditor's document gives them (the RichTextBox keeps what was put in or typed: LF, CR or CRLF),
+// and its offsets (Selection, Document.OffsetToPosition) count in that text.
 using System;
 using System.Drawing;
 using System.Windows.Forms;
@@ -88,10 +90,46 @@ namespace ActiproSoftware.SyntaxEditor
 
         public bool AutoScroll { get; set; }
 
+        public override string Text
+        {
+            get { return ToCrLf(base.Text); }
+            set { base.Text = value; }
+        }
+
+        private static string ToCrLf(string text)
+        {
+            return text.Replace("\r\n", "\n").Replace('\r', '\n').Replace("\n", "\r\n");
+        }
+
+        /// <summary>Offset in Text of the RichTextBox's character index.</summary>
+        internal int ToOffset(int index)
+        {
+            string text = base.Text;
+            index = Math.Max(0, Math.Min(index, text.Length));
+            int offset = index;
+            for (int i = 0; i < index; i++) if (IsLoneBreak(text, i)) offset++;
+            return offset;
+        }
+
+        /// <summary>The RichTextBox's character index of an offset in Text.</summary>
+        internal int ToIndex(int offset)
+        {
+            string text = base.Text;
+            int index = 0;
+            for (int o = 0; index < text.Length && o < offset; index++) o += IsLoneBreak(text, index) ? 2 : 1;
+            return index;
+        }
+
+        /// <summary>An LF or a CR that Text gives as CRLF.</summary>
+        private static bool IsLoneBreak(string text, int i)
+        {
+            return (text[i] == '\n' && (i == 0 || text[i - 1] != '\r')) || (text[i] == '\r' && (i + 1 >= text.Length || text[i + 1] != '\n'));
+        }
+
         /// <summary>Index of the line at the top of the view; setting it scrolls that line to the top.</summary>
         internal int FirstVisibleLine
         {
-            get { return m_Document.OffsetToPosition(GetCharIndexFromPosition(new Point(1, 1))).Line; }
+            get { return m_Document.OffsetToPosition(ToOffset(GetCharIndexFromPosition(new Point(1, 1)))).Line; }
             set
             {
                 int last = m_Document.Lines.Count - 1;
