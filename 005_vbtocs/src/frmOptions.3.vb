@@ -225,6 +225,14 @@ Partial Public Class frmOptions
         End Try
     End Sub
 
+    ''' <summary>
+    ''' modVbtocs.ChangeConversionOptions shows the wait cursor while this window opens; once it is
+    ''' up, the cursor is normal again.
+    ''' </summary>
+    Private Sub frmOptions_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        modVbtocs.MouseNormal()
+    End Sub
+
 #End Region
 
 
