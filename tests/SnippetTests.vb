@@ -1,4 +1,4 @@
-' The snippet converter as the main window opens it: VB text pasted into its editor, converted by the worker.
+' The snippet converter (the main window's Snippet menu item opens it): VB text pasted into its editor, converted by the worker.
 Public Class SnippetTests
 
     <Fact>
@@ -7,6 +7,8 @@ Public Class SnippetTests
         ' The main window's start finds the installed frameworks, which fill the window's version list.
         ModCommon.DetectDotNetFrameworkVersionsInstalled()
         Dim savedVb As String = ApplicationSettings.VbScriptText
+        Dim savedCs As String = ApplicationSettings.CsScriptText
+        Dim savedTarget As String = ApplicationSettings.TargetVersion
         Try
             Using snippet As New frmSnippetConverter
                 snippet.Show()
@@ -24,6 +26,8 @@ Public Class SnippetTests
             End Using
         Finally
             ApplicationSettings.VbScriptText = savedVb
+            ApplicationSettings.CsScriptText = savedCs
+            ApplicationSettings.TargetVersion = savedTarget
             SaveSettings()
         End Try
     End Sub
