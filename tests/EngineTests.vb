@@ -24,6 +24,13 @@ Public Class EngineTests
         Return output.ToString().Replace(vbCrLf, vbLf)
     End Function
 
+    ''' <summary>
+    ''' VB text of a Module1 whose Sub Main holds the given lines.
+    ''' </summary>
+    Private Shared Function MainModule(ParamArray ByVal lines() As String) As String
+        Return String.Join(vbCrLf, {"Module Module1", "    Sub Main()"}.Concat(lines).Concat({"    End Sub", "End Module"}))
+    End Function
+
     <Fact>
     Public Sub DeclarationsConvertToCSharpThatCompiles()
         Dim vb As String = String.Join(vbCrLf, {
@@ -196,6 +203,17 @@ Public Class EngineTests
         Dim csharp As String = ConvertText("Dim lists() As List(Of Integer) = New List(Of Integer)(2) {}", VisualStudioVersionEnum.VS2017)
 
         Assert.Contains("List<int>[] lists = new List<int>[2 + 1];", csharp)
+    End Sub
+
+    <Fact>
+    Public Sub StringOperandOfArithmeticIsConvertedToANumber()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Dim s As String = ""7""",
+            "        Dim x As Double = s - 2",
+            "        Console.WriteLine(x & "" "" & 10 - s & "" "" & s * 2 & "" "" & s / 2 & "" "" & s \ 2 & "" "" & s Mod 4)"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Contains("double x = Microsoft.VisualBasic.CompilerServices.Conversions.ToDouble(s) - 2;", csharp)
+        Assert.Equal("5 3 14 3.5 3 3" & vbLf, CompileAndRun(csharp))
     End Sub
 
 End Class

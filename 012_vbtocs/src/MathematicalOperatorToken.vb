@@ -216,4 +216,71 @@ Public MustInherit Class MathematicalOperatorToken
         Return False
     End Function
 
+    ''' <summary>
+    ''' How Visual Basic (Option Strict Off) works the two operands where C# would not do the
+    ''' same: "string" when a String operand meets a numeric one (VB converts the String to
+    ''' Double, to Long for \: "5" + 1 is 6, where C# would join "51"; "5" - 1 C# does not
+    ''' take), with the side in leftIsString; for an addition "object" when an Object operand
+    ''' meets a numeric or Object one (VB adds late-bound, Operators.AddObject; C# has no + for
+    ''' object and int); "" otherwise (a sign, ^, &amp;, shifts).
+    ''' </summary>
+    Public Function VBOperationKind(Optional ByRef leftIsString As Boolean = False) As String
+        leftIsString = False
+        If OperatorPrecedence() < 3 OrElse OperatorPrecedence() > 6 Then Return ""
+        Dim g As Boolean
+        Dim l As String = RangeType(BoundLeftOperandFirst(), PrevLogicalToken())
+        If l = "" Then Return ""
+        Dim r As String = RangeType(NextLogicalToken(), BoundRightOperandLast(g))
+        If r = "" Then Return ""
+        If l = TargetStringType AndAlso IsNumeric(r) Then
+            leftIsString = True
+            Return TargetStringType
+        End If
+        If r = TargetStringType AndAlso IsNumeric(l) Then Return TargetStringType
+        If IsAdditionToken() AndAlso ((l = TargetObjectClass AndAlso (IsNumeric(r) OrElse r = TargetObjectClass)) OrElse (r = TargetObjectClass AndAlso IsNumeric(l))) Then Return TargetObjectClass
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' What is written in front of the operand that starts at t for this operation; endsAt is
+    ''' the last token it encloses (enclosing prefixes go first).
+    ''' </summary>
+    Public Function OperandPrefix(ByVal t As Token, ByRef endsAt As Token) As String
+        Dim leftIsString As Boolean
+        Dim g As Boolean
+        Dim f As String = "Microsoft.VisualBasic.CompilerServices.Conversions." & If(IsBackslashToken(), "ToLong(", "ToDouble(")
+        Select Case VBOperationKind(leftIsString)
+            Case TargetStringType
+                If leftIsString AndAlso BoundLeftOperandFirst() Is t Then
+                    endsAt = PrevLogicalToken()
+                    Return f
+                End If
+                If Not leftIsString AndAlso NextLogicalToken() Is t Then
+                    endsAt = BoundRightOperandLast(g)
+                    Return f
+                End If
+            Case TargetObjectClass
+                If BoundLeftOperandFirst() Is t Then
+                    endsAt = BoundRightOperandLast(g)
+                    Return "Microsoft.VisualBasic.CompilerServices.Operators.AddObject("
+                End If
+        End Select
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' What is written after the operand that ends at t for this operation.
+    ''' </summary>
+    Public Function OperandSuffix(ByVal t As Token) As String
+        Dim leftIsString As Boolean
+        Dim g As Boolean
+        Select Case VBOperationKind(leftIsString)
+            Case TargetStringType
+                If (leftIsString AndAlso PrevLogicalToken() Is t) OrElse (Not leftIsString AndAlso BoundRightOperandLast(g) Is t) Then Return ")"
+            Case TargetObjectClass
+                If BoundRightOperandLast(g) Is t Then Return ")"
+        End Select
+        Return ""
+    End Function
+
 End Class

@@ -507,9 +507,9 @@ Public MustInherit Class Token
                 s &= TargetStringType & ".IsNullOrEmpty("
             End If
         Next
-        ' Additions that VB makes numeric or late-bound; the one enclosing the others goes first.
+        ' Operations that VB makes numeric or late-bound; the one enclosing the others goes first.
         Dim adds As New List(Of KeyValuePair(Of Integer, String))
-        For Each a As AdditionToken In LineTokensOf(Of AdditionToken)()
+        For Each a As MathematicalOperatorToken In LineTokensOf(Of MathematicalOperatorToken)()
             Dim endsAt As Token = Nothing
             Dim p As String = a.OperandPrefix(Me, endsAt)
             If p <> "" Then adds.Add(New KeyValuePair(Of Integer, String)(If(endsAt Is Nothing, Integer.MaxValue, endsAt.LogicalLineIndex), p))
@@ -598,7 +598,7 @@ Public MustInherit Class Token
         For Each op As ExponentiationToken In PowerOperators()
             If OperandEndAfter(op) Is Me Then s &= ")"
         Next
-        For Each a As AdditionToken In LineTokensOf(Of AdditionToken)()
+        For Each a As MathematicalOperatorToken In LineTokensOf(Of MathematicalOperatorToken)()
             s &= a.OperandSuffix(Me)
         Next
         For Each m As MathematicalOperatorToken In LineTokensOf(Of MathematicalOperatorToken)()
