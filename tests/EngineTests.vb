@@ -216,4 +216,15 @@ Public Class EngineTests
         Assert.Equal("5 3 14 3.5 3 3" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub ChainOfObjectAdditionsNestsAddObject()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Dim o As Object = 1",
+            "        Dim z As Object = o + o + 2",
+            "        Console.WriteLine(z)"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Contains("Operators.AddObject(Microsoft.VisualBasic.CompilerServices.Operators.AddObject(o, o), 2)", csharp)
+        Assert.Equal("4" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

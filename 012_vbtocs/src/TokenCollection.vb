@@ -184,6 +184,8 @@ Public Class TokenCollection
             types.Add(OperandType(list, start))
         Next
         If ops.Count = 0 Then Return types(0)
+        ' An Object operand makes the operation late bound, its result an Object.
+        If types.Contains(TargetObjectClass) Then Return TargetObjectClass
 
         Dim allOps As New List(Of Token)(ops)
         If allOps.Exists(Function(o) o.IsExponentiationToken()) Then Return "double"
