@@ -217,14 +217,14 @@ Public Class EngineTests
     End Sub
 
     <Fact>
-    Public Sub ChainOfObjectAdditionsNestsAddObject()
+    Public Sub ObjectOperandsAreWorkedLateBound()
         Dim csharp As String = ConvertText(MainModule(
             "        Dim o As Object = 1",
             "        Dim z As Object = o + o + 2",
-            "        Console.WriteLine(z)"), VisualStudioVersionEnum.VS2017)
+            "        Console.WriteLine(z & "" "" & o * 6 - z / 2 & "" "" & 7 \ (o + 1) & "" "" & 7 Mod (o + 1))"), VisualStudioVersionEnum.VS2017)
 
         Assert.Contains("Operators.AddObject(Microsoft.VisualBasic.CompilerServices.Operators.AddObject(o, o), 2)", csharp)
-        Assert.Equal("4" & vbLf, CompileAndRun(csharp))
+        Assert.Equal("4 4 3 1" & vbLf, CompileAndRun(csharp))
     End Sub
 
 End Class

@@ -29,7 +29,6 @@ Public NotInheritable Class AdditionToken
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         If IsInCastTypeArgument() Then Return ""
-        If VBOperationKind() = TargetObjectClass Then Return ","
         Return MyBase.ToTargetLanguage(qualifier)
     End Function
 

@@ -25,6 +25,7 @@ Public NotInheritable Class DivisionToken
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         If IsInCastTypeArgument() Then Return ""
+        If VBOperationKind() = TargetObjectClass Then Return ","
         If IsIntegral(LeftOperandType()) AndAlso IsIntegral(RightOperandType()) Then Return "/ (double)"
         Return "/"
     End Function

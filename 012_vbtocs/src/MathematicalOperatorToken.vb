@@ -220,8 +220,8 @@ Public MustInherit Class MathematicalOperatorToken
     ''' How Visual Basic (Option Strict Off) works the two operands where C# would not do the
     ''' same: "string" when a String operand meets a numeric one (VB converts the String to
     ''' Double, to Long for \: "5" + 1 is 6, where C# would join "51"; "5" - 1 C# does not
-    ''' take), with the side in leftIsString; for an addition "object" when an Object operand
-    ''' meets a numeric or Object one (VB adds late-bound, Operators.AddObject; C# has no + for
+    ''' take), with the side in leftIsString; "object" when an Object operand meets a numeric or
+    ''' Object one (VB works late-bound, Operators.AddObject, MultiplyObject ...; C# has no + for
     ''' object and int); "" otherwise (a sign, ^, &amp;, shifts).
     ''' </summary>
     Public Function VBOperationKind(Optional ByRef leftIsString As Boolean = False) As String
@@ -237,7 +237,7 @@ Public MustInherit Class MathematicalOperatorToken
             Return TargetStringType
         End If
         If r = TargetStringType AndAlso IsNumeric(l) Then Return TargetStringType
-        If IsAdditionToken() AndAlso ((l = TargetObjectClass AndAlso (IsNumeric(r) OrElse r = TargetObjectClass)) OrElse (r = TargetObjectClass AndAlso IsNumeric(l))) Then Return TargetObjectClass
+        If (l = TargetObjectClass AndAlso (IsNumeric(r) OrElse r = TargetObjectClass)) OrElse (r = TargetObjectClass AndAlso IsNumeric(l)) Then Return TargetObjectClass
         Return ""
     End Function
 
@@ -262,7 +262,7 @@ Public MustInherit Class MathematicalOperatorToken
             Case TargetObjectClass
                 If BoundLeftOperandFirst() Is t Then
                     endsAt = BoundRightOperandLast(g)
-                    Return "Microsoft.VisualBasic.CompilerServices.Operators.AddObject("
+                    Return "Microsoft.VisualBasic.CompilerServices.Operators." & If(IsAdditionToken(), "Add", If(IsSubtractionToken(), "Subtract", If(IsMultiplicationToken(), "Multiply", If(IsDivisionToken(), "Divide", If(IsBackslashToken(), "IntDivide", "Mod"))))) & "Object("
                 End If
         End Select
         Return ""
@@ -281,6 +281,14 @@ Public MustInherit Class MathematicalOperatorToken
                 If BoundRightOperandLast(g) Is t Then Return ")"
         End Select
         Return ""
+    End Function
+
+    ''' <summary>
+    ''' An operation made late-bound writes its operator as the "," between the call's arguments.
+    ''' </summary>
+    Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If VBOperationKind() = TargetObjectClass Then Return ","
+        Return MyBase.ToTargetLanguage(qualifier)
     End Function
 
 End Class

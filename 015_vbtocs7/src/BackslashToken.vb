@@ -16,6 +16,7 @@ Public NotInheritable Class BackslashToken
     ''' are integral.
     ''' </summary>
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
+        If VBOperationKind() = TargetObjectClass Then Return ","
         Return "/"
     End Function
 

@@ -15,6 +15,7 @@ Public NotInheritable Class ModulusToken
     End Property
 
     Public Overrides Function ToTargetLanguage(Optional qualifier As String = "") As String
+        If VBOperationKind() = TargetObjectClass Then Return ","
         Return "%"
     End Function
 
