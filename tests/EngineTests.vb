@@ -227,4 +227,16 @@ Public Class EngineTests
         Assert.Equal("4 4 3 1" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub UntypedLambdaParameterIsAnObjectAndTheLambdaIsCalled()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Dim l = Function(v) v * 2",
+            "        Dim n = l(3)",
+            "        Console.WriteLine(n)"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Contains("System.Func<object, object> l = (v) =>", csharp)
+        Assert.Contains("object n = l(3);", csharp)
+        Assert.Equal("6" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

@@ -327,6 +327,8 @@ Public Module ModExpressionTypes
             If rank = 1 Then Return ExternalType.InstanceFor(elementType.MakeArrayType())
             Return ExternalType.InstanceFor(elementType.MakeArrayType(rank))
         End If
+        ' A delegate variable called, f(3): what its Invoke gives.
+        If indexedAfter AndAlso def.Type IsNot Nothing AndAlso def.Type.SystemType() IsNot Nothing AndAlso GetType([Delegate]).IsAssignableFrom(def.Type.SystemType()) Then Return ExternalType.InstanceFor(def.Type.SystemType().GetMethod("Invoke").ReturnType)
         ' An indexed variable of a generic collection: the element type among its type arguments.
         If indexedAfter AndAlso vcn IsNot Nothing AndAlso vcn.Definition IsNot Nothing AndAlso def.Type IsNot Nothing Then
             Dim element As IIdentifierDefinition = IndexedElementType(vcn.Definition, anchor)

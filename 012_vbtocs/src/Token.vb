@@ -350,7 +350,8 @@ Public MustInherit Class Token
 
     ''' <summary>
     ''' For a name used in the body of a lambda of this line that gives it a type
-    ''' ("x" in "Function(x As Integer) x * x"): that parameter's C# type; "" otherwise (the
+    ''' ("x" in "Function(x As Integer) x * x"): that parameter's C# type ("object" for "x" in
+    ''' "Dim f = Function(x) x * x"); "" otherwise (the
     ''' innermost such lambda before the name decides).
     ''' </summary>
     Public Function LambdaParameterType() As String
@@ -368,6 +369,9 @@ Public MustInherit Class Token
                             If String.Compare(t.Value, Value, True) = 0 AndAlso t.NextLogicalToken IsNot Nothing AndAlso t.NextLogicalToken.IsAsToken Then
                                 Return t.LambdaParameterTypeText().Trim
                             End If
+                            ' One with no type, of a lambda that gives a declared variable its type (Dim f = Function(x) ...), is an Object.
+                            If String.Compare(t.Value, Value, True) = 0 AndAlso (t.NextLogicalToken Is rp OrElse t.NextLogicalToken.IsCommaToken) AndAlso k.PrevLogicalToken IsNot Nothing AndAlso
+                                k.PrevLogicalToken.IsEqualsToken AndAlso k.PrevLogicalToken.PrevLogicalToken IsNot Nothing AndAlso k.PrevLogicalToken.PrevLogicalToken.IsVariableConstantNameToken Then Return TargetObjectClass
                             t = t.NextLogicalToken
                         End While
                     End If

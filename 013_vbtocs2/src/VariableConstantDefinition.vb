@@ -438,8 +438,8 @@ Public MustInherit Class VariableConstantDefinition
     End Sub
 
     ''' <summary>
-    ''' The delegate type Visual Basic infers for a lambda that starts at ct and gives all its
-    ''' parameters a type: Func of the parameter types and the body's type (Object when the body's
+    ''' The delegate type Visual Basic infers for a lambda that starts at ct (a parameter with no
+    ''' type is an Object): Func of the parameter types and the body's type (Object when the body's
     ''' type cannot be told), Action of the parameter types for a Sub; Nothing for anything else.
     ''' </summary>
     Protected Function LambdaDelegateType(ByVal ct As Token) As System.Type
@@ -452,8 +452,13 @@ Public MustInherit Class VariableConstantDefinition
             Dim types As New List(Of System.Type)
             Dim t As Token = lp.NextLogicalToken
             While t IsNot rp
-                ' name As Type [,]
+                ' name As Type [,]; a name alone is an Object (Option Strict Off).
                 Dim a As Token = t.NextLogicalToken
+                If a Is rp OrElse (a IsNot Nothing AndAlso a.IsCommaToken) Then
+                    types.Add(GetType(Object))
+                    t = If(a Is rp, rp, a.NextLogicalToken)
+                    Continue While
+                End If
                 If a Is Nothing OrElse Not a.IsAsToken Then Return Nothing
                 Dim tn As Token = a.NextLogicalToken
                 If tn Is Nothing Then Return Nothing
