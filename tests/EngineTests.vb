@@ -239,4 +239,16 @@ Public Class EngineTests
         Assert.Equal("6" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub UntypedParameterIsAnObjectInTheBodyOfAMultiLineLambda()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Dim h = Function(x)",
+            "                    Return x * 2",
+            "                End Function",
+            "        Console.WriteLine(h(3))"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Contains("return Microsoft.VisualBasic.CompilerServices.Operators.MultiplyObject(x, 2);", csharp)
+        Assert.Equal("6" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

@@ -27,14 +27,7 @@ Public MustInherit Class EndRoutineLineAbstract
     ''' A lambda still open in the routine is closed first; the routine stays open.
     ''' </summary>
     Protected Overrides Function FindStartingLine() As AggregateLogicalLine
-        Dim open As Integer = 0
-        Dim l As LogicalLine = PreviousLogicalLine
-        While l IsNot Nothing AndAlso l IsNot Parent
-            If l.OpensMultiLineLambda() Then open += 1
-            If l.IsEndRoutineLine AndAlso CType(l, EndRoutineLineAbstract).ClosesMultiLineLambda Then open -= 1
-            l = l.PreviousLogicalLine
-        End While
-        ClosesMultiLineLambda = open > 0
+        ClosesMultiLineLambda = ContainingMultiLineLambdaLine() IsNot Nothing
         If ClosesMultiLineLambda Then Return Nothing
         Return MyBase.FindStartingLine()
     End Function

@@ -949,6 +949,24 @@ Public MustInherit Class LogicalLine
     End Function
 
     ''' <summary>
+    ''' The line that opens the multi-line lambda this line is in (its body or its End line),
+    ''' the innermost one; Nothing outside any, back to the routine's own line.
+    ''' </summary>
+    Public Function ContainingMultiLineLambdaLine() As LogicalLine
+        Dim open As Integer = 0
+        Dim l As LogicalLine = PreviousLogicalLine
+        While l IsNot Nothing AndAlso Not l.IsRoutineLineAbstract
+            If l.IsEndRoutineLine AndAlso CType(l, EndRoutineLineAbstract).ClosesMultiLineLambda Then open += 1
+            If l.OpensMultiLineLambda() Then
+                If open = 0 Then Return l
+                open -= 1
+            End If
+            l = l.PreviousLogicalLine
+        End While
+        Return Nothing
+    End Function
+
+    ''' <summary>
     ''' The line's last "As" when a ")" stands before it: in "Function(x As Integer) As Integer"
     ''' the "As" of the lambda's return type (OpensMultiLineLambda tells whether it is one); Nothing otherwise.
     ''' </summary>

@@ -349,9 +349,9 @@ Public MustInherit Class Token
     End Function
 
     ''' <summary>
-    ''' For a name used in the body of a lambda of this line that gives it a type
-    ''' ("x" in "Function(x As Integer) x * x"): that parameter's C# type ("object" for "x" in
-    ''' "Dim f = Function(x) x * x"); "" otherwise (the
+    ''' For a name used in the body of a lambda of this line, or of a multi-line lambda this line
+    ''' is in, that gives it a type ("x" in "Function(x As Integer) x * x"): that parameter's C#
+    ''' type ("object" for "x" in "Dim f = Function(x) x * x"); "" otherwise (the
     ''' innermost such lambda before the name decides).
     ''' </summary>
     Public Function LambdaParameterType() As String
@@ -359,11 +359,12 @@ Public MustInherit Class Token
             If Not IsIdentifierReferenceToken() Then Return ""
             Dim p As Token = PrevLogicalToken()
             If p IsNot Nothing AndAlso p.IsPeriodToken Then Return ""
-            Dim k As Token = p
+            Dim k As Token = Me
+            Dim ll As LogicalLine = LogicalLine()
             While k IsNot Nothing
                 If (k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda) Then
                     Dim rp As RightParenToken = CType(k.NextLogicalToken, LeftParenToken).MatchingRightParenToken()
-                    If rp IsNot Nothing AndAlso rp.LogicalLineIndex < LogicalLineIndex Then
+                    If rp IsNot Nothing AndAlso (ll IsNot LogicalLine() OrElse rp.LogicalLineIndex < LogicalLineIndex) Then
                         Dim t As Token = k.NextLogicalToken.NextLogicalToken
                         While t IsNot Nothing AndAlso t IsNot rp
                             If String.Compare(t.Value, Value, True) = 0 AndAlso t.NextLogicalToken IsNot Nothing AndAlso t.NextLogicalToken.IsAsToken Then
@@ -377,6 +378,11 @@ Public MustInherit Class Token
                     End If
                 End If
                 k = k.PrevLogicalToken
+                ' In the body of a multi-line lambda: on to the line that opens it.
+                If k Is Nothing AndAlso ll IsNot Nothing Then
+                    ll = ll.ContainingMultiLineLambdaLine()
+                    If ll IsNot Nothing Then k = ll.LastLogicalToken()
+                End If
             End While
             Return ""
         Catch ex As Exception
