@@ -210,10 +210,10 @@ Public Class EngineTests
         Dim csharp As String = ConvertText(MainModule(
             "        Dim s As String = ""7""",
             "        Dim x As Double = s - 2",
-            "        Console.WriteLine(x & "" "" & 10 - s & "" "" & s * 2 & "" "" & s / 2 & "" "" & s \ 2 & "" "" & s Mod 4)"), VisualStudioVersionEnum.VS2017)
+            "        Console.WriteLine(x & "" "" & 10 - s & "" "" & s * 2 & "" "" & s / 2 & "" "" & s \ 2 & "" "" & s Mod 4 & "" "" & s ^ 2 & "" "" & 2 ^ s)"), VisualStudioVersionEnum.VS2017)
 
         Assert.Contains("double x = Microsoft.VisualBasic.CompilerServices.Conversions.ToDouble(s) - 2;", csharp)
-        Assert.Equal("5 3 14 3.5 3 3" & vbLf, CompileAndRun(csharp))
+        Assert.Equal("5 3 14 3.5 3 3 49 128" & vbLf, CompileAndRun(csharp))
     End Sub
 
     <Fact>
@@ -221,10 +221,10 @@ Public Class EngineTests
         Dim csharp As String = ConvertText(MainModule(
             "        Dim o As Object = 1",
             "        Dim z As Object = o + o + 2",
-            "        Console.WriteLine(z & "" "" & o * 6 - z / 2 & "" "" & 7 \ (o + 1) & "" "" & 7 Mod (o + 1))"), VisualStudioVersionEnum.VS2017)
+            "        Console.WriteLine(z & "" "" & o * 6 - z / 2 & "" "" & 7 \ (o + 1) & "" "" & 7 Mod (o + 1) & "" "" & (o + 1) ^ ""3"")"), VisualStudioVersionEnum.VS2017)
 
         Assert.Contains("Operators.AddObject(Microsoft.VisualBasic.CompilerServices.Operators.AddObject(o, o), 2)", csharp)
-        Assert.Equal("4 4 3 1" & vbLf, CompileAndRun(csharp))
+        Assert.Equal("4 4 3 1 8" & vbLf, CompileAndRun(csharp))
     End Sub
 
     <Fact>

@@ -220,13 +220,13 @@ Public MustInherit Class MathematicalOperatorToken
     ''' How Visual Basic (Option Strict Off) works the two operands where C# would not do the
     ''' same: "string" when a String operand meets a numeric one (VB converts the String to
     ''' Double, to Long for \: "5" + 1 is 6, where C# would join "51"; "5" - 1 C# does not
-    ''' take), with the side in leftIsString; "object" when an Object operand meets a numeric or
-    ''' Object one (VB works late-bound, Operators.AddObject, MultiplyObject ...; C# has no + for
-    ''' object and int); "" otherwise (a sign, ^, &amp;, shifts).
+    ''' take), with the side in leftIsString; "object" when an Object operand meets a numeric,
+    ''' String or Object one (VB works late-bound, Operators.AddObject, MultiplyObject ...; C# has no + for
+    ''' object and int; Operators.ExponentObject for ^); "" otherwise (a sign, &amp;, shifts).
     ''' </summary>
     Public Function VBOperationKind(Optional ByRef leftIsString As Boolean = False) As String
         leftIsString = False
-        If OperatorPrecedence() < 3 OrElse OperatorPrecedence() > 6 Then Return ""
+        If OperatorPrecedence() = 2 OrElse OperatorPrecedence() > 6 Then Return ""
         Dim g As Boolean
         Dim l As String = RangeType(BoundLeftOperandFirst(), PrevLogicalToken())
         If l = "" Then Return ""
@@ -237,7 +237,7 @@ Public MustInherit Class MathematicalOperatorToken
             Return TargetStringType
         End If
         If r = TargetStringType AndAlso IsNumeric(l) Then Return TargetStringType
-        If (l = TargetObjectClass AndAlso (IsNumeric(r) OrElse r = TargetObjectClass)) OrElse (r = TargetObjectClass AndAlso IsNumeric(l)) Then Return TargetObjectClass
+        If (l = TargetObjectClass AndAlso (IsNumeric(r) OrElse r = TargetObjectClass OrElse r = TargetStringType)) OrElse (r = TargetObjectClass AndAlso (IsNumeric(l) OrElse l = TargetStringType)) Then Return TargetObjectClass
         Return ""
     End Function
 
@@ -262,7 +262,7 @@ Public MustInherit Class MathematicalOperatorToken
             Case TargetObjectClass
                 If BoundLeftOperandFirst() Is t Then
                     endsAt = BoundRightOperandLast(g)
-                    Return "Microsoft.VisualBasic.CompilerServices.Operators." & If(IsAdditionToken(), "Add", If(IsSubtractionToken(), "Subtract", If(IsMultiplicationToken(), "Multiply", If(IsDivisionToken(), "Divide", If(IsBackslashToken(), "IntDivide", "Mod"))))) & "Object("
+                    Return "Microsoft.VisualBasic.CompilerServices.Operators." & If(IsAdditionToken(), "Add", If(IsSubtractionToken(), "Subtract", If(IsMultiplicationToken(), "Multiply", If(IsDivisionToken(), "Divide", If(IsBackslashToken(), "IntDivide", If(IsModulusToken(), "Mod", "Exponent")))))) & "Object("
                 End If
         End Select
         Return ""

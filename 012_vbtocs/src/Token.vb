@@ -477,7 +477,8 @@ Public MustInherit Class Token
     End Function
 
     ''' <summary>
-    ''' The exponentiations of this token's line that C# writes as Math.Pow calls.
+    ''' The exponentiations of this token's line that C# writes as Math.Pow calls (not those
+    ''' worked late-bound).
     ''' </summary>
     Private Function PowerOperators() As List(Of ExponentiationToken)
         Dim l As New List(Of ExponentiationToken)
@@ -485,7 +486,7 @@ Public MustInherit Class Token
         If tc Is Nothing Then Return l
         For i As Integer = 0 To tc.ContentsCount - 1
             Dim t As Token = tc.Token(i)
-            If t IsNot Nothing AndAlso t.IsExponentiationToken AndAlso CType(t, ExponentiationToken).ConvertToMathPow() Then l.Add(CType(t, ExponentiationToken))
+            If t IsNot Nothing AndAlso t.IsExponentiationToken AndAlso CType(t, ExponentiationToken).ConvertToMathPow() AndAlso CType(t, ExponentiationToken).VBOperationKind() <> TargetObjectClass Then l.Add(CType(t, ExponentiationToken))
         Next
         Return l
     End Function
@@ -522,7 +523,8 @@ Public MustInherit Class Token
         For Each a As MathematicalOperatorToken In LineTokensOf(Of MathematicalOperatorToken)()
             Dim endsAt As Token = Nothing
             Dim p As String = a.OperandPrefix(Me, endsAt)
-            If p <> "" Then adds.Add(New KeyValuePair(Of Integer, String)(If(endsAt Is Nothing, Integer.MaxValue, endsAt.LogicalLineIndex), p))
+            ' A ^'s own conversion of its left operand goes inside its Math.Pow( (below).
+            If p <> "" AndAlso Not (a.IsExponentiationToken AndAlso endsAt Is a.PrevLogicalToken) Then adds.Add(New KeyValuePair(Of Integer, String)(If(endsAt Is Nothing, Integer.MaxValue, endsAt.LogicalLineIndex), p))
         Next
         adds.Sort(Function(x, y) y.Key.CompareTo(x.Key))
         For Each kv As KeyValuePair(Of Integer, String) In adds
@@ -546,6 +548,11 @@ Public MustInherit Class Token
                 p = If(st Is Nothing, Nothing, st.PrevLogicalToken)
             End While
             If st Is Me Then s &= "Math.Pow("
+        Next
+        For Each op As ExponentiationToken In PowerOperators()
+            Dim endsAt As Token = Nothing
+            Dim p As String = op.OperandPrefix(Me, endsAt)
+            If endsAt Is op.PrevLogicalToken Then s &= p
         Next
         Return s
     End Function
