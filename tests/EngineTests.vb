@@ -210,10 +210,13 @@ Public Class EngineTests
         Dim csharp As String = ConvertText(MainModule(
             "        Dim s As String = ""7""",
             "        Dim x As Double = s - 2",
-            "        Console.WriteLine(x & "" "" & 10 - s & "" "" & s * 2 & "" "" & s / 2 & "" "" & s \ 2 & "" "" & s Mod 4 & "" "" & s ^ 2 & "" "" & 2 ^ s)"), VisualStudioVersionEnum.VS2017)
+            "        Dim y = -s",
+            "        Dim z = s + 1",
+            "        Console.WriteLine(x & "" "" & 10 - s & "" "" & s * 2 & "" "" & s / 2 & "" "" & s \ 2 & "" "" & s Mod 4 & "" "" & s ^ 2 & "" "" & 2 ^ s & "" "" & y & "" "" & z & "" "" & s - ""2"")"), VisualStudioVersionEnum.VS2017)
 
         Assert.Contains("double x = Microsoft.VisualBasic.CompilerServices.Conversions.ToDouble(s) - 2;", csharp)
-        Assert.Equal("5 3 14 3.5 3 3 49 128" & vbLf, CompileAndRun(csharp))
+        Assert.Contains("double y = -Microsoft.VisualBasic.CompilerServices.Conversions.ToDouble(s);", csharp)
+        Assert.Equal("5 3 14 3.5 3 3 49 128 -7 8 5" & vbLf, CompileAndRun(csharp))
     End Sub
 
     <Fact>

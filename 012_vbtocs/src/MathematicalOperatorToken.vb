@@ -220,23 +220,27 @@ Public MustInherit Class MathematicalOperatorToken
     ''' How Visual Basic (Option Strict Off) works the two operands where C# would not do the
     ''' same: "string" when a String operand meets a numeric one (VB converts the String to
     ''' Double, to Long for \: "5" + 1 is 6, where C# would join "51"; "5" - 1 C# does not
-    ''' take), with the side in leftIsString; "object" when an Object operand meets a numeric,
+    ''' take; two Strings but for +, a sign on a String), with the sides in leftIsString and
+    ''' rightIsString; "object" when an Object operand meets a numeric,
     ''' String or Object one (VB works late-bound, Operators.AddObject, MultiplyObject ...; C# has no + for
-    ''' object and int; Operators.ExponentObject for ^); "" otherwise (a sign, &amp;, shifts).
+    ''' object and int; Operators.ExponentObject for ^); "" otherwise (&amp;, shifts).
     ''' </summary>
-    Public Function VBOperationKind(Optional ByRef leftIsString As Boolean = False) As String
+    Public Function VBOperationKind(Optional ByRef leftIsString As Boolean = False, Optional ByRef rightIsString As Boolean = False) As String
         leftIsString = False
-        If OperatorPrecedence() = 2 OrElse OperatorPrecedence() > 6 Then Return ""
+        rightIsString = False
+        If OperatorPrecedence() > 6 Then Return ""
         Dim g As Boolean
+        Dim r As String = RangeType(NextLogicalToken(), BoundRightOperandLast(g))
+        If OperatorPrecedence() = 2 Then
+            rightIsString = r = TargetStringType
+            Return If(rightIsString, TargetStringType, "")
+        End If
+        If r = "" Then Return ""
         Dim l As String = RangeType(BoundLeftOperandFirst(), PrevLogicalToken())
         If l = "" Then Return ""
-        Dim r As String = RangeType(NextLogicalToken(), BoundRightOperandLast(g))
-        If r = "" Then Return ""
-        If l = TargetStringType AndAlso IsNumeric(r) Then
-            leftIsString = True
-            Return TargetStringType
-        End If
-        If r = TargetStringType AndAlso IsNumeric(l) Then Return TargetStringType
+        leftIsString = l = TargetStringType AndAlso (IsNumeric(r) OrElse (r = TargetStringType AndAlso Not IsAdditionToken()))
+        rightIsString = r = TargetStringType AndAlso (IsNumeric(l) OrElse (l = TargetStringType AndAlso Not IsAdditionToken()))
+        If leftIsString OrElse rightIsString Then Return TargetStringType
         If (l = TargetObjectClass AndAlso (IsNumeric(r) OrElse r = TargetObjectClass OrElse r = TargetStringType)) OrElse (r = TargetObjectClass AndAlso (IsNumeric(l) OrElse l = TargetStringType)) Then Return TargetObjectClass
         Return ""
     End Function
@@ -246,16 +250,16 @@ Public MustInherit Class MathematicalOperatorToken
     ''' the last token it encloses (enclosing prefixes go first).
     ''' </summary>
     Public Function OperandPrefix(ByVal t As Token, ByRef endsAt As Token) As String
-        Dim leftIsString As Boolean
+        Dim leftIsString, rightIsString As Boolean
         Dim g As Boolean
         Dim f As String = "Microsoft.VisualBasic.CompilerServices.Conversions." & If(IsBackslashToken(), "ToLong(", "ToDouble(")
-        Select Case VBOperationKind(leftIsString)
+        Select Case VBOperationKind(leftIsString, rightIsString)
             Case TargetStringType
                 If leftIsString AndAlso BoundLeftOperandFirst() Is t Then
                     endsAt = PrevLogicalToken()
                     Return f
                 End If
-                If Not leftIsString AndAlso NextLogicalToken() Is t Then
+                If rightIsString AndAlso NextLogicalToken() Is t Then
                     endsAt = BoundRightOperandLast(g)
                     Return f
                 End If
@@ -272,11 +276,11 @@ Public MustInherit Class MathematicalOperatorToken
     ''' What is written after the operand that ends at t for this operation.
     ''' </summary>
     Public Function OperandSuffix(ByVal t As Token) As String
-        Dim leftIsString As Boolean
+        Dim leftIsString, rightIsString As Boolean
         Dim g As Boolean
-        Select Case VBOperationKind(leftIsString)
+        Select Case VBOperationKind(leftIsString, rightIsString)
             Case TargetStringType
-                If (leftIsString AndAlso PrevLogicalToken() Is t) OrElse (Not leftIsString AndAlso BoundRightOperandLast(g) Is t) Then Return ")"
+                If (leftIsString AndAlso PrevLogicalToken() Is t) OrElse (rightIsString AndAlso BoundRightOperandLast(g) Is t) Then Return ")"
             Case TargetObjectClass
                 If BoundRightOperandLast(g) Is t Then Return ")"
         End Select

@@ -154,8 +154,8 @@ Public Module ModExpressionTypes
                 Return TypeNamed("Integer", anchor)
             End If
         Next
-        ' + with a string operand joins strings; And/Or/Xor of Booleans give a Boolean.
-        If names.Contains("string") Then
+        ' + of strings joins them; And/Or/Xor of Booleans give a Boolean.
+        If names.TrueForAll(Function(x) x = "string") Then
             For Each op As Token In ops
                 If op.IsAdditionToken Then Return TypeNamed("String", anchor)
             Next
@@ -230,8 +230,12 @@ Public Module ModExpressionTypes
     Private Function OperandType(ByVal toks As ArrayList, ByVal first As Integer, ByVal last As Integer, ByVal anchor As Token) As IIdentifierDefinition
         If first > last Then Return Nothing
         Dim t As Token = CType(toks(first), Token)
-        ' Signs and Not keep the operand's type.
-        If (t.IsSubtractionToken OrElse t.IsAdditionToken OrElse t.IsNotToken) AndAlso first < last Then Return OperandType(toks, first + 1, last, anchor)
+        ' Signs and Not keep the operand's type; a sign makes a String a Double (Strict Off).
+        If (t.IsSubtractionToken OrElse t.IsAdditionToken OrElse t.IsNotToken) AndAlso first < last Then
+            Dim d As IIdentifierDefinition = OperandType(toks, first + 1, last, anchor)
+            If Not t.IsNotToken AndAlso d IsNot Nothing AndAlso CSharpTypeKeyword(CType(d, IVBConverterObject).ToTargetLanguage("")) = "string" Then Return TypeNamed("Double", anchor)
+            Return d
+        End If
         If t.IsLeftParenToken Then
             Dim rp As RightParenToken = CType(t, LeftParenToken).MatchingRightParenToken
             If rp IsNot Nothing AndAlso toks.IndexOf(rp) = last Then Return ExpressionType(toks, first + 1, last - 1, anchor)

@@ -181,7 +181,10 @@ Public Class TokenCollection
 
         Dim types As New List(Of String)
         For Each start As Integer In operandStarts
-            types.Add(OperandType(list, start))
+            Dim ot As String = OperandType(list, start)
+            ' A sign makes a String a Double (Strict Off).
+            If ot = TargetStringType AndAlso (list(start).IsSubtractionToken() OrElse list(start).IsAdditionToken()) Then ot = "double"
+            types.Add(ot)
         Next
         If ops.Count = 0 Then Return types(0)
         ' An Object operand makes the operation late bound, its result an Object.
@@ -193,10 +196,11 @@ Public Class TokenCollection
             If types.TrueForAll(Function(x) x = "decimal") Then Return "decimal"
             Return "double"
         End If
-        ' String + String joins; a String added to a number is added as Double (Strict Off).
+        ' String + String joins; a String in other arithmetic is worked as a Double (Strict Off), as a Long by \.
         If allOps.TrueForAll(Function(o) o.IsAdditionToken()) AndAlso types.TrueForAll(Function(x) x = TargetStringType) Then Return TargetStringType
-        If allOps.TrueForAll(Function(o) o.IsAdditionToken()) AndAlso types.Contains(TargetStringType) AndAlso
-            types.TrueForAll(Function(x) x = TargetStringType OrElse Array.IndexOf(NumericOrder, x) >= 0) Then Return "double"
+        If types.Contains(TargetStringType) AndAlso types.TrueForAll(Function(x) x = TargetStringType OrElse Array.IndexOf(NumericOrder, x) >= 0) Then
+            Return If(allOps.Exists(Function(o) o.IsBackslashToken()), "long", "double")
+        End If
         If allOps.Exists(Function(o) o.IsBackslashToken()) Then
             If types.Contains("long") OrElse types.Contains("ulong") Then Return "long"
             Return "int"
