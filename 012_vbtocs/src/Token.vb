@@ -349,9 +349,9 @@ Public MustInherit Class Token
     End Function
 
     ''' <summary>
-    ''' For a name used in the body of a lambda of this line that gives it a type
-    ''' ("x" in "Function(x As Integer) x * x"): that parameter's C# type ("object" for "x" in
-    ''' "Dim f = Function(x) x * x"); "" otherwise (the
+    ''' For a name used in the body of a lambda of this line, or of a multi-line lambda this line
+    ''' is in, that gives it a type ("x" in "Function(x As Integer) x * x"): that parameter's C#
+    ''' type ("object" for "x" in "Dim f = Function(x) x * x"); "" otherwise (the
     ''' innermost such lambda before the name decides).
     ''' </summary>
     Public Function LambdaParameterType() As String
@@ -359,11 +359,12 @@ Public MustInherit Class Token
             If Not IsIdentifierReferenceToken() Then Return ""
             Dim p As Token = PrevLogicalToken()
             If p IsNot Nothing AndAlso p.IsPeriodToken Then Return ""
-            Dim k As Token = p
+            Dim k As Token = Me
+            Dim ll As LogicalLine = LogicalLine()
             While k IsNot Nothing
                 If (k.IsFunctionToken AndAlso CType(k, FunctionToken).IsLambda) OrElse (k.IsSubToken AndAlso CType(k, SubToken).IsLambda) Then
                     Dim rp As RightParenToken = CType(k.NextLogicalToken, LeftParenToken).MatchingRightParenToken()
-                    If rp IsNot Nothing AndAlso rp.LogicalLineIndex < LogicalLineIndex Then
+                    If rp IsNot Nothing AndAlso (ll IsNot LogicalLine() OrElse rp.LogicalLineIndex < LogicalLineIndex) Then
                         Dim t As Token = k.NextLogicalToken.NextLogicalToken
                         While t IsNot Nothing AndAlso t IsNot rp
                             If String.Compare(t.Value, Value, True) = 0 AndAlso t.NextLogicalToken IsNot Nothing AndAlso t.NextLogicalToken.IsAsToken Then
@@ -377,6 +378,11 @@ Public MustInherit Class Token
                     End If
                 End If
                 k = k.PrevLogicalToken
+                ' In the body of a multi-line lambda: on to the line that opens it.
+                If k Is Nothing AndAlso ll IsNot Nothing Then
+                    ll = ll.ContainingMultiLineLambdaLine()
+                    If ll IsNot Nothing Then k = ll.LastLogicalToken()
+                End If
             End While
             Return ""
         Catch ex As Exception
@@ -471,7 +477,8 @@ Public MustInherit Class Token
     End Function
 
     ''' <summary>
-    ''' The exponentiations of this token's line that C# writes as Math.Pow calls.
+    ''' The exponentiations of this token's line that C# writes as Math.Pow calls (not those
+    ''' worked late-bound).
     ''' </summary>
     Private Function PowerOperators() As List(Of ExponentiationToken)
         Dim l As New List(Of ExponentiationToken)
@@ -479,7 +486,7 @@ Public MustInherit Class Token
         If tc Is Nothing Then Return l
         For i As Integer = 0 To tc.ContentsCount - 1
             Dim t As Token = tc.Token(i)
-            If t IsNot Nothing AndAlso t.IsExponentiationToken AndAlso CType(t, ExponentiationToken).ConvertToMathPow() Then l.Add(CType(t, ExponentiationToken))
+            If t IsNot Nothing AndAlso t.IsExponentiationToken AndAlso CType(t, ExponentiationToken).ConvertToMathPow() AndAlso CType(t, ExponentiationToken).VBOperationKind() <> TargetObjectClass Then l.Add(CType(t, ExponentiationToken))
         Next
         Return l
     End Function
@@ -516,7 +523,8 @@ Public MustInherit Class Token
         For Each a As MathematicalOperatorToken In LineTokensOf(Of MathematicalOperatorToken)()
             Dim endsAt As Token = Nothing
             Dim p As String = a.OperandPrefix(Me, endsAt)
-            If p <> "" Then adds.Add(New KeyValuePair(Of Integer, String)(If(endsAt Is Nothing, Integer.MaxValue, endsAt.LogicalLineIndex), p))
+            ' A ^'s own conversion of its left operand goes inside its Math.Pow( (below).
+            If p <> "" AndAlso Not (a.IsExponentiationToken AndAlso endsAt Is a.PrevLogicalToken) Then adds.Add(New KeyValuePair(Of Integer, String)(If(endsAt Is Nothing, Integer.MaxValue, endsAt.LogicalLineIndex), p))
         Next
         adds.Sort(Function(x, y) y.Key.CompareTo(x.Key))
         For Each kv As KeyValuePair(Of Integer, String) In adds
@@ -540,6 +548,11 @@ Public MustInherit Class Token
                 p = If(st Is Nothing, Nothing, st.PrevLogicalToken)
             End While
             If st Is Me Then s &= "Math.Pow("
+        Next
+        For Each op As ExponentiationToken In PowerOperators()
+            Dim endsAt As Token = Nothing
+            Dim p As String = op.OperandPrefix(Me, endsAt)
+            If endsAt Is op.PrevLogicalToken Then s &= p
         Next
         Return s
     End Function
