@@ -224,10 +224,13 @@ Public Class EngineTests
         Dim csharp As String = ConvertText(MainModule(
             "        Dim o As Object = 1",
             "        Dim z As Object = o + o + 2",
+            "        Dim b As Boolean = o = 2",
+            "        Dim f = Function(x) x > 1",
+            "        If Not o < 1 Then Console.WriteLine(-o & "" "" & b & "" "" & f(3))",
             "        Console.WriteLine(z & "" "" & o * 6 - z / 2 & "" "" & 7 \ (o + 1) & "" "" & 7 Mod (o + 1) & "" "" & (o + 1) ^ ""3"")"), VisualStudioVersionEnum.VS2017)
 
         Assert.Contains("Operators.AddObject(Microsoft.VisualBasic.CompilerServices.Operators.AddObject(o, o), 2)", csharp)
-        Assert.Equal("4 4 3 1 8" & vbLf, CompileAndRun(csharp))
+        Assert.Equal("-1 False True" & vbLf & "4 4 3 1 8" & vbLf, CompileAndRun(csharp))
     End Sub
 
     <Fact>

@@ -109,25 +109,40 @@ Public MustInherit Class ComparisonOperatorToken
     ''' </summary>
     Public Function IsStringOrdering() As Boolean
         If Not (IsLessThanToken() OrElse IsGreaterThanToken() OrElse IsLessThanOrEqualToken() OrElse IsGreaterThanOrEqualToken()) Then Return False
-        Return IsStringOperand(OperandStartBefore(Me), PrevLogicalToken()) AndAlso IsStringOperand(NextLogicalToken(), OperandEndAfter(Me))
-    End Function
-
-    Private Shared Function IsStringOperand(ByVal first As Token, ByVal last As Token) As Boolean
-        Try
-            If first Is Nothing OrElse last Is Nothing Then Return False
-            If first Is last AndAlso first.IsStringToken Then Return True
-            Dim tc As LogicalLineTokenCollection = first.LogicalLineTokenCollection
-            If tc Is Nothing OrElse last.LogicalLineIndex < first.LogicalLineIndex Then Return False
-            Return New TokenCollection(tc, first.LogicalLineIndex, last.LogicalLineIndex).TypeToTargetType(True) = TargetStringType
-        Catch ex As Exception
-            Return False
-        End Try
+        Return MathematicalOperatorToken.RangeType(OperandStartBefore(Me), PrevLogicalToken()) = TargetStringType AndAlso MathematicalOperatorToken.RangeType(NextLogicalToken(), OperandEndAfter(Me)) = TargetStringType
     End Function
 
     ''' <summary>
-    ''' What follows the right operand of a string ordering: ") &lt; 0" (inverted under Not).
+    ''' True for = &lt;&gt; &lt; &gt; &lt;= &gt;= between an Object and an operand of a known type: Visual Basic
+    ''' compares late-bound, so C# writes Operators.ConditionalCompareObjectGreater(o, 1, false)
+    ''' (written as a string ordering is: OrderingPrefix, the comma, OrderingSuffix).
+    ''' </summary>
+    Public Function IsObjectComparison() As Boolean
+        If InverseOf(PlainTargetText()) = "" OrElse IsIsToken() OrElse IsIsNotToken() OrElse Not IsComparisonOperator() Then Return False
+        Dim l As String = MathematicalOperatorToken.RangeType(OperandStartBefore(Me), PrevLogicalToken())
+        Dim r As String = MathematicalOperatorToken.RangeType(NextLogicalToken(), OperandEndAfter(Me))
+        Return (l = TargetObjectClass AndAlso r <> "") OrElse (r = TargetObjectClass AndAlso l <> "")
+    End Function
+
+    ''' <summary>
+    ''' What the left operand's first token writes for a string ordering or an Object comparison
+    ''' (the inverse comparison under Not); "" for any other.
+    ''' </summary>
+    Public Function OrderingPrefix() As String
+        If IsObjectComparison() Then
+            Dim op As String = PlainTargetText()
+            If NegatingNotToken() IsNot Nothing Then op = InverseOf(op)
+            Return "Microsoft.VisualBasic.CompilerServices.Operators.ConditionalCompareObject" & {"Equal", "NotEqual", "Less", "Greater", "LessEqual", "GreaterEqual"}(Array.IndexOf({"==", "!=", "<", ">", "<=", ">="}, op)) & "("
+        End If
+        If IsStringOrdering() Then Return TargetStringType & ".CompareOrdinal("
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' What follows the right operand of a string ordering: ") &lt; 0" (inverted under Not); of an Object comparison ", false)".
     ''' </summary>
     Public Function OrderingSuffix() As String
+        If IsObjectComparison() Then Return ", false)"
         Dim op As String = PlainTargetText()
         If NegatingNotToken() IsNot Nothing Then op = InverseOf(op)
         Return ") " & op & " 0"
@@ -135,7 +150,7 @@ Public MustInherit Class ComparisonOperatorToken
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
         If IsStringNothingTest() Then Return ")"
-        If IsStringOrdering() Then Return ","
+        If IsStringOrdering() OrElse IsObjectComparison() Then Return ","
         Dim s As String = PlainTargetText()
         If NegatingNotToken() IsNot Nothing Then Return InverseOf(s)
         Return s

@@ -168,7 +168,7 @@ Public MustInherit Class MathematicalOperatorToken
     ''' <summary>
     ''' The C# type of the operand first..last; "" when it cannot be told.
     ''' </summary>
-    Protected Shared Function RangeType(ByVal first As Token, ByVal last As Token) As String
+    Public Shared Function RangeType(ByVal first As Token, ByVal last As Token) As String
         Try
             If first Is Nothing OrElse last Is Nothing Then Return ""
             If first Is last AndAlso first.IsStringToken Then Return TargetStringType
@@ -233,7 +233,7 @@ Public MustInherit Class MathematicalOperatorToken
         Dim r As String = RangeType(NextLogicalToken(), BoundRightOperandLast(g))
         If OperatorPrecedence() = 2 Then
             rightIsString = r = TargetStringType
-            Return If(rightIsString, TargetStringType, "")
+            Return If(rightIsString, TargetStringType, If(r = TargetObjectClass, r, ""))
         End If
         If r = "" Then Return ""
         Dim l As String = RangeType(BoundLeftOperandFirst(), PrevLogicalToken())
@@ -264,7 +264,12 @@ Public MustInherit Class MathematicalOperatorToken
                     Return f
                 End If
             Case TargetObjectClass
-                If BoundLeftOperandFirst() Is t Then
+                ' A sign: Operators.NegateObject(o), PlusObject(o).
+                If OperatorPrecedence() = 2 AndAlso NextLogicalToken() Is t Then
+                    endsAt = BoundRightOperandLast(g)
+                    Return "Microsoft.VisualBasic.CompilerServices.Operators." & If(IsSubtractionToken(), "Negate", "Plus") & "Object("
+                End If
+                If OperatorPrecedence() <> 2 AndAlso BoundLeftOperandFirst() Is t Then
                     endsAt = BoundRightOperandLast(g)
                     Return "Microsoft.VisualBasic.CompilerServices.Operators." & If(IsAdditionToken(), "Add", If(IsSubtractionToken(), "Subtract", If(IsMultiplicationToken(), "Multiply", If(IsDivisionToken(), "Divide", If(IsBackslashToken(), "IntDivide", If(IsModulusToken(), "Mod", "Exponent")))))) & "Object("
                 End If
@@ -291,7 +296,7 @@ Public MustInherit Class MathematicalOperatorToken
     ''' An operation made late-bound writes its operator as the "," between the call's arguments.
     ''' </summary>
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
-        If VBOperationKind() = TargetObjectClass Then Return ","
+        If VBOperationKind() = TargetObjectClass Then Return If(OperatorPrecedence() = 2, "", ",")
         Return MyBase.ToTargetLanguage(qualifier)
     End Function
 

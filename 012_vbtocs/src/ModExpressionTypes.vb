@@ -97,6 +97,8 @@ Public Module ModExpressionTypes
         ' A query ("From x In ... Select ...") has a type C# names only as var.
         Dim firstToken As Token = CType(toks(first), Token)
         If firstToken.IsFromToken OrElse (firstToken.Value IsNot Nothing AndAlso firstToken.Value.ToUpper = "AGGREGATE") Then Return TypeNamed("var", anchor)
+        ' A lambda: its operators are its body's, the delegate type is told where it is declared.
+        If firstToken.IsFunctionToken OrElse firstToken.IsSubToken Then Return Nothing
         ' Split at the binary operators outside parentheses.
         Dim operands As New List(Of Integer())
         Dim ops As New List(Of Token)

@@ -512,7 +512,7 @@ Public MustInherit Class Token
             If OperandStartBefore(lk) Is Me Then s &= LikeToken.CallStart
         Next
         For Each ct As ComparisonOperatorToken In LineTokensOf(Of ComparisonOperatorToken)()
-            If OperandStartBefore(ct) Is Me AndAlso ct.IsStringOrdering() Then s &= TargetStringType & ".CompareOrdinal("
+            If OperandStartBefore(ct) Is Me Then s &= ct.OrderingPrefix()
             If ct.PrevLogicalToken Is Me AndAlso ct.IsStringNothingTest() Then
                 If ct.IsNotEqualsToken Then s &= "!"
                 s &= TargetStringType & ".IsNullOrEmpty("
@@ -633,7 +633,7 @@ Public MustInherit Class Token
             If OperandEndAfter(lk) Is Me Then s &= LikeToken.CallEnd
         Next
         For Each ct As ComparisonOperatorToken In LineTokensOf(Of ComparisonOperatorToken)()
-            If OperandEndAfter(ct) Is Me AndAlso ct.IsStringOrdering() Then s &= ct.OrderingSuffix()
+            If OperandEndAfter(ct) Is Me AndAlso (ct.IsStringOrdering() OrElse ct.IsObjectComparison()) Then s &= ct.OrderingSuffix()
         Next
         If IsRightParenToken() Then
             Dim lp As LeftParenToken = CType(Me, RightParenToken).MatchingLeftParenToken()

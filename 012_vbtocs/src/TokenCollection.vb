@@ -153,6 +153,8 @@ Public Class TokenCollection
             If IsLogical(t) Then list.Add(t)
         Next
         If list.Count = 0 Then Return ""
+        ' A lambda: its operators are its body's, the delegate type is told where it is declared.
+        If list(0).IsFunctionToken() OrElse list(0).IsSubToken() Then Return ""
         Dim depth As Integer = 0
         Dim hasConcatenation As Boolean = False
         Dim ops As New List(Of Token)
