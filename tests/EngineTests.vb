@@ -257,4 +257,17 @@ Public Class EngineTests
         Assert.Equal("6" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub ForEachIntoAVariableDeclaredBeforeConvertsAnItemOfAnArrayList()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Dim items As New ArrayList",
+            "        items.Add(""a"")",
+            "        Dim line As String",
+            "        For Each line In items",
+            "            Console.WriteLine(line.ToUpper())",
+            "        Next"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Equal("A" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

@@ -58,6 +58,17 @@ Public Class ForEachLine
     End Function
 
     ''' <summary>
+    ''' The loop's own variable as the variable declared before the loop takes it: converted as
+    ''' VB converts an item of a collection of Objects (ArrayList, Collection) to the variable's type.
+    ''' </summary>
+    Private Function OuterVariableValue(ByVal nameIndex As Integer, ByVal inIndex As Integer) As String
+        Dim st As System.Type = Nothing
+        ModExpressionTypes.ExpressionTypeToTargetLanguage(Me, inIndex + 1, LastLogicalTokenIndex(), st)
+        If st Is Nothing OrElse st.IsArray OrElse st.GetInterface("IEnumerable`1") IsNot Nothing Then Return OuterVariableLoopName(nameIndex)
+        Return ModExpressionTypes.ConvertFromObject(OuterVariableLoopName(nameIndex), ModExpressionTypes.ExpressionTypeToTargetLanguage(Me, nameIndex, nameIndex))
+    End Function
+
+    ''' <summary>
     ''' After the opening brace, a variable declared before the loop takes the loop's value.
     ''' </summary>
     Public Overrides Function ToTargetLanguageComplete() As String
@@ -68,7 +79,7 @@ Public Class ForEachLine
             Dim inIndex As Integer = IndexOfWord("IN", nameIndex)
             If nameIndex = -1 OrElse inIndex = -1 OrElse IsDead Then Return s
             If s.EndsWith("{") AndAlso IsOuterVariable(nameIndex, inIndex) Then
-                s &= vbCrLf & Token(nameIndex).ToTargetLanguage("") & " = " & OuterVariableLoopName(nameIndex) & ";"
+                s &= vbCrLf & Token(nameIndex).ToTargetLanguage("") & " = " & OuterVariableValue(nameIndex, inIndex) & ";"
             End If
         Catch ex As Exception
             HandleException(ex)

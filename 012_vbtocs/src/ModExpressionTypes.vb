@@ -37,9 +37,9 @@ Public Module ModExpressionTypes
     ''' </summary>
     ''' <summary>
     ''' The C# name of the type of the logical tokens ll.Tokens(first..last) ("int", "string",
-    ''' "System.Text.StringBuilder"), "" when it cannot be told.
+    ''' "System.Text.StringBuilder"), "" when it cannot be told; systemType the .NET type when known.
     ''' </summary>
-    Public Function ExpressionTypeToTargetLanguage(ByVal ll As LogicalLine, ByVal first As Integer, ByVal last As Integer) As String
+    Public Function ExpressionTypeToTargetLanguage(ByVal ll As LogicalLine, ByVal first As Integer, ByVal last As Integer, Optional ByRef systemType As System.Type = Nothing) As String
         Try
             Dim toks As New ArrayList
             For i As Integer = first To last
@@ -48,6 +48,7 @@ Public Module ModExpressionTypes
             Next
             Dim d As IIdentifierDefinition = ExpressionType(toks, 0, toks.Count - 1)
             If d Is Nothing Then Return ""
+            systemType = d.SystemType()
             Return CSharpTypeKeyword(CType(d, IVBConverterObject).ToTargetLanguage(""))
         Catch ex As Exception
             Return ""
