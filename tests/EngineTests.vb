@@ -270,4 +270,12 @@ Public Class EngineTests
         Assert.Equal("A" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub NamespaceInsideAnImportedOneIsWrittenInFull()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Console.WriteLine(IO.Path.GetFileName(""/a/b.txt""))"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Equal("b.txt" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

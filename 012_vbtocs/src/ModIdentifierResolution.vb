@@ -272,6 +272,19 @@ Public Module ModIdentifierResolution
                 isNamespace = True
                 Return True
             End If
+            ' A namespace inside an imported one ("IO" of IO.Path under Imports System), holding the
+            ' next term: C# names it in full.
+            If ll IsNot Nothing AndAlso ll.File IsNot Nothing AndAlso it.Terms.ContentsCount > 1 Then
+                Dim nx As String = IdentifierToken.WithoutTypeCharacter(it.Terms(1).IdentifierText())
+                For Each i As String In ll.File.AllActiveImportDefinitions()
+                    Dim full As String = i & "." & text & "." & nx
+                    If IsReferencedNamespace(pr, full) OrElse pr.References(it.Terms(1), full) Then
+                        trm.AltName = i & "." & text
+                        isNamespace = True
+                        Return True
+                    End If
+                Next
+            End If
         End If
 
         ' The members of the Visual Basic runtime's modules (Len, Left, Now, ...), which every
