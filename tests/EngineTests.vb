@@ -278,4 +278,19 @@ Public Class EngineTests
         Assert.Equal("b.txt" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub EveryPartOfAClassIsPartial()
+        Dim csharp As String = ConvertText(String.Join(vbCrLf, {
+            "Public Class F",
+            "    Public Shared Sub Main()",
+            "        Console.WriteLine(Y)",
+            "    End Sub",
+            "End Class",
+            "Partial Public Class F",
+            "    Public Shared Y As Integer = 2",
+            "End Class"}), VisualStudioVersionEnum.VS2017)
+
+        Assert.Equal("2" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

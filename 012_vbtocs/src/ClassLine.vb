@@ -301,6 +301,9 @@ Public Class ClassLine
         builder.Append(MyBase.ToTargetLanguage)
         FixVisibilityIssues()
         Dim s As String = Modifiers.ToTargetLanguage
+        ' C# marks every part of a class declared in parts partial, just before "class" (VB lets
+        ' one part leave Partial out, and takes it before Public).
+        If OtherMatchingClassLines().ContentsCount > 0 OrElse s.Contains("partial") Then s = (Replace(s, "partial", "").Replace("  ", " ").Trim & " partial").Trim
         If s.Length > 0 Then
             builder.Append(s & " ")
         End If
