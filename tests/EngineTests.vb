@@ -293,4 +293,16 @@ Public Class EngineTests
         Assert.Equal("2" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub MembersOfACatchVariableAreFollowed()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Try",
+            "            Throw New ArgumentException(""bad "")",
+            "        Catch ex As ArgumentException",
+            "            Console.WriteLine(ex.Message.Trim.ToUpper)",
+            "        End Try"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Equal("BAD" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

@@ -43,4 +43,18 @@ Public Class CatchLine
         Return s
     End Function
 
+    ''' <summary>
+    ''' What the Catch's variable stands for in its block when it is named name: the exception type
+    ''' it is declared with (Exception without As); Nothing for another name.
+    ''' </summary>
+    Public Function VariableType(ByVal name As String) As IIdentifierDefinition
+        Dim nameIndex As Integer = NextLogicalTokenIndex(FirstStatementTokenIndex())
+        If nameIndex = -1 OrElse String.Compare(Token(nameIndex).Value, name, True) <> 0 Then Return Nothing
+        Dim asIndex As Integer = IndexOfWord("AS", nameIndex)
+        Dim t As IdentifierReferenceToken = If(asIndex = -1, Nothing, TryCast(Token(NextLogicalTokenIndex(asIndex)), IdentifierReferenceToken))
+        If t Is Nothing Then Return ExternalType.InstanceFor(GetType(Exception))
+        If t.Definition Is Nothing Then t.ResolveIdentifier(True)
+        Return t.Definition
+    End Function
+
 End Class

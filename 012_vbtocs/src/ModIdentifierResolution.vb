@@ -201,6 +201,19 @@ Public Module ModIdentifierResolution
             Return True
         End If
 
+        ' The variable of a Catch around the name (ex of Catch ex As IOException) stands for its
+        ' type, as Value in a property setter does.
+        If ll IsNot Nothing Then
+            For Each c As LogicalLine In LinesAround(ll)
+                Dim ct As IIdentifierDefinition = If(c.IsCatchLine, CType(c, CatchLine).VariableType(text), Nothing)
+                If ct IsNot Nothing Then
+                    trm.Definition = ct
+                    trm.ResolutionType = ModResolutionTypes.ResolutionType.CONTAINING_IDENTIFIER
+                    Return True
+                End If
+            Next
+        End If
+
         ' Declarations of the project, innermost scope first.
         ' A name written as a type (after As, New, Of, Inherits, ...) names no variable or member.
         Dim def As DefiningIdentifierToken = FindLocal(ll, text, it.IsTypeToken)
