@@ -305,4 +305,14 @@ Public Class EngineTests
         Assert.Equal("BAD" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub MembersAfterAnIndexedPropertyAreFollowed()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Dim dt As New System.Data.DataTable",
+            "        dt.Columns.Add("" a "")",
+            "        Console.WriteLine(dt.Columns(0).ColumnName.Trim & dt.Columns.Item(0).ColumnName.Trim.Length)"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Equal("a1" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

@@ -138,6 +138,11 @@ Public Module ModIdentifierResolution
             Dim emi As ExternalMemberInfo = TryCast(def, ExternalMemberInfo)
             If emi IsNot Nothing AndAlso TypeOf emi.MemberInfo Is System.Reflection.MethodInfo Then Return def
             If emi Is Nothing AndAlso (def.IsRoutineNameToken OrElse def.IsMethod) Then Return def
+            ' An external property indexed, dt.Columns(0).ColumnName: its default property
+            ' (dt.Columns.Item(0): the indexed property itself).
+            Dim pi As System.Reflection.PropertyInfo = If(emi Is Nothing, Nothing, TryCast(emi.MemberInfo, System.Reflection.PropertyInfo))
+            If pi IsNot Nothing AndAlso pi.GetIndexParameters().Length > 0 Then Return def
+            If pi IsNot Nothing AndAlso def.Type IsNot Nothing Then Return def.Type.DefaultPropertyType
             Return Nothing
         End If
         If b.IsIdentifierReferenceToken Then
