@@ -315,4 +315,12 @@ Public Class EngineTests
         Assert.Equal("a1" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub AnOmittedArgumentIsTheParametersDefault()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Console.WriteLine(Split(""a b c"", , 2)(1))"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Equal("b c" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

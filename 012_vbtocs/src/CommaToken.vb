@@ -96,6 +96,20 @@ Public NotInheritable Class CommaToken
         Dim n As Integer
         Dim ift As IfToken = IfOperatorOfComma(n)
         If ift IsNot Nothing Then Return ift.CommaText(n)
+        ' An argument left out, f(a, , c), is the parameter's default value in C#.
+        Dim nt As Token = NextLogicalToken()
+        Dim rtn As IdentifierReferenceToken = Nothing
+        If nt IsNot Nothing AndAlso (nt.IsCommaToken OrElse nt.IsRightParenToken) AndAlso IsArgumentInCallingRoutine(n, rtn) AndAlso rtn.Definition IsNot Nothing Then
+            Dim ad As ArgumentDefinition = Nothing
+            Dim emi As ExternalMemberInfo = TryCast(rtn.Definition, ExternalMemberInfo)
+            If emi IsNot Nothing Then
+                Dim pi As System.Reflection.ParameterInfo = ExternalParameter(emi, rtn.CallingArgumentsCount, n + 1)
+                If pi IsNot Nothing AndAlso pi.IsOptional Then ad = New ArgumentDefinition(pi)
+            ElseIf rtn.Definition.IsMethod AndAlso rtn.Definition.Arguments IsNot Nothing AndAlso n < rtn.Definition.Arguments.ContentsCount Then
+                ad = TryCast(rtn.Definition.Arguments.Contents(n), ArgumentDefinition)
+            End If
+            If ad IsNot Nothing AndAlso ad.IsOptional AndAlso ad.Value IsNot Nothing Then Return ", " & ConvertToTypeDontForce(ad.Value.ToTargetLanguage(""), ad.TypeToTargetLanguage(), ad.Value.TypeToTargetType())
+        End If
         Return MyBase.ToTargetLanguage(qualifier)
     End Function
 

@@ -592,18 +592,20 @@ Public MustInherit Class Token
 
     ''' <summary>
     ''' Parameter number refn (1-based) of the overload of emi's method that takes count
-    ''' arguments.
+    ''' arguments, else of one whose parameters after count are optional.
     ''' </summary>
-    Private Shared Function ExternalParameter(ByVal emi As ExternalMemberInfo, ByVal count As Integer, ByVal refn As Integer) As System.Reflection.ParameterInfo
+    Protected Shared Function ExternalParameter(ByVal emi As ExternalMemberInfo, ByVal count As Integer, ByVal refn As Integer) As System.Reflection.ParameterInfo
         Dim mi As System.Reflection.MemberInfo = emi.MemberInfo
         If mi Is Nothing OrElse mi.DeclaringType Is Nothing Then Return Nothing
+        Dim fallback As System.Reflection.ParameterInfo = Nothing
         For Each m As System.Reflection.MemberInfo In mi.DeclaringType.GetMember(mi.Name, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Static Or System.Reflection.BindingFlags.Instance)
             Dim mb As System.Reflection.MethodBase = TryCast(m, System.Reflection.MethodBase)
             If mb Is Nothing Then Continue For
             Dim ps As System.Reflection.ParameterInfo() = mb.GetParameters()
             If ps.Length = count AndAlso refn <= ps.Length Then Return ps(refn - 1)
+            If ps.Length > count AndAlso ps(count).IsOptional AndAlso refn <= count AndAlso fallback Is Nothing Then fallback = ps(refn - 1)
         Next
-        Return Nothing
+        Return fallback
     End Function
 
     ''' <summary>
