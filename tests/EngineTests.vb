@@ -323,4 +323,15 @@ Public Class EngineTests
         Assert.Equal("b c" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub AWithMemberInADeclarationIsOfTheWithObject()
+        Dim csharp As String = ConvertText(MainModule(
+            "        With New IO.StringReader(""abc"")",
+            "            Dim s$ = .ReadToEnd",
+            "            Console.WriteLine(s)",
+            "        End With"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Equal("abc" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

@@ -423,6 +423,8 @@ Public Class TokenCollection
             If isInitializerWith Then s = ""
             ' ".Name = x" inside an object initializer's braces is "Name = x" in C#.
             If s = "." AndAlso IsMemberOfObjectInitializer(t) Then s = ""
+            ' ".member" inside a With block refers to the With object (as LogicalLine writes it).
+            If s = "." AndAlso IsLogical(t) AndAlso t.LogicalLine() IsNot Nothing AndAlso LogicalLine.StartsMemberOfWithObject(t) AndAlso t.LogicalLine().ContainingWithLine() IsNot Nothing Then s = t.LogicalLine().ContainingWithLine().WithObjectName() & s
             ' What a token writes around itself, as "Math.Pow(" ... ")" for a power.
             If IsLogical(t) Then s = t.TargetPrefix() & s & t.TargetSuffix()
             If s Is Nothing OrElse s = "" Then Continue For
