@@ -334,4 +334,12 @@ Public Class EngineTests
         Assert.Equal("abc" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub ABracketedNameIsNotTheKeyword()
+        Dim csharp As String = ConvertText(MainModule("        Console.WriteLine(E.[MyClass].ToString())") & vbCrLf &
+            "Enum E" & vbCrLf & "    [MyClass] = 1" & vbCrLf & "End Enum", VisualStudioVersionEnum.VS2017)
+
+        Assert.Equal("MyClass" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class
