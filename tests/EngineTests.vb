@@ -342,4 +342,13 @@ Public Class EngineTests
         Assert.Equal("MyClass" & vbLf, CompileAndRun(csharp))
     End Sub
 
+    <Fact>
+    Public Sub AnIndexedVBConstantIsItsChar()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Dim s As String = ""a"" & vbTab & ""b""",
+            "        Console.WriteLine(s.Split(vbTab(0))(1))"), VisualStudioVersionEnum.VS2017)
+
+        Assert.Equal("b" & vbLf, CompileAndRun(csharp))
+    End Sub
+
 End Class

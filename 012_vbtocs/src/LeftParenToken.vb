@@ -27,6 +27,8 @@ Public NotInheritable Class LeftParenToken
         Try
             Dim p As Token = PrevLogicalToken()
             If p Is Nothing Then Return False
+            ' A string constant indexed, vbTab(0), gives its Char there.
+            If TypeOf p Is VbConstantToken Then Return True
             ' x(1)(2): what an index or call gives is indexed again (a jagged array, a list in a
             ' dictionary).
             If p.IsRightParenToken Then
