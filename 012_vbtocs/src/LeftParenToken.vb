@@ -172,7 +172,8 @@ Public NotInheritable Class LeftParenToken
         If after Is Nothing OrElse Not (after.IsArrayStartToken OrElse after.IsLeftParenToken) Then Return False
         Dim p As Token = PrevLogicalToken()
         ' New List(Of Integer)(2) {}: the bounds follow the type's "(Of ...)".
-        If p IsNot Nothing AndAlso p.IsRightParenToken AndAlso CType(p, RightParenToken).MatchingLeftParenToken() IsNot Nothing Then p = CType(p, RightParenToken).MatchingLeftParenToken().PrevLogicalToken
+        Dim ofParen As LeftParenToken = If(p IsNot Nothing AndAlso p.IsRightParenToken, CType(p, RightParenToken).MatchingLeftParenToken(), Nothing)
+        If ofParen IsNot Nothing Then p = ofParen.PrevLogicalToken
         If p Is Nothing OrElse Not (p.IsVBVariableTypeToken OrElse p.IsTypeToken OrElse p.IsIdentifierReferenceToken) Then Return False
         Dim pp As Token = p.PrevLogicalToken
         Return pp IsNot Nothing AndAlso pp.IsNewToken

@@ -940,7 +940,8 @@ Public MustInherit Class LogicalLine
     ''' </summary>
     Public Function OpensMultiLineLambda() As Boolean
         Dim t As Token = LastLogicalToken()
-        If LambdaReturnTypeAs() IsNot Nothing Then t = LambdaReturnTypeAs().PrevLogicalToken
+        Dim returnAs As Token = LambdaReturnTypeAs()
+        If returnAs IsNot Nothing Then t = returnAs.PrevLogicalToken
         If t Is Nothing OrElse Not t.IsRightParenToken Then Return False
         Dim lp As LeftParenToken = CType(t, RightParenToken).MatchingLeftParenToken()
         If lp Is Nothing Then Return False

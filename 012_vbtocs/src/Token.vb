@@ -260,7 +260,8 @@ Public MustInherit Class Token
         If WritingCastType Then Return False
         ' The return type a multi-line lambda's header ends in, "Function(x As Integer) As Integer", writes nothing either.
         Dim ll As LogicalLine = LogicalLine()
-        If ll IsNot Nothing AndAlso ll.LambdaReturnTypeAs() IsNot Nothing AndAlso LogicalLineIndex >= ll.LambdaReturnTypeAs().LogicalLineIndex AndAlso ll.OpensMultiLineLambda() Then Return True
+        Dim returnAs As Token = If(ll Is Nothing, Nothing, ll.LambdaReturnTypeAs())
+        If returnAs IsNot Nothing AndAlso LogicalLineIndex >= returnAs.LogicalLineIndex AndAlso ll.OpensMultiLineLambda() Then Return True
         Return CastOfTypeArgument() IsNot Nothing OrElse IsInLambdaParameterType()
     End Function
 
