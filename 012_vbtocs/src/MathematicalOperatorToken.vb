@@ -271,10 +271,25 @@ Public MustInherit Class MathematicalOperatorToken
                 End If
                 If OperatorPrecedence() <> 2 AndAlso BoundLeftOperandFirst() Is t Then
                     endsAt = BoundRightOperandLast(g)
-                    Return "Microsoft.VisualBasic.CompilerServices.Operators." & If(IsAdditionToken(), "Add", If(IsSubtractionToken(), "Subtract", If(IsMultiplicationToken(), "Multiply", If(IsDivisionToken(), "Divide", If(IsBackslashToken(), "IntDivide", If(IsModulusToken(), "Mod", "Exponent")))))) & "Object("
+                    Return "Microsoft.VisualBasic.CompilerServices.Operators." & LateBoundOperationName() & "Object("
                 End If
         End Select
         Return ""
+    End Function
+
+    ''' <summary>
+    ''' The name of the Operators method that works this operation late-bound (AddObject ...).
+    ''' </summary>
+    Private Function LateBoundOperationName() As String
+        Select Case True
+            Case IsAdditionToken() : Return "Add"
+            Case IsSubtractionToken() : Return "Subtract"
+            Case IsMultiplicationToken() : Return "Multiply"
+            Case IsDivisionToken() : Return "Divide"
+            Case IsBackslashToken() : Return "IntDivide"
+            Case IsModulusToken() : Return "Mod"
+            Case Else : Return "Exponent"
+        End Select
     End Function
 
     ''' <summary>
