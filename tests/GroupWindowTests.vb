@@ -87,6 +87,25 @@ Public Class GroupWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheGroupsCompilerErrorTextsListEachTextWithItsCountAndRows()
+        OpenNewDatabase()
+        Dim groupId As Integer = GetOrInsertProjectGroupNamed("Texts group")
+        Dim projectId As Integer = InsertOrFindProject(WriteConsoleProject(NewFolder()))
+        InsertProjectGroupProject(groupId, projectId)
+        InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0103", False), 0, 0, "CS0103", "The name 'Missing' does not exist", "Module1.cs", False, 3, 3, "Missing()", "Missing();", "Missing();", 0, 0, 0)
+        Using texts As New frmCompilerErrorTextForGroup(groupId)
+            texts.Show()
+            Application.DoEvents()
+            Dim list As ListView = Field(Of ListView)(texts, "lvErrorText")
+            Assert.Equal({"CS0103", "The name 'Missing' does not exist", "1", "1"}, list.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(i) i.Text).ToArray())
+            Assert.Equal("1", Field(Of ToolStripLabel)(texts, "lblCompilerErrors").Text)
+            list.Items(0).Selected = True
+            Application.DoEvents()
+            Assert.Equal("Missing()", Field(Of ListView)(texts, "lvErrors").Items(0).SubItems(2).Text)
+        End Using
+    End Sub
+
     ''' <summary>
     ''' A control of a window's designer, by its field name (Friend in the program).
     ''' </summary>

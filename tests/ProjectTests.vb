@@ -49,4 +49,16 @@ Public Class ProjectTests
         Assert.Equal(CInt(ProjectStatus.Trial_Limit_Exceeded), GetProjectStatusId(projectId))
     End Sub
 
+    <Fact>
+    Public Sub AVisualStudio2010ProjectFileIsTakenFor2010ThoughItsProductVersionIs8()
+        OpenNewDatabase()
+        Dim vbproj As String = WriteConsoleProject(NewFolder())
+        File.WriteAllText(vbproj, File.ReadAllText(vbproj).Replace("ToolsVersion=""15.0""", "ToolsVersion=""4.0""").Replace("v4.5", "v4.0").Replace("<OutputType>", "<ProductVersion>8.0.30703</ProductVersion><OutputType>"))
+        Dim projectId As Integer = InsertOrFindProject(vbproj)
+        Assert.Equal(VisualStudioVersionEnum.VS2010, GetProjectVisualStudioVersion(projectId))
+        ' With no version stored, the converter takes it from the file itself.
+        ExecSql("UPDATE Project SET VSVersion = NULL WHERE Id = ?", projectId)
+        Assert.Equal(VisualStudioVersions.VisualStudio2010, New VBProjectFile(projectId, True).VisualStudioVersion)
+    End Sub
+
 End Class

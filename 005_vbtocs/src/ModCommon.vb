@@ -291,11 +291,11 @@ Public Module ModCommon
 
             Dim productVersion As String = FirstMatch(text, "<ProductVersion>\s*([0-9.]+)\s*</ProductVersion>")
             If productVersion = "" Then productVersion = FirstMatch(text, "ProductVersion\s*=\s*""([0-9.]+)""")
+            If productVersion Like "10.*" OrElse framework Like "4.0*" OrElse toolsVersion = "4.0" Then Return VisualStudioVersionEnum.VS2010
+            If framework Like "3.5*" OrElse toolsVersion = "3.5" Then Return VisualStudioVersionEnum.VS2008
             If productVersion Like "7.*" Then Return VisualStudioVersionEnum.VS2003
             If productVersion Like "8.*" Then Return VisualStudioVersionEnum.VS2005
             If productVersion Like "9.*" Then Return VisualStudioVersionEnum.VS2008
-            If productVersion Like "10.*" OrElse framework Like "4.0*" OrElse toolsVersion = "4.0" Then Return VisualStudioVersionEnum.VS2010
-            If framework Like "3.5*" OrElse toolsVersion = "3.5" Then Return VisualStudioVersionEnum.VS2008
             If framework Like "2.0*" OrElse framework Like "3.0*" Then Return VisualStudioVersionEnum.VS2005
 
             Return VisualStudioVersionEnum.VS2008

@@ -26,12 +26,8 @@ Public Class frmNote
         Me.New()
 
         ' Hole Infos zum Projekt:
-        Dim projectInfo As Hashtable = ModOleDb.GetRow("SELECT ProjectDir, ProjectDesc FROM project WHERE ProjectId = {0}", projectId)
-
         ' Projekt-Directory 
-        ProjectDir = projectInfo.Item("ProjectDir")
-
-        ProjectDesc = projectInfo.Item("ProjectDesc")
+        ModDatabaseCommon.GetProjectNameDirectory(projectId, ProjectDesc, ProjectDir)
 
         ' frmNote_Load reads the note by CurrentNoteId, so only this constructor gives Load an id;
         ' the parameterless one leaves it 0.

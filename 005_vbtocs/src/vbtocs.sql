@@ -43,11 +43,7 @@ CREATE TABLE Project (
     -- frmConvertProjectOptions.vb keeps these (through the Projects view): the C# version chosen and
     -- whether the folder typed was chosen over the default one.
     CsVersion1 TEXT COLLATE NOCASE,
-    UseDefaultFlag BOOLEAN DEFAULT 0,
-    -- frmNote.2.vb reads these names of the project.
-    ProjectId INTEGER GENERATED ALWAYS AS (Id) VIRTUAL,
-    ProjectDir LONGTEXT GENERATED ALWAYS AS (Name) VIRTUAL,
-    ProjectDesc TEXT GENERATED ALWAYS AS (NameWithoutDirectory) VIRTUAL
+    UseDefaultFlag BOOLEAN DEFAULT 0
 );
 CREATE INDEX Project_Name ON Project (Name);
 

@@ -417,9 +417,9 @@ Public Class VBProjectFile
     End Function
 
     ''' <summary>
-    ''' MSBuild files: ToolsVersion 12.0/14.0/15.0 give 2013/2015/2017; otherwise ProductVersion
-    ''' 8.0 is 2005, 9.0 is 2008, and 10.0 (or none) with ToolsVersion 4.0 is 2010, or 2012 when
-    ''' the framework is 4.5 or later.
+    ''' MSBuild files: ToolsVersion 12.0/14.0/15.0 give 2013/2015/2017, 4.0 gives 2010, or 2012 when
+    ''' the framework is 4.5 or later, and 3.5 (or ProductVersion 9.0) 2008; otherwise ProductVersion
+    ''' 8.0 is 2005.
     ''' </summary>
     Private Shared Function VersionFromProjectFile(ByVal toolsVersion As String, ByVal productVersion As String, ByVal framework As String) As VisualStudioVersions
         Select Case toolsVersion
@@ -427,12 +427,12 @@ Public Class VBProjectFile
             Case "14.0" : Return VisualStudioVersions.VisualStudio2015
             Case "12.0" : Return VisualStudioVersions.VisualStudio2013
         End Select
-        If productVersion.StartsWith("8.") Then Return VisualStudioVersions.VisualStudio2005
-        If productVersion.StartsWith("9.") OrElse toolsVersion = "3.5" Then Return VisualStudioVersions.VisualStudio2008
         If toolsVersion = "4.0" Then
             If framework.StartsWith("v4.5") OrElse framework.StartsWith("v4.6") OrElse framework.StartsWith("v4.7") Then Return VisualStudioVersions.VisualStudio2012
             Return VisualStudioVersions.VisualStudio2010
         End If
+        If productVersion.StartsWith("9.") OrElse toolsVersion = "3.5" Then Return VisualStudioVersions.VisualStudio2008
+        If productVersion.StartsWith("8.") Then Return VisualStudioVersions.VisualStudio2005
         If toolsVersion = "" AndAlso productVersion = "" Then Return VisualStudioVersions.VisualStudio2017
         Return VisualStudioVersions.VisualStudio2005
     End Function
