@@ -318,9 +318,12 @@ Public Class EngineTests
     <Fact>
     Public Sub AnOmittedArgumentIsTheParametersDefault()
         Dim csharp As String = ConvertText(MainModule(
-            "        Console.WriteLine(Split(""a b c"", , 2)(1))"), VisualStudioVersionEnum.VS2017)
+            "        Console.WriteLine(Split(""a b c"", , 2)(1) & Pad(, ""x""))",
+            "    End Sub",
+            "    Function Pad(Optional ByVal n As Integer = 3, Optional ByVal s As String = ""-"") As String",
+            "        Return StrDup(n, s)").Replace("End Sub" & vbCrLf & "End Module", "End Function" & vbCrLf & "End Module"), VisualStudioVersionEnum.VS2017)
 
-        Assert.Equal("b c" & vbLf, CompileAndRun(csharp))
+        Assert.Equal("b cxxx" & vbLf, CompileAndRun(csharp))
     End Sub
 
     <Fact>

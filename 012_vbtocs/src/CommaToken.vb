@@ -96,21 +96,35 @@ Public NotInheritable Class CommaToken
         Dim n As Integer
         Dim ift As IfToken = IfOperatorOfComma(n)
         If ift IsNot Nothing Then Return ift.CommaText(n)
-        ' An argument left out, f(a, , c), is the parameter's default value in C#.
+        ' An argument left out, f(, b) or f(a, , c), is the parameter's default value in C#.
+        Dim pt As Token = PrevLogicalToken()
         Dim nt As Token = NextLogicalToken()
         Dim rtn As IdentifierReferenceToken = Nothing
-        If nt IsNot Nothing AndAlso (nt.IsCommaToken OrElse nt.IsRightParenToken) AndAlso IsArgumentInCallingRoutine(n, rtn) AndAlso rtn.Definition IsNot Nothing Then
-            Dim ad As ArgumentDefinition = Nothing
-            Dim emi As ExternalMemberInfo = TryCast(rtn.Definition, ExternalMemberInfo)
-            If emi IsNot Nothing Then
-                Dim pi As System.Reflection.ParameterInfo = ExternalParameter(emi, rtn.CallingArgumentsCount, n + 1)
-                If pi IsNot Nothing AndAlso pi.IsOptional Then ad = New ArgumentDefinition(pi)
-            ElseIf rtn.Definition.IsMethod AndAlso rtn.Definition.Arguments IsNot Nothing AndAlso n < rtn.Definition.Arguments.ContentsCount Then
-                ad = TryCast(rtn.Definition.Arguments.Contents(n), ArgumentDefinition)
-            End If
-            If ad IsNot Nothing AndAlso ad.IsOptional AndAlso ad.Value IsNot Nothing Then Return ", " & ConvertToTypeDontForce(ad.Value.ToTargetLanguage(""), ad.TypeToTargetLanguage(), ad.Value.TypeToTargetType())
+        Dim before As String = ""
+        Dim after As String = ""
+        If ((pt IsNot Nothing AndAlso pt.IsLeftParenToken) OrElse (nt IsNot Nothing AndAlso (nt.IsCommaToken OrElse nt.IsRightParenToken))) AndAlso IsArgumentInCallingRoutine(n, rtn) AndAlso rtn.Definition IsNot Nothing Then
+            If pt.IsLeftParenToken Then before = OmittedArgument(rtn, n - 1)
+            If nt IsNot Nothing AndAlso (nt.IsCommaToken OrElse nt.IsRightParenToken) Then after = OmittedArgument(rtn, n)
         End If
-        Return MyBase.ToTargetLanguage(qualifier)
+        If after <> "" Then Return before & ", " & after
+        Return before & MyBase.ToTargetLanguage(qualifier)
+    End Function
+
+    ''' <summary>
+    ''' The default value of the called routine's parameter at index (from 0), as C# writes it;
+    ''' "" when the parameter is not optional or not known.
+    ''' </summary>
+    Private Shared Function OmittedArgument(ByVal rtn As IdentifierReferenceToken, ByVal index As Integer) As String
+        Dim ad As ArgumentDefinition = Nothing
+        Dim emi As ExternalMemberInfo = TryCast(rtn.Definition, ExternalMemberInfo)
+        If emi IsNot Nothing Then
+            Dim pi As System.Reflection.ParameterInfo = ExternalParameter(emi, rtn.CallingArgumentsCount, index + 1)
+            If pi IsNot Nothing AndAlso pi.IsOptional Then ad = New ArgumentDefinition(pi)
+        ElseIf rtn.Definition.IsMethod AndAlso rtn.Definition.Arguments IsNot Nothing AndAlso index < rtn.Definition.Arguments.ContentsCount Then
+            ad = TryCast(rtn.Definition.Arguments.Contents(index), ArgumentDefinition)
+        End If
+        If ad IsNot Nothing AndAlso ad.IsOptional AndAlso ad.Value IsNot Nothing Then Return ConvertToTypeDontForce(ad.Value.ToTargetLanguage(""), ad.TypeToTargetLanguage(), ad.Value.TypeToTargetType())
+        Return ""
     End Function
 
 End Class
