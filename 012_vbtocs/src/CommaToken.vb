@@ -99,12 +99,14 @@ Public NotInheritable Class CommaToken
         ' An argument left out, f(, b) or f(a, , c), is the parameter's default value in C#.
         Dim pt As Token = PrevLogicalToken()
         Dim nt As Token = NextLogicalToken()
+        Dim omittedBefore As Boolean = pt IsNot Nothing AndAlso pt.IsLeftParenToken
+        Dim omittedAfter As Boolean = nt IsNot Nothing AndAlso (nt.IsCommaToken OrElse nt.IsRightParenToken)
         Dim rtn As IdentifierReferenceToken = Nothing
         Dim before As String = ""
         Dim after As String = ""
-        If ((pt IsNot Nothing AndAlso pt.IsLeftParenToken) OrElse (nt IsNot Nothing AndAlso (nt.IsCommaToken OrElse nt.IsRightParenToken))) AndAlso IsArgumentInCallingRoutine(n, rtn) AndAlso rtn.Definition IsNot Nothing Then
-            If pt.IsLeftParenToken Then before = OmittedArgument(rtn, n - 1)
-            If nt IsNot Nothing AndAlso (nt.IsCommaToken OrElse nt.IsRightParenToken) Then after = OmittedArgument(rtn, n)
+        If (omittedBefore OrElse omittedAfter) AndAlso IsArgumentInCallingRoutine(n, rtn) AndAlso rtn.Definition IsNot Nothing Then
+            If omittedBefore Then before = OmittedArgument(rtn, n - 1)
+            If omittedAfter Then after = OmittedArgument(rtn, n)
         End If
         If after <> "" Then Return before & ", " & after
         Return before & MyBase.ToTargetLanguage(qualifier)
