@@ -6,7 +6,8 @@ Public Class TrackerTests
         Dim posts As String = NewFolder()
         Dim listenerExe As String = Path.Combine(ProgramFolder(), "..", "stubs", "tracker", "bin", "Debug", "tracker.exe")
         Using listener As Process = Process.Start(New ProcessStartInfo("mono", """" & listenerExe & """ --out """ & posts & """ --count 1") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Threading.Thread.Sleep(1500)
+            ' The stand-in writes its first line once it listens.
+            listener.StandardOutput.ReadLine()
             RunProgram("tr.exe", "")
             Assert.True(listener.WaitForExit(20000), "no report reached the tracker")
         End Using
