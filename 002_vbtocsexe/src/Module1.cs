@@ -46,7 +46,12 @@ namespace vbtocsexe
         private static bool m_TrialLimitExceeded;
 
         [DllImport("user32", EntryPoint = "SendMessageA", CharSet = CharSet.Ansi, SetLastError = true, ExactSpelling = true)]
-        public static extern long SendMessage(IntPtr hWnd, long wMsg, long wParam, long lParam);
+        private static extern IntPtr SendMessageNative(IntPtr hWnd, uint wMsg, IntPtr wParam, IntPtr lParam);
+
+        public static long SendMessage(IntPtr hWnd, long wMsg, long wParam, long lParam)
+        {
+            return SendMessageNative(hWnd, (uint)wMsg, new IntPtr(wParam), new IntPtr(lParam)).ToInt64();
+        }
 
         private static int projectId;
         private static IntPtr handle;
