@@ -525,7 +525,7 @@ namespace vbtocsexe
 
         private static long SendMsg(IntPtr hWnd, long wMsg, long wParam, long lParam)
         {
-            return SendMessage(hWnd, wMsg, wParam, lParam);
+            return SendMessageNative(hWnd, unchecked((uint)wMsg), new IntPtr(wParam), new IntPtr(lParam)).ToInt64();
         }
 
         [DllImport("user32", EntryPoint = "SendMessageA", ExactSpelling = true, CharSet = CharSet.Ansi, SetLastError = true)]
@@ -533,5 +533,8 @@ namespace vbtocsexe
 
         [DllImport("user32", EntryPoint = "SendMessageA", ExactSpelling = true, CharSet = CharSet.Ansi, SetLastError = true)]
         public static extern long SendMessage(IntPtr hWnd, long wMsg, long wParam, long lParam);
+
+        [DllImport("user32", EntryPoint = "SendMessageA", ExactSpelling = true, CharSet = CharSet.Ansi, SetLastError = true)]
+        private static extern IntPtr SendMessageNative(IntPtr hWnd, uint wMsg, IntPtr wParam, IntPtr lParam);
     }
 }
