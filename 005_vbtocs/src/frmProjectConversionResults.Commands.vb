@@ -645,20 +645,20 @@ Partial Public Class frmProjectConversionResults
         NavigateSelected()
     End Sub
 
-    Private Sub OnReconvertClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot31.Click
-        RunReconvert()
+    Private Sub OnProblemsBySeverityReportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot31.Click
+        PrintProblemsBySeverityReport()
     End Sub
 
-    Private Sub OnReportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot32.Click
-        ShowProjectLogAction()
+    Private Sub OnProblemsByTypeReportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot32.Click
+        PrintProblemsByTypeReport()
     End Sub
 
-    Private Sub OnLogClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot33.Click
-        OpenProjectFolderAction()
+    Private Sub OnProblemsByFileReportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot33.Click
+        PrintProblemsByFileReport()
     End Sub
 
-    Private Sub OnOptionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot35.Click
-        ShowProjectReportAction()
+    Private Sub OnNotesBySeverityReportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot35.Click
+        PrintNotesBySeverityReport()
     End Sub
 
     Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSlot15.Click
@@ -677,19 +677,19 @@ Partial Public Class frmProjectConversionResults
         CloseResults()
     End Sub
 
-    Private Sub RunReconvert()
+    Private Sub PrintProblemsBySeverityReport()
         ModPrintReports.PrintProblemsBySeverity(ProjectId, _projectPath, 0)
     End Sub
 
-    Private Sub OpenProjectFolderAction()
+    Private Sub PrintProblemsByFileReport()
         ModPrintReports.PrintProblemsByFile(ProjectId, _projectPath)
     End Sub
 
-    Private Sub ShowProjectLogAction()
+    Private Sub PrintProblemsByTypeReport()
         ModPrintReports.PrintProblemsByType(ProjectId, _projectPath, 0)
     End Sub
 
-    Private Sub ShowProjectReportAction()
+    Private Sub PrintNotesBySeverityReport()
         ModPrintReports.PrintNotesBySeverity(ProjectId, _projectPath, 0)
     End Sub
 
