@@ -50,15 +50,15 @@ Partial Public Class frmMain
     Private Sub ShowSnippetConverterOnSelect(ByVal b As Object) Handles GetHighlightPanel31.MouseClicked
         ShowSnippetConverter()
     End Sub
-    Private Sub ResetAndRunFirstAction(ByVal b As Object) Handles GetHighlightPanel5.MouseClicked
+    Private Sub OnConvertProjectPanelClicked(ByVal b As Object) Handles GetHighlightPanel5.MouseClicked
         ' The license check runs before opening a project, so it is shown first.
         ShowLicenseIfNeeded()
         modVbtocs.ConvertProject()
     End Sub
-    Private Sub RunXuAction(ByVal b As Object) Handles GetHighlightPanel3.MouseClicked
+    Private Sub OnConversionOptionsPanelClicked(ByVal b As Object) Handles GetHighlightPanel3.MouseClicked
         modVbtocs.ChangeConversionOptions()
     End Sub
-    Private Sub ResetAndRunSecondAction(ByVal b As Object) Handles GetHighlightPanel6.MouseClicked
+    Private Sub OnConvertMultipleProjectsPanelClicked(ByVal b As Object) Handles GetHighlightPanel6.MouseClicked
         ShowLicenseIfNeeded()
         modVbtocs.ConvertMultipleProjects()
     End Sub
@@ -191,7 +191,7 @@ Partial Public Class frmMain
         GetFlowLayoutPanel1().Refresh()
         Application.DoEvents()
     End Sub
-    Private Sub OnEmptyHandlerClick(ByVal b As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub OnFormResize(ByVal b As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
     Private Sub OnEnableAppFlagClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetEighthMenuItem.Click
         ' Switching this flag also enables or disables the admin menus, keeping the two in step.
@@ -202,17 +202,17 @@ Partial Public Class frmMain
         ModCommon.IsTrialVersion = False
         DisableAdminMenus()
     End Sub
-    Private Sub OnFirstOptionChanged(ByVal b As Object, ByVal e As System.EventArgs) Handles GetEleventhMenuItem.CheckedChanged
+    Private Sub OnDotNet11Changed(ByVal b As Object, ByVal e As System.EventArgs) Handles GetEleventhMenuItem.CheckedChanged
         ' Each framework flag copies the Checked state of its menu item when the option changes.
         ModCommon.DotNet11 = GetEleventhMenuItem().Checked
     End Sub
-    Private Sub OnSecondOptionChanged(ByVal b As Object, ByVal e As System.EventArgs) Handles GetTwelfthMenuItem.CheckedChanged
+    Private Sub OnDotNet20Changed(ByVal b As Object, ByVal e As System.EventArgs) Handles GetTwelfthMenuItem.CheckedChanged
         ModCommon.DotNet20 = GetTwelfthMenuItem().Checked
     End Sub
-    Private Sub OnThirdOptionChanged(ByVal b As Object, ByVal e As System.EventArgs) Handles GetThirteenthMenuItem.CheckedChanged
+    Private Sub OnDotNet35Changed(ByVal b As Object, ByVal e As System.EventArgs) Handles GetThirteenthMenuItem.CheckedChanged
         ModCommon.DotNet35 = GetThirteenthMenuItem().Checked
     End Sub
-    Private Sub OnFourthOptionChanged(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFourteenthMenuItem.CheckedChanged
+    Private Sub OnDotNet40Changed(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFourteenthMenuItem.CheckedChanged
         ModCommon.DotNet40 = GetFourteenthMenuItem().Checked
     End Sub
     Private Sub OnMoveDatabaseClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetMenuItem57.Click
@@ -250,7 +250,7 @@ Partial Public Class frmMain
             MsgBox(StringTable.ahu(2089391829), MsgBoxStyle.Exclamation, StringTable.ahu(2089369247))
         End If
     End Sub
-    Private Sub OnRunHhClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFifteenthMenuItem.Click
+    Private Sub OnClearSettingsClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFifteenthMenuItem.Click
         Try
             ApplicationSettings.ClearSettings()
         Catch ex As System.Exception
@@ -347,10 +347,10 @@ Partial Public Class frmMain
     Private Sub OnSnippetConverterButtonClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetMenuItem47.Click
         ShowSnippetConverter()
     End Sub
-    Private Sub OnYcActionClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetTwentyFirstMenuItem.Click
+    Private Sub OnCompileExecutablesClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetTwentyFirstMenuItem.Click
         modVbtocs.CompileExecutables()
     End Sub
-    Private Sub OnToggleFirstCheckedOption(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFourthMenuItem.Click
+    Private Sub OnLocalSqlServerClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFourthMenuItem.Click
         modVbtocs.MouseBusy()
         ' Menu items four and five act as a pair of database sources. gb is True for the fourth
         ' item and False for the fifth. The flag is set before the session attempt, so the session
@@ -374,7 +374,7 @@ Partial Public Class frmMain
         ApplicationSettings.SaveSettings()
         modVbtocs.MouseNormal()
     End Sub
-    Private Sub OnToggleSecondCheckedOption(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFifthMenuItem.Click
+    Private Sub OnSharedSqlServerClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFifthMenuItem.Click
         modVbtocs.MouseBusy()
         ' Mirror of the handler above, with gb set to False for this source.
         If GetFifthMenuItem().Checked Then
@@ -400,7 +400,7 @@ Partial Public Class frmMain
             HandleException(ex)
         End Try
     End Sub
-    Private Sub OnResetAndRunClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetStatusTimer.Tick
+    Private Sub OnStatusTimerTick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetStatusTimer.Tick
         StartHelperProcess()
     End Sub
 End Class

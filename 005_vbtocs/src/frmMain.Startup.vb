@@ -3,17 +3,17 @@ Imports System.IO
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnFirstModeClick(sender As Object, e As EventArgs) Handles GetMenuItem5.Click
+    Private Sub OnConvertProjectMenuClick(sender As Object, e As EventArgs) Handles GetMenuItem5.Click
         ShowLicenseIfNeeded()
         modVbtocs.ConvertProject()
     End Sub
 
-    Private Sub OnSecondModeClick(sender As Object, e As EventArgs) Handles GetMenuItem6.Click
+    Private Sub OnConvertMultipleProjectsMenuClick(sender As Object, e As EventArgs) Handles GetMenuItem6.Click
         ShowLicenseIfNeeded()
         modVbtocs.ConvertMultipleProjects()
     End Sub
 
-    Private Sub OnThirdModeClick(sender As Object, e As EventArgs) Handles GetMenuItem7.Click
+    Private Sub OnConversionOptionsMenuClick(sender As Object, e As EventArgs) Handles GetMenuItem7.Click
         modVbtocs.ChangeConversionOptions()
     End Sub
 
@@ -129,7 +129,7 @@ Partial Public Class frmMain
     ''' This handles Load, and the whole sequence sits in one Try. A failure at any step
     ''' silently skips every later step, including the database open and the layout.
     ''' </summary>
-    Private Sub OnFormShown(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim splitterDistance As Integer
         Dim g As Graphics
         Dim rightEdge, panelWidth As Integer
