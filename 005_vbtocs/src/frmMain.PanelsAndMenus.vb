@@ -114,7 +114,7 @@ Partial Public Class frmMain
     End Sub
     Private Sub ShowHelpTopics()
         Try
-            ' A failure to open the help file is reported through ShowError instead of being
+            ' A failure to open the help file is reported through HandleException instead of being
             ' passed on.
             Help.ShowHelp(Me, StringTable.ahu(2089391696), HelpNavigator.TableOfContents)
         Catch ex As System.Exception
@@ -243,7 +243,7 @@ Partial Public Class frmMain
         End Try
     End Sub
     Private Sub OnLaunchShellClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetSixteenthMenuItem.Click
-        ' The shell is launched only when ga is set. Otherwise a warning box is shown.
+        ' The statement runs only when IsSqlServer is set. Otherwise a warning box is shown.
         If ApplicationSettings.IsSqlServer Then
             ModOleDb.ExecSql(StringTable.ahu(2089391857))
         Else
@@ -295,7 +295,7 @@ Partial Public Class frmMain
                 Nme = CInt(dr.Item(0))
                 projectName = CType(dr.Item(1), String)
                 ' Column 0 is read as an integer id and column 1 as the caption. A null or
-                ' non-numeric value throws and is reported by ShowError.
+                ' non-numeric value throws and is reported by HandleException.
                 ap(i).Tag = Nme
                 ap(i).Text = projectName
                 ap(i).Visible = True
@@ -352,7 +352,7 @@ Partial Public Class frmMain
     End Sub
     Private Sub OnLocalSqlServerClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFourthMenuItem.Click
         modVbtocs.MouseBusy()
-        ' Menu items four and five act as a pair of database sources. gb is True for the fourth
+        ' Menu items four and five act as a pair of database sources. IsSqlServerLocal is True for the fourth
         ' item and False for the fifth. The flag is set before the session attempt, so the session
         ' starts against the newly chosen source.
         If GetFourthMenuItem().Checked Then
@@ -365,18 +365,18 @@ Partial Public Class frmMain
                 GetFifthMenuItem().Checked = False
             End If
         Else
-            ' Unchecking tries a session with gb unchanged. If that fails, the check is put back.
+            ' Unchecking tries a session with IsSqlServerLocal unchanged. If that fails, the check is put back.
             If Not ModDatabase.SwitchToAccess() = True Then
                 GetFourthMenuItem().Checked = True
             End If
         End If
-        ' hk runs on every path, whether or not the session started.
+        ' SaveSettings runs on every path, whether or not the session started.
         ApplicationSettings.SaveSettings()
         modVbtocs.MouseNormal()
     End Sub
     Private Sub OnSharedSqlServerClick(ByVal b As Object, ByVal e As System.EventArgs) Handles GetFifthMenuItem.Click
         modVbtocs.MouseBusy()
-        ' Mirror of the handler above, with gb set to False for this source.
+        ' Mirror of the handler above, with IsSqlServerLocal set to False for this source.
         If GetFifthMenuItem().Checked Then
             ApplicationSettings.IsSqlServerLocal = False
             If Not ModDatabase.SwitchToSqlServer() = True Then
