@@ -113,8 +113,8 @@ Public Class CompileProgressForm
                         ' key.
                         filesInEachProcess.Add(process1, getFilesInProcess(process1))
 
-                        ' Preset to FailCode, so a job that is never recorded as finished stays a
-                        ' failure. Add throws on a repeated code index, which ends the batch
+                        ' Preset to Not_Compiled, so a job that is never recorded as finished stays
+                        ' not compiled. Add throws on a repeated code index, which ends the batch
                         ' through the outer Catch.
                         OutcomesByProcessId.Add(GetCodeIndex(process1), CompileResult.Not_Compiled)
 
@@ -251,7 +251,7 @@ Public Class CompileProgressForm
             ' enumerating it throws.
             Dim processToRemove As New List(Of Process)
             ' Once cancelled, every wait loop ends here, and running jobs keep their preset
-            ' FailCode.
+            ' Not_Compiled.
             If Cancelled Then Return True
 
             For Each process1 As Process In ProcessesStarted
@@ -270,8 +270,8 @@ Public Class CompileProgressForm
                 lstProjects.Items.Remove(GetProcessFilePath(p))
                 Dim tInsNum As Integer = GetCodeIndex(p)
                 Dim icodeResultFile As String = CompilerResultsFileName(tInsNum)
-                ' The job's result file decides the count. NoChangeCode is counted under Failed;
-                ' anything other than SucceedCode is counted under Not Compiled.
+                ' The job's result file decides the count. Fail is counted under Failed;
+                ' anything other than Success or Fail is counted under Not Compiled.
                 iExitCode = CompileResultFromResultsFile(icodeResultFile)
                 If iExitCode = CompileResult.Success Then
                     lblSuccessful.Text = CStr(CInt(lblSuccessful.Text) + 1)

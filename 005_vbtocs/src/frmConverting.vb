@@ -368,7 +368,7 @@ Partial Public Class frmConverting
         Catch ex As Exception
             HandleException(ex)
         Finally
-            ' EndWait in Finally matches the BeginWait above, even if a reload or Close throws.
+            ' MouseNormal in Finally matches the MouseBusy above, even if a reload or Close throws.
             modVbtocs.MouseNormal()
 
         End Try
@@ -478,7 +478,7 @@ Partial Public Class frmConverting
 
     Private Sub AutosizeLabelVertically(ByVal lbl As Label)
         Dim g As Graphics = Me.CreateGraphics
-        ' Adds one text line of the label's own font to the height returned by GetLabelHeight.
+        ' Adds one text line of the label's own font to the height returned by FindLabelHeight.
         lbl.Height = CInt(modVbtocs.FindLabelHeight(lbl) + 1 * g.MeasureString("This is a sample string.", lbl.Font).Height)
     End Sub
 

@@ -621,7 +621,7 @@ Partial Public Class frmConvertingMultipleProjects
                     End If
                     _pendingMessages(key).FirstText = String.Empty
 
-                ' Text arrives one character per message; SplitParameter unpacks the key and the
+                ' Text arrives one character per message; ExtractMessageData unpacks the key and the
                 ' character code from a single LParam.
                 Case 23480
                     Dim key As Integer

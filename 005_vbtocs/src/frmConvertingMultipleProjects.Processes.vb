@@ -286,7 +286,7 @@ Partial Public Class frmConvertingMultipleProjects
 
     Private Sub ResizeListWidth(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessesListView.SizeChanged
         Try
-            ' txtStatusOutput takes the width left over after the other three columns, minus 5.
+            ' PathColumnHeader takes the width left over after the other three columns, minus 5.
             Me.PathColumnHeader.Width = Me.ProcessesListView.Width - Me.ProcessIdColumnHeader.Width - Me.PercentDoneColumnHeader.Width - Me.ProjectColumnHeader.Width - 5
         Catch ex As Exception
         End Try

@@ -681,7 +681,7 @@ Partial Public Class frmOptions
         Dim o As Object
         Try
             ' Every item's Tag must hold a StringReplacement. If one does not, the cast throws,
-            ' the error is logged and nothing reaches SaveSubstitutions. An empty list saves an
+            ' the error is logged and nothing reaches SetStringReplacements. An empty list saves an
             ' empty collection.
             For Each lvi In Me._stringSubstitutionsListView.Items
                 o = lvi.Tag
