@@ -152,7 +152,7 @@ Partial Public Class frmConvertingMultipleProjects
         Next
 
     End Sub
-    Private Sub OnStartClick(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+    Private Sub OnFormActivated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         ' Activated fires every time the form gets focus. The flag is cleared first so the start
         ' sequence runs once, even if DoEvents below reactivates the form.
         If (_isInitialized = True) Then

@@ -150,7 +150,7 @@ Partial Public Class frmConvertingMultipleProjects
         Next
     End Sub
 
-    Private Sub OnSettingsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxProcessesNumericUpDown.ValueChanged
+    Private Sub OnMaxProcessesChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxProcessesNumericUpDown.ValueChanged
         Dim numeric As NumericUpDown
         Try
             ' Changes are applied only while _isInitialized is False. ConvertProjectGroups is then
@@ -168,7 +168,7 @@ Partial Public Class frmConvertingMultipleProjects
         End Try
     End Sub
 
-    Private Sub OnClearAllLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llKillProcesses.LinkClicked
+    Private Sub OnKillAllProcessesLinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llKillProcesses.LinkClicked
         If (MessageBox.Show(StringResources.ahu(729960454), StringResources.ahu(729962451), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) = DialogResult.No) Then
             Return
         End If
