@@ -20,12 +20,12 @@ Public Class frmCompilerErrorsForType
             ProjectIdForErrors = New Dictionary(Of Integer, Integer)
             ProjectNameForErrors = New Dictionary(Of Integer, String)
 
-            Dim csq As String = My.Resources.SqlGetCompilerErrorsForType
+            Dim sql As String = My.Resources.SqlGetCompilerErrorsForType
             ' The resource text needs a {0} placeholder, and any literal braces must be doubled.
-            csq = String.Format(csq, ErrorTypeId)
+            sql = String.Format(sql, ErrorTypeId)
 
             Dim firstRow As Boolean = True
-            For Each Row As DataRow In ModOleDb.ExecSqlReturnDataTable(csq).Rows
+            For Each Row As DataRow In ModOleDb.ExecSqlReturnDataTable(sql).Rows
                 ' The header labels are filled from the first row only, so every row is expected
                 ' to carry the same error-type columns. On an empty result they keep their
                 ' designer text.

@@ -81,8 +81,8 @@ Public Class frmFindReplaceProjectPath
                 newfilename = filename
             End If
 
-            Dim x200 As String = String.Format("UPDATE Projects SET folder={0},parent={1},lastparent={2} WHERE projkey={3}", SqlString(newparent), SqlString(newlastparent), SqlString(newfilename), projkey)
-            ExecSql(x200)
+            Dim updateSql As String = String.Format("UPDATE Projects SET folder={0},parent={1},lastparent={2} WHERE projkey={3}", SqlString(newparent), SqlString(newlastparent), SqlString(newfilename), projkey)
+            ExecSql(updateSql)
 
             ProgressBar1.Value += 1
             lblProjectsUpdated.Text = ProgressBar1.Value
