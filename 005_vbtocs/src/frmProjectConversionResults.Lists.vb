@@ -463,24 +463,21 @@ Partial Public Class frmProjectConversionResults
         If selectedItem Is Nothing Then Return Nothing
 
         ' Tag holds the DataRow the loaders attached to each item.
-        Dim row As DataRow = selectedItem.Tag
-        Return row
+        Return selectedItem.Tag
     End Function
 
     Private Function GetSelectedResultRow() As DataRow
         Dim selectedItem As ListViewItem = GetResultsListView().SelectedItem
         If selectedItem Is Nothing Then Return Nothing
 
-        Dim row As DataRow = selectedItem.Tag
-        Return row
+        Return selectedItem.Tag
     End Function
 
     Private Function GetSelectedNonConvertibleRow() As DataRow
         Dim selectedItem As ListViewItem = GetInfoListView().SelectedItem
         If selectedItem Is Nothing Then Return Nothing
 
-        Dim row As DataRow = selectedItem.Tag
-        Return row
+        Return selectedItem.Tag
     End Function
 
     Private Sub Problems_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles WarningListView.DoubleClick
