@@ -369,36 +369,36 @@ Public Class frmCheckingStatus
 		' the char2 half of LParam. The event type and all three fields must arrive before the
 		' message that dispatches them.
 		Select Case m.Msg
-			Case 23478
+			Case VBTOCS_MSG
 				CheckCodeEventHandler(gInternalEventType, data1Line, data2Line, msgLine)
-			Case 23479
+			Case VBTOCS_MSG_START_OBJ1
 				data1Line = String.Empty
-			Case 23480
+			Case VBTOCS_MSG_OBJ1
 				modVbtocs.ExtractMessageData(m.LParam.ToInt32(), num, char2)
 				data1Line &= Chr(char2)
-			Case 23482
+			Case VBTOCS_MSG_START_OBJ2
 				data2Line = String.Empty
-			Case 23483
+			Case VBTOCS_MSG_OBJ2
 				modVbtocs.ExtractMessageData(m.LParam.ToInt32(), num, char2)
 				data2Line &= Chr(char2)
-			Case 23485
+			Case VBTOCS_MSG_START_MSG
 				msgLine = String.Empty
-			Case 23486
+			Case VBTOCS_MSG_MSG
 				modVbtocs.ExtractMessageData(m.LParam.ToInt32(), num, char2)
 				msgLine &= Chr(char2)
-			Case 23488
+			Case VBTOCS_MSG_EVENT
 				modVbtocs.ExtractMessageData(m.LParam.ToInt32(), num, char2)
 				Me.gInternalEventType = CType(char2, CheckEventType)
-			Case 23489
+			Case VBTOCS_MSG_PROJECTID
 				num = m.LParam.ToInt32()
 				Me.projectId = num
-			Case 23492
+			Case VBTOCS_MSG_EXECSQL
 				Dim w As Integer = m.LParam.ToInt32()
 				modVbtocs.RemoteExecuteSql(w)
-			Case 23493
+			Case VBTOCS_MSG_EXECSQL_RETURN_DATATABLE
 				Dim Pid As Integer = m.LParam.ToInt32()
 				modVbtocs.RemoteExecuteSqlReturnDataTable(Pid)
-			Case 23494
+			Case VBTOCS_MSG_GET_ASSEMBLY_ID
 				modVbtocs.ProvideRequestedAssemblyId(m.LParam.ToInt32())
 		End Select
 		' Every message, handled or not, still goes to the base window procedure.

@@ -299,40 +299,40 @@ Partial Public Class frmConverting
         Try
             ' The conversion process reports back through custom window messages. The name,
             ' logical name and message strings arrive one character per message, each reset by its
-            ' own message. The event type arrives as a separate value. Message 23478 then
+            ' own message. The event type arrives as a separate value. Message VBTOCS_MSG then
             ' dispatches the cached values, so every string must be complete before it arrives.
             Select Case m.Msg
-                Case 23478
+                Case VBTOCS_MSG
                     ConversionEventHandler(Me.cacheConverstionEventType, Me.cacheProjName, Me.cacheLogicalName, Me.cacheMsg)
-                Case 23479
+                Case VBTOCS_MSG_START_OBJ1
                     Me.cacheProjName = String.Empty
-                Case 23480
+                Case VBTOCS_MSG_OBJ1
                     ' Each message carries one character code, so a name of n characters takes n
                     ' messages after the reset.
                     Me.cacheProjName &= Chr(modVbtocs.ExtractParamDataFromMessage(m.LParam.ToInt32()))
-                Case 23482
+                Case VBTOCS_MSG_START_OBJ2
                     Me.cacheLogicalName = String.Empty
-                Case 23483
+                Case VBTOCS_MSG_OBJ2
                     Me.cacheLogicalName &= Chr(modVbtocs.ExtractParamDataFromMessage(m.LParam.ToInt32()))
-                Case 23485
+                Case VBTOCS_MSG_START_MSG
                     Me.cacheMsg = String.Empty
-                Case 23486
+                Case VBTOCS_MSG_MSG
                     Me.cacheMsg &= Chr(modVbtocs.ExtractParamDataFromMessage(m.LParam.ToInt32()))
-                Case 23488
+                Case VBTOCS_MSG_EVENT
                     Me.cacheConverstionEventType = CType(modVbtocs.ExtractParamDataFromMessage(m.LParam.ToInt32()), ConversionEvent)
-                Case 23489
+                Case VBTOCS_MSG_PROJECTID
                     newProjectId = m.LParam.ToInt32()
                     Me.projectId = newProjectId
-                Case 23491
+                Case VBTOCS_MSG_REQUEST_PRJID
                     fileStatus = m.LParam.ToInt32()
                     modVbtocs.ProvideProjectIdToProcess(fileStatus, Me.projectId)
-                Case 23492
+                Case VBTOCS_MSG_EXECSQL
                     fileStarted = m.LParam.ToInt32()
                     modVbtocs.RemoteExecuteSql(fileStarted)
-                Case 23493
+                Case VBTOCS_MSG_EXECSQL_RETURN_DATATABLE
                     fileCompleted = m.LParam.ToInt32()
                     modVbtocs.RemoteExecuteSqlReturnDataTable(fileCompleted)
-                Case 23494
+                Case VBTOCS_MSG_GET_ASSEMBLY_ID
                     modVbtocs.ProvideRequestedAssemblyId(m.LParam.ToInt32())
             End Select
             ' The base WndProc runs for every message, including the custom ones above, unless a

@@ -598,7 +598,7 @@ Partial Public Class frmConvertingMultipleProjects
                 ' Dispatches the message assembled for this key, then drops it. The key is checked
                 ' again after the call because the handler can pump messages through
                 ' Application.DoEvents, and a nested message may already have removed the entry.
-                Case 23478
+                Case VBTOCS_MSG
                     Dim key As Integer = m.LParam.ToInt32
                     If (_pendingMessages.ContainsKey(key)) Then
                         Dim pref As PendingMessage
@@ -613,7 +613,7 @@ Partial Public Class frmConvertingMultipleProjects
                 ' Opens or resets the buffer for a key. This is the only case that creates an
                 ' entry, so characters, texts or event kinds that arrive for a key before it are
                 ' ignored.
-                Case 23479
+                Case VBTOCS_MSG_START_OBJ1
                     Dim key As Integer
                     key = m.LParam.ToInt32
                     If (_pendingMessages.ContainsKey(key) = False) Then
@@ -623,7 +623,7 @@ Partial Public Class frmConvertingMultipleProjects
 
                 ' Text arrives one character per message; ExtractMessageData unpacks the key and the
                 ' character code from a single LParam.
-                Case 23480
+                Case VBTOCS_MSG_OBJ1
                     Dim key As Integer
                     Dim charCode As Integer
                     modVbtocs.ExtractMessageData(m.LParam.ToInt32, key, charCode)
@@ -631,14 +631,14 @@ Partial Public Class frmConvertingMultipleProjects
                         _pendingMessages(key).FirstText &= Chr(charCode)
                     End If
 
-                Case 23482
+                Case VBTOCS_MSG_START_OBJ2
                     Dim key As Integer
                     key = m.LParam.ToInt32
                     If (_pendingMessages.ContainsKey(key)) Then
                         _pendingMessages(key).SecondText = String.Empty
                     End If
 
-                Case 23483
+                Case VBTOCS_MSG_OBJ2
                     Dim key As Integer
                     Dim charCode As Integer
                     modVbtocs.ExtractMessageData(m.LParam.ToInt32, key, charCode)
@@ -646,14 +646,14 @@ Partial Public Class frmConvertingMultipleProjects
                         _pendingMessages(key).SecondText &= Chr(charCode)
                     End If
 
-                Case 23485
+                Case VBTOCS_MSG_START_MSG
                     Dim key As Integer
                     key = m.LParam.ToInt32
                     If (_pendingMessages.ContainsKey(key)) Then
                         _pendingMessages(key).ThirdText = String.Empty
                     End If
 
-                Case 23486
+                Case VBTOCS_MSG_MSG
                     Dim key As Integer
                     Dim charCode As Integer
                     modVbtocs.ExtractMessageData(m.LParam.ToInt32, key, charCode)
@@ -661,27 +661,27 @@ Partial Public Class frmConvertingMultipleProjects
                         _pendingMessages(key).ThirdText &= Chr(charCode)
                     End If
 
-                Case 23488
+                Case VBTOCS_MSG_EVENT
                     Dim key As Integer
                     Dim eventtype As Integer
                     modVbtocs.ExtractMessageData(m.LParam.ToInt32, key, eventtype)
                     If (_pendingMessages.ContainsKey(key)) Then
                         _pendingMessages(key).EventKind = CType(eventtype, ConversionEvent)
                     End If
-                Case 23489
+                Case VBTOCS_MSG_PROJECTID
                     Dim projectId As Integer = m.LParam.ToInt32
                     _currentProjectId = projectId
                     UpdateProgress(projectId)
-                Case 23491
+                Case VBTOCS_MSG_REQUEST_PRJID
                     Dim projectId As Integer = m.LParam.ToInt32
                     ConvertProject(projectId)
-                Case 23492
+                Case VBTOCS_MSG_EXECSQL
                     Dim value As Integer = m.LParam.ToInt32
                     modVbtocs.RemoteExecuteSql(value)
-                Case 23493
+                Case VBTOCS_MSG_EXECSQL_RETURN_DATATABLE
                     Dim value As Integer = m.LParam.ToInt32
                     modVbtocs.RemoteExecuteSqlReturnDataTable(value)
-                Case 23494
+                Case VBTOCS_MSG_GET_ASSEMBLY_ID
                     modVbtocs.ProvideRequestedAssemblyId(m.LParam.ToInt32)
             End Select
 
