@@ -321,7 +321,7 @@ Partial Public Class frmMain
         Dim item As Command = modVbtocs.Commands.Peek()
         ' Only one item name triggers an action; the dialog it opens takes the item off the queue
         ' and reads its group name. Any other item is dropped without effect.
-        Select Case item.d
+        Select Case item.Keyword
             Case StringTable.GetString(2089391503)
                 modVbtocs.ConvertMultipleProjects()
             Case Else

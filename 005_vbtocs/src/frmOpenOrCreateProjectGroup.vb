@@ -88,7 +88,7 @@ Public Class frmOpenOrCreateProjectGroup
         Dim w As Command
         w = modVbtocs.Commands.Dequeue
 
-        Select Case w.d
+        Select Case w.Keyword
             Case StringTable.GetString(2089391503)
                 Dim PGName As String
                 PGName = w.Options(0)
