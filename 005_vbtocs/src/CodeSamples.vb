@@ -9,11 +9,11 @@ Public NotInheritable Class CodeSamples
         Public Text As String
         Public AltText As String
 
-        Public Sub New(ByVal id As String)
-            Name = id
+        Public Sub New(ByVal sampleName As String)
+            Name = sampleName
         End Sub
-        Public Sub New(ByVal id As String, ByVal vbsrc As String, ByVal cssrc As String)
-            Name = id : Text = vbsrc : AltText = cssrc
+        Public Sub New(ByVal sampleName As String, ByVal vbsrc As String, ByVal cssrc As String)
+            Name = sampleName : Text = vbsrc : AltText = cssrc
         End Sub
 
     End Class
@@ -89,9 +89,9 @@ Public NotInheritable Class CodeSamples
     ''' Returns 0 when no name matches; with duplicate names, the first key in dictionary order
     ''' wins.
     ''' </summary>
-    Public Function FindIdByName(ByVal vb As String) As Integer
+    Public Function FindIdByName(ByVal name As String) As Integer
         For Each id In all.Keys
-            If all(id).Name = vb Then
+            If all(id).Name = name Then
                 Return id
             End If
         Next
@@ -103,12 +103,12 @@ Public NotInheritable Class CodeSamples
         AltText
     End Enum
 
-    Public Function GetValue(ByVal vb As String, ByVal etw As TextSlot) As String
-        If Not Controls.ContainsKey(vb) Then Return String.Empty
-        Dim id = Controls(vb)
+    Public Function GetValue(ByVal controlName As String, ByVal slot As TextSlot) As String
+        If Not Controls.ContainsKey(controlName) Then Return String.Empty
+        Dim id = Controls(controlName)
         ' Id 0 means the control has no sample; any other id missing from all throws.
         If id = 0 Then Return String.Empty
-        Select Case etw
+        Select Case slot
             Case CodeSamples.TextSlot.AltText
                 Return all(id).AltText
             Case CodeSamples.TextSlot.Text
