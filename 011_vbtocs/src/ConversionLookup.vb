@@ -64,8 +64,8 @@ Public NotInheritable Class ConversionLookup
         Me._lookupKey = lookupKey.ToUpper
     End Sub
 
-    Public Function IsTerminalMapping() As Boolean
-        ' Matches the whole description exactly; HasMarkerOne below uses a substring match
+    Public Function IsVBNetOnly() As Boolean
+        ' Matches the whole description exactly; IsLaterThanVBNet71 below uses a substring match
         ' instead.
         If GetKeywordDictionary.ContainsKey(Me._lookupKey) AndAlso GetKeywordDictionary()(Me._lookupKey) = "VB.NET Only" Then
             Return True
@@ -73,14 +73,14 @@ Public NotInheritable Class ConversionLookup
         Return False
     End Function
 
-    Public Function IsDelimiterMapping() As Boolean
+    Public Function IsVBNet70OrLater() As Boolean
         If GetKeywordDictionary.ContainsKey(Me._lookupKey) AndAlso GetKeywordDictionary()(Me._lookupKey) = "VB.NET >= 7.0" Then
             Return True
         End If
         Return False
     End Function
 
-    Public Function HasMarkerOne() As Boolean
+    Public Function IsLaterThanVBNet71() As Boolean
 
         If GetKeywordDictionary.ContainsKey(Me._lookupKey) AndAlso GetKeywordDictionary()(Me._lookupKey).Contains("VB.NET > 7.1") Then
             Return True
