@@ -7,12 +7,12 @@ Imports System.Runtime.InteropServices
 Module LineClassifier
 
     ''' <summary>
-    ''' The TargetLineType (as Integer) of one trimmed line of C#, srcline, told from its first
-    ''' keyword once modifiers are skipped; targetline and infline are the next two significant
+    ''' The TargetLineType (as Integer) of one trimmed line of C#, line, told from its first
+    ''' keyword once modifiers are skipped; nextLine and lineAfter are the next two significant
     ''' lines, which tell a method or property header from a statement.
     ''' </summary>
-    Public Function ClassifyTargetLine(ByVal srcline As String, ByVal targetline As String, ByVal infline As String) As Integer
-        Return CInt(ClassifyCSharpLine(If(srcline, "").Trim(), If(targetline, "").Trim(), If(infline, "").Trim()))
+    Public Function ClassifyTargetLine(ByVal line As String, ByVal nextLine As String, ByVal lineAfter As String) As Integer
+        Return CInt(ClassifyCSharpLine(If(line, "").Trim(), If(nextLine, "").Trim(), If(lineAfter, "").Trim()))
     End Function
 
     Private ReadOnly CSharpModifiers As String() = {"public", "private", "protected", "internal", "static", "abstract", "virtual", "override", "sealed", "extern", "unsafe", "readonly", "partial", "const", "volatile", "async", "implicit", "explicit"}
