@@ -203,7 +203,7 @@ namespace vbtocsexe
                 string[] sText = Strings.Split(ApplicationSettings.VbScriptText, "\r\n");
                 var scriptFile = new VBScriptProject(sText);
 
-                ((VBProjectFile)scriptFile).DoConversion();
+                scriptFile.DoConversion();
                 ApplicationSettings.CsScriptText = scriptFile.ConvertedText();
                 ApplicationSettings.SaveSettings();
             }
