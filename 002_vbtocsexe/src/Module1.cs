@@ -227,18 +227,16 @@ namespace vbtocsexe
                 // only the current project raises events here. Synchronized keeps the unsubscribe
                 // and subscribe together.
                 VBProjectFile.ConversionEventEventHandler handler = ConversionEventHandler;
-                VBProjectFile oldVar = _m_Project;
-                if (oldVar is object)
+                if (_m_Project is object)
                 {
-                    oldVar.ConversionEvent -= handler;
+                    _m_Project.ConversionEvent -= handler;
                 }
 
                 _m_Project = value;
-                var oldVarb = _m_Project;
 
-                if (oldVarb is object)
+                if (_m_Project is object)
                 {
-                    oldVarb.ConversionEvent += handler;
+                    _m_Project.ConversionEvent += handler;
                 }
             }
         }
