@@ -257,7 +257,7 @@ namespace vbtocsexe
             {
                 int id = Process.GetCurrentProcess().Id;
                 SendMsg(handle, VBTOCS_MSG_REQUEST_PRJID, id, 0);
-                int int4id;
+                int answeredProjectId;
 
                 string path = ModCommon.CommonApplicationDataPath() + id.ToString() + ".txt";
 
@@ -267,7 +267,7 @@ namespace vbtocsexe
                 }
 
                 {
-                    int4id = ModCommon.ReadFileToInt(path);
+                    answeredProjectId = ModCommon.ReadFileToInt(path);
 
                     try
                     {
@@ -279,7 +279,7 @@ namespace vbtocsexe
                     {
                         ModMain.HandleException(ex);
                     }
-                    requestProjectId = int4id;
+                    requestProjectId = answeredProjectId;
                 }
             }
             catch (Exception ex)
