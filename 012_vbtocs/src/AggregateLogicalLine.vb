@@ -528,8 +528,7 @@ Public MustInherit Class AggregateNameToken
     End Function
 
     Public Overrides Function ToTargetLanguage(Optional ByVal qualifier As String = "") As String
-        Dim s As String = MyBase.ToTargetLanguage(qualifier)
-        Return s
+        Return MyBase.ToTargetLanguage(qualifier)
     End Function
 
 End Class
