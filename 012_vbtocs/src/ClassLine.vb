@@ -308,18 +308,14 @@ Public Class ClassLine
             builder.Append(s & " ")
         End If
         builder.Append("class " & Name.ToTargetLanguage & GenericTypeDefinitionsToTargetLanguage())
-        Dim supers As New ArrayList
         Dim interfaces As New ArrayList
         ' The base list is left out when the superclass is Object, because every C# class already
         ' derives from object.
         If Not SuperclassToken Is Nothing AndAlso SuperclassToken.ToTargetLanguage <> "Object" Then
-            supers.Add(SuperclassToken)
             interfaces.Add(SuperclassToken)
         End If
-        Dim implementsReplacements As New ArrayList
         If Not Me.Interfaces Is Nothing Then
             For Each inter As ImplementsClause In Me.Interfaces.Contents
-                implementsReplacements.Add(inter)
                 interfaces.Add(inter)
             Next
         End If
