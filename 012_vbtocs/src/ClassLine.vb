@@ -308,19 +308,19 @@ Public Class ClassLine
             builder.Append(s & " ")
         End If
         builder.Append("class " & Name.ToTargetLanguage & GenericTypeDefinitionsToTargetLanguage())
-        Dim interfaces As New ArrayList
+        Dim baseTypes As New ArrayList
         ' The base list is left out when the superclass is Object, because every C# class already
         ' derives from object.
         If Not SuperclassToken Is Nothing AndAlso SuperclassToken.ToTargetLanguage <> "Object" Then
-            interfaces.Add(SuperclassToken)
+            baseTypes.Add(SuperclassToken)
         End If
         If Not Me.Interfaces Is Nothing Then
             For Each inter As ImplementsClause In Me.Interfaces.Contents
-                interfaces.Add(inter)
+                baseTypes.Add(inter)
             Next
         End If
         Dim first As Boolean = True
-        For Each i As VBConverterObject In interfaces
+        For Each i As VBConverterObject In baseTypes
             If first Then
                 builder.Append(" : ")
                 builder.Append(i.ToTargetLanguage)
