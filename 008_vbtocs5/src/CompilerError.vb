@@ -542,7 +542,7 @@ Public MustInherit Class CompilerError
 		If Me.TargetLine Is Nothing Then Return Nothing
 		If Me.TargetLine.Fixes Is Nothing Then Return Nothing
 		If Me.TargetLine.Fixes.ContentsCount = 0 Then Return Nothing
-		Return CType(Me.TargetLine.Fixes.Last, CompilerErrorFix)
+		Return Me.TargetLine.Fixes.Last
 	End Function
 
 	Protected Sub ErrorFixingCompilerError(ByVal msg As String)
@@ -817,7 +817,7 @@ Public MustInherit Class CompilerError
 					If irt.CallingArgumentsCount >= argNbr Then
 						Dim aCallingArgumentTokenCollection As CallingArgumentTokenCollection
 						' argNbr is one-based and CallingArguments is zero-based.
-						aCallingArgumentTokenCollection = CType(irt.CallingArguments.Item(argNbr - 1), CallingArgumentTokenCollection)
+						aCallingArgumentTokenCollection = irt.CallingArguments.Item(argNbr - 1)
 						Return aCallingArgumentTokenCollection.TypeToTargetType
 					End If
 				Next

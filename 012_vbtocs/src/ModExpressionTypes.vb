@@ -49,7 +49,7 @@ Public Module ModExpressionTypes
             Dim d As IIdentifierDefinition = ExpressionType(toks, 0, toks.Count - 1)
             If d Is Nothing Then Return ""
             systemType = d.SystemType()
-            Return CSharpTypeKeyword(CType(d, IVBConverterObject).ToTargetLanguage(""))
+            Return CSharpTypeKeyword(d.ToTargetLanguage(""))
         Catch ex As Exception
             Return ""
         End Try
@@ -133,7 +133,7 @@ Public Module ModExpressionTypes
         For Each r As Integer() In operands
             Dim d As IIdentifierDefinition = OperandType(toks, r(0), r(1), anchor)
             If d Is Nothing Then Return Nothing
-            Dim n As String = CSharpTypeKeyword(CType(d, IVBConverterObject).ToTargetLanguage(""))
+            Dim n As String = CSharpTypeKeyword(d.ToTargetLanguage(""))
             If n = "" Then Return Nothing
             names.Add(n)
         Next
@@ -236,7 +236,7 @@ Public Module ModExpressionTypes
         ' Signs and Not keep the operand's type; a sign makes a String a Double (Strict Off).
         If (t.IsSubtractionToken OrElse t.IsAdditionToken OrElse t.IsNotToken) AndAlso first < last Then
             Dim d As IIdentifierDefinition = OperandType(toks, first + 1, last, anchor)
-            If Not t.IsNotToken AndAlso d IsNot Nothing AndAlso CSharpTypeKeyword(CType(d, IVBConverterObject).ToTargetLanguage("")) = "string" Then Return TypeNamed("Double", anchor)
+            If Not t.IsNotToken AndAlso d IsNot Nothing AndAlso CSharpTypeKeyword(d.ToTargetLanguage("")) = "string" Then Return TypeNamed("Double", anchor)
             Return d
         End If
         If t.IsLeftParenToken Then
@@ -468,7 +468,7 @@ Public Module ModExpressionTypes
         For Each r As Integer() In args
             Dim d As IIdentifierDefinition = ExpressionType(toks, r(0), r(1), anchor)
             If d Is Nothing Then Return Nothing
-            argTypes.Add(CSharpTypeKeyword(CType(d, IVBConverterObject).ToTargetLanguage("")))
+            argTypes.Add(CSharpTypeKeyword(d.ToTargetLanguage("")))
         Next
         For Each c As System.Reflection.MethodInfo In candidates
             Dim ps() As System.Reflection.ParameterInfo = c.GetParameters()

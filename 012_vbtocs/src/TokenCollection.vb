@@ -314,13 +314,13 @@ Public Class TokenCollection
             If v IsNot Nothing AndAlso v.Definition IsNot Nothing Then
                 Dim vcd As VariableConstantDefinition = v.Definition
                 If indexed AndAlso vcd.ArrayDefinition IsNot Nothing AndAlso vcd.Type IsNot Nothing Then
-                    Dim s As String = CType(vcd.Type, IVBConverterObject).ToTargetLanguage("")
+                    Dim s As String = vcd.Type.ToTargetLanguage("")
                     If vcd.GenericTypeValues IsNot Nothing Then s &= vcd.GenericTypeValues.ToTargetLanguage("")
                     Return s
                 End If
                 Return vcd.TypeToTargetLanguage()
             End If
-            If def.Type IsNot Nothing Then Return CType(def.Type, IVBConverterObject).ToTargetLanguage("")
+            If def.Type IsNot Nothing Then Return def.Type.ToTargetLanguage("")
         End If
         Return ""
     End Function

@@ -286,7 +286,7 @@ Public Class VBFile
             If CurrentPhysicalLine.LogicalLines.ContentsCount() > 0 Then
                 ' Only the first logical line of each physical line receives the containing
                 ' module, function and Select context.
-                Dim l = CType(CurrentPhysicalLine.LogicalLines(0), LogicalLine)
+                Dim l = CurrentPhysicalLine.LogicalLines(0)
                 l.ContainingModuleLine = currentModuleLine
                 l.ContainingFunctionOrPropertyGetLine = currentFunctionLine
                 If l.IsCaseLine Then
@@ -334,7 +334,7 @@ Public Class VBFile
         If sw IsNot Nothing AndAlso TargetLines IsNot Nothing Then
             ' Walks the NextTargetLine chain, not the collection, so SetPrevNext must have linked
             ' the lines first. ConvertToTargetLanguage does that as its last step.
-            Dim tl As BasicTargetLine = CType(TargetLines.First(), TargetLine)
+            Dim tl As BasicTargetLine = TargetLines.First()
             While tl IsNot Nothing
                 sw.WriteLine(tl.Text)
                 tl = tl.NextTargetLine
@@ -344,7 +344,7 @@ Public Class VBFile
     End Sub
 
     Public Sub WriteTargetLinesTo(ByVal sb As StringBuilder)
-        Dim tl As BasicTargetLine = CType(TargetLines.First(), TargetLine)
+        Dim tl As BasicTargetLine = TargetLines.First()
         While tl IsNot Nothing
             sb.Append(tl.Text & vbCrLf)
             tl = tl.NextTargetLine
@@ -597,7 +597,7 @@ Public Class VBFile
                 If (TargetNamespaceNames.ContainsKey(importDef.Key) OrElse Project.ImportDefinitions.ContainsKey(importDef.Key)) AndAlso importDef.AliasName Is Nothing Then
                     Continue For
                 End If
-                TargetLines.Add(cSharpNamespace, CType(importDef.Line, LogicalLine))
+                TargetLines.Add(cSharpNamespace, importDef.Line)
                 ' Guarded because Hashtable.Add throws on a duplicate key.
                 If Not TargetNamespaceNames.ContainsKey(importDef.Key) Then
                     TargetNamespaceNames.Add(importDef.Key, importDef.Key)

@@ -301,7 +301,7 @@ Public MustInherit Class VariableConstantDefinition
         If ValueRequired AndAlso Not valueFound Then
             line.ParseError = True
         End If
-        Me.Line.Project().Identifiers.Add(DirectCast(Me.Name, IdentifierToken))
+        Me.Line.Project().Identifiers.Add(Me.Name)
     End Sub
     Property Type() As IIdentifierDefinition
         Get
@@ -322,7 +322,7 @@ Public MustInherit Class VariableConstantDefinition
 
         If Not customTypeNameConverted Then
             If Type IsNot Nothing Then
-                sb.Append(Replace(CType(Me.Type, IVBConverterObject).ToTargetLanguage(""), "[", ""))
+                sb.Append(Replace(Me.Type.ToTargetLanguage(""), "[", ""))
                 sb.Replace("]", "")
             End If
         End If
@@ -372,7 +372,7 @@ Public MustInherit Class VariableConstantDefinition
         ElseIf ct.IsIdentifierReferenceToken Then
 
             Dim idref As IdentifierReferenceToken = CType(ct, IdentifierReferenceToken)
-            If CType(idref, IdentifierToken).Value.ToUpper = "CHR" Then
+            If idref.Value.ToUpper = "CHR" Then
                 Type = New TypeNameToken(Name.LogicalLineTokenCollection, Name.LogicalLineIndex, "Char", Name.IsInAttribute, Name.PhysicalLinePos)
             End If
             Try

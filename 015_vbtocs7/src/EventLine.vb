@@ -244,8 +244,8 @@ ParseImplements:
     ''' "Changed". Otherwise it falls back to the event's own name.
     ''' </summary>
     Private Function ImplementedName() As String
-        If [Implements] Is Nothing Then Return CType(Name, IdentifierToken).ToTargetLanguage("")
-        If [Implements].ContentsCount() = 0 Then Return CType(Name, IdentifierToken).ToTargetLanguage("")
+        If [Implements] Is Nothing Then Return Name.ToTargetLanguage("")
+        If [Implements].ContentsCount() = 0 Then Return Name.ToTargetLanguage("")
 
         Dim first_IF_implements As InterfaceReferenceToken = [Implements](0)(0)
         first_IF_implements.ResolveIdentifier(True)
@@ -257,7 +257,7 @@ ParseImplements:
         Dim interface_part As String = first_if_implements_parts(0)
         If implement_text <> "" Then Return implement_text
 
-        Return CType(Name, IdentifierToken).ToTargetLanguage("")
+        Return Name.ToTargetLanguage("")
     End Function
     ''' <summary>
     ''' Returns a name only for exactly two parts: "IFoo.Changed" gives "IFoo", while

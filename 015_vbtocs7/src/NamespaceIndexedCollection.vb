@@ -30,8 +30,8 @@ Public NotInheritable Class NamespaceIndexedCollection
             For Each ns As NamespaceLine In nameSpaces.Contents
                 ' The first existing declaration whose casing differs passes its casing to the new
                 ' line, so every declaration of one namespace prints the same way.
-                If Not ns Is Nothing AndAlso CType(ns.Name, IdentifierToken).Value <> CType(nameSpaceLine.Name, IdentifierToken).Value Then
-                    CType(nameSpaceLine.Name, IdentifierToken).Value = CType(ns.Name, IdentifierToken).Value
+                If Not ns Is Nothing AndAlso ns.Name.Value <> nameSpaceLine.Name.Value Then
+                    nameSpaceLine.Name.Value = ns.Name.Value
                     foundNamespaceName = True
                     Exit For
                 End If
@@ -48,8 +48,8 @@ Public NotInheritable Class NamespaceIndexedCollection
                     If nsString Like nameSpaceName.ToUpper & ".*" Then
                         Dim nss As NamespaceLineCollection = nameSpaceLine.Project.Namespaces.Item(nsString)
                         For Each ns As NamespaceLine In nss.Contents
-                            If CType(nameSpaceLine.Name, IdentifierToken).Value <> Left(CType(ns.Name, IdentifierToken).Value, CType(nameSpaceLine.Name, IdentifierToken).Value.Length) Then
-                                CType(nameSpaceLine.Name, IdentifierToken).Value = Left(CType(ns.Name, IdentifierToken).Value, CType(nameSpaceLine.Name, IdentifierToken).Value.Length)
+                            If nameSpaceLine.Name.Value <> Left(ns.Name.Value, nameSpaceLine.Name.Value.Length) Then
+                                nameSpaceLine.Name.Value = Left(ns.Name.Value, nameSpaceLine.Name.Value.Length)
                                 ' One rename is enough, so the search stops at the first change.
                                 GoTo addNamespaceLine
                             End If

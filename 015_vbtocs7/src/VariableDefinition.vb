@@ -680,7 +680,7 @@ NextReference:
     Private Function ValueTypeToTargetType() As String
         Dim d As IIdentifierDefinition = InitializerType()
         If d IsNot Nothing Then
-            Dim s As String = CType(d, IVBConverterObject).ToTargetLanguage("")
+            Dim s As String = d.ToTargetLanguage("")
             If s IsNot Nothing AndAlso s <> "" Then Return s
         End If
         Return Value.TypeToTargetType
@@ -689,7 +689,7 @@ NextReference:
     Private Function IsObjectInitializer() As Boolean
         Dim d As IIdentifierDefinition = InitializerType()
         If d Is Nothing Then Return False
-        Dim s As String = CType(d, IVBConverterObject).ToTargetLanguage("")
+        Dim s As String = d.ToTargetLanguage("")
         Return s = "object" OrElse s = "System.Object"
     End Function
 
