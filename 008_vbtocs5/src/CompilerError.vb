@@ -223,8 +223,7 @@ Public MustInherit Class CompilerError
 			If aVBFile Is Nothing Then Return Nothing
 			Dim lineNbr As Integer = k.Line
 			If lineNbr = 0 Then Return Nothing
-			Dim aTargetLine As TargetLine = aVBFile.TargetLine(lineNbr)
-			Return aTargetLine
+			Return aVBFile.TargetLine(lineNbr)
 		Catch ex As Exception
 			HandleException(Project, ex)
 			Return Nothing
