@@ -5,7 +5,7 @@ Public MustInherit Class CompilerError
 
 	Private Shared m_ErrorClasses As Hashtable
 
-	Public k As CodeDom.Compiler.CompilerError
+	Public CodeDomError As CodeDom.Compiler.CompilerError
 	Public Project As VBProjectFile
 	Public Fixed As Boolean
 	Public TargetLine As TargetLine
@@ -101,7 +101,7 @@ Public MustInherit Class CompilerError
 
 	Protected Sub New(ByVal ce As CodeDom.Compiler.CompilerError, ByVal project As VBProjectFile)
 		Me.New()
-		Me.k = ce
+		Me.CodeDomError = ce
 		Me.Project = project
 		' The order matters: FindTargetLine reads Me.VBFile, and m_LineText and LogicalLine
 		' both depend on TargetLine.
@@ -204,7 +204,7 @@ Public MustInherit Class CompilerError
 				If Not aType.IsAbstract Then
 					Try
 						' Each concrete subclass needs a public parameterless constructor, so
-						' k is Nothing here and ErrorNumber must not read it. A type that
+						' CodeDomError is Nothing here and ErrorNumber must not read it. A type that
 						' throws is skipped. If two types return the same number, Add throws
 						' for the second, so only the first is registered.
 						Dim bce As CompilerError = Activator.CreateInstance(aType)
@@ -221,7 +221,7 @@ Public MustInherit Class CompilerError
 		Try
 			Dim aVBFile As VBFile = Me.VBFile
 			If aVBFile Is Nothing Then Return Nothing
-			Dim lineNbr As Integer = k.Line
+			Dim lineNbr As Integer = CodeDomError.Line
 			If lineNbr = 0 Then Return Nothing
 			Return aVBFile.TargetLine(lineNbr)
 		Catch ex As Exception
@@ -237,7 +237,7 @@ Public MustInherit Class CompilerError
 				Return aVbFile
 			Next
 		End If
-		Dim fileName As String = Me.k.FileName
+		Dim fileName As String = Me.CodeDomError.FileName
 		If fileName = "" Then Return Nothing
 		Dim isCommaLineInfo As Boolean = Project.IsNotVS2003
 		' A second character of ":" marks an absolute path with a drive letter.
@@ -442,11 +442,11 @@ Public MustInherit Class CompilerError
 	End Function
 
 	Public Function Column() As Integer
-		Return k.Column
+		Return CodeDomError.Column
 	End Function
 
 	Public Function ErrorText() As String
-		Return k.ErrorText
+		Return CodeDomError.ErrorText
 	End Function
 
 	''' <summary>
@@ -518,7 +518,7 @@ Public MustInherit Class CompilerError
 	End Function
 
 	Public Function ErrorNumberAsInteger() As Integer
-		Dim s As String = k.ErrorNumber
+		Dim s As String = CodeDomError.ErrorNumber
 		s = Replace(s, CompilerErrorPrefix, "")
 		' Non-numeric error numbers give 0.
 		If s Is Nothing OrElse Not IsNumeric(s) Then Return 0
@@ -580,7 +580,7 @@ Public MustInherit Class CompilerError
 			If Me.VBFile.FileNameWithoutDirectory.ToUpper Like "*.DESIGNER.VB" Then Exit Sub
 		End If
 
-		Me.InsertConversionNote(noteType, Me.VBFileId, Me.Project.Id, Me.k.Line, _
+		Me.InsertConversionNote(noteType, Me.VBFileId, Me.Project.Id, Me.CodeDomError.Line, _
 			Me.BeforeLineText, Me.AfterLineText, _
 			Me.VBLineNbr, Me.VBLineText, True)
 		Me.Project.RaiseConversionEvent(ConversionEventType.ConversionNote, noteType, Nothing, "")
@@ -590,7 +590,7 @@ Public MustInherit Class CompilerError
 		If Me.VBFile IsNot Nothing Then
 			If Me.VBFile.GeneratedFromWebFile Then Exit Sub
 		End If
-		Me.InsertConversionNote(noteType, Me.VBFileId, Me.Project.Id, Me.k.Line, _
+		Me.InsertConversionNote(noteType, Me.VBFileId, Me.Project.Id, Me.CodeDomError.Line, _
 			Me.BeforeLineText, afterLineText, _
 			Me.VBLineNbr, Me.VBLineText, False)
 		Me.Project.RaiseConversionEvent(ConversionEventType.ConversionNote, noteType, Nothing, "")
@@ -638,11 +638,11 @@ Public MustInherit Class CompilerError
 				row.Item("FileId") = VBFileId()
 				row.Item("CompilerErrorTypeId") = CompilerErrorTypeId
 				row.Item("PassNbr") = Project.Compiler.PassNbr
-				row.Item("Column") = k.Column
-				row.Item("ErrorNumber") = k.ErrorNumber
-				row.Item("ErrorText") = k.ErrorText
-				row.Item("FileName") = k.FileName
-				row.Item("IsWarning") = k.IsWarning
+				row.Item("Column") = CodeDomError.Column
+				row.Item("ErrorNumber") = CodeDomError.ErrorNumber
+				row.Item("ErrorText") = CodeDomError.ErrorText
+				row.Item("FileName") = CodeDomError.FileName
+				row.Item("IsWarning") = CodeDomError.IsWarning
 				row.Item("VBLineNbr") = VBLineNbr
 				row.Item("VBLineText") = VBLineText
 				row.Item("BeforeLineText") = BeforeLineText
@@ -650,13 +650,13 @@ Public MustInherit Class CompilerError
 				row.Item("NbrUsedLines") = NbrUsedLines
 				row.Item("NbrAvailableLines") = NbrAvailableLines
 				row.Item("FixMethod") = FixMethod
-				row.Item("LineNbr") = k.Line
+				row.Item("LineNbr") = CodeDomError.Line
 				DataTable.Rows.Add(row)
 			Else
 				InsertCompilerError(Project.Id, VBFileId(), CompilerErrorTypeId, _
-									Project.Compiler.PassNbr, k.Column, _
-									k.ErrorNumber, k.ErrorText, k.FileName, _
-									k.IsWarning, k.Line, VBLineNbr, VBLineText, _
+									Project.Compiler.PassNbr, CodeDomError.Column, _
+									CodeDomError.ErrorNumber, CodeDomError.ErrorText, CodeDomError.FileName, _
+									CodeDomError.IsWarning, CodeDomError.Line, VBLineNbr, VBLineText, _
 									BeforeLineText, AfterLineText, NbrUsedLines, _
 									NbrAvailableLines, FixMethod)
 			End If

@@ -120,7 +120,7 @@ Public Class VBCompiler
                 Dim lastPass As Boolean = PassNbr >= MaxPassNbr
                 For Each err As CompilerError In errors
                     If err.ShouldIgnore() Then Continue For
-                    If Not lastPass AndAlso Not err.k.IsWarning Then
+                    If Not lastPass AndAlso Not err.CodeDomError.IsWarning Then
                         Dim fixedNow As Boolean
                         If err.LastCompilerErrorFix() IsNot Nothing Then
                             fixedNow = err.Refix()
