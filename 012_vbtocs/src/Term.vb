@@ -1,12 +1,12 @@
 ''' <summary>
 ''' One dotted part of an identifier, e.g. "Forms" in "System.Windows.Forms.Form", with what it
-''' resolved to. The term's text is kept in au (renaming a variable renames its references
+''' resolved to. The term's text is kept in Text (renaming a variable renames its references
 ''' through it); Identifier reads and writes the same text.
 ''' </summary>
 Public Class Term
     Inherits VBConverterObject
 
-    Private m_au As String = ""
+    Private m_Text As String = ""
     Private m_AltName As String
     Private m_Token As IdentifierToken
     Private m_Index As Integer
@@ -23,26 +23,26 @@ Public Class Term
     Public Sub New(ByVal token As IdentifierToken, ByVal identifier As String, ByVal index As Integer)
         Me.New()
         m_Token = token
-        m_au = identifier
+        m_Text = identifier
         m_Index = index
     End Sub
 
-    Public Property au() As String
+    Public Property Text() As String
         Get
-            Return m_au
+            Return m_Text
         End Get
         Set(ByVal Value As String)
             If Value Is Nothing Then Value = ""
-            m_au = Value
+            m_Text = Value
         End Set
     End Property
 
     Public Property Identifier() As String
         Get
-            Return au
+            Return Text
         End Get
         Set(ByVal Value As String)
-            au = Value
+            Text = Value
         End Set
     End Property
 
@@ -50,7 +50,7 @@ Public Class Term
     ''' The name without the brackets that escape a keyword ("[Stop]" gives "Stop").
     ''' </summary>
     Public Function IdentifierText() As String
-        Dim s As String = au
+        Dim s As String = Text
         If s.Length > 1 AndAlso s.StartsWith("[") AndAlso s.EndsWith("]") Then s = s.Substring(1, s.Length - 2)
         Return s
     End Function
@@ -166,7 +166,7 @@ Public Class Term
                 If String.Compare(last, s, True) = 0 Then s = last
             End If
         End If
-        If au.StartsWith("[") AndAlso au.EndsWith("]") Then s = TargetSpecialChar & s
+        If Text.StartsWith("[") AndAlso Text.EndsWith("]") Then s = TargetSpecialChar & s
         Return s
     End Function
 
@@ -175,7 +175,7 @@ Public Class Term
     End Function
 
     Public Overrides Function ToString() As String
-        Return au
+        Return Text
     End Function
 
 End Class

@@ -103,7 +103,7 @@ Public NotInheritable Class AssemblyReferenceCollection
             Dim keyword As String
             Try
                 r = Nothing
-                keyword = term.au.ToUpper()
+                keyword = term.Text.ToUpper()
 
 
                 If _keywordCache Is Nothing Then Return False

@@ -457,8 +457,8 @@ Public Class VariableDefinition : Inherits VariableConstantDefinition
         Name.Value = newN
         ' Only references with non-empty text are renamed.
         For Each trm As Term In Name.References.Contents
-            If trm.au.Length > 0 Then
-                trm.au = newN
+            If trm.Text.Length > 0 Then
+                trm.Text = newN
             End If
         Next
     End Sub
