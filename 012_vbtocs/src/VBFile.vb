@@ -820,10 +820,10 @@ Public Class VBFile
         Try
             Dim nbr As Integer = 0, prevLine As Integer = -1
 
-            For Each DE As CSharpCompilerError In CompilerErrors.Contents
-                If DE.CompilerError.Line <> prevLine Then
+            For Each cse As CSharpCompilerError In CompilerErrors.Contents
+                If cse.CompilerError.Line <> prevLine Then
                     nbr += 1
-                    prevLine = DE.CompilerError.Line
+                    prevLine = cse.CompilerError.Line
                 End If
             Next
             Return nbr
