@@ -179,7 +179,7 @@ Module LineClassifier
     ''' builds the line from the undefined one. A line that nothing fits stays undefined. Errors are
     ''' reported only when raiseErrorEvents is set.
     ''' </summary>
-    Public Function Classify2(ByVal ul As UndefinedLine, ByVal raiseErrorEvents As Boolean) As LogicalLine
+    Public Function Classify(ByVal ul As UndefinedLine, ByVal raiseErrorEvents As Boolean) As LogicalLine
         Try
             If BlankLine.Match(ul) Then Return New BlankLine(ul)
             If CommentLine.Match(ul) Then Return New CommentLine(ul)

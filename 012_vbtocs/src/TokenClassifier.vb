@@ -231,7 +231,7 @@ Public Module TokenClassifier
     ''' state and column). previous is the logical token before ut; Nothing means the one in ut's
     ''' line. Text that fits no class is returned as ut itself.
     ''' </summary>
-    Public Function Classify2(ByVal ut As UndefinedToken, Optional ByVal previous As Token = Nothing) As Token
+    Public Function Classify(ByVal ut As UndefinedToken, Optional ByVal previous As Token = Nothing) As Token
         Try
             BuildTables()
             Dim v As String = ut.Value

@@ -59,7 +59,7 @@ Public NotInheritable Class UndefinedLine
 
     Public ReadOnly Property ClassifyLine(Optional ByVal raiseErrorEvents As Boolean = True) As LogicalLine
         Get
-            Return LineClassifier.Classify2(Me, raiseErrorEvents)
+            Return LineClassifier.Classify(Me, raiseErrorEvents)
         End Get
     End Property
 

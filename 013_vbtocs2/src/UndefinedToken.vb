@@ -25,7 +25,7 @@ Public NotInheritable Class UndefinedToken
 
     Function ClassifyToken() As Token
 
-        Return TokenClassifier.Classify2(Me, Nothing)
+        Return TokenClassifier.Classify(Me, Nothing)
 
     End Function
 
