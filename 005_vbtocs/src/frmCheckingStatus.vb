@@ -346,7 +346,7 @@ Public Class frmCheckingStatus
 
 		ModDatabaseCommon.UpdateProjectVisualStudioVersion(Me.projectId, Me.useVbVersion)
 
-		ModDatabaseCommon.UpdateProjectStatus(Me.projectId, 1)
+		ModDatabaseCommon.UpdateProjectStatus(Me.projectId, ProjectStatus.Not_Converted)
 		Dim errKind As ProblemTypes
 		' This form's window handle is passed to the started process. WndProc handles the numbered
 		' messages that follow.
