@@ -130,7 +130,7 @@ Partial Public Module VisualStudioDetection
                     ' prefix that matches none falls through to the next property.
                     Dim i As Integer = InStr(contents, "PRODUCTVERSION = """)
                     If i Then
-                        Dim s As String = Mid(contents, i + 16)
+                        Dim s As String = Mid(contents, i + 18)
                         If s Like "8.0.*" Then
                             v = VisualStudioVersion.VS2003
                             GoTo finding
@@ -147,7 +147,7 @@ Partial Public Module VisualStudioDetection
                     End If
                     i = InStr(contents, "SCCAUXPATH = """)
                     If i Then
-                        Dim s As String = Mid(contents, i + 16).Replace(""""c, " "c).Trim
+                        Dim s As String = Mid(contents, i + 14).Replace(""""c, " "c).Trim
                         If s Like "8.0.*" Then
                             v = VisualStudioVersion.VS2003
                             GoTo finding
@@ -204,7 +204,7 @@ Partial Public Module VisualStudioDetection
                     Next
 
                     ' Any identifier in this group means VS2003, whatever the path.
-                    vbprojstrings = New String() {"fd009157-ff00-11d1-bdfe-00c04fb9602c",
+                    vbprojstrings = New String() {"FD009157-FF00-11D1-BDFE-00C04FB9602C",
                                                   "93E3FAA3-7DCD-4DC9-9E73-D71FD11DBB5C",
                                                   "8976A460-FE5A-4035-A1B2-DAE3AEBBACE0",
                                                   "1257DA57-C6BF-4DB5-B029-75A82D1042D1"}
@@ -436,10 +436,11 @@ finding:
     ''' </summary>
     Private Function GetLogXmlStartingLine(ByVal logfile As String) As String
         Try
-            Dim myreader As New StreamReader(logfile)
-            Dim temp As String = ShiftCharacterCodes(myreader.ReadToEnd)
-            myreader.Close()
-            Return temp
+            Using myreader As New StreamReader(logfile)
+                Dim temp As String = ShiftCharacterCodes(myreader.ReadToEnd)
+                myreader.Close()
+                Return temp
+            End Using
         Catch ex As Exception
             Diagnostics2.HandleError(ex)
             Return String.Empty
@@ -529,9 +530,12 @@ finding:
             Loop
             ' Only opening is retried. A failure while reading falls to the outer Catch and gives
             ' an empty string.
-            Dim content As String = myReader.ReadToEnd
-            myReader.Close()
-            Return content
+            Try
+                Dim content As String = myReader.ReadToEnd
+                Return content
+            Finally
+                myReader.Close()
+            End Try
         Catch exp As Exception
             Diagnostics2.HandleError(exp)
             Return String.Empty
@@ -597,11 +601,12 @@ finding:
 
     Public Sub WriteLines(ByVal myArray As ArrayList, ByVal FileName As String)
         Try
-            Dim myWriter As New StreamWriter(FileName)
-            For Each item As String In myArray
-                myWriter.WriteLine(item)
-            Next
-            myWriter.Close()
+            Using myWriter As New StreamWriter(FileName)
+                For Each item As String In myArray
+                    myWriter.WriteLine(item)
+                Next
+                myWriter.Close()
+            End Using
         Catch ex As Exception
             Diagnostics2.HandleError(ex)
         End Try
@@ -1334,7 +1339,7 @@ finding:
                 ' IndexOf is 0-based and the pairs are 1-based, hence the +1. A -1 from IndexOf
                 ' becomes 0 and ends the loop.
                 Dim pos As Integer = searchIn.IndexOf(searchFor) + 1
-                Do While pos > 0
+                Do While pos > 0 AndAlso searchFor.Length > 0
                     If IsValidMatch(text, entry, pos, length) Then
                         Dim match(2) As Integer
                         match(0) = pos
