@@ -1,7 +1,7 @@
 Friend Module ComboBoxMetrics
 
     Private Declare Ansi Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hWnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lParam As Long) As Long
-    Private Declare Ansi Function DrawText Lib "user32" Alias "DrawTextA" (ByVal hDC As Long, ByRef lpStr As String, ByVal nCount As Long, ByVal lpRect As NativeRect, ByVal wFormat As Long) As Long
+    Private Declare Ansi Function DrawText Lib "user32" Alias "DrawTextA" (ByVal hDC As Long, ByRef lpStr As String, ByVal nCount As Long, ByRef lpRect As NativeRect, ByVal wFormat As Long) As Long
 
     ''' <summary>
     ''' Widens a ComboBox's drop-down list so its widest item fits. Returns True if the list was
@@ -48,7 +48,7 @@ Friend Module ComboBoxMetrics
         ' This is set only after every saved value is captured, so L0 restores nothing when an
         ' earlier step failed.
         restoreFont = True
-        For index = 0 To itemCount
+        For index = 0 To itemCount - 1
             DrawText(contextHandle, CStr(CallByName(target, StringTable.GetText(2089290119), CallType.Get, index)), -1, rc, 1024)
             ' Each item gets 20 pixels of padding, so an item 130 pixels wide needs 150.
             itemWidth = rc.Right - rc.Left + 20
@@ -79,10 +79,10 @@ L0:
     End Function
 
     Private Structure NativeRect
-        Public Left As Long
-        Public Top As Long
-        Public Right As Long
-        Public Bottom As Long
+        Public Left As Integer
+        Public Top As Integer
+        Public Right As Integer
+        Public Bottom As Integer
     End Structure
 
 End Module
