@@ -10,19 +10,19 @@ Public Class CommandLine
         'Step through the 
         'Command Line Args and 
         For i = 1 To sCmdLine.Length - 1
-            sSplit = sCmdLine(i).Trim.Split( _
-             sDelim, _
+            sSplit = sCmdLine(i).Trim.TrimStart(sDelim.ToCharArray).Split( _
+             New Char() {":"c}, _
                 2, _
              StringSplitOptions.RemoveEmptyEntries)
 
             'If /FOO:BAR format, then
             'key="foo" and value="bar"
             If sSplit.Length = 2 Then
-                Me.Add(sSplit(0), sSplit(1))
+                Me(sSplit(0)) = sSplit(1)
 
                 'Else key="foo" and value=""
-            Else
-                Me.Add(sSplit(0), "")
+            ElseIf sSplit.Length = 1 Then
+                Me(sSplit(0)) = ""
             End If
 
         Next i
