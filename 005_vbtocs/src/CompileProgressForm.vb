@@ -37,7 +37,7 @@ Public Class CompileProgressForm
     Public Shared Function FormatElapsedTime() As String
         Dim timeSpanStr As String = ElapsedTime.ToString()
         Dim c As String() = Split(timeSpanStr, ":")
-        c(UBound(c)) = FormatNumber(c(UBound(c)))
+        c(UBound(c)) = FormatNumber(Double.Parse(c(UBound(c)), Globalization.CultureInfo.InvariantCulture))
         If (CDbl(c(UBound(c))) < 10) Then c(UBound(c)) = "0" & c(UBound(c))
 
         timeSpanStr = String.Join(":", c)
@@ -64,12 +64,12 @@ Public Class CompileProgressForm
                 OutcomesByProcessId = New Dictionary(Of Integer, CompileResult)
                 processCount = PendingProcesses.Count
                 With Me.ProgressBar1
-                    ' With Minimum and Value at 1, each started job steps the bar, and the value
+                    ' With Minimum and Value at 0, each started job steps the bar, and the value
                     ' stops at Maximum.
-                    .Minimum = 1
+                    .Minimum = 0
                     .Maximum = processCount
                     .Step = 1
-                    .Value = 1
+                    .Value = 0
                 End With
                 Do While processIndex < processCount
                     If Cancelled Then
