@@ -4,9 +4,8 @@
 ''' </summary>
 Public Class CompilerErrorsForm
     ''' <summary>
-    ''' Starts as the group passed to the constructor. CreateProjectGroupMenuItem_Click replaces it
-    ''' with the new group, so later refreshes query that group while the title still names the
-    ''' first one.
+    ''' The group passed to the constructor. Later refreshes query this group, which the title
+    ''' names.
     ''' </summary>
     Private m_projGroup As Integer
     Sub New(ByVal nProjGroup As Integer)
@@ -76,7 +75,7 @@ Public Class CompilerErrorsForm
         ' list keeps its last rows.
         If lvi Is Nothing Then Return
 
-        Dim errorText As String = lvi.SubItems(1).Text
+        Dim errorText As String = lvi.Text
         UpdateFileList(errorText)
     End Sub
 
@@ -88,7 +87,7 @@ Public Class CompilerErrorsForm
         strSQlGetErrors = _
                 String.Format("Select VS_VBCodeFiles.FileName, VS_VBCodeFiles.ProjectName, Directory, VS_VBCodeFiles.Assembly, FN_AbbrevName, VS_VBCodeFiles.Type, VS_VBCodeFiles.VbprojID, project_errors.id " & _
                                 "from project_errors " & _
-                                "inner join ProjectGroup_Project on project_errors.projGrpProj_ID = projgrpproj_id " & _
+                                "inner join ProjectGroup_Project on project_errors.projGrpProj_ID = ProjectGroup_Project.pgp_id " & _
                                 "inner join vs_vbprojects on ProjectGroup_Project.projectID = vs_vbprojects.vbprojID " & _
                                 "inner join vs_vbcodefiles on vs_vbcodefiles.vbprojid = vs_vbprojects.vbprojid " & _
                                 "where projGrp_ID = {0} and ErrorText = '{1}'", _
@@ -107,7 +106,7 @@ Public Class CompilerErrorsForm
             Dim lvi = New ListViewItem(strFileName)
             ' Two ids are packed as "first|second". Readers split on "|" and pick them by index,
             ' so this order must stay in step with them.
-            lvi.Tag = nVbprojID & "|" & nId
+            lvi.Tag = nId & "|" & nVbprojID
             lvi.SubItems.Add(strProjName)
             lvi.SubItems.Add(strDirectory)
             lvi.SubItems.Add(strAssembly)
@@ -199,7 +198,7 @@ Public Class CompilerErrorsForm
             ' The name is built only from the error text and number, so the same error always
             ' produces the same group name.
             Dim strGroupName As String = strErrorText & " - " & strErrorNbr
-            m_projGroup = ModDatabaseCommon.GetOrInsertProjectGroupNamed(strGroupName)
+            Dim nNewGroup As Integer = ModDatabaseCommon.GetOrInsertProjectGroupNamed(strGroupName)
 
             Dim lstProjects As New List(Of Integer)
             ' Projects come from the lower list, which holds the files of the last selected error.
@@ -213,11 +212,11 @@ Public Class CompilerErrorsForm
             Next
 
             For Each nProjectID As Integer In lstProjects
-                ModDatabaseCommon.InsertProjectGroupProject(m_projGroup, nProjectID)
+                ModDatabaseCommon.InsertProjectGroupProject(nNewGroup, nProjectID)
             Next
 
             Dim frm As frmMultipleProjects
-            frm = New frmMultipleProjects(m_projGroup)
+            frm = New frmMultipleProjects(nNewGroup)
             frm.Show()
         Catch ex As Exception
             HandleException(ex)
