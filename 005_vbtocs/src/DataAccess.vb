@@ -628,6 +628,7 @@ Public Module DataAccess
                     ' A failed reopen counts only as one more attempt.
                     CloseConnection()
                     TryOpenConnection()
+                    command.Connection = SharedConnection
                     reconnectAttempts = reconnectAttempts + 1
                     If reconnectAttempts <= 50 Then
                         Continue Do
@@ -1082,9 +1083,12 @@ Public Module DataAccess
     ''' <summary>
     ''' GetInt32 performs no conversion, so the column must already be a 32-bit integer; any other
     ''' type throws InvalidCastException. Without a current row, as after Read on an empty result,
-    ''' IsDBNull throws. The callers' catch then logs the error and returns 0.
+    ''' the reader is closed and IsDBNull throws. The callers' catch then logs the error and returns 0.
     ''' </summary>
     Private Function ReadIntOrZero(ByVal reader As OleDbDataReader, ByVal index As Integer) As Integer
+        If Not reader.HasRows Then
+            reader.Close()
+        End If
         If reader.IsDBNull(index) Then
             Return 0
         End If
