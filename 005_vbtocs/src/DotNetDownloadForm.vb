@@ -92,6 +92,7 @@ Partial Public NotInheritable Class DotNetDownloadForm
         btnClose.Top = flpMain.Top + flpMain.Height + 1.5 * g.MeasureString("Test Sample", lblMessage.Font).Height
         ' Adds the caption and border height plus a 1.5-line margin below Close.
         Me.Height = btnClose.Top + btnClose.Height + (Me.Height - Me.ClientSize.Height) + 1.5 * g.MeasureString("Test Sample", lblMessage.Font).Height
+        g.Dispose()
         Me.Width = flpMain.Width + flpMain.Left + (Me.Width - Me.ClientSize.Width)
         ' With a 470 client width and a 75-wide button, (470 - 75) / 2 = 197.5, which CInt rounds
         ' to 198.
