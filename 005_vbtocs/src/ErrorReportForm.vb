@@ -93,7 +93,7 @@ Public NotInheritable Class ErrorReportForm
             oLvi.SubItems.Add(CType(row.Item(3), String))
             oLvi.SubItems.Add(CType(row.Item(4), String))
             ' The double-click and group creation handlers read this Tag back as an Integer.
-            oLvi.Tag = row.Item(5)
+            oLvi.Tag = row.Item(1)
             oLvi.SubItems.Add(CType(row.Item(6), String))
             ProjectList.Items.Add(oLvi)
         Next
