@@ -118,8 +118,8 @@ Public NotInheritable Class SolutionFile
                     Case "2010" : Return VisualStudioVersionEnum.VS2010
                     Case "11", "2012" : Return VisualStudioVersionEnum.VS2012
                     Case "2013" : Return VisualStudioVersionEnum.VS2013
-                    Case "2015" : Return VisualStudioVersionEnum.VS2015
-                    Case "2017" : Return VisualStudioVersionEnum.VS2017
+                    Case "14", "2015" : Return VisualStudioVersionEnum.VS2015
+                    Case "15", "2017" : Return VisualStudioVersionEnum.VS2017
                     Case Else
                         'fall through.. maybe "file format"
                         '"7.0" = vs2003
