@@ -159,6 +159,7 @@ Partial Public Class frmMain
             ' dialogs for moving, copying and cleaning the database and for adding files work the
             ' same way.
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As System.Exception
             HandleException(ex)
         End Try
@@ -222,6 +223,7 @@ Partial Public Class frmMain
         Try
             Dim frm As New frmMoveDatabaseFile
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As System.Exception
             HandleException(ex)
         End Try
@@ -230,6 +232,7 @@ Partial Public Class frmMain
         Try
             Dim frm As New frmCopyAccessToSqlServer
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As System.Exception
             HandleException(ex)
         End Try
