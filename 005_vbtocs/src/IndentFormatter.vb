@@ -129,9 +129,9 @@ Module IndentFormatter
                     End If
                 ElseIf element.IsOpenBraceLine Then
                     Dim target As LineNode = lastElement
-                    If removeList.Contains(target) Then
-                        target = lastElement.Next
-                    End If
+                    While target IsNot Nothing AndAlso removeList.Contains(target)
+                        target = target.Previous
+                    End While
                     If target IsNot Nothing Then
                         target.AppendText("{")
                         target.Indexes.Add(element.Index)
@@ -259,7 +259,9 @@ Module IndentFormatter
                     ' the opener. A declaration with an unquoted "." after its first character
                     ' becomes a Namespace.
                     nextElement = element.Next
-                    If nextElement IsNot Nothing AndAlso nextElement.IsCommandLine Then
+                    If nextElement Is Nothing Then
+                        ProjectHelpers.DoNothing()
+                    ElseIf nextElement.IsCommandLine Then
                         openList.Add(nextElement)
                     ElseIf nextElement.CmdId = LineKind.Declaration AndAlso VsToolHelpers.FindUnquotedIndex(nextElement.Current, ".") > 0 Then
                         nextElement.CmdId = LineKind.Namespace
