@@ -46,7 +46,7 @@ Public NotInheritable Class LineFixForm
             colText(1) = dr.Item(2)
             colText(2) = dr.Item(3)
             'Get file name after last "\" only
-            colText(3) = dr.Item(8)
+            colText(3) = dr.Item(2)
             colText(4) = dr.Item(11)
             colText(5) = dr.Item(10)
             colText(6) = dr.Item(9)
