@@ -38,6 +38,7 @@ Public Module ModIcons
 	'The special declaration indicates that the function is
 	'contained in the DLL and gives the required library name.
 	Private Declare Auto Function SHGetFileInfo Lib "shell32.dll" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
+	Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
 
     Function GetIcon(ByVal fileName As String) As Icon
         Try
@@ -59,7 +60,10 @@ Public Module ModIcons
             'Obtain the System Icon from the file's handle.  The API call actually
             'returns a copy, so we're responsable for destroying it.
 
-            Dim FileIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(FileInf.hIcon)
+            Dim TempIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(FileInf.hIcon)
+            Dim FileIcon As System.Drawing.Icon = CType(TempIcon.Clone(), System.Drawing.Icon)
+            TempIcon.Dispose()
+            DestroyIcon(FileInf.hIcon)
 
             Return FileIcon
 
