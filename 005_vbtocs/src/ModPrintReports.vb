@@ -727,6 +727,7 @@ Public Module ModPrintReports
             PrintReport("rptSideBySide", parms, dt)
 
         Catch ex As Exception
+            MouseNormal()
             HandleException(ex)
             MsgBox("Error - Can't Print Side by Side Code Report", MsgBoxStyle.Exclamation, "Can't Print Side by Side Report")
         End Try
