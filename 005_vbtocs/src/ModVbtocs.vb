@@ -143,6 +143,7 @@ Module modVbtocs
 
             ConvertProject(result)
         Catch ex As Exception
+            HandleException(ex)
         End Try
 
     End Sub
@@ -538,7 +539,7 @@ Module modVbtocs
     ' Shorter description of a timespan
     Public Function TimeSpanShortDescription(ByVal ts As TimeSpan) As String
         TimeSpanShortDescription = ""
-        If ts.Minutes < 10 Then TimeSpanShortDescription += "0"
+        If ts.Hours = 0 AndAlso ts.Minutes < 10 Then TimeSpanShortDescription += "0"
         If ts.Hours > 0 Then TimeSpanShortDescription += ts.Hours.ToString & ":"
         If ts.Hours > 0 AndAlso ts.Minutes < 10 Then TimeSpanShortDescription += "0"
         TimeSpanShortDescription += ts.Minutes.ToString & ":"
@@ -566,20 +567,20 @@ Module modVbtocs
     Public Function DownloadUrl(ByVal url As String) As List(Of String)
         Dim result As New List(Of String)
         Try
-            Dim client As New WebClient
-            Dim stream As Stream = client.OpenRead(url)
-            Dim reader As StreamReader = New StreamReader(stream)
+            Using client As New WebClient
+                Using stream As Stream = client.OpenRead(url)
+                    Using reader As StreamReader = New StreamReader(stream)
 
-            Dim item As String = ""
-            item = reader.ReadLine()
-            Do Until item Is Nothing
-                result.Add(item)
-                item = reader.ReadLine()
-            Loop
+                        Dim item As String = ""
+                        item = reader.ReadLine()
+                        Do Until item Is Nothing
+                            result.Add(item)
+                            item = reader.ReadLine()
+                        Loop
 
-            reader.Close()
-            client.Dispose()
-            stream.Close()
+                    End Using
+                End Using
+            End Using
 
             Return result
 
@@ -660,7 +661,7 @@ Module modVbtocs
             Dim s As String = sr.ReadToEnd
             sr.Close()
 
-            If InStr(s, "0 failed") > 0 Then
+            If Regex.IsMatch(s, "\b0 failed") Then
                 Return CompileResult.Success
             Else
                 Return CompileResult.Fail
@@ -681,7 +682,7 @@ Module modVbtocs
         Dim lParam As Integer : lParam = &H10
 
         ' Set the Tab Stops
-        SendMessageA(ctlTextBox.Handle, EM_SETTABSTOPS, 1, NumberOfSpacesPerTab)
+        SendMessageA(ctlTextBox.Handle, EM_SETTABSTOPS, 1, NumberOfSpacesPerTab * 4)
 
     End Sub
 
@@ -692,9 +693,10 @@ Module modVbtocs
         End If
         Dim f As Font = label.Font
         Dim w As New SizeF(CSng(label.Width), 5000)
-        Dim lblGraphics As Graphics = Graphics.FromHwnd(label.Handle)
-        Dim sizeF As SizeF = lblGraphics.MeasureString(s, f, w)
-        Return sizeF.Height
+        Using lblGraphics As Graphics = Graphics.FromHwnd(label.Handle)
+            Dim sizeF As SizeF = lblGraphics.MeasureString(s, f, w)
+            Return sizeF.Height
+        End Using
 
     End Function
 
@@ -765,15 +767,16 @@ Module modVbtocs
     'Gets the preferred width for the tree view based on the width of the nodes.
     'Leaves some room for indent.
     Public Function GetPreferredTreeviewWidth(ByVal tv As TreeView) As Integer
-        Dim g As Graphics = tv.CreateGraphics
         Dim result As Integer = Integer.MinValue
         Dim iWidth As Integer
-        For Each tn As TreeNode In AllNodes(tv.Nodes)
-            iWidth = CInt(g.MeasureString(tn.Text & "XXX", tv.Font).Width + (tv.Indent * (tn.Level + 1)) + 30)
-            If iWidth > result Then
-                result = iWidth
-            End If
-        Next
+        Using g As Graphics = tv.CreateGraphics
+            For Each tn As TreeNode In AllNodes(tv.Nodes)
+                iWidth = CInt(g.MeasureString(tn.Text & "XXX", tv.Font).Width + (tv.Indent * (tn.Level + 1)) + 30)
+                If iWidth > result Then
+                    result = iWidth
+                End If
+            Next
+        End Using
 
         Return result
 
@@ -879,7 +882,7 @@ Module modVbtocs
               + Chr(34) + "\|<>\. ]))?$") Then
 
                 ' Check for path length less than 248 characters
-                If (System.IO.Path.GetPathRoot(pathString).Length _
+                If (pathString.Length _
                   >= 248) Then
                     Return False
                 Else
