@@ -116,6 +116,7 @@ Public Module ProjectHelpers
 
 
         Catch ex As Exception
+            ShowError(ex)
         End Try
     End Sub
 
@@ -216,6 +217,7 @@ Public Module ProjectHelpers
             frmCheckingStatus.Show()
 
         Catch ex As Exception
+            ShowError(ex)
         End Try
     End Sub
     Public Sub ShowProjectGroupDialog()
@@ -580,13 +582,13 @@ Public Module ProjectHelpers
     ''' </summary>
     Public Function FormatElapsed(ByVal t As TimeSpan) As String
         Dim s As String = String.Empty
-        If t.Minutes < 10 Then
+        If t.Hours > 0 AndAlso t.Hours < 10 Then
             s &= "0"
         End If
         If t.Hours > 0 Then
             s &= t.Hours.ToString & ":"
         End If
-        If t.Hours > 0 AndAlso t.Minutes < 10 Then
+        If t.Minutes < 10 Then
             s &= "0"
         End If
 
@@ -608,10 +610,13 @@ Public Module ProjectHelpers
     ''' </summary>
     Public Function ReadLinesFromUrl(ByVal fileName As String) As List(Of String)
         Dim results As New List(Of String)
+        Dim objClient As Net.WebClient = Nothing
+        Dim objStream As IO.Stream = Nothing
+        Dim objReader As IO.StreamReader = Nothing
         Try
-            Dim objClient As Net.WebClient = New Net.WebClient
-            Dim objStream As IO.Stream = objClient.OpenRead(fileName)
-            Dim objReader As IO.StreamReader = New IO.StreamReader(objStream)
+            objClient = New Net.WebClient
+            objStream = objClient.OpenRead(fileName)
+            objReader = New IO.StreamReader(objStream)
 
             Dim s As String = String.Empty
 
@@ -627,6 +632,10 @@ Public Module ProjectHelpers
             Return results
         Catch ex As Exception
             Return results
+        Finally
+            If objReader IsNot Nothing Then objReader.Close()
+            If objStream IsNot Nothing Then objStream.Close()
+            If objClient IsNot Nothing Then objClient.Dispose()
         End Try
     End Function
 #End Region
@@ -766,6 +775,7 @@ Public Module ProjectHelpers
         layoutArea = New SizeF(label.Width, 5000.0F)
         g = Graphics.FromHwnd(label.Handle)
         textSize = g.MeasureString(labelText, labelFont, layoutArea)
+        g.Dispose()
         Return CInt(textSize.Height)
     End Function
 
@@ -861,6 +871,7 @@ Public Module ProjectHelpers
 
             End If
         Next
+        g.Dispose()
         Return width
     End Function
 
