@@ -746,7 +746,7 @@ Public Module ReportCommands
 
             table.Rows.Add(leftNumber + offset, leftText, rightNo, rightText)
 
-            Do While leftText Like StringResources.GetString(730041853)
+            Do While leftText Like StringResources.GetString(730041853) AndAlso leftNumber + offset <= leftLines.Length - 1
               offset += 1
               leftText = leftLines(leftNumber - 1 + offset)
               table.Rows.Add(leftNumber + offset, leftText, String.Empty, String.Empty)
