@@ -86,7 +86,7 @@ Partial Public Module VsToolHelpers
     Private SeverityCache As Hashtable = New Hashtable
     ''' <summary>
     ''' One-entry cache for IsKnownDirectory. It holds the last directory found to exist or the last
-    ''' one passed to CreateDirectorySafe.
+    ''' one created by CreateDirectorySafe.
     ''' </summary>
     Private LastDirectory As String = String.Empty
 
@@ -604,8 +604,11 @@ VersionFound:
                     Return String.Empty
                 End Try
             Loop
-            Str = Reader.ReadToEnd
-            Reader.Close()
+            Try
+                Str = Reader.ReadToEnd
+            Finally
+                Reader.Close()
+            End Try
             Return Str
         Catch ex As Exception
             ProjectHelpers.ShowError(ex)
@@ -671,7 +674,7 @@ VersionFound:
     ''' break and its line endings become uniform. Errors are shown, not thrown.
     ''' </summary>
     Public Sub WriteLines(Lines As ArrayList, FilePath As String)
-        Dim outFile As IO.StreamWriter
+        Dim outFile As IO.StreamWriter = Nothing
         Try
             outFile = New IO.StreamWriter(FilePath)
             For Each Str As String In Lines
@@ -680,6 +683,8 @@ VersionFound:
             outFile.Close()
         Catch ex As Exception
             ProjectHelpers.ShowError(ex)
+        Finally
+            If outFile IsNot Nothing Then outFile.Close()
         End Try
     End Sub
 
@@ -762,9 +767,8 @@ VersionFound:
     Public Sub CreateDirectorySafe(DirPath As String)
         Try
             IO.Directory.CreateDirectory(DirPath)
-        Catch ex As Exception
-        Finally
             LastDirectory = DirPath
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -1593,10 +1597,13 @@ VersionFound:
                                 If InstallKey IsNot Nothing AndAlso InstallKey.GetValue(StringTable.GetString(2089385976)) Like StringTable.GetString(2089303027) Then
                                     HasDotNet40Full = True
                                 End If
+                                If InstallKey IsNot Nothing Then InstallKey.Close()
+                                VersionKey.Close()
                             End If
                         End If
                     End If
                 Next
+                FwKey.Close()
             End If
             FwKey = Registry.LocalMachine.OpenSubKey(StringTable.GetString(2089303016))
             If FwKey IsNot Nothing Then
@@ -1619,11 +1626,14 @@ VersionFound:
                                     If InstallKey IsNot Nothing AndAlso InstallKey.GetValue(StringTable.GetString(2089385976)) Like StringTable.GetString(2089303027) Then
                                         HasDotNet40Full = True
                                     End If
+                                    If InstallKey IsNot Nothing Then InstallKey.Close()
+                                    VersionKey.Close()
                                 End If
                             End If
                         End If
                     End If
                 Next
+                FwKey.Close()
             End If
             ' Each entry was added with a leading separator, and this removes the first two
             ' characters when the pattern matches.
@@ -1872,11 +1882,14 @@ VersionFound:
             Dim ClassId, ServerPath As String
             Dim Key As RegistryKey = Registry.ClassesRoot.OpenSubKey(ProgId)
             ClassId = CStr(Key.GetValue(String.Empty))
+            Key.Close()
             Key = Registry.ClassesRoot.OpenSubKey(StringTable.GetString(2089297595) & ClassId & StringTable.GetString(2089297582))
             ServerPath = CStr(Key.GetValue(String.Empty))
+            Key.Close()
             If ServerPath = String.Empty Then
                 Key = Registry.ClassesRoot.OpenSubKey(StringTable.GetString(2089297561) & ClassId & StringTable.GetString(2089297582))
                 ServerPath = CStr(Key.GetValue(String.Empty))
+                Key.Close()
             End If
             Return ServerPath
         Catch ex As Exception
