@@ -8,8 +8,8 @@ Public Class frmAddVBFilesToProjects
         Try
 
             LogBox.Text = String.Empty
-            ' Names are split on CRLF after Trim, so an empty box still yields one empty name.
-            Dim ClassNames() As String = Split(ClassNamesBox.Text.Trim, vbCrLf)
+            ' Names are split on CRLF after Trim; empty entries are dropped.
+            Dim ClassNames() As String = ClassNamesBox.Text.Trim.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
             With ProgressBar
                 .Minimum = 0
                 .Maximum = ClassNames.Length
