@@ -90,7 +90,7 @@ Public Class frmCompileErrorsForGroup
     End Sub
     Private Sub LoadErrorsForGroup(ByVal errorCode As String)
         ProjectsListView.Items.Clear()
-        Dim sqlStr As String = "select p.Name, FileName, e.Body, e.RawError, e.Entity, ProjectErrorCodeId" & _
+        Dim sqlStr As String = "select p.Name, FileName, e.Body, e.RawError, e.Entity, ProjectErrorCodeId, e.ProjectId" & _
                 " from ProjectErrorCodes e" & _
                 " inner join Projects p" & _
                 " on e.ProjectId = p.ProjectId" & _
@@ -103,7 +103,7 @@ Public Class frmCompileErrorsForGroup
         For Each myRow As DataRow In ExecSqlReturnDataRows(sqlStr)
             newListVwItem = New ListViewItem(CStr(myRow(1)))
             newListVwItem.SubItems.Add(myRow(2))
-            newListVwItem.Tag = myRow(0)
+            newListVwItem.Tag = myRow(6)
             ProjectsListView.Items.Add(newListVwItem)
         Next
         ProjectsListView.EnableColumnSorting()
@@ -117,21 +117,17 @@ Public Class frmCompileErrorsForGroup
                     " inner join Projects p" & _
                     " on e.ProjectId = p.ProjectId" & _
                     " where p.ProjectGroupUid = {0}" & _
-                    " and p.Name = '{1}'" & _
+                    " and e.ErrorMessage = '{1}'" & _
                     " group by p.Name, e.ErrorMessage" & _
                     " order by p.Name"
-            ' Here the group id is {0} and the quoted name is {1}, the reverse of
+            ' Here the group id is {0} and the quoted message is {1}, the reverse of
             ' LoadErrorsForGroup.
             sqlStr = String.Format(sqlStr, mProjectGroupId, Replace(projectName, "'", "''"))
             Dim newListVwItem As ListViewItem
             For Each myrow As DataRow In ModOleDb.ExecSqlReturnDataTable(sqlStr).Rows
-                newListVwItem = New ListViewItem(CStr(myrow(1)))
+                newListVwItem = New ListViewItem(CStr(myrow(0)))
+                newListVwItem.SubItems.Add(myrow(1))
                 newListVwItem.SubItems.Add(myrow(2))
-                newListVwItem.SubItems.Add(myrow(3))
-                newListVwItem.SubItems.Add(myrow(4))
-                newListVwItem.SubItems.Add(myrow(5))
-                newListVwItem.SubItems.Add(myrow(6))
-                newListVwItem.SubItems.Add(myrow(7))
                 newListVwItem.Tag = myrow(0)
                 ErrorsListView.Items.Add(newListVwItem)
             Next
