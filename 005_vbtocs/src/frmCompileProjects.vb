@@ -108,6 +108,7 @@ Public Class frmCompileProjects
                         ' until at least one process exits, nothing is left running, or stopping
                         ' is requested.
                         While Not RemoveExitedProcesses()
+                            Application.DoEvents()
                             If StopCompiling Then Exit While
                             If RunningProcesses.Count = 0 Then
                                 Exit While
@@ -275,6 +276,12 @@ Public Class frmCompileProjects
             Dim result As Boolean = False
             Dim tempRunningProcesses As New List(Of Process)
             If StopCompiling Then
+                For Each p As Process In RunningProcesses
+                    Try
+                        If Not p.HasExited Then p.Kill()
+                    Catch
+                    End Try
+                Next
                 Return True
             End If
             For Each p As Process In RunningProcesses
