@@ -25,7 +25,7 @@ Public Class frmCompilerError
         Dim dr As DataRow
         ' The fields are read below by position, so this column order must match the dr(0) to
         ' dr(7) indexes.
-        Dim sql As String = "SELECT Description, TextCode, LineNumberInCode, After_Line, FilePath, ErrorText, TextCSCode, LineNumberInCSCode " & _
+        Dim sql As String = "SELECT After_Line, TextCode, LineNumberInCode, Description, FilePath, ErrorText, TextCSCode, LineNumberInCSCode " & _
             "FROM CompilerErrors " & _
             "WHERE id = " & _compilerErrorId
 
