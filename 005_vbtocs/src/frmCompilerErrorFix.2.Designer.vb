@@ -66,6 +66,7 @@ Partial Class frmCompilerErrorFix
         '
         Me.BtnCancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.BtnCancel.ImageIndex = 32
+        Me.BtnCancel.ImageList = Me.ImageList1
         Me.BtnCancel.Location = New System.Drawing.Point(8, 412)
         Me.BtnCancel.Name = "btnCancel"
         Me.BtnCancel.Size = New System.Drawing.Size(56, 24)
