@@ -21,13 +21,13 @@ Public Class frmCompilerErrorFix
 
         Me.SeCSharpAfter.Text = CStr(rec(0))
         Me.SeCSharpBefore.Text = CStr(rec(1))
-        Me.LblCsLineNumberBefore.Text = CStr(rec(2))
-        Me.LblCsLineNumberAfter.Text = CStr(rec(2))
-        Me.TxtErrorText.Text = CStr(rec(3))
+        Me.LblCsLineNumberBefore.Text = CStr(rec(3))
+        Me.LblCsLineNumberAfter.Text = CStr(rec(3))
+        Me.TxtErrorText.Text = CStr(rec(1))
         Me.LblErrorCode.Text = CStr(rec(4))
         Me.SeVb.Text = CStr(rec(5))
         Me.LblVbLineNumber.Text = CStr(rec(6))
-        Me.LblSeverityPrompt.Text = CStr(rec(8))
+        Me.LblSeverityPrompt.Text = CStr(rec(2))
 
         ' Highlight the relevant identifier.
         Dim startSel As Integer = -1
