@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class frmCompilerErrorTextForGroup
     Private m_ProjectGroupId As Integer
+    Private m_TextLength As Integer
 
     ''' <summary>
     ''' The group id drives every query, and the title shows the group's name.
@@ -25,6 +26,7 @@ Public Class frmCompilerErrorTextForGroup
 
             ' CInt throws on non-numeric text, and the handler below reports it.
             Dim textLength As Integer = CInt(txtTextLength.Text)
+            m_TextLength = textLength
             ' Errors are grouped by number and only their first textLength characters. With 100,
             ' two texts that share their first 100 characters but differ later form one row.
             Dim sSql As String = String.Format("select errornumber, substring(errortext, 1, {1}), count(*), " & _
@@ -77,11 +79,12 @@ Public Class frmCompilerErrorTextForGroup
 
     Private Sub LoadErrors(ByVal errorText As String)
         lvErrors.Items.Clear()
+        Dim errorNumber As String = lvErrorText.SelectedItem.Text
         Dim sSql As String = String.Format("select p.vsversion, p.namewithoutdirectory, vblinetext, beforelinetext, afterlinetext, errortext, c.id, p.id " & _
                                            "from compilererror c join project p on c.projectid=p.id " & _
                                            "where projectid in (select projectid from projectgroupproject where projectgroupid={0}) " & _
-                                           "and  errortext like '%{1}%'", m_ProjectGroupId, Replace(errorText, "'", "''"))
-        For Each row As DataRow In ExecSqlReturnDataRows(sSql)
+                                           "and errornumber = ? and substring(errortext, 1, ?) = ?", m_ProjectGroupId)
+        For Each row As DataRow In ExecSqlReturnDataRows(sSql, errorNumber, m_TextLength, errorText)
             Dim vsVersion As String = CStr(row(0))
             Dim projectName As String = CStr(row(1))
             Dim vbLine As String = CStr(row(2))
@@ -183,9 +186,9 @@ Public Class frmCompilerErrorTextForGroup
             Dim errorNumber As String = item.Text
 
             Dim projectGroupName As String = errorNumber & " - " & errorText
-            ' From here on this form's queries use the new group's id rather than the one it was
+            ' The new group's id is kept apart, so this form's queries still use the one it was
             ' opened with.
-            m_ProjectGroupId = GetOrInsertProjectGroupNamed(projectGroupName)
+            Dim newProjectGroupId As Integer = GetOrInsertProjectGroupNamed(projectGroupName)
 
             Dim projectIds As List(Of Integer) = New List(Of Integer)
             ' Project ids come from the lower list, which holds the occurrences loaded for the
@@ -200,10 +203,10 @@ Public Class frmCompilerErrorTextForGroup
             Next
 
             For Each projectId As Integer In projectIds
-                InsertProjectGroupProject(m_ProjectGroupId, projectId)
+                InsertProjectGroupProject(newProjectGroupId, projectId)
             Next
 
-            Dim frm As frmMultipleProjects = New frmMultipleProjects(m_ProjectGroupId)
+            Dim frm As frmMultipleProjects = New frmMultipleProjects(newProjectGroupId)
             frm.Show()
         Catch ex As Exception
             HandleException(ex)
