@@ -104,9 +104,10 @@ Public Class frmCompilerErrorsForType
 
 
     Private Sub EditErrorTypeLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles EditErrorTypeLink.LinkClicked
-        Dim f As New frmEditErrorType()
-        f.ErrorTypeId = ErrorTypeId
-        f.ShowDialog()
+        Using f As New frmEditErrorType()
+            f.ErrorTypeId = ErrorTypeId
+            f.ShowDialog()
+        End Using
     End Sub
 
     Private Sub UrlLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles UrlLink.LinkClicked
