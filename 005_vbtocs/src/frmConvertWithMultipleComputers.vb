@@ -113,7 +113,7 @@ Public Class frmConvertWithMultipleComputers
             With pbStatus
                 .Minimum = 1
                 .Maximum = mNumProjectInGroup
-                .Value = 1
+                .Value = .Minimum
             End With
             Timer1.Enabled = True
             MouseNormal()
@@ -123,7 +123,7 @@ Public Class frmConvertWithMultipleComputers
     Private Sub UpdateView(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         UpdateBackgroundConversionState()
         UpdateElapsedTime()
-        UpdateEstimatedTimeLeft()
+        If mConverting Then UpdateEstimatedTimeLeft()
     End Sub
 
     Private Sub UpdateBackgroundConversionState()
