@@ -50,7 +50,7 @@ Public Class frmCopyAccessToSqlServer
         End While
         mAccessRdr.Close()
         For Each lvi As ListViewItem In Me.lvTables.Items
-            sSql = "select count(*) from " & QuoteName(lvi.Text & "$")
+            sSql = "select count(*) from " & QuoteName(lvi.Text)
             mAccessCmd = New OleDbCommand(sSql, mSqlServerConnection)
             mAccessRdr = mAccessCmd.ExecuteReader
             mAccessRdr.Read()
@@ -109,7 +109,7 @@ Public Class frmCopyAccessToSqlServer
     End Function
     Private Function TableExists(ByVal sTable As String) As Boolean
         If CopyAccessToSqlServer() Then
-            Dim sSql As String = "SELECT tbl_Name FROM sysobjects WHERE Xtype = 'U' AND tbl_Name = ?"
+            Dim sSql As String = "SELECT count(*) FROM sysobjects WHERE Xtype = 'U' AND tbl_Name = ?"
             Dim mAccessCmd As New OleDbCommand(sSql, mSqlServerConnection)
             mAccessCmd.Parameters.AddWithValue("@TableName", sTable)
             Dim mAccessRdr As OleDbDataReader = mAccessCmd.ExecuteReader
@@ -136,7 +136,7 @@ Public Class frmCopyAccessToSqlServer
     End Function
     Private Sub DropTable(ByVal sTable As String)
         Dim sSql As String
-        sSql = "DROP TABLE " & QuoteName(sTable)
+        sSql = "DELETE FROM " & QuoteName(sTable)
         Try
             Dim cmd As New OleDbCommand(sSql, NewConnectionForTableCreation)
             cmd.ExecuteNonQuery()
@@ -277,7 +277,7 @@ Public Class frmCopyAccessToSqlServer
                     Dim sName As String = rdr.GetName(i)
                     If nValues > 0 Then sql += ","
                     nValues += 1
-                    If IsNumeric(sql) Then
+                    If IsNumeric(ob) AndAlso Not TypeOf ob Is String AndAlso Not TypeOf ob Is Boolean Then
                         sql += ob
                     ElseIf rdr.IsDBNull(i) Then
                         If CopyAccessToSqlServer() Then
@@ -297,11 +297,11 @@ Public Class frmCopyAccessToSqlServer
                         End If
                     Else
                         If oType Is GetType(Boolean) AndAlso Not CopyAccessToSqlServer() Then
-                            If ob = "True" OrElse ob = "Yes" Then
-                                If ob = "True" Then
-                                    ob = "0"
-                                Else
+                            If TypeOf ob Is Boolean Then
+                                If CBool(ob) Then
                                     ob = "-1"
+                                Else
+                                    ob = "0"
                                 End If
                                 sql += ob
                                 Continue For
