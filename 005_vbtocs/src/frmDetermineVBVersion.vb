@@ -21,6 +21,7 @@ Public Class frmDetermineVBVersion
     Public New2012 As Integer = 0
     Public New2013 As Integer = 0
     Public NewUndetermined As Integer = 0
+    Private Cancelled As Boolean
 
     ''' <summary>
     ''' Rows map by index: 0=2003, 1=2005, 2=2008, 3=2010, 4=2012, 5=Undetermined, 6=2013. The
@@ -54,6 +55,7 @@ Public Class frmDetermineVBVersion
         Me.LvVersions.Items(3).SubItems(2).Text = Me.New2010
         Me.LvVersions.Items(4).SubItems(2).Text = Me.New2012
         Me.LvVersions.Items(5).SubItems(2).Text = Me.NewUndetermined
+        Me.LvVersions.Items(6).SubItems(2).Text = Me.New2013
         Me.ProgressBar1.Minimum = 0
         ' One step per group, so after the last group Value equals Maximum. With no groups,
         ' both stay 0.
@@ -99,17 +101,25 @@ Public Class frmDetermineVBVersion
             ' Lets the form repaint the counts and progress bar, and handle clicks, between
             ' groups during this UI-thread loop.
             Application.DoEvents()
+            ' Cancel, clicked in between, ends the scan here.
+            If Me.Cancelled Then Exit Sub
             Me.ProgressBar1.Value = Me.ProgressBar1.Value + 1
         Next
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
+        Me.Cancelled = True
         Me.ScanPerformed = False
         Me.Close()
     End Sub
 
     Private Sub btnScan_Click(sender As Object, e As EventArgs) Handles btnScan.Click
-        Me.Scan()
+        Me.btnScan.Enabled = False
+        Try
+            Me.Scan()
+        Finally
+            Me.btnScan.Enabled = True
+        End Try
         ' Set only after Scan returns, so an exception inside Scan leaves it unchanged.
         Me.ScanPerformed = True
     End Sub
