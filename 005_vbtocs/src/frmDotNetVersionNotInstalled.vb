@@ -95,6 +95,7 @@ Public Class frmDotNetVersionNotInstalled
     ' Me.Height minus ClientSize.Height is the title bar and border, so adding it makes the client
     ' area end the same gap below the button.
     Me.Height = CInt((btnClose.Top + btnClose.Height) + (Me.Height - Me.ClientSize.Height) + (1.5 * g.MeasureString("X", lblMessage.Font).Height))
+    g.Dispose()
     Me.Width = (flpMain.Width + flpMain.Left) + (Me.Width - Me.ClientSize.Width)
     ' This must follow the width change, because ClientRectangle is read after resizing.
     btnClose.Left = CInt((Me.ClientRectangle.Width - btnClose.Width) / 2)
