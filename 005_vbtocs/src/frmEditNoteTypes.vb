@@ -21,7 +21,7 @@ Public Class frmEditNoteTypes
         ' Cleared so that calling Populate again does not duplicate rows.
         lvNotes.Items.Clear()
         For Each row As DataRow In ModOleDb.ExecSqlReturnDataTable(sql).Rows
-            Dim lvw As New ListViewItem(CStr(row(3)))
+            Dim lvw As New ListViewItem(CStr(row(0)))
             lvw.SubItems.Add(row(1))
             lvw.SubItems.Add(row(2))
             ' Nulls in these two columns become empty strings before being added as sub-items. A
