@@ -23,6 +23,7 @@ Public Class frmExceptions
             ' New dictionaries, so a reload does not add onto the previous file's counts.
             _ExceptionCounts = New Dictionary(Of String, Dictionary(Of String, Integer))
             _ProjectCounts = New Dictionary(Of String, Integer)
+            _Text = String.Empty
             Dim stream As New System.IO.StreamReader(pName)
             ' The raw file text is kept so that Save writes back exactly what was loaded.
             _Text = stream.ReadToEnd()
@@ -57,12 +58,14 @@ Public Class frmExceptions
                 End If
             Next
             ' The loop never counts the last record, so it is counted here.
+            If prevMethodName <> String.Empty Then
             If Not _ExceptionCounts.ContainsKey(prevExceptionText) Then _ExceptionCounts.Add(prevExceptionText, New Dictionary(Of String, Integer))
             If Not _ProjectCounts.ContainsKey(prevExceptionText) Then _ProjectCounts.Add(prevExceptionText, 0)
             If Not _ExceptionCounts(prevExceptionText).ContainsKey(prevProjectPath) Then _ExceptionCounts(prevExceptionText).Add(prevProjectPath, 0)
             _ExceptionCounts(prevExceptionText)(prevProjectPath) += 1
             _ProjectCounts(prevExceptionText) += 1
             intLoop += 1
+            End If
             ToolStripStatusLabel1.Text = CStr(intLoop) + " total exceptions"
             For Each exceptionText As String In _ExceptionCounts.Keys
                 Dim item As New ListViewItem(exceptionText)
