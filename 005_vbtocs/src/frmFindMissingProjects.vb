@@ -21,6 +21,8 @@ Public Class frmFindMissingProjects
     End Sub
     Private Sub btnRescan_Click()
 
+        btnRescan.Enabled = False
+        Try
         Dim sql As String = "SELECT * FROM ProjectsInGroup WHERE ProjectGroupId = " & ProjectGroupId & " ORDER BY Name"
         Dim dt As DataTable = _
             ModOleDb.ExecSqlReturnDataTable(sql)
@@ -61,6 +63,9 @@ Public Class frmFindMissingProjects
 
         ' This counts only missing files, not the rows scanned.
         lblStatus.Text = lvProjects.Items.Count & " projects completed"
+        Finally
+            btnRescan.Enabled = True
+        End Try
 
     End Sub
     Private Sub btlClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btlClose.Click
