@@ -3,6 +3,7 @@ Partial Public Class frmMultipleProjects
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent() Handles Me.Activated
+        If Me._componentsContainer IsNot Nothing Then Return
         Me._componentsContainer = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMultipleProjects))
         Me.LinksImageList = New System.Windows.Forms.ImageList(Me._componentsContainer)
