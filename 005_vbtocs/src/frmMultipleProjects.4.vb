@@ -5,6 +5,7 @@ Partial Public Class frmMultipleProjects
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent() Handles Me.Activated
+        If Me.GetProjectsListView IsNot Nothing Then Exit Sub
         Me._components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMultipleProjects))
         Me.GetLinksImageList = New System.Windows.Forms.ImageList(Me._components)
