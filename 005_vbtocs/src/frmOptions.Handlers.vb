@@ -591,6 +591,7 @@ Partial Public Class frmOptions
             frm.ListView = Me._stringSubstitutionsListView
             frm.IsAdd = True
             frm.ShowDialog()
+            frm.Dispose()
 
             ' The list is saved after the dialog closes, whatever its result, so whatever
             ' _stringSubstitutionsListView then holds is persisted.
@@ -626,6 +627,7 @@ Partial Public Class frmOptions
                     frm.ListView = Me._stringSubstitutionsListView
                     frm.ListViewItem = lvi
                     frm.ShowDialog()
+                    frm.Dispose()
 
                     SaveSubstitutionList()
                 End If
