@@ -37,22 +37,22 @@ Public Class frmProblem
                " FROM problem" & _
                " WHERE problemId = " & Me.problemId
         rowProblem = ModDatabaseCommon.ExecSqlReturnFirstRow(strSql)
-        Me.DescriptionLabel.Text = ErrorLogger.NvlString(rowProblem, 0)
-        Me.FileLabel.Text = ErrorLogger.NvlString(rowProblem, 1)
+        Me.DescriptionLabel.Text = ErrorLogger.NvlString(rowProblem, 5)
+        Me.FileLabel.Text = ErrorLogger.NvlString(rowProblem, 4)
         Me.VbEditor.Text = ErrorLogger.NvlString(rowProblem, 3)
         ' A non-empty value labels the snippet's first line with the stored number; otherwise the
         ' margin is hidden.
         If Not ErrorLogger.NvlString(rowProblem, 2) = vbNullString Then
-            Me.VbEditor.Document.Lines(0).CustomLineNumber = ErrorLogger.NvlString(rowProblem, 2)
+            Me.VbEditor.Document.Lines(0).CustomLineNumber = ErrorLogger.NvlString(rowProblem, 6)
             Me.VbEditor.LineNumberMarginVisible = True
         Else
             Me.VbEditor.LineNumberMarginVisible = False
         End If
-        Me.ProblemLabel.Text = ErrorLogger.NvlString(rowProblem, 4)
-        Me.SeverityLabel.Text = ErrorLogger.NvlString(rowProblem, 5)
+        Me.ProblemLabel.Text = ErrorLogger.NvlString(rowProblem, 2)
+        Me.SeverityLabel.Text = ErrorLogger.NvlString(rowProblem, 0)
         Me.problemTypeId = ModDatabaseCommon.GetInteger(rowProblem, 7)
         'resize description label height
-        Me.DescriptionLabel.Height = ErrorLogger.NvlString(DescriptionLabel) + 10
+        Me.DescriptionLabel.Height = System.Windows.Forms.TextRenderer.MeasureText(Me.DescriptionLabel.Text, Me.DescriptionLabel.Font, New System.Drawing.Size(Me.DescriptionLabel.Width, Integer.MaxValue), System.Windows.Forms.TextFormatFlags.WordBreak).Height + 10
         ' A blank or whitespace-only snippet collapses the code panel so no empty space is left
         ' for it.
         If Me.VbEditor.Text.Trim.Length = 0 Then Me.CodePanel.Height = 0
