@@ -350,11 +350,20 @@ Partial Public Class frmProjectConversionResults
                 ' file is read again.
                 _currentFileName = String.Empty
                 _currentFileId = 0
+                Dim cachedState As FileLineCrossReference = Nothing
                 If _fileStateCache.ContainsKey(fileScope) Then
+                    cachedState = _fileStateCache(fileScope)
                     _fileStateCache.Remove(fileScope)
                 End If
 
                 LoadCodeFiles(filePath, fileScope)
+                If _currentFileName = String.Empty Then
+                    _currentFileName = filePath
+                    _currentFileId = fileScope
+                    If cachedState IsNot Nothing AndAlso Not _fileStateCache.ContainsKey(fileScope) Then
+                        _fileStateCache.Add(fileScope, cachedState)
+                    End If
+                End If
             End If
         Catch ex As Exception
             HandleException(ex)
@@ -371,11 +380,11 @@ Partial Public Class frmProjectConversionResults
             End If
         End If
 
-        _isConverting = True
         If filePath = String.Empty Then Exit Sub
         ' Reopening the same path, compared case-insensitively, is a no-op. Callers that need a
         ' reload must clear _currentFileName first.
         If _currentFileName IsNot Nothing AndAlso _currentFileName.ToUpper() = filePath.ToUpper Then Exit Sub
+        _isConverting = True
         _currentFileId = fileId
         _isRecheck = True
 
