@@ -448,10 +448,12 @@ Partial Public Class frmProjectConversionResults
 
 		For Each dl In ctlEditor.Document.Lines
 			With dl
-				' Resets only the back and border colours. The yellow top and bottom borders set
-				' by HighlightLines are left as they are.
+				' Resets the back and border colours, including the yellow top and bottom borders
+				' set by HighlightLines.
 				.BackColor = Color.White
 				.BorderColor = Color.White
+				.BorderTopColor = Color.White
+				.BorderBottomColor = Color.White
 			End With
 		Next
 	End Sub
