@@ -74,7 +74,7 @@ Partial Class frmRecentlyConvertedProjects
         '
         'DateColumn
         '
-        Me.DateColumn.Text = "Total Notes"
+        Me.DateColumn.Text = "Last Accessed Date"
         Me.DateColumn.Width = 118
         '
         'ListContextMenu
@@ -91,7 +91,7 @@ Partial Class frmRecentlyConvertedProjects
         '
         'ExtraColumn
         '
-        Me.ExtraColumn.Text = "Last Accessed Date"
+        Me.ExtraColumn.Text = "Last Converted Version"
         '
         'frmRecentlyConvertedProjects
         '
