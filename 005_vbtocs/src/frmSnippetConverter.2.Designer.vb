@@ -295,7 +295,7 @@ Partial Class frmSnippetConverter
         '
         'SaveFileDialog1
         '
-        Me.SaveFileDialog1.Filter = "Visual Basic Files|*.vb|All Files|*.*"
+        Me.SaveFileDialog1.Filter = "C# Files|*.cs|All Files|*.*"
         Me.SaveFileDialog1.Title = "Set The Convert File Destination File To Save"
         '
         'frmSnippetConverter
