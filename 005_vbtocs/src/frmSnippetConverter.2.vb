@@ -71,6 +71,7 @@ Public Class frmSnippetConverter
     Private Sub PasteFromClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClipboardToolStripMenuItem.Click
         Try
             Me.seVb.Text = My.Computer.Clipboard.GetText
+            Me.mIsPaste = True
         Catch ex As Exception
             ErrorLogger.Exception(ex)
         End Try
@@ -89,8 +90,9 @@ Public Class frmSnippetConverter
     Private Sub CopyAllTextToClipboardToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToFileToolStripMenuItem.Click
         Try
             Dim f As New SaveFileDialog
-            f.ShowDialog()
-            VisualStudioVersions.OpenFilewrite(f.FileName, Me.seCSharp.Text)
+            If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                VisualStudioVersions.OpenFilewrite(f.FileName, Me.seCSharp.Text)
+            End If
         Catch ex As Exception
             ErrorLogger.Exception(ex)
         End Try
@@ -297,7 +299,9 @@ Public Class frmSnippetConverter
 
             Select Case e.Source
                 Case PasteDragDropSource.Paste
-                    e.DragEventArgs.Effect = DragDropEffects.All
+                    If e.DragEventArgs IsNot Nothing Then
+                        e.DragEventArgs.Effect = DragDropEffects.All
+                    End If
 
                     Dim txt As String = VisualStudioVersions.RegularExpressionPasteCodeTag
 
