@@ -1,7 +1,7 @@
 Module modAutosizeComboBox
 
   ' The Api call to set and get the DropDown Width.
-  Private Declare Function SendMessageLong Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lParam As Long) As Long
+  Private Declare Function SendMessageLong Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
   ' The constants that will be used to set and get the DropDown Width.
   Private Const CB_SETDROPPEDWIDTH As Integer = &H160
@@ -9,14 +9,14 @@ Module modAutosizeComboBox
 
   ' This needed structure for DrawText API call.
   Private Structure RECT
-    Dim Left As Long
-    Dim Top As Long
-    Dim Right As Long
-    Dim Bottom As Long
+    Dim Left As Integer
+    Dim Top As Integer
+    Dim Right As Integer
+    Dim Bottom As Integer
   End Structure
 
   ' Draws Formatted text in the given rectangle.
-  Private Declare Function DrawText Lib "user32" Alias "DrawTextA" (ByVal hdc As Long, ByVal lpStr As String, ByVal nCount As Long, ByVal lpRect As RECT, ByVal wFormat As Long) As Long
+  Private Declare Function DrawText Lib "user32" Alias "DrawTextA" (ByVal hdc As Integer, ByVal lpStr As String, ByVal nCount As Integer, ByRef lpRect As RECT, ByVal wFormat As Integer) As Integer
 
   ' Retrieves text and calculates the Left,Top,Right, and Bottom of its Bounding
   ' Rectangle using the defined Format options.
@@ -69,12 +69,12 @@ Module modAutosizeComboBox
       .FontSize = Combo.FontSize
       .FontBold = Combo.FontBold
       .FontItalic = Combo.FontItalic
-      .FontUnderline = Combo.FontItalic
+      .FontUnderline = Combo.FontUnderline
     End With
     ' Set only after the swap, so L0 restores the font only when it was changed.
     WasChanged = True
     ' Get the Length of each string in the list.
-    For I = 0 To ItemsList
+    For I = 0 To ItemsList - 1
       llRet = DrawText(FrmHdc, Combo.List(I), -1, LB, DT_CALCRECT)
       ' Measured text width plus 20; text measuring 130 wide gives 150.
       NewLen = LB.Right - LB.Left + 20
