@@ -163,6 +163,9 @@ Public Class HighlightPanel
     End Property
 
 
+    ' Image copy last taken from IconImageList
+    Private m_imListIcon As Image
+
     ' Handle repaint events - paint the panel with the icon, title, and desc
     Private Sub HighlightPanelPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim graphic As Graphics = e.Graphics
@@ -171,7 +174,11 @@ Public Class HighlightPanel
         If Not IconImageList Is Nothing Then
             ' While an image list is set, every repaint overwrites Icon with the list entry, so an
             ' Icon assigned directly only shows when IconImageList is Nothing.
-            Icon = IconImageList.Images(IconImageIndex())
+            If Not m_imListIcon Is Nothing Then
+                m_imListIcon.Dispose()
+            End If
+            m_imListIcon = IconImageList.Images(IconImageIndex())
+            Icon = m_imListIcon
         End If
         If Not Icon Is Nothing Then
             graphic.DrawImage(Icon, 0, 0)
@@ -209,6 +216,7 @@ Public Class HighlightPanel
         ' The description spans the full panel width from x = 0 and takes the height left below
         ' the title row.
         graphic.DrawString(Description, TitleFont, brush, New RectangleF(0, titleSize.Height + 3, Me.Width(), Me.Height() - 3 - titleSize.Height))
+        brush.Dispose()
     End Sub
 
     ''' <summary>
