@@ -19,13 +19,12 @@ Public NotInheritable Class HttpRequestSender
 
     Public Function SendGet(ByVal queryString As String) As Boolean
         Try
-            _baseUrl += "?" & queryString
-            Dim url As New Uri(_baseUrl)
+            Dim url As New Uri(_baseUrl & "?" & queryString)
             Dim request As WebRequest = HttpWebRequest.Create(url)
             request.Credentials = CredentialCache.DefaultCredentials
             ' GetResponse throws WebException for error status codes, so those go to the Catch and
             ' StatusText keeps its previous value.
-            Dim response As HttpWebResponse = CType(request.GetResponse, HttpWebResponse)
+            Using response As HttpWebResponse = CType(request.GetResponse, HttpWebResponse)
             StatusText = response.StatusDescription
             Dim dataStream As Stream = response.GetResponseStream()
             Dim reader As New StreamReader(dataStream)
@@ -33,6 +32,7 @@ Public NotInheritable Class HttpRequestSender
             reader.Close()
             dataStream.Close()
             response.Close()
+            End Using
             Return True
         Catch ex As Exception
             ResponseBody = ex.Message
@@ -42,8 +42,7 @@ Public NotInheritable Class HttpRequestSender
 
     Public Function SendPost(ByVal postStr As String) As Boolean
         Try
-            _baseUrl += "?" & postStr
-            Dim url As New Uri(_baseUrl)
+            Dim url As New Uri(_baseUrl & "?" & postStr)
             Dim request As WebRequest = WebRequest.Create(url)
             request.Credentials = CredentialCache.DefaultCredentials
             ' Specify the method.
@@ -51,16 +50,17 @@ Public NotInheritable Class HttpRequestSender
             ' Set the content type to the correct value.
             request.ContentType = "application/x-www-form-urlencoded"
             ' Encode the posted data.
-            Dim postByteArray As Object = System.Text.Encoding.ASCII.GetBytes(_baseUrl)
+            Dim postByteArray As Object = System.Text.Encoding.ASCII.GetBytes(postStr)
             ' ContentLength must match the number of bytes written below, or the request fails.
             request.ContentLength = postByteArray.Length
             ' Write the data out.
-            Dim dataStream As Stream = request.GetRequestStream()
+            Using dataStream As Stream = request.GetRequestStream()
             dataStream.Write(postByteArray, 0, postByteArray.Length)
             ' The request stream must be closed before GetResponse is called.
             dataStream.Close()
+            End Using
             ' Get the response.
-            Dim response As HttpWebResponse = CType(request.GetResponse, HttpWebResponse)
+            Using response As HttpWebResponse = CType(request.GetResponse, HttpWebResponse)
             ' Normally when cross posting, you'd want to check the status before proceeding with the HTML display.
             StatusText = response.StatusDescription
             ' Display the contents of the page.
@@ -72,6 +72,7 @@ Public NotInheritable Class HttpRequestSender
             ' Closing the response returns the connection to the pool; leaving it open can stall
             ' later requests to the same host.
             response.Close()
+            End Using
             Return True
         Catch ex As Exception
             ResponseBody = ex.Message
