@@ -278,6 +278,10 @@ Public MustInherit Class AggregateLogicalLine
         End If
         Dim ll As LogicalLine
         For Each ll In LogicalLines.Contents
+            If ll.IsAttributeLine Then
+                lc.Add(ll)
+                Continue For
+            End If
             If ll.IsAggregateLogicalLine Then
                 lc.Add(DirectCast(ll, AggregateLogicalLine).AllAttributeLines)
             End If
