@@ -439,6 +439,8 @@ Public Class ClassLine
                 If superclassModifiers Is Nothing Then
                     superclassModifiers = New ModifierTokenCollection
                     superclassModifiers.ForcePublic()
+                    CType(ancestor, ClassLine).Modifiers = superclassModifiers
+                    CType(ancestor, ClassLine).ReconvertLogicalLine()
                 ElseIf Not superclassModifiers.IsPublic Then
                     superclassModifiers.ForcePublic()
                     ' The ancestor's header was already converted, so it has to be converted again
@@ -449,7 +451,9 @@ Public Class ClassLine
                 If superclassModifiers Is Nothing Then
                     superclassModifiers = New ModifierTokenCollection
                     superclassModifiers.ForceProtected()
-                ElseIf Not superclassModifiers.IsPrivate Then
+                    CType(ancestor, ClassLine).Modifiers = superclassModifiers
+                    CType(ancestor, ClassLine).ReconvertLogicalLine()
+                ElseIf Not superclassModifiers.IsPublic AndAlso Not superclassModifiers.IsProtected Then
                     superclassModifiers.ForceProtected()
                     CType(ancestor, ClassLine).ReconvertLogicalLine()
                 End If
