@@ -267,9 +267,9 @@ Public MustInherit Class CompilerError
 
         If Not Me.Project.vbFiles.ContainsKey(f) Then
             For Each key As String In Me.Project.vbFiles.Keys
-                ' The pattern "\*" & f matches a key that starts with a backslash and ends with f
-                ' in any directory.
-                If key = f.ToUpper OrElse key Like "\*" & f.ToUpper Then
+                ' The pattern "*\" & f matches a key whose last path segment is f, in any
+                ' directory.
+                If key = f.ToUpper OrElse key Like "*\" & f.ToUpper Then
                     Return CType(Me.Project.vbFiles(key), VBFile)
                 End If
             Next
@@ -910,7 +910,7 @@ Public MustInherit Class CompilerError
                         End If
                         x += 1
                     Case ","c
-                        If Not openQuote Then
+                        If Not openQuote AndAlso parenCount = 0 AndAlso bracketCount = 0 AndAlso bracesCount = 0 Then
                             cmaCount += 1
                         End If
                         x += 1
@@ -969,7 +969,7 @@ Public MustInherit Class CompilerError
                         x += 1
                 End Select
             Next i
-            ' Commas outside quotes are counted, so argNbr is 1-based.
+            ' Commas outside quotes and outside nested brackets are counted, so argNbr is 1-based.
             argNbr = cmaCount + 1
             ' The scan stops with x counting the characters to the right of the stopping bracket
             ' or operator, so this is the index just before it. For example, with "Foo(a, b"
