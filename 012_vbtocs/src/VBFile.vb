@@ -577,9 +577,10 @@ Public Class VBFile
                 iti.ResolveIdentifier(True)
                 Dim cSharpNamespaceName = iti.ToTargetLanguage
                 cSharpNamespaceName = CorrectNamespace(cSharpNamespaceName)
+                If TargetNamespaceNames.ContainsKey(cSharpNamespaceName) Then Continue For
                 TargetLines.Add("using " & cSharpNamespaceName & ";")
-                ' Hashtable.Add throws on an existing key, so each resolved C# name must be
-                ' unique. A repeat ends this file's conversion through the outer Catch.
+                ' Hashtable.Add throws on an existing key, so a C# name already listed is
+                ' skipped above and its using line is written only once.
                 TargetNamespaceNames.Add(cSharpNamespaceName, cSharpNamespaceName)
             Next
 
