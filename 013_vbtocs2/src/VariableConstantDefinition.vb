@@ -532,7 +532,8 @@ Public MustInherit Class VariableConstantDefinition
 
             Value = CreateValue()
             If IsNumeric(defaultVal) Then
-                If CInt(defaultVal) = CDbl(defaultVal) Then
+                If CDbl(defaultVal) = Math.Truncate(CDbl(defaultVal)) AndAlso _
+                    CDbl(defaultVal) >= Integer.MinValue AndAlso CDbl(defaultVal) <= Integer.MaxValue Then
                     Value.Add(New IntegerToken(CInt(defaultVal)))
                 Else
                     Value.Add(New FloatingPointToken(CDbl(defaultVal)))
