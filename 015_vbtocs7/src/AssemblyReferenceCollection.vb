@@ -50,6 +50,7 @@ Public NotInheritable Class AssemblyReferenceCollection
     Private _keywordCache As IKeywordCache = New KeywordCache2
 
     Public Sub PopulateKeywordCache(pr As VBProjectFile)
+        If _keywordCache Is Nothing Then _keywordCache = New KeywordCache2
         _keywordCache.PopulateFrom(pr)
     End Sub
 
