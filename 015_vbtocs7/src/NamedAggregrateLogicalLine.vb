@@ -171,6 +171,7 @@ Public MustInherit Class NamedAggregrateLogicalLine
         If Modifiers.IsDefault AndAlso ContainingTypeLine() IsNot Nothing Then ContainingTypeLine.DefaultProperty = Me
 
         'Next token after the modifiers
+        If NameIndex + 1 >= Me.Tokens.ContentsCount Then Return False
         Dim nameToken As Token = Me.Tokens.Contents(NameIndex + 1)
         Dim nextLogicalToken As Token = nameToken.NextLogicalToken
 
