@@ -75,9 +75,13 @@ addNamespaceLine:
             If Not Me.Contains(s) Then Return False
             Dim ns As NamespaceLineCollection = Me.Item(s)
             If ns.ContentsCount = 0 Then Return False
-            Dim n As NamespaceLine = ns(0)
-            term.Definition = n.Name
-            Return True
+            For Each n As NamespaceLine In ns.Contents
+                If Not n Is Nothing Then
+                    term.Definition = n.Name
+                    Return True
+                End If
+            Next
+            Return False
         Catch ex As Exception
             HandleException(ex)
             Return False
