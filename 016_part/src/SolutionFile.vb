@@ -15,7 +15,7 @@ Public NotInheritable Class SolutionFile
 
     Public Sub LoadProjects()
         Dim line As String
-        ' Any failure while reading or parsing is swallowed. Lines and Projects then keep whatever
+        ' Any failure while reading or parsing is passed on to the caller. Lines and Projects then keep whatever
         ' they held before the error, which may be Nothing.
         Try
             Dim errorMessage As String = String.Empty
@@ -31,6 +31,7 @@ Public NotInheritable Class SolutionFile
                 End If
             Next
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
