@@ -15,19 +15,19 @@ Public Class PostData
 
 	Public Function GetMethod(ByVal parString As String) As Boolean
 		Try
-			postCgi = postCgi + "?" + parString
-			Dim req As WebRequest = WebRequest.Create(New Uri(postCgi))
+			Dim req As WebRequest = WebRequest.Create(New Uri(postCgi + "?" + parString))
 			req.Credentials = CredentialCache.DefaultCredentials
 			' An HTTP error status makes GetResponse throw a WebException, so it is reported
 			' through the False path.
-			Dim resp As HttpWebResponse = req.GetResponse()
-			status = resp.StatusDescription
-			Dim dataStream As Stream = resp.GetResponseStream()
-			Dim reader As StreamReader = New StreamReader(dataStream)
-			dataLine = reader.ReadToEnd()
-			reader.Close()
-			dataStream.Close()
-			resp.Close()
+			Using resp As HttpWebResponse = req.GetResponse()
+				status = resp.StatusDescription
+				Dim dataStream As Stream = resp.GetResponseStream()
+				Dim reader As StreamReader = New StreamReader(dataStream)
+				dataLine = reader.ReadToEnd()
+				reader.Close()
+				dataStream.Close()
+				resp.Close()
+			End Using
 			Return True
 		Catch e As Exception
 			dataLine = e.Message
@@ -47,18 +47,19 @@ Public Class PostData
 			' ContentLength must be set before GetRequestStream and must match the bytes written.
 			req.ContentLength = byteArray.Length
 
-			Dim dataStream As Stream = req.GetRequestStream()
-			dataStream.Write(byteArray, 0, byteArray.Length)
-			dataStream.Close()
+			Using dataStream As Stream = req.GetRequestStream()
+				dataStream.Write(byteArray, 0, byteArray.Length)
+			End Using
 
-			Dim resp As HttpWebResponse = req.GetResponse()
-			status = resp.StatusDescription
-			Dim respstream As Stream = resp.GetResponseStream()
-			Dim reader As StreamReader = New StreamReader(respstream)
-			dataLine = reader.ReadToEnd()
-			reader.Close()
-			respstream.Close()
-			resp.Close()
+			Using resp As HttpWebResponse = req.GetResponse()
+				status = resp.StatusDescription
+				Dim respstream As Stream = resp.GetResponseStream()
+				Dim reader As StreamReader = New StreamReader(respstream)
+				dataLine = reader.ReadToEnd()
+				reader.Close()
+				respstream.Close()
+				resp.Close()
+			End Using
 			Return True
 		Catch e As Exception
 			dataLine = e.Message
