@@ -145,9 +145,9 @@ Public Module Tracker
     Private Sub InsertIntoParStrings(ByVal parString As String)
         Try
             Dim f As String = CommonApplicationDataPath() & Guid.NewGuid.ToString & ".par"
-            Dim sw As New System.IO.StreamWriter(f)
-            sw.Write(SimpleEncrypt(parString))
-            sw.Close()
+            Using sw As New System.IO.StreamWriter(f)
+                sw.Write(SimpleEncrypt(parString))
+            End Using
         Catch ex As Exception
             HandleException(ex)
         End Try
