@@ -237,6 +237,7 @@ Module modVbtocs
             f.Show()
 
         Catch ex As Exception
+            HandleException(ex)
         End Try
     End Sub
 
