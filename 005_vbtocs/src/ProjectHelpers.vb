@@ -960,7 +960,7 @@ Public Module ProjectHelpers
 
 #End Region
     ''' <summary>
-    ''' A trailing pgString is dropped before matching. A root of 248 characters or more, or any
+    ''' A trailing pgString is dropped before matching. A path of 248 characters or more, or any
     ''' exception, gives False.
     ''' </summary>
     Public Function IsValidPath(ByVal path As String) As Boolean
@@ -969,7 +969,7 @@ Public Module ProjectHelpers
         End If
         Try
             If Regex.IsMatch(path, CRegularExpr) Then
-                If System.IO.Path.GetPathRoot(path).Length >= 248 Then
+                If path.Length >= 248 Then
                     Return False
                 End If
                 Return True
