@@ -699,7 +699,7 @@ Public Module ModPrintReports
                         dt.Rows.Add(New Object() {csStartLineNbr + vbFileOffset, vbLineText, csLineNbr, csLineText})
                         ' A VB line ending in " _" continues on the next physical line, and each
                         ' continuation gets its own row with blank C# cells.
-                        Do While vbLineText Like "* _"
+                        Do While vbLineText Like "* _" AndAlso csStartLineNbr + vbFileOffset <= vbFileLines.Length - 1
                             vbFileOffset += 1
                             vbLineText = vbFileLines(csStartLineNbr - 1 + vbFileOffset)
                             dt.Rows.Add(New Object() {csStartLineNbr + vbFileOffset, vbLineText, "", ""})
