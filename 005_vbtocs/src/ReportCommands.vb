@@ -778,6 +778,7 @@ Public Module ReportCommands
 
     Catch expt As Exception
 
+      ErrorLogger.HideBusy()
       ErrorLogger.LogError(expt)
       MsgBox(StringResources.GetString(730041823), MsgBoxStyle.Exclamation, StringResources.GetString(730041612))
 
