@@ -168,6 +168,7 @@ Partial Public Class frmMain
         Try
             Dim frm As New frmCreateVbtocsClean
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As System.Exception
             HandleException(ex)
         End Try
@@ -399,6 +400,7 @@ Partial Public Class frmMain
         Try
             Dim frm As New frmAddVBFilesToProjects
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As System.Exception
             HandleException(ex)
         End Try
