@@ -106,6 +106,17 @@ Public Class GroupWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheCompileToolReadsABuildWithTenFailedProjectsAsFailed()
+        ' modVbtocs is Friend in the program: the compile tool's reader of devenv's results file is reached by reflection.
+        Dim read As Reflection.MethodInfo = GetType(ModCommon).Assembly.GetType("vbtocs.modVbtocs").GetMethod("CompileResultFromResultsFile")
+        Dim results As String = NewFolder() & "compilerresults_1.txt"
+        File.WriteAllText(results, "========== Build: 0 succeeded, 10 failed, 0 up-to-date, 0 skipped ==========" & vbCrLf)
+        Assert.Equal("Fail", read.Invoke(Nothing, New Object() {results}).ToString())
+        File.WriteAllText(results, "========== Build: 1 succeeded, 0 failed, 0 up-to-date, 0 skipped ==========" & vbCrLf)
+        Assert.Equal("Success", read.Invoke(Nothing, New Object() {results}).ToString())
+    End Sub
+
     ''' <summary>
     ''' A control of a window's designer, by its field name (Friend in the program).
     ''' </summary>
