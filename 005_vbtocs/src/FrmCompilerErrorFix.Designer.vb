@@ -82,6 +82,7 @@ Partial Class frmCompilerErrorFix
         '
         Me.btnCancel.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnCancel.ImageIndex = 32
+        Me.btnCancel.ImageList = Me.ImageList1
         Me.btnCancel.Location = New System.Drawing.Point(8, 412)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(56, 24)
