@@ -117,6 +117,59 @@ Public Class GroupWindowTests
         Assert.Equal("Success", read.Invoke(Nothing, New Object() {results}).ToString())
     End Sub
 
+    <Fact>
+    Public Sub TheGroupsCompilerErrorTextsListOnlyTheRowsOfThePickedNumberAndText()
+        OpenNewDatabase()
+        Dim groupId As Integer = GetOrInsertProjectGroupNamed("Texts group")
+        Dim projectId As Integer = InsertOrFindProject(WriteConsoleProject(NewFolder()))
+        InsertProjectGroupProject(groupId, projectId)
+        ' An error of another number whose text holds the first one's text, and two texts that the LIKE wildcard _ would join.
+        InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0103", False), 0, 0, "CS0103", "The name 'Missing' does not exist", "Module1.cs", False, 3, 3, "Missing()", "Missing();", "Missing();", 0, 0, 0)
+        InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0234", False), 0, 0, "CS0234", "In N: The name 'Missing' does not exist", "Module1.cs", False, 4, 4, "N.Missing()", "N.Missing();", "N.Missing();", 0, 0, 0)
+        InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0246", False), 0, 0, "CS0246", "The type 'My_Type' could not be found", "Module1.cs", False, 5, 5, "Dim t As My_Type", "My_Type t;", "My_Type t;", 0, 0, 0)
+        InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0246", False), 0, 0, "CS0246", "The type 'MyXType' could not be found", "Module1.cs", False, 6, 6, "Dim t As MyXType", "MyXType t;", "MyXType t;", 0, 0, 0)
+        Using texts As New frmCompilerErrorTextForGroup(groupId)
+            texts.Show()
+            Application.DoEvents()
+            Dim list As ListView = Field(Of ListView)(texts, "lvErrorText")
+            Dim rows As ListView = Field(Of ListView)(texts, "lvErrors")
+            For Each vbLine As String In {"Missing()", "N.Missing()", "Dim t As My_Type", "Dim t As MyXType"}
+                Dim errorText As String = ExecSqlReturnFirstString("SELECT ErrorText FROM CompilerError WHERE VBLineText = ?", vbLine)
+                list.SelectedItems.Clear()
+                list.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = errorText).Selected = True
+                Application.DoEvents()
+                Assert.Equal({vbLine}, rows.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text).ToArray())
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheGroupsCompilerErrorCodesListTheChosenCodesErrorsAndOpenItsProjects()
+        OpenNewDatabase()
+        Dim groupId As Integer = GetOrInsertProjectGroupNamed("Codes group")
+        Dim projectId As Integer = InsertOrFindProject(WriteConsoleProject(NewFolder()))
+        InsertProjectGroupProject(groupId, projectId)
+        InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0103", False), 0, 0, "CS0103", "The name 'x' does not exist", "Module1.cs", False, 3, 3, "x", "x;", "x;", 0, 0, 0)
+        Using codes As New frmCompileErrorsForGroup(groupId)
+            codes.Show()
+            Application.DoEvents()
+            Field(Of ListView)(codes, "ErrorCodesListView").Items(0).Selected = True
+            Application.DoEvents()
+            ' The errors list: the project with the code and its count.
+            Dim projectName As String = ExecSqlReturnFirstString("SELECT Name FROM Project WHERE Id = ?", projectId)
+            Assert.Equal({projectName, "CS0103", "1"}, Field(Of ListView)(codes, "ErrorsListView").Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(i) i.Text).ToArray())
+            ' A double-click on the projects list opens the results window of that project.
+            Dim projects As ListView = Field(Of ListView)(codes, "ProjectsListView")
+            projects.Items(0).Selected = True
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(projects, {EventArgs.Empty})
+            Application.DoEvents()
+            Dim results As frmProjectConversionResults = Application.OpenForms.OfType(Of frmProjectConversionResults)().SingleOrDefault()
+            Assert.NotNull(results)
+            Assert.Equal(projectId, results.ProjectId)
+            results.Close()
+        End Using
+    End Sub
+
     ''' <summary>
     ''' A control of a window's designer, by its field name (Friend in the program).
     ''' </summary>
