@@ -91,6 +91,7 @@ Public Class frmSnippetConverter
     Private Sub ClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteItem.Click
         Try
             VbEditor.Text = My.Computer.Clipboard.GetText()
+            Me.m_blnVbClick = True
         Catch ex As Exception
             HandleException(ex)
         End Try
