@@ -32,6 +32,20 @@ Public Class SnippetTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AClickIntoTheEditorKeepsTheCodePastedFromTheMenu()
+        Using snippet As New frmSnippetConverter
+            snippet.Show()
+            Application.DoEvents()
+            Clipboard.SetText("Dim x As Integer = 5")
+            Item(Of ToolStripMenuItem)(snippet, "PasteItem").PerformClick()
+            Dim editor As Control = Item(Of Control)(snippet, "VbEditor")
+            ' The editor's own click handler, as a click into it runs it.
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, New Object() {EventArgs.Empty})
+            Assert.Equal("Dim x As Integer = 5", editor.Text)
+        End Using
+    End Sub
+
     ''' <summary>
     ''' A control or item of the window's designer, by its field name (Friend in the program).
     ''' </summary>
