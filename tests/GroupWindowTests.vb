@@ -170,6 +170,61 @@ Public Class GroupWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheGroupToolsScansRunOneAtATimeAndCountAfresh()
+        OpenNewDatabase()
+        Dim groupId As Integer = GetOrInsertProjectGroupNamed("Scan group")
+        Dim projectIds As New List(Of Integer)
+        Dim projectFiles As New List(Of String)
+        For i As Integer = 1 To 3
+            projectFiles.Add(WriteConsoleProject(NewFolder()))
+            projectIds.Add(InsertOrFindProject(projectFiles.Last()))
+            InsertProjectGroupProject(groupId, projectIds.Last())
+        Next
+        File.Delete(projectFiles(1))
+        File.Delete(projectFiles(2))
+
+        ' A second Rescan clicked while the first one runs (it pumps messages between rows) does not start inside it.
+        Using missing As New frmFindMissingProjects With {.ProjectGroupId = groupId}
+            missing.Show()
+            Application.DoEvents()
+            Dim rescan As Button = Field(Of Button)(missing, "btnRescan")
+            missing.BeginInvoke(New MethodInvoker(AddressOf rescan.PerformClick))
+            rescan.PerformClick()
+            Application.DoEvents()
+            Assert.Equal("2 projects completed", Field(Of Label)(missing, "lblStatus").Text)
+        End Using
+
+        ' The same for the VB version screen; a second scan also resets the VB 2013 row (row 6) it no longer finds.
+        File.WriteAllText(projectFiles(0), File.ReadAllText(projectFiles(0)).Replace("ToolsVersion=""15.0""", "ToolsVersion=""12.0"""))
+        Using versions As New frmDetermineVBVersion
+            versions.ProjectGroupIds.AddRange(projectIds)
+            versions.Show()
+            Application.DoEvents()
+            Dim scan As Button = Field(Of Button)(versions, "btnScan")
+            versions.BeginInvoke(New MethodInvoker(AddressOf scan.PerformClick))
+            scan.PerformClick()
+            Application.DoEvents()
+            Dim rows As ListView.ListViewItemCollection = Field(Of ListView)(versions, "LvVersions").Items
+            Assert.Equal({"1", "2"}, {rows(6).SubItems(2).Text, rows(5).SubItems(2).Text})
+            File.Delete(projectFiles(0))
+            scan.PerformClick()
+            Assert.Equal({"0", "3"}, {rows(6).SubItems(2).Text, rows(5).SubItems(2).Text})
+        End Using
+
+        ' Cancel, clicked while a scan runs, closes the screen and ends the scan after the project at hand.
+        Using versions As New frmDetermineVBVersion
+            versions.ProjectGroupIds.AddRange(projectIds)
+            versions.Show()
+            Application.DoEvents()
+            Dim cancel As Button = Field(Of Button)(versions, "BtnCancel")
+            versions.BeginInvoke(New MethodInvoker(AddressOf cancel.PerformClick))
+            Field(Of Button)(versions, "btnScan").PerformClick()
+            Assert.False(versions.Visible)
+            Assert.Equal(1, versions.NewUndetermined)
+        End Using
+    End Sub
+
     ''' <summary>
     ''' A control of a window's designer, by its field name (Friend in the program).
     ''' </summary>
