@@ -908,7 +908,7 @@ Public MustInherit Class CompilerError
 						End If
 						i += 1
 					Case ","c
-						If Not insideQuote Then nbrCommas += 1
+						If Not insideQuote AndAlso nbrParens = 0 AndAlso nbrBrackets = 0 AndAlso nbrBraces = 0 Then nbrCommas += 1
 						i += 1
 					Case ":"c
 						If Not insideQuote AndAlso nbrParens = 0 AndAlso nbrBrackets = 0 AndAlso nbrBraces = 0 Then Exit For
