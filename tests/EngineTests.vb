@@ -3,9 +3,15 @@ Public Class EngineTests
 
     ''' <summary>
     ''' Compiles C# text with CodeDom's C# compiler and runs its Main, returning what it printed.
+    ''' With a library, the program is written beside it and references it.
     ''' </summary>
-    Private Shared Function CompileAndRun(ByVal csharp As String) As String
+    Private Shared Function CompileAndRun(ByVal csharp As String, Optional ByVal library As String = Nothing) As String
         Dim parameters As New CompilerParameters({"System.dll", "System.Core.dll", "System.Data.dll", "System.Xml.dll", "System.Xml.Linq.dll", "Microsoft.VisualBasic.dll"}) With {.GenerateExecutable = True, .GenerateInMemory = True}
+        If library IsNot Nothing Then
+            parameters.ReferencedAssemblies.Add(library)
+            parameters.GenerateInMemory = False
+            parameters.OutputAssembly = Path.Combine(Path.GetDirectoryName(library), "Program.exe")
+        End If
         Dim results As CompilerResults
         Using provider As New Microsoft.CSharp.CSharpCodeProvider()
             results = provider.CompileAssemblyFromSource(parameters, csharp)
@@ -352,6 +358,56 @@ Public Class EngineTests
             "        Console.WriteLine(s.Split(vbTab(0))(1))"), VisualStudioVersionEnum.VS2017)
 
         Assert.Equal("b" & vbLf, CompileAndRun(csharp))
+    End Sub
+
+    <Fact>
+    Public Sub ABaseClassIsMadeAsVisibleAsTheProtectedClassDerivedFromIt()
+        Dim csharp As String = ConvertText(MainModule(
+            "        Console.WriteLine(New Outer().Bases())") & vbCrLf & String.Join(vbCrLf, {
+            "Public Class Outer",
+            "    Private Class Hidden",
+            "    End Class",
+            "    Protected Class FromHidden",
+            "        Inherits Hidden",
+            "    End Class",
+            "    Protected Class FromBase",
+            "        Inherits Base",
+            "    End Class",
+            "    Public Function Bases() As String",
+            "        Return GetType(FromHidden).BaseType.Name & "" "" & GetType(FromBase).BaseType.Name",
+            "    End Function",
+            "End Class",
+            "Public Class Base",
+            "End Class"}), VisualStudioVersionEnum.VS2017)
+
+        Assert.Contains("public class Base", csharp)
+        Assert.Equal("Hidden Base" & vbLf, CompileAndRun(csharp))
+    End Sub
+
+    <Fact>
+    Public Sub AProjectImportGivenTwiceInOtherCasingIsWrittenOnce()
+        Dim script As New VBScriptProject(Split(MainModule("        Console.WriteLine(New XmlDocument().GetType().Name)"), vbCrLf))
+        For Each name As String In {"System", "System.Xml", "System.XML"}
+            script.ImportDefinitions.Add(name, name)
+        Next
+        script.DoConversion()
+
+        Assert.Equal("XmlDocument" & vbLf, CompileAndRun(script.ConvertedText()))
+    End Sub
+
+    <Fact>
+    Public Sub AnOmittedLongArgumentOfALibraryMayLieOutsideTheIntegerRange()
+        Dim library As String = Path.Combine(NewFolder(), "Sizes.dll")
+        Using provider As New Microsoft.CSharp.CSharpCodeProvider()
+            Dim built As CompilerResults = provider.CompileAssemblyFromSource(New CompilerParameters({"System.dll"}) With {.OutputAssembly = library},
+                "namespace Sizes { public static class Calc { public static long Sum(long a = 5000000000L, long b = 1) { return a + b; } } }")
+            Assert.Equal(0, built.Errors.Count)
+        End Using
+        Dim script As New VBScriptProject(Split(MainModule("        Console.WriteLine(Sizes.Calc.Sum(, 3))"), vbCrLf))
+        script.References.Add(New AssemblyReference With {.Name = "Sizes", .AssemblyName = "Sizes", .FileName = library, .Project = script})
+        script.DoConversion()
+
+        Assert.Equal("5000000003" & vbLf, CompileAndRun(script.ConvertedText(), library))
     End Sub
 
 End Class
