@@ -44,7 +44,7 @@ Public Class frmCompileProjects
 
         Dim result As String = ElapsedTime.ToString
         Dim arr() As String = Split(result, ":")
-        arr(UBound(arr)) = FormatNumber(arr(UBound(arr)), -1, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+        arr(UBound(arr)) = FormatNumber(Double.Parse(arr(UBound(arr)), Globalization.CultureInfo.InvariantCulture), -1, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         If CDbl(arr(UBound(arr))) < 10 Then
             arr(UBound(arr)) = "0" & arr(UBound(arr))
         End If
@@ -90,10 +90,10 @@ Public Class frmCompileProjects
                 TotalProjects = ProcessList.Count
                 ' The count check above guarantees that Maximum is at least 1.
                 With ProgressBar1
-                    .Minimum = 1
+                    .Minimum = 0
                     .Maximum = TotalProjects
                     .Step = 1
-                    .Value = 1
+                    .Value = 0
                 End With
 
                 While i < TotalProjects
