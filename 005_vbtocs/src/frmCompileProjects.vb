@@ -145,6 +145,7 @@ Public Class frmCompileProjects
                         If RunningProcesses.Count >= ParallelProcesses Then
                             Log("Waiting for exited processes")
                             While Not RemoveExitedProcesses()
+                                Application.DoEvents()
                                 If StopCompiling Then Exit While
                                 If RunningProcesses.Count = 0 Then
                                     Exit While
