@@ -81,14 +81,14 @@ Public Class frmCompileErrorsForGroup
         If lvItem Is Nothing Then
             Exit Sub
         End If
-        Dim projectName As String
-        projectName = lvItem.Text
-        LoadErrorForProject(projectName)
+        Dim errorMessage As String
+        errorMessage = lvItem.Text
+        LoadErrorForProject(errorMessage)
         ' Both lower lists are refreshed from the same selected message text.
-        LoadErrorsForGroup(projectName)
+        LoadErrorsForGroup(errorMessage)
 
     End Sub
-    Private Sub LoadErrorsForGroup(ByVal errorCode As String)
+    Private Sub LoadErrorsForGroup(ByVal errorMessage As String)
         ProjectsListView.Items.Clear()
         Dim sqlStr As String = "select p.Name, FileName, e.Body, e.RawError, e.Entity, ProjectErrorCodeId, e.ProjectId" & _
                 " from ProjectErrorCodes e" & _
@@ -98,7 +98,7 @@ Public Class frmCompileErrorsForGroup
                 " and e.ErrorMessage = '{0}'"
         ' Single quotes are doubled to keep the text inside the SQL literal, e.g. can't becomes
         ' can''t; {0} is the message and {1} the group id.
-        sqlStr = String.Format(sqlStr, Replace(errorCode, "'", "''"), mProjectGroupId)
+        sqlStr = String.Format(sqlStr, Replace(errorMessage, "'", "''"), mProjectGroupId)
         Dim newListVwItem As ListViewItem
         For Each myRow As DataRow In ExecSqlReturnDataRows(sqlStr)
             newListVwItem = New ListViewItem(CStr(myRow(1)))
@@ -109,7 +109,7 @@ Public Class frmCompileErrorsForGroup
         ProjectsListView.EnableColumnSorting()
         ProjectsListView.SetColors()
     End Sub
-    Private Sub LoadErrorForProject(ByVal projectName As String)
+    Private Sub LoadErrorForProject(ByVal errorMessage As String)
         Try
             ErrorsListView.Items.Clear()
             Dim sqlStr As String = "select p.Name, e.errorMessage, Count(*)" & _
@@ -122,7 +122,7 @@ Public Class frmCompileErrorsForGroup
                     " order by p.Name"
             ' Here the group id is {0} and the quoted message is {1}, the reverse of
             ' LoadErrorsForGroup.
-            sqlStr = String.Format(sqlStr, mProjectGroupId, Replace(projectName, "'", "''"))
+            sqlStr = String.Format(sqlStr, mProjectGroupId, Replace(errorMessage, "'", "''"))
             Dim newListVwItem As ListViewItem
             For Each myrow As DataRow In ModOleDb.ExecSqlReturnDataTable(sqlStr).Rows
                 newListVwItem = New ListViewItem(CStr(myrow(0)))
