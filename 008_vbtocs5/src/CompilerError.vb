@@ -531,8 +531,8 @@ Public MustInherit Class CompilerError
 	Public Function ErrorNumberForSorting() As Integer
 		Dim num As Integer = Me.ErrorNumberAsInteger
 		' Negative values put these ahead of all positive error numbers in an ascending sort.
-		If num = 1031 Then num = -1 'we need to evaluate this error first.
-		If num = 104 Then num = -2 'we need to evaluate this error second.
+		If num = 1031 Then num = -1 'we need to evaluate this error second.
+		If num = 104 Then num = -2 'we need to evaluate this error first.
 
 		Return num
 	End Function
