@@ -134,7 +134,7 @@ Public Class frmCopyAccessToSqlServer
             End If
         End If
     End Function
-    Private Sub DropTable(ByVal sTable As String)
+    Private Sub EmptyTable(ByVal sTable As String)
         Dim sSql As String
         sSql = "DELETE FROM " & QuoteName(sTable)
         Try
@@ -179,8 +179,8 @@ Public Class frmCopyAccessToSqlServer
             ' A table missing from the target is never created; it is marked and skipped.
             If TableExists(sTable) Then
                 lvi.SubItems(2).Text = "Dropping Existing Table"
-                ' DropTable shows its own errors and returns, so the loop continues.
-                Call DropTable(sTable)
+                ' EmptyTable shows its own errors and returns, so the loop continues.
+                Call EmptyTable(sTable)
             Else
                 lvi.SubItems(2).Text = "Table Does Not Exist, Nothing to Do"
                 lvi.BackColor = Color.Salmon
