@@ -59,12 +59,12 @@ Public Class frmExceptions
             Next
             ' The loop never counts the last record, so it is counted here.
             If prevMethodName <> String.Empty Then
-            If Not _ExceptionCounts.ContainsKey(prevExceptionText) Then _ExceptionCounts.Add(prevExceptionText, New Dictionary(Of String, Integer))
-            If Not _ProjectCounts.ContainsKey(prevExceptionText) Then _ProjectCounts.Add(prevExceptionText, 0)
-            If Not _ExceptionCounts(prevExceptionText).ContainsKey(prevProjectPath) Then _ExceptionCounts(prevExceptionText).Add(prevProjectPath, 0)
-            _ExceptionCounts(prevExceptionText)(prevProjectPath) += 1
-            _ProjectCounts(prevExceptionText) += 1
-            intLoop += 1
+                If Not _ExceptionCounts.ContainsKey(prevExceptionText) Then _ExceptionCounts.Add(prevExceptionText, New Dictionary(Of String, Integer))
+                If Not _ProjectCounts.ContainsKey(prevExceptionText) Then _ProjectCounts.Add(prevExceptionText, 0)
+                If Not _ExceptionCounts(prevExceptionText).ContainsKey(prevProjectPath) Then _ExceptionCounts(prevExceptionText).Add(prevProjectPath, 0)
+                _ExceptionCounts(prevExceptionText)(prevProjectPath) += 1
+                _ProjectCounts(prevExceptionText) += 1
+                intLoop += 1
             End If
             ToolStripStatusLabel1.Text = CStr(intLoop) + " total exceptions"
             For Each exceptionText As String In _ExceptionCounts.Keys

@@ -23,46 +23,46 @@ Public Class frmFindMissingProjects
 
         btnRescan.Enabled = False
         Try
-        Dim sql As String = "SELECT * FROM ProjectsInGroup WHERE ProjectGroupId = " & ProjectGroupId & " ORDER BY Name"
-        Dim dt As DataTable = _
-            ModOleDb.ExecSqlReturnDataTable(sql)
+            Dim sql As String = "SELECT * FROM ProjectsInGroup WHERE ProjectGroupId = " & ProjectGroupId & " ORDER BY Name"
+            Dim dt As DataTable = _
+                ModOleDb.ExecSqlReturnDataTable(sql)
 
-        With ProgressBar1
-            .Minimum = 0
-            .Maximum = dt.Rows.Count
-            .Value = 0
-        End With
-
-        lvProjects.Items.Clear()
-
-        Dim cnt As Integer = 0
-
-        For Each dr As DataRow In dt.Rows
-            cnt += 1
-            lblStatus.Text = "Deleting ... " & cnt & " of " & dt.Rows.Count
-            Dim FileName As String = CStr(dr("Name"))
-            Dim Id As Integer = CInt(dr("ProjectId"))
-            Try
-                If System.IO.File.Exists(FileName) = False Then
-                    Dim Item As New ListViewItem(FileName)
-                    ' Remove All reads the ProjectId back from the Tag.
-                    Item.Tag = Id
-
-                    lvProjects.Items.Add(Item)
-
-                End If
-            Catch ex As Exception
-            End Try
             With ProgressBar1
-                .Value += 1
+                .Minimum = 0
+                .Maximum = dt.Rows.Count
+                .Value = 0
             End With
 
-            Application.DoEvents()
+            lvProjects.Items.Clear()
 
-        Next
+            Dim cnt As Integer = 0
 
-        ' This counts only missing files, not the rows scanned.
-        lblStatus.Text = lvProjects.Items.Count & " projects completed"
+            For Each dr As DataRow In dt.Rows
+                cnt += 1
+                lblStatus.Text = "Deleting ... " & cnt & " of " & dt.Rows.Count
+                Dim FileName As String = CStr(dr("Name"))
+                Dim Id As Integer = CInt(dr("ProjectId"))
+                Try
+                    If System.IO.File.Exists(FileName) = False Then
+                        Dim Item As New ListViewItem(FileName)
+                        ' Remove All reads the ProjectId back from the Tag.
+                        Item.Tag = Id
+
+                        lvProjects.Items.Add(Item)
+
+                    End If
+                Catch ex As Exception
+                End Try
+                With ProgressBar1
+                    .Value += 1
+                End With
+
+                Application.DoEvents()
+
+            Next
+
+            ' This counts only missing files, not the rows scanned.
+            lblStatus.Text = lvProjects.Items.Count & " projects completed"
         Finally
             btnRescan.Enabled = True
         End Try

@@ -25,13 +25,13 @@ Public NotInheritable Class HttpRequestSender
             ' GetResponse throws WebException for error status codes, so those go to the Catch and
             ' StatusText keeps its previous value.
             Using response As HttpWebResponse = CType(request.GetResponse, HttpWebResponse)
-            StatusText = response.StatusDescription
-            Dim dataStream As Stream = response.GetResponseStream()
-            Dim reader As New StreamReader(dataStream)
-            ResponseBody = reader.ReadToEnd
-            reader.Close()
-            dataStream.Close()
-            response.Close()
+                StatusText = response.StatusDescription
+                Dim dataStream As Stream = response.GetResponseStream()
+                Dim reader As New StreamReader(dataStream)
+                ResponseBody = reader.ReadToEnd
+                reader.Close()
+                dataStream.Close()
+                response.Close()
             End Using
             Return True
         Catch ex As Exception
@@ -55,23 +55,23 @@ Public NotInheritable Class HttpRequestSender
             request.ContentLength = postByteArray.Length
             ' Write the data out.
             Using dataStream As Stream = request.GetRequestStream()
-            dataStream.Write(postByteArray, 0, postByteArray.Length)
-            ' The request stream must be closed before GetResponse is called.
-            dataStream.Close()
+                dataStream.Write(postByteArray, 0, postByteArray.Length)
+                ' The request stream must be closed before GetResponse is called.
+                dataStream.Close()
             End Using
             ' Get the response.
             Using response As HttpWebResponse = CType(request.GetResponse, HttpWebResponse)
-            ' Normally when cross posting, you'd want to check the status before proceeding with the HTML display.
-            StatusText = response.StatusDescription
-            ' Display the contents of the page.
-            Dim resStream As Stream = response.GetResponseStream()
-            Dim reader As StreamReader = New StreamReader(resStream)
-            ResponseBody = reader.ReadToEnd
-            reader.Close()
-            resStream.Close()
-            ' Closing the response returns the connection to the pool; leaving it open can stall
-            ' later requests to the same host.
-            response.Close()
+                ' Normally when cross posting, you'd want to check the status before proceeding with the HTML display.
+                StatusText = response.StatusDescription
+                ' Display the contents of the page.
+                Dim resStream As Stream = response.GetResponseStream()
+                Dim reader As StreamReader = New StreamReader(resStream)
+                ResponseBody = reader.ReadToEnd
+                reader.Close()
+                resStream.Close()
+                ' Closing the response returns the connection to the pool; leaving it open can stall
+                ' later requests to the same host.
+                response.Close()
             End Using
             Return True
         Catch ex As Exception
