@@ -104,27 +104,8 @@ Public Class GroupWindowTests
             Application.DoEvents()
             Assert.Equal("Missing()", Field(Of ListView)(texts, "lvErrors").Items(0).SubItems(2).Text)
         End Using
-    End Sub
 
-    <Fact>
-    Public Sub TheCompileToolReadsABuildWithTenFailedProjectsAsFailed()
-        ' modVbtocs is Friend in the program: the compile tool's reader of devenv's results file is reached by reflection.
-        Dim read As Reflection.MethodInfo = GetType(ModCommon).Assembly.GetType("vbtocs.modVbtocs").GetMethod("CompileResultFromResultsFile")
-        Dim results As String = NewFolder() & "compilerresults_1.txt"
-        File.WriteAllText(results, "========== Build: 0 succeeded, 10 failed, 0 up-to-date, 0 skipped ==========" & vbCrLf)
-        Assert.Equal("Fail", read.Invoke(Nothing, New Object() {results}).ToString())
-        File.WriteAllText(results, "========== Build: 1 succeeded, 0 failed, 0 up-to-date, 0 skipped ==========" & vbCrLf)
-        Assert.Equal("Success", read.Invoke(Nothing, New Object() {results}).ToString())
-    End Sub
-
-    <Fact>
-    Public Sub TheGroupsCompilerErrorTextsListOnlyTheRowsOfThePickedNumberAndText()
-        OpenNewDatabase()
-        Dim groupId As Integer = GetOrInsertProjectGroupNamed("Texts group")
-        Dim projectId As Integer = InsertOrFindProject(WriteConsoleProject(NewFolder()))
-        InsertProjectGroupProject(groupId, projectId)
-        ' An error of another number whose text holds the first one's text, and two texts that the LIKE wildcard _ would join.
-        InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0103", False), 0, 0, "CS0103", "The name 'Missing' does not exist", "Module1.cs", False, 3, 3, "Missing()", "Missing();", "Missing();", 0, 0, 0)
+        ' The rows of a picked text are only those of its number and text: not an error of another number whose text holds it, nor a text that the LIKE wildcard _ would match.
         InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0234", False), 0, 0, "CS0234", "In N: The name 'Missing' does not exist", "Module1.cs", False, 4, 4, "N.Missing()", "N.Missing();", "N.Missing();", 0, 0, 0)
         InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0246", False), 0, 0, "CS0246", "The type 'My_Type' could not be found", "Module1.cs", False, 5, 5, "Dim t As My_Type", "My_Type t;", "My_Type t;", 0, 0, 0)
         InsertCompilerError(projectId, 0, GetCompilerErrorTypeId("CS0246", False), 0, 0, "CS0246", "The type 'MyXType' could not be found", "Module1.cs", False, 6, 6, "Dim t As MyXType", "MyXType t;", "MyXType t;", 0, 0, 0)
@@ -141,6 +122,17 @@ Public Class GroupWindowTests
                 Assert.Equal({vbLine}, rows.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text).ToArray())
             Next
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheCompileToolReadsABuildWithTenFailedProjectsAsFailed()
+        ' modVbtocs is Friend in the program: the compile tool's reader of devenv's results file is reached by reflection.
+        Dim read As Reflection.MethodInfo = GetType(ModCommon).Assembly.GetType("vbtocs.modVbtocs").GetMethod("CompileResultFromResultsFile")
+        Dim results As String = NewFolder() & "compilerresults_1.txt"
+        File.WriteAllText(results, "========== Build: 0 succeeded, 10 failed, 0 up-to-date, 0 skipped ==========" & vbCrLf)
+        Assert.Equal("Fail", read.Invoke(Nothing, New Object() {results}).ToString())
+        File.WriteAllText(results, "========== Build: 1 succeeded, 0 failed, 0 up-to-date, 0 skipped ==========" & vbCrLf)
+        Assert.Equal("Success", read.Invoke(Nothing, New Object() {results}).ToString())
     End Sub
 
     <Fact>
