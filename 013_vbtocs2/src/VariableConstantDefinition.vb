@@ -532,11 +532,11 @@ Public MustInherit Class VariableConstantDefinition
 
             Value = CreateValue()
             If IsNumeric(defaultVal) Then
-                If CDbl(defaultVal) = Math.Truncate(CDbl(defaultVal)) AndAlso _
-                    CDbl(defaultVal) >= Integer.MinValue AndAlso CDbl(defaultVal) <= Integer.MaxValue Then
+                Dim number As Double = CDbl(defaultVal)
+                If number >= Integer.MinValue AndAlso number <= Integer.MaxValue AndAlso CInt(number) = number Then
                     Value.Add(New IntegerToken(CInt(defaultVal)))
                 Else
-                    Value.Add(New FloatingPointToken(CDbl(defaultVal)))
+                    Value.Add(New FloatingPointToken(number))
                 End If
             ElseIf IsDBNull(defaultVal) Then
                 Value.Add(New NothingToken())
