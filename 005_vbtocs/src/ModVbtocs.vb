@@ -568,19 +568,15 @@ Module modVbtocs
     Public Function DownloadUrl(ByVal url As String) As List(Of String)
         Dim result As New List(Of String)
         Try
-            Using client As New WebClient
-                Using stream As Stream = client.OpenRead(url)
-                    Using reader As StreamReader = New StreamReader(stream)
+            Using client As New WebClient, stream As Stream = client.OpenRead(url), reader As StreamReader = New StreamReader(stream)
 
-                        Dim item As String = ""
-                        item = reader.ReadLine()
-                        Do Until item Is Nothing
-                            result.Add(item)
-                            item = reader.ReadLine()
-                        Loop
+                Dim item As String = ""
+                item = reader.ReadLine()
+                Do Until item Is Nothing
+                    result.Add(item)
+                    item = reader.ReadLine()
+                Loop
 
-                    End Using
-                End Using
             End Using
 
             Return result
