@@ -3,14 +3,14 @@ Public Class EngineTests
 
     ''' <summary>
     ''' Compiles C# text with CodeDom's C# compiler and runs its Main, returning what it printed.
-    ''' With a library, the program is written beside it and references it.
+    ''' With a library, the program is written beside it, named after it, and references it.
     ''' </summary>
     Private Shared Function CompileAndRun(ByVal csharp As String, Optional ByVal library As String = Nothing) As String
         Dim parameters As New CompilerParameters({"System.dll", "System.Core.dll", "System.Data.dll", "System.Xml.dll", "System.Xml.Linq.dll", "Microsoft.VisualBasic.dll"}) With {.GenerateExecutable = True, .GenerateInMemory = True}
         If library IsNot Nothing Then
             parameters.ReferencedAssemblies.Add(library)
             parameters.GenerateInMemory = False
-            parameters.OutputAssembly = Path.Combine(Path.GetDirectoryName(library), "Program.exe")
+            parameters.OutputAssembly = Path.ChangeExtension(library, ".Program.exe")
         End If
         Dim results As CompilerResults
         Using provider As New Microsoft.CSharp.CSharpCodeProvider()
@@ -408,6 +408,21 @@ Public Class EngineTests
         script.DoConversion()
 
         Assert.Equal("5000000003" & vbLf, CompileAndRun(script.ConvertedText(), library))
+    End Sub
+
+    <Fact>
+    Public Sub AnOmittedBooleanOrNumericTextArgumentOfALibraryKeepsItsType()
+        Dim library As String = Path.Combine(NewFolder(), "Opts.dll")
+        Using provider As New Microsoft.CSharp.CSharpCodeProvider()
+            Dim built As CompilerResults = provider.CompileAssemblyFromSource(New CompilerParameters({"System.dll"}) With {.OutputAssembly = library},
+                "namespace Opts { public static class Calc { public static string Show(int a, bool b = true, string s = ""12"", int c = 0) { return a + "" "" + b + "" "" + s + "" "" + c; } } }")
+            Assert.Equal(0, built.Errors.Count)
+        End Using
+        Dim script As New VBScriptProject(Split(MainModule("        Console.WriteLine(Opts.Calc.Show(1, , , 5))"), vbCrLf))
+        script.References.Add(New AssemblyReference With {.Name = "Opts", .AssemblyName = "Opts", .FileName = library, .Project = script})
+        script.DoConversion()
+
+        Assert.Equal("1 True 12 5" & vbLf, CompileAndRun(script.ConvertedText(), library))
     End Sub
 
 End Class

@@ -531,7 +531,13 @@ Public MustInherit Class VariableConstantDefinition
         If Not IsNothing(defaultVal) Then
 
             Value = CreateValue()
-            If IsNumeric(defaultVal) Then
+            If TypeOf defaultVal Is Boolean Then
+                If CBool(defaultVal) Then
+                    Value.Add(New TrueToken())
+                Else
+                    Value.Add(New FalseToken())
+                End If
+            ElseIf IsNumeric(defaultVal) AndAlso Not TypeOf defaultVal Is String Then
                 Dim number As Double = CDbl(defaultVal)
                 If number >= Integer.MinValue AndAlso number <= Integer.MaxValue AndAlso CInt(number) = number Then
                     Value.Add(New IntegerToken(CInt(defaultVal)))
