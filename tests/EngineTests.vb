@@ -425,4 +425,18 @@ Public Class EngineTests
         Assert.Equal("1 True 12 5" & vbLf, CompileAndRun(script.ConvertedText(), library))
     End Sub
 
+    <Fact>
+    Public Sub AnEventImplementingALibraryEventHasItsHandlerType()
+        For Each implemented As String In {"System.ComponentModel.INotifyPropertyChanged", "INotifyPropertyChanged"}
+            Dim csharp As String = ConvertText("Imports System.ComponentModel" & vbCrLf & MainModule(
+                "        Console.WriteLine(GetType(Person).GetEvents()(0).EventHandlerType.Name)") & vbCrLf & String.Join(vbCrLf, {
+                "Public Class Person",
+                "    Implements INotifyPropertyChanged",
+                "    Public Event Changed(ByVal sender As Object, ByVal e As PropertyChangedEventArgs) Implements " & implemented & ".PropertyChanged",
+                "End Class"}), VisualStudioVersionEnum.VS2017)
+
+            Assert.Equal("PropertyChangedEventHandler" & vbLf, CompileAndRun(csharp))
+        Next
+    End Sub
+
 End Class

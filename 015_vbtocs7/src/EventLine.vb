@@ -210,8 +210,8 @@ ParseImplements:
     End Function
     ''' <summary>
     ''' Tries, in order: the declared As delegate, a fixed handler for IComponent.Disposed, the
-    ''' reflected handler type of an external event, then "&lt;name&gt;EventHandler". Any of these
-    ''' may be qualified by the interface name.
+    ''' reflected handler type of an external event (by its full name), then
+    ''' "&lt;name&gt;EventHandler", which may be qualified by the interface name.
     ''' </summary>
     Private Function EventHandlerName() As String
         Dim dn As String = DelegateTypeString()
@@ -224,7 +224,7 @@ ParseImplements:
         ' A definition that is not an external EventInfo throws, which leaves eh empty and falls
         ' through to the generated name.
         Try
-            eh = CType(CType(id, ExternalMemberInfo).MemberInfo, EventInfo).EventHandlerType.Name
+            Return ExternalType.TargetTypeName(CType(CType(id, ExternalMemberInfo).MemberInfo, EventInfo).EventHandlerType)
         Catch ex As Exception
 
         End Try
