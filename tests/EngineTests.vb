@@ -427,12 +427,14 @@ Public Class EngineTests
 
     <Fact>
     Public Sub AnEventImplementingALibraryEventHasItsHandlerType()
-        For Each implemented As String In {"System.ComponentModel.INotifyPropertyChanged", "INotifyPropertyChanged"}
+        For Each declaration As String In {"Changed(ByVal sender As Object, ByVal e As PropertyChangedEventArgs) Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged",
+                                           "Changed(ByVal sender As Object, ByVal e As PropertyChangedEventArgs) Implements INotifyPropertyChanged.PropertyChanged",
+                                           "PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged"}
             Dim csharp As String = ConvertText("Imports System.ComponentModel" & vbCrLf & MainModule(
                 "        Console.WriteLine(GetType(Person).GetEvents()(0).EventHandlerType.Name)") & vbCrLf & String.Join(vbCrLf, {
                 "Public Class Person",
                 "    Implements INotifyPropertyChanged",
-                "    Public Event Changed(ByVal sender As Object, ByVal e As PropertyChangedEventArgs) Implements " & implemented & ".PropertyChanged",
+                "    Public Event " & declaration,
                 "End Class"}), VisualStudioVersionEnum.VS2017)
 
             Assert.Equal("PropertyChangedEventHandler" & vbLf, CompileAndRun(csharp))

@@ -161,8 +161,8 @@ ParseImplements:
             event_name = ImplementedName()
             Dim eventhandler_name As String = EventHandlerName()
             ' An unqualified handler name is prefixed with the interface, e.g. "IFoo" and
-            ' "Handler" give "IFoo.Handler".
-            If Split(eventhandler_name, ".").Length = 1 AndAlso Not interface_name = "" Then
+            ' "Handler" give "IFoo.Handler"; a declared As delegate keeps its own name.
+            If Split(eventhandler_name, ".").Length = 1 AndAlso Not interface_name = "" AndAlso [Delegate] Is Nothing Then
                 eventhandler_name = interface_name & "." & eventhandler_name
             End If
 
