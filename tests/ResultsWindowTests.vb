@@ -231,6 +231,12 @@ Public Class ResultsWindowTests
                 Dim fixes As ListView = Field(Of ListView)(OpenForm(Of frmAllLineFixes)(), "lvErrors")
                 Assert.True(fixes.Items.Count > 0)
                 Assert.True(fixes.Items.Cast(Of ListViewItem).All(Function(i) i.SubItems(3).Text = "Shapes.cs"))
+
+                ' A double click on a fix opens it: the before editor holds the C# line before the fix.
+                fixes.Items(0).Selected = True
+                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(fixes, {EventArgs.Empty})
+                Dim before As String = ExecSqlReturnFirstString("SELECT BeforeLineText FROM CompilerError WHERE Id = ?", CInt(fixes.Items(0).Tag))
+                Assert.Equal(before, Field(Of Control)(OpenForm(Of frmCompilerErrorFix)(), "seCSharpBefore").Text)
             End Using
         Finally
             CloseAll()

@@ -10,12 +10,12 @@ Public Class frmCompilerErrorFix
     Public Sub New(ByVal compilerErrorId As Integer)
         Me.New()
 
-        Dim sql As String = "select errorText, vbLineNumber, vbCode, targetCode, csLineNumberBefore, severity, errorCode, csLineNumberAfter, compilerErrorId from vworkCompilerError where compilerErrorId = " & compilerErrorId
+        Dim sql As String = "select errorText, vbLineNumber, vbCode, targetCode, csLineNumberBefore, severity, errorCode, csLineNumberAfter, compilerErrorId, targetCodeBefore from vworkCompilerError where compilerErrorId = " & compilerErrorId
         Dim row As DataRow
 
         row = ModDatabaseCommon.ExecSqlReturnFirstRow(sql)
         seCSharpAfter.Text = CStr(row(3))
-        seCSharpBefore.Text = CStr(row(1))
+        seCSharpBefore.Text = CStr(row(9))
         lblCsLineNumberBefore.Text = CStr(row(4))
         lblCsLineNumberAfter.Text = CStr(row(7))
         txtErrorText.Text = CStr(row(0))

@@ -453,10 +453,11 @@ SELECT c.Id AS code_inspector_compiler_error_id, ifnull(ct.ErrorCode, c.ErrorNum
 FROM (CompilerError AS c LEFT JOIN CompilerErrorType AS ct ON ct.Id = c.CompilerErrorTypeId)
      LEFT JOIN CompilerErrorSeverity AS cs ON cs.Id = ct.CompilerErrorSeverityId;
 
--- FrmCompilerErrorFix.vb: a compiler error and the C# line the fix left.
+-- FrmCompilerErrorFix.vb: a compiler error and its C# line before and after the fix.
 CREATE VIEW vworkCompilerError AS
 SELECT c.Id AS compilerErrorId, ifnull(c.ErrorText, '') AS errorText, c.VBLineNbr AS vbLineNumber,
        ifnull(c.VBLineText, '') AS vbCode, ifnull(c.AfterLineText, '') AS targetCode,
+       ifnull(c.BeforeLineText, '') AS targetCodeBefore,
        c.LineNbr AS csLineNumberBefore, c.LineNbr AS csLineNumberAfter, ifnull(cs.Description, '') AS severity,
        ifnull(ct.ErrorCode, c.ErrorNumber) AS errorCode
 FROM (CompilerError AS c LEFT JOIN CompilerErrorType AS ct ON ct.Id = c.CompilerErrorTypeId)
