@@ -1,4 +1,4 @@
-' The screens that no other job opens: each shows, and its Close button closes it.
+' The screens that no other job opens: each shows, and its Close button, where it has one, closes it.
 Public Class ScreensTests
 
     <Fact>
@@ -53,6 +53,19 @@ Public Class ScreensTests
             Field(Of Button)(f, "btnClose").PerformClick()
             Application.DoEvents()
             Assert.False(f.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheLineFixHistoryShowsTheErrorsLineAndItsLineNumbers()
+        OpenNewDatabase()
+        Dim errorId As Integer = ExecInsertReturnId("INSERT INTO Compiler_Error (Compiler_Error_Line_Text, Compiler_Error_Vb_Line_Nbr, Compiler_Error_Cs_Line_Nbr) VALUES (?, ?, ?)", "Return o.Width * w", 7, 12)
+        Using f As New frmLineFixHistory(errorId)
+            f.Show()
+            Application.DoEvents()
+            Assert.Equal("Return o.Width * w", Field(Of Label)(f, "VbLineTextLabel").Text)
+            Assert.Equal("7", Field(Of Label)(f, "VbLineNumberLabel").Text)
+            Assert.Equal("12", Field(Of Label)(f, "CsLineNumberLabel").Text)
         End Using
     End Sub
 

@@ -17,7 +17,7 @@ Public NotInheritable Class frmLineFixHistory
             SetLanguageName(.HeaderLineBefore)
             Dim sql As String
             Dim dr As DataRow
-            sql = "SELECT Compiler_Error_Line_Text" _
+            sql = "SELECT Compiler_Error_Line_Text, Compiler_Error_Vb_Line_Nbr, Compiler_Error_Cs_Line_Nbr" _
                 & " From Compiler_Error " _
                 & " WHERE Compiler_Error_Id = " & compilerErrorId
             dr = ModDatabaseCommon.ExecSqlReturnFirstRow(sql)

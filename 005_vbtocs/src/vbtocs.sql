@@ -595,7 +595,9 @@ CREATE TABLE ErrorResolutionFiles (
 -- frmLineFixHistory.vb
 CREATE TABLE Compiler_Error (
     Compiler_Error_Id INTEGER PRIMARY KEY AUTOINCREMENT,
-    Compiler_Error_Line_Text LONGTEXT COLLATE NOCASE
+    Compiler_Error_Line_Text LONGTEXT COLLATE NOCASE,
+    Compiler_Error_Vb_Line_Nbr INTEGER DEFAULT 0,
+    Compiler_Error_Cs_Line_Nbr INTEGER DEFAULT 0
 );
 
 CREATE TABLE Compiler_Error_Fix (
