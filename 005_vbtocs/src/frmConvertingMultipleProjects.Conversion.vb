@@ -416,7 +416,7 @@ Partial Public Class frmConvertingMultipleProjects
 
                         _projectRecordsById.Remove(projectId)
 
-                        If (_totalCount = _processedProjectCount + _successfulProjectCount + _projectsWithErrorsCount + _errorCount) Then
+                        If (_totalCount = _processedProjectCount + _successfulProjectCount + _projectsWithErrorsCount + _errorCount + _killCount) Then
                             ShowFinalState()
                             modVbtocs.MouseNormal()
                         End If
