@@ -67,7 +67,7 @@ Public Class frmExtractIntoNewProjectGroup
                 ToolStripStatusLabel1.Text = "Processing project " & idxProject & " of " & lblNbrSourceProjects.Text & ": " & vbprjPath
                 ProgressBar1.Value += 1
 
-                If opcions = ApplyCriteriaTo.ExtractProjectsWhereCodeMeetsCriteria Then
+                If opcions = ApplyCriteriaTo.ExtractProjectsWhereProjectNameMeetsCriteria Then
                     Dim prjContents As String = ReadFileToString(vbprjPath)
                     ' This branch tests the entire text of the file at vbprjPath as one string.
                     If prjContents.ToUpper Like criteria Then
