@@ -173,7 +173,7 @@ Public Class GroupWindowTests
             projectIds.Add(InsertOrFindProject(projectFiles.Last()))
             InsertProjectGroupProject(groupId, projectIds.Last())
         Next
-        ' Extract by source code puts the projects whose code matches in the new group.
+        ' Extract by source code, clicked a second time on the same screen, runs again and counts afresh.
         Using extract As New frmExtractIntoNewProjectGroup With {.SourceProjectGroupName = "Scan group"}
             extract.ProjectNames.AddRange(projectFiles)
             extract.Show()
@@ -181,8 +181,10 @@ Public Class GroupWindowTests
             Field(Of TextBox)(extract, "txtTargetProjectGroup").Text = "Writers"
             Field(Of TextBox)(extract, "txtCriteria").Text = "*Console.WriteLine*"
             Field(Of ComboBox)(extract, "cboApplyCriteriaTo").Text = "Source code"
-            Field(Of Button)(extract, "btnExtract").PerformClick()
-            Assert.Equal({"Done extracting the projects", "3", "3"}, {Field(Of ToolStripStatusLabel)(extract, "ToolStripStatusLabel1").Text, Field(Of Label)(extract, "lblNbrTargetProjects").Text, Field(Of Label)(extract, "lblNbrSourceVbFiles").Text})
+            For i As Integer = 1 To 2
+                Field(Of Button)(extract, "btnExtract").PerformClick()
+                Assert.Equal({"Done extracting the projects", "3", "3"}, {Field(Of ToolStripStatusLabel)(extract, "ToolStripStatusLabel1").Text, Field(Of Label)(extract, "lblNbrTargetProjects").Text, Field(Of Label)(extract, "lblNbrSourceVbFiles").Text})
+            Next
             Assert.Equal(3, GetProjectsInProjectGroup(GetOrInsertProjectGroupNamed("Writers")).Count)
         End Using
 

@@ -59,8 +59,10 @@ Public Class frmExtractIntoNewProjectGroup
             End If
 
 
+            lblNbrTargetProjects.Text = "0"
             lblNbrSourceVbFiles.Text = "0"
             lblNbrSourceVbLines.Text = "0"
+            ProgressBar1.Value = 0
             Dim idxProject As Integer = 0
             For Each vbprjPath As String In ProjectNames
                 idxProject += 1
