@@ -164,8 +164,10 @@ Public Class frmCompileErrorsForGroup
             If lvItem Is Nothing Then
                 Exit Sub
             End If
-            Dim errorId As Integer = CInt(lvItem.Tag)
-            Dim myForm As New frmCompilerError(errorId)
+            ' A row counts one project's errors of the code, so it opens the project, as the
+            ' projects list does; its Tag is the project's name.
+            Dim projectId As Integer = ModDatabaseCommon.FindProject(CStr(lvItem.Tag))
+            Dim myForm As New frmProjectConversionResults(projectId, VisualStudioVersionEnum.Undetermined, InitialView.Files)
             myForm.Show()
         Catch ex As Exception
             HandleException(ex)
