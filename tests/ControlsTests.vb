@@ -74,6 +74,8 @@ Public Class ControlsTests
                         dt.Columns.Add("Severity", GetType(String)) : dt.Columns.Add("Count", GetType(Integer))
                         dt.Rows.Add(1, 0, "High", 3)
                         dt.Rows.Add(2, 0, "Low", 4)
+                    ElseIf sql = "detail 5 1" Then
+                        Return Nothing
                     Else
                         dt.Columns.Add("Id", GetType(Integer)) : dt.Columns.Add("ImageIndex", GetType(Integer))
                         dt.Columns.Add("Project", GetType(String)) : dt.Columns.Add("Pct Accurate", GetType(Double))
@@ -100,6 +102,15 @@ Public Class ControlsTests
             Assert.NotNull(details)
             Assert.Equal("p1", details.Items(0).Text)
             Assert.Equal(FormatPercent(0.9876, 2), details.Items(0).SubItems(1).Text)
+
+            ' A category whose detail query fails and returns nothing leaves the details list in view.
+            Dim categories As ListView = CType(browser.Controls.Find("lvCategory", True)(0), ListView)
+            categories.SelectedItems.Clear()
+            categories.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "High").Selected = True
+            Application.DoEvents()
+            Assert.Contains("detail 5 1", sqlSeen)
+            Assert.True(details.Visible)
+            Assert.Equal(0, details.Items.Count)
         End Using
     End Sub
 

@@ -574,6 +574,8 @@ Public Class UcResultsBrowser
             Me.Cursor = Cursors.Arrow
 
         Catch ex As Exception
+            lvDetails.EndUpdate()
+            lvDetails.Visible = True
             Me.Cursor = Cursors.Arrow
         End Try
     End Sub
