@@ -512,6 +512,7 @@ Public Class UcResultsBrowser
                     'Add the column and measure it
                     gr = Graphics.FromHwnd(lvDetails.Handle)
                     colWidth = gr.MeasureString(dt.Columns.Item(i).ColumnName.Trim, lvDetails.Font)
+                    gr.Dispose()
                     lvDetails.Columns.Add(dt.Columns.Item(i).ColumnName.Trim, CInt(colWidth.Width + 8), alignment)
                 Next
             End If
@@ -596,6 +597,7 @@ Public Class UcResultsBrowser
 
         gr = Graphics.FromHwnd(lv.Handle)
         colWidth = gr.MeasureString(text, lv.Font)
+        gr.Dispose()
         ComputeColumnWidth = CInt(colWidth.Width)
         If columnNbr = 0 And Not lv.SmallImageList Is Nothing Then
             ComputeColumnWidth = ComputeColumnWidth + lv.SmallImageList.ImageSize.Width
@@ -610,6 +612,7 @@ Public Class UcResultsBrowser
 
         gr = Graphics.FromHwnd(lv.Handle)
         colWidth = gr.MeasureString(text, lv.Font)
+        gr.Dispose()
         w = CInt(colWidth.Width + 5)
         If columnNbr = 0 And Not lv.SmallImageList Is Nothing Then
             w = w + lv.SmallImageList.ImageSize.Width
