@@ -94,8 +94,7 @@ Partial Public Class frmProjectConversionResults
     End Sub
 
     ''' <summary>
-    ''' This also handles Activated, so every time the form is activated the layout returns to the
-    ''' right-only view and the menu check marks follow it.
+    ''' Shows the right-only view, and the menu check marks follow it.
     ''' </summary>
     Private Sub ShowRightEditorOnly()
         ApplyViewMode(ViewMode.RightOnly)
