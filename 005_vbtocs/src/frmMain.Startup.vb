@@ -127,7 +127,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' This handles Load, and the whole sequence sits in one Try. A failure at any step
-    ''' silently skips every later step, including the database open and the layout.
+    ''' skips every later step, including the database open and the layout, and is reported
+    ''' through HandleException.
     ''' </summary>
     Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim splitterDistance As Integer
@@ -231,6 +232,7 @@ Partial Public Class frmMain
             ' Seven times the measured string height is reserved below the split panel.
             GetSplitPanel.Height = CInt(ClientSize.Height - GetStatusBar.Height - GetBlendPanel2.Height - g.MeasureString(StringTable.GetString(2089373858), GetHighlightPanel5.Font).Height * 7)
         Catch ex As Exception
+            HandleException(ex)
         End Try
     End Sub
 
