@@ -59,12 +59,14 @@ Module Module1
         End If
 
         Do
+            If isBulkTest Then ScanForBulkTestProjects()
+
             ConvertLines()
             ConvertVBFiles()
             ConvertProjects()
 
-            ' Only bulk-test mode repeats the conversion. Each pass then writes results back to
-            ' the central table.
+            ' Only bulk-test mode repeats the conversion. Each pass fetches the queued projects
+            ' first and then writes results back to the central table.
             If Not isBulkTest Then Exit Do
 
             UpdateBulkTestProjects()
