@@ -397,33 +397,32 @@ Public Class EngineTests
 
     <Fact>
     Public Sub AnOmittedLongArgumentOfALibraryMayLieOutsideTheIntegerRange()
-        Dim library As String = Path.Combine(NewFolder(), "Sizes.dll")
-        Using provider As New Microsoft.CSharp.CSharpCodeProvider()
-            Dim built As CompilerResults = provider.CompileAssemblyFromSource(New CompilerParameters({"System.dll"}) With {.OutputAssembly = library},
-                "namespace Sizes { public static class Calc { public static long Sum(long a = 5000000000L, long b = 1) { return a + b; } } }")
-            Assert.Equal(0, built.Errors.Count)
-        End Using
-        Dim script As New VBScriptProject(Split(MainModule("        Console.WriteLine(Sizes.Calc.Sum(, 3))"), vbCrLf))
-        script.References.Add(New AssemblyReference With {.Name = "Sizes", .AssemblyName = "Sizes", .FileName = library, .Project = script})
-        script.DoConversion()
-
-        Assert.Equal("5000000003" & vbLf, CompileAndRun(script.ConvertedText(), library))
+        Assert.Equal("5000000003" & vbLf, ConvertAndRunWithLibrary("Sizes",
+            "namespace Sizes { public static class Calc { public static long Sum(long a = 5000000000L, long b = 1) { return a + b; } } }",
+            "        Console.WriteLine(Sizes.Calc.Sum(, 3))"))
     End Sub
 
     <Fact>
     Public Sub AnOmittedBooleanOrNumericTextArgumentOfALibraryKeepsItsType()
-        Dim library As String = Path.Combine(NewFolder(), "Opts.dll")
+        Assert.Equal("1 True 12 5" & vbLf, ConvertAndRunWithLibrary("Opts",
+            "namespace Opts { public static class Calc { public static string Show(int a, bool b = true, string s = ""12"", int c = 0) { return a + "" "" + b + "" "" + s + "" "" + c; } } }",
+            "        Console.WriteLine(Opts.Calc.Show(1, , , 5))"))
+    End Sub
+
+    ''' <summary>
+    ''' Builds a library from C# text, converts a Main holding the given line with the library referenced, and runs it.
+    ''' </summary>
+    Private Shared Function ConvertAndRunWithLibrary(ByVal name As String, ByVal librarySource As String, ByVal mainLine As String) As String
+        Dim library As String = Path.Combine(NewFolder(), name & ".dll")
         Using provider As New Microsoft.CSharp.CSharpCodeProvider()
-            Dim built As CompilerResults = provider.CompileAssemblyFromSource(New CompilerParameters({"System.dll"}) With {.OutputAssembly = library},
-                "namespace Opts { public static class Calc { public static string Show(int a, bool b = true, string s = ""12"", int c = 0) { return a + "" "" + b + "" "" + s + "" "" + c; } } }")
+            Dim built As CompilerResults = provider.CompileAssemblyFromSource(New CompilerParameters({"System.dll"}) With {.OutputAssembly = library}, librarySource)
             Assert.Equal(0, built.Errors.Count)
         End Using
-        Dim script As New VBScriptProject(Split(MainModule("        Console.WriteLine(Opts.Calc.Show(1, , , 5))"), vbCrLf))
-        script.References.Add(New AssemblyReference With {.Name = "Opts", .AssemblyName = "Opts", .FileName = library, .Project = script})
+        Dim script As New VBScriptProject(Split(MainModule(mainLine), vbCrLf))
+        script.References.Add(New AssemblyReference With {.Name = name, .AssemblyName = name, .FileName = library, .Project = script})
         script.DoConversion()
-
-        Assert.Equal("1 True 12 5" & vbLf, CompileAndRun(script.ConvertedText(), library))
-    End Sub
+        Return CompileAndRun(script.ConvertedText(), library)
+    End Function
 
     <Fact>
     Public Sub AnEventImplementingALibraryEventHasItsHandlerType()
