@@ -221,17 +221,15 @@ ParseImplements:
         Dim eh As String = ""
         Dim ifrt_text As String = ifrt.ToTargetLanguage("")
         If ifrt_text = "System.ComponentModel.IComponent.Disposed" Then Return "System.EventHandler"
-        ' A definition that is not an external EventInfo throws, which leaves eh empty and falls
-        ' through to the generated name.
+        ' A definition that is not an external EventInfo throws and falls through to the
+        ' generated name.
         Try
             Return ExternalType.TargetTypeName(CType(CType(id, ExternalMemberInfo).MemberInfo, EventInfo).EventHandlerType)
         Catch ex As Exception
 
         End Try
 
-        If eh = "" Then
-            eh = ImplementedName() & "EventHandler"
-        End If
+        eh = ImplementedName() & "EventHandler"
 
         Dim n As String = InterfaceName()
         If n <> "" Then Return n & "." & eh
