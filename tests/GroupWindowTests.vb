@@ -152,9 +152,9 @@ Public Class GroupWindowTests
             Assert.Equal({projectName, "CS0103", "1"}, Field(Of ListView)(codes, "ErrorsListView").Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(i) i.Text).ToArray())
             ' A double-click on the projects list, or on the project's row of the errors list, opens the results window of that project.
             For Each listName As String In {"ProjectsListView", "ErrorsListView"}
-                Dim projects As ListView = Field(Of ListView)(codes, listName)
-                projects.Items(0).Selected = True
-                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(projects, {EventArgs.Empty})
+                Dim list As ListView = Field(Of ListView)(codes, listName)
+                list.Items(0).Selected = True
+                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
                 Application.DoEvents()
                 Dim results As frmProjectConversionResults = Application.OpenForms.OfType(Of frmProjectConversionResults)().SingleOrDefault()
                 Assert.NotNull(results)
